@@ -1,0 +1,5 @@
+''' <summary>
+''' Declares no members, so creating it does nothing.
+''' </summary>
+Public Class cDBUpgrade21
+End Class

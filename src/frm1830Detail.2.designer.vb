@@ -1,0 +1,49 @@
+Partial Class frm1830Detail
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txtFreeWhiteMales_Under5 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_510 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_1015 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_1520 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_2030 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_3040 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_4050 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_5060 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_6070 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_7080 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_8090 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_90100 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_90100 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_8090 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_7080 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_6070 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_5060 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_4050 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_3040 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_1520 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_1015 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_510 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_Under5 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_2030 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteFemales_100 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFreeWhiteMales_100 As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,690 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm1891UKDetail
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents txtStatus As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtInhabited As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtUninhabited As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtSex As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboOccupation As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboSurname As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtLine As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtPage As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtBirth As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtAge As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chkEmployer As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents chkEmployee As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents btnCancel As Janus.Windows.EditControls.UIButton
+    Friend WithEvents txtRemarks As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboGiven As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtShedule As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboPlace As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtCondition As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents btnExit As Janus.Windows.EditControls.UIButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents chkNeither As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents txtRooms As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents cboRelation As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents cmsCombos As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiListEditor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFolio As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm1891UKDetail))
+        Me.txtStatus = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.txtInhabited = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.txtUninhabited = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.txtSex = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.cboOccupation = New Janus.Windows.EditControls.UIComboBox()
+        Me.cmsCombos = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.tsmiCopy = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmiPaste = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmiListEditor = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.cboSurname = New Janus.Windows.EditControls.UIComboBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtLine = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtPage = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.txtRemarks = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.txtBirth = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtAge = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.cboGiven = New Janus.Windows.EditControls.UIComboBox()
+        Me.txtShedule = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.cboPlace = New Janus.Windows.EditControls.UIComboBox()
+        Me.txtCondition = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.chkEmployer = New Janus.Windows.EditControls.UICheckBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.chkEmployee = New Janus.Windows.EditControls.UICheckBox()
+        Me.btnCancel = New Janus.Windows.EditControls.UIButton()
+        Me.ImageList2 = New System.Windows.Forms.ImageList(Me.components)
+        Me.btnExit = New Janus.Windows.EditControls.UIButton()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.chkNeither = New Janus.Windows.EditControls.UICheckBox()
+        Me.txtRooms = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.cboRelation = New Janus.Windows.EditControls.UIComboBox()
+        Me.txtFolio = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.cmsCombos.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'txtStatus
+        '
+        Me.txtStatus.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtStatus.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtStatus.Location = New System.Drawing.Point(488, 171)
+        Me.txtStatus.Name = "txtStatus"
+        Me.txtStatus.Size = New System.Drawing.Size(224, 22)
+        Me.txtStatus.TabIndex = 19
+        Me.txtStatus.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtStatus.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'txtInhabited
+        '
+        Me.txtInhabited.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtInhabited.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtInhabited.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtInhabited.Location = New System.Drawing.Point(72, 42)
+        Me.txtInhabited.Name = "txtInhabited"
+        Me.txtInhabited.Size = New System.Drawing.Size(32, 22)
+        Me.txtInhabited.TabIndex = 4
+        Me.txtInhabited.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtInhabited.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'txtUninhabited
+        '
+        Me.txtUninhabited.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtUninhabited.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtUninhabited.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtUninhabited.Location = New System.Drawing.Point(219, 42)
+        Me.txtUninhabited.Name = "txtUninhabited"
+        Me.txtUninhabited.Size = New System.Drawing.Size(32, 22)
+        Me.txtUninhabited.TabIndex = 5
+        Me.txtUninhabited.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtUninhabited.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label12
+        '
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.Location = New System.Drawing.Point(0, 34)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(64, 32)
+        Me.Label12.TabIndex = 256
+        Me.Label12.Text = "Houses Inhabited"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label13
+        '
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.Location = New System.Drawing.Point(131, 34)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(80, 32)
+        Me.Label13.TabIndex = 255
+        Me.Label13.Text = "Houses Uninhabited"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label8
+        '
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(363, 107)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(64, 20)
+        Me.Label8.TabIndex = 254
+        Me.Label8.Text = "Condition"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(445, 8)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(47, 20)
+        Me.Label2.TabIndex = 253
+        Me.Label2.Text = "Place"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label18
+        '
+        Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label18.Location = New System.Drawing.Point(432, 171)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(48, 20)
+        Me.Label18.TabIndex = 251
+        Me.Label18.Text = "Status"
+        Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtSex
+        '
+        Me.txtSex.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtSex.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtSex.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSex.Location = New System.Drawing.Point(176, 139)
+        Me.txtSex.Name = "txtSex"
+        Me.txtSex.Size = New System.Drawing.Size(32, 22)
+        Me.txtSex.TabIndex = 13
+        Me.txtSex.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtSex.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'cboOccupation
+        '
+        Me.cboOccupation.ContextMenuStrip = Me.cmsCombos
+        Me.cboOccupation.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboOccupation.Location = New System.Drawing.Point(296, 139)
+        Me.cboOccupation.Name = "cboOccupation"
+        Me.cboOccupation.Size = New System.Drawing.Size(224, 22)
+        Me.cboOccupation.TabIndex = 14
+        Me.cboOccupation.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'cmsCombos
+        '
+        Me.cmsCombos.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCopy, Me.tsmiPaste, Me.ToolStripMenuItem1, Me.tsmiListEditor})
+        Me.cmsCombos.Name = "cmsCombos"
+        Me.cmsCombos.Size = New System.Drawing.Size(127, 76)
+        '
+        'tsmiCopy
+        '
+        Me.tsmiCopy.Name = "tsmiCopy"
+        Me.tsmiCopy.Size = New System.Drawing.Size(126, 22)
+        Me.tsmiCopy.Text = "Copy"
+        '
+        'tsmiPaste
+        '
+        Me.tsmiPaste.Name = "tsmiPaste"
+        Me.tsmiPaste.Size = New System.Drawing.Size(126, 22)
+        Me.tsmiPaste.Text = "Paste"
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(123, 6)
+        '
+        'tsmiListEditor
+        '
+        Me.tsmiListEditor.Name = "tsmiListEditor"
+        Me.tsmiListEditor.Size = New System.Drawing.Size(126, 22)
+        Me.tsmiListEditor.Text = "List Editor"
+        '
+        'Label9
+        '
+        Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.Location = New System.Drawing.Point(28, 139)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(36, 20)
+        Me.Label9.TabIndex = 247
+        Me.Label9.Text = "Age"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cboSurname
+        '
+        Me.cboSurname.ContextMenuStrip = Me.cmsCombos
+        Me.cboSurname.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboSurname.Location = New System.Drawing.Point(72, 75)
+        Me.cboSurname.Name = "cboSurname"
+        Me.cboSurname.Size = New System.Drawing.Size(192, 22)
+        Me.cboSurname.TabIndex = 7
+        Me.cboSurname.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'Label7
+        '
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(283, 75)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(93, 24)
+        Me.Label7.TabIndex = 246
+        Me.Label7.Text = "Given Name"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label6
+        '
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(0, 75)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(64, 24)
+        Me.Label6.TabIndex = 245
+        Me.Label6.Text = "Surname"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtLine
+        '
+        Me.txtLine.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtLine.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtLine.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtLine.Location = New System.Drawing.Point(72, 107)
+        Me.txtLine.Name = "txtLine"
+        Me.txtLine.Size = New System.Drawing.Size(32, 22)
+        Me.txtLine.TabIndex = 9
+        Me.txtLine.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtLine.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label5
+        '
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(24, 107)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(42, 20)
+        Me.Label5.TabIndex = 244
+        Me.Label5.Text = "Order"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtPage
+        '
+        Me.txtPage.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtPage.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtPage.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPage.Location = New System.Drawing.Point(72, 8)
+        Me.txtPage.Name = "txtPage"
+        Me.txtPage.Size = New System.Drawing.Size(40, 22)
+        Me.txtPage.TabIndex = 0
+        Me.txtPage.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtPage.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'txtRemarks
+        '
+        Me.txtRemarks.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtRemarks.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtRemarks.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtRemarks.Location = New System.Drawing.Point(72, 203)
+        Me.txtRemarks.Multiline = True
+        Me.txtRemarks.Name = "txtRemarks"
+        Me.txtRemarks.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtRemarks.Size = New System.Drawing.Size(557, 80)
+        Me.txtRemarks.TabIndex = 20
+        Me.txtRemarks.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtRemarks.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label19
+        '
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label19.Location = New System.Drawing.Point(0, 203)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(64, 16)
+        Me.Label19.TabIndex = 252
+        Me.Label19.Text = "Remarks"
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtBirth
+        '
+        Me.txtBirth.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtBirth.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtBirth.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtBirth.Location = New System.Drawing.Point(208, 171)
+        Me.txtBirth.Name = "txtBirth"
+        Me.txtBirth.Size = New System.Drawing.Size(224, 22)
+        Me.txtBirth.TabIndex = 18
+        Me.txtBirth.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtBirth.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label14
+        '
+        Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.Location = New System.Drawing.Point(144, 163)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(56, 32)
+        Me.Label14.TabIndex = 250
+        Me.Label14.Text = "Where Born"
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label11
+        '
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.Location = New System.Drawing.Point(136, 139)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(32, 20)
+        Me.Label11.TabIndex = 249
+        Me.Label11.Text = "Sex"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label10
+        '
+        Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(216, 139)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(72, 24)
+        Me.Label10.TabIndex = 248
+        Me.Label10.Text = "Profession"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtAge
+        '
+        Me.txtAge.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtAge.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtAge.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAge.Location = New System.Drawing.Point(72, 139)
+        Me.txtAge.Name = "txtAge"
+        Me.txtAge.Size = New System.Drawing.Size(56, 22)
+        Me.txtAge.TabIndex = 12
+        Me.txtAge.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtAge.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'cboGiven
+        '
+        Me.cboGiven.ContextMenuStrip = Me.cmsCombos
+        Me.cboGiven.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboGiven.Location = New System.Drawing.Point(371, 75)
+        Me.cboGiven.Name = "cboGiven"
+        Me.cboGiven.Size = New System.Drawing.Size(229, 22)
+        Me.cboGiven.TabIndex = 8
+        Me.cboGiven.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'txtShedule
+        '
+        Me.txtShedule.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtShedule.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtShedule.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtShedule.Location = New System.Drawing.Point(408, 8)
+        Me.txtShedule.Name = "txtShedule"
+        Me.txtShedule.Size = New System.Drawing.Size(32, 22)
+        Me.txtShedule.TabIndex = 2
+        Me.txtShedule.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtShedule.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(131, 107)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(58, 20)
+        Me.Label3.TabIndex = 243
+        Me.Label3.Text = "Relation"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(296, 8)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(104, 20)
+        Me.Label4.TabIndex = 242
+        Me.Label4.Text = "# of Schedule"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(12, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(52, 20)
+        Me.Label1.TabIndex = 241
+        Me.Label1.Text = "Page"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cboPlace
+        '
+        Me.cboPlace.ContextMenuStrip = Me.cmsCombos
+        Me.cboPlace.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboPlace.Location = New System.Drawing.Point(496, 8)
+        Me.cboPlace.Name = "cboPlace"
+        Me.cboPlace.Size = New System.Drawing.Size(216, 22)
+        Me.cboPlace.TabIndex = 3
+        Me.cboPlace.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'txtCondition
+        '
+        Me.txtCondition.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtCondition.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtCondition.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCondition.Location = New System.Drawing.Point(435, 107)
+        Me.txtCondition.Name = "txtCondition"
+        Me.txtCondition.Size = New System.Drawing.Size(112, 22)
+        Me.txtCondition.TabIndex = 11
+        Me.txtCondition.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtCondition.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'chkEmployer
+        '
+        Me.chkEmployer.Location = New System.Drawing.Point(600, 139)
+        Me.chkEmployer.Name = "chkEmployer"
+        Me.chkEmployer.Size = New System.Drawing.Size(16, 24)
+        Me.chkEmployer.TabIndex = 15
+        Me.chkEmployer.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'Label15
+        '
+        Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label15.Location = New System.Drawing.Point(528, 139)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(72, 20)
+        Me.Label15.TabIndex = 258
+        Me.Label15.Text = "Employer"
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label16
+        '
+        Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label16.Location = New System.Drawing.Point(617, 139)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(86, 20)
+        Me.Label16.TabIndex = 260
+        Me.Label16.Text = "Employed"
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'chkEmployee
+        '
+        Me.chkEmployee.Location = New System.Drawing.Point(704, 139)
+        Me.chkEmployee.Name = "chkEmployee"
+        Me.chkEmployee.Size = New System.Drawing.Size(16, 24)
+        Me.chkEmployee.TabIndex = 16
+        Me.chkEmployee.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'btnCancel
+        '
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.HotImageIndex = 1
+        Me.btnCancel.ImageHorizontalAlignment = Janus.Windows.EditControls.ImageHorizontalAlignment.Center
+        Me.btnCancel.ImageIndex = 0
+        Me.btnCancel.ImageList = Me.ImageList2
+        Me.btnCancel.ImageSize = New System.Drawing.Size(24, 24)
+        Me.btnCancel.Location = New System.Drawing.Point(637, 247)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(81, 28)
+        Me.btnCancel.TabIndex = 22
+        Me.btnCancel.Text = "Cancel"
+        '
+        'ImageList2
+        '
+        Me.ImageList2.ImageStream = CType(resources.GetObject("ImageList2.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList2.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList2.Images.SetKeyName(0, "cross24.png")
+        Me.ImageList2.Images.SetKeyName(1, "cross24_h.png")
+        Me.ImageList2.Images.SetKeyName(2, "exit24.png")
+        Me.ImageList2.Images.SetKeyName(3, "exit24_h.png")
+        '
+        'btnExit
+        '
+        Me.btnExit.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnExit.HotImageIndex = 3
+        Me.btnExit.ImageHorizontalAlignment = Janus.Windows.EditControls.ImageHorizontalAlignment.Center
+        Me.btnExit.ImageIndex = 2
+        Me.btnExit.ImageList = Me.ImageList2
+        Me.btnExit.ImageSize = New System.Drawing.Size(24, 24)
+        Me.btnExit.Location = New System.Drawing.Point(637, 203)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(81, 28)
+        Me.btnExit.TabIndex = 21
+        Me.btnExit.Text = "Ok"
+        '
+        'Label17
+        '
+        Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.Location = New System.Drawing.Point(0, 163)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(112, 32)
+        Me.Label17.TabIndex = 314
+        Me.Label17.Text = "Neither employer nor employed"
+        Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'chkNeither
+        '
+        Me.chkNeither.Location = New System.Drawing.Point(120, 171)
+        Me.chkNeither.Name = "chkNeither"
+        Me.chkNeither.Size = New System.Drawing.Size(16, 24)
+        Me.chkNeither.TabIndex = 17
+        Me.chkNeither.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'txtRooms
+        '
+        Me.txtRooms.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtRooms.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtRooms.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtRooms.Location = New System.Drawing.Point(411, 42)
+        Me.txtRooms.Name = "txtRooms"
+        Me.txtRooms.Size = New System.Drawing.Size(24, 22)
+        Me.txtRooms.TabIndex = 6
+        Me.txtRooms.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtRooms.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label22
+        '
+        Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label22.Location = New System.Drawing.Point(259, 34)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(144, 32)
+        Me.Label22.TabIndex = 316
+        Me.Label22.Text = "Number of rooms occupied if less than 5"
+        Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cboRelation
+        '
+        Me.cboRelation.ContextMenuStrip = Me.cmsCombos
+        Me.cboRelation.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboRelation.Location = New System.Drawing.Point(189, 107)
+        Me.cboRelation.Name = "cboRelation"
+        Me.cboRelation.Size = New System.Drawing.Size(136, 22)
+        Me.cboRelation.TabIndex = 10
+        Me.cboRelation.VisualStyle = Janus.Windows.UI.VisualStyle.VS2005
+        '
+        'txtFolio
+        '
+        Me.txtFolio.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.txtFolio.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.txtFolio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFolio.Location = New System.Drawing.Point(189, 8)
+        Me.txtFolio.Name = "txtFolio"
+        Me.txtFolio.Size = New System.Drawing.Size(99, 22)
+        Me.txtFolio.TabIndex = 1
+        Me.txtFolio.TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
+        Me.txtFolio.VisualStyle = Janus.Windows.GridEX.VisualStyle.VS2005
+        '
+        'Label20
+        '
+        Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label20.Location = New System.Drawing.Point(129, 8)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(52, 20)
+        Me.Label20.TabIndex = 318
+        Me.Label20.Text = "Folio"
+        Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'frm1891UKDetail
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(732, 295)
+        Me.Controls.Add(Me.txtFolio)
+        Me.Controls.Add(Me.Label20)
+        Me.Controls.Add(Me.cboRelation)
+        Me.Controls.Add(Me.Label17)
+        Me.Controls.Add(Me.chkNeither)
+        Me.Controls.Add(Me.txtRooms)
+        Me.Controls.Add(Me.Label22)
+        Me.Controls.Add(Me.Label16)
+        Me.Controls.Add(Me.chkEmployee)
+        Me.Controls.Add(Me.Label15)
+        Me.Controls.Add(Me.chkEmployer)
+        Me.Controls.Add(Me.txtInhabited)
+        Me.Controls.Add(Me.txtUninhabited)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.Label18)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtSex)
+        Me.Controls.Add(Me.cboOccupation)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.cboSurname)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtLine)
+        Me.Controls.Add(Me.txtPage)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.txtRemarks)
+        Me.Controls.Add(Me.Label19)
+        Me.Controls.Add(Me.txtBirth)
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.txtAge)
+        Me.Controls.Add(Me.cboGiven)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtShedule)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.txtCondition)
+        Me.Controls.Add(Me.cboPlace)
+        Me.Controls.Add(Me.txtStatus)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnExit)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Name = "frm1891UKDetail"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frm1891UKDetail"
+        Me.cmsCombos.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

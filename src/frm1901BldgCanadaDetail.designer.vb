@@ -1,0 +1,59 @@
+Partial Class frm1901BldgCanadaDetail
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents txtPage As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtLine As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtPrePage As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtPublicSchool_Rooms As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtPublicSchool_Teachers As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtPublicSchool_Scholars As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtRemarks As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtPreLine As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHabilitation As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_InConstruction As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Vacant As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Inhabited As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Buildings As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Families As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Rooms As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHouses_Inmates As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Total As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Town As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Dwelling As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Stores As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Barns As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Silos As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOwned_Manifacturing As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Total As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Town As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Dwelling As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Stores As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Barns As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Silos As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtREOtherwise_Manufacturing As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtChurch_Capacity As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtChurch_Communicants As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtSundaySchool_Officers As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtSundaySchool_Scholars As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboReligion As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents cboReligion1 As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtPublicSchool_Year As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboPublicSchool_MonthID As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtPublicSchool_Day As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtEnumerated_Year As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboEnumerated_MonthID As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtEnumerated_Day As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtReason As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents lblYear_Enumerated As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmDataTransferMgr
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gridPeople As Janus.Windows.GridEX.GridEX
+    Friend WithEvents gridOtherPeople As Janus.Windows.GridEX.GridEX
+    Friend WithEvents btnToClooz As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnToOther As Janus.Windows.EditControls.UIButton
+    Friend WithEvents groupboxRecType As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents radioSources As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents radioPeople As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents btnSelectAllOther As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnRefreshOther As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnClearAllOther As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnClearAllClooz As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnSelectAllClooz As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnClose As Janus.Windows.EditControls.UIButton
+    Friend WithEvents lblCloozFile As System.Windows.Forms.Label
+    Friend WithEvents progBar As Janus.Windows.EditControls.UIProgressBar
+    Friend WithEvents lblOtherFile As System.Windows.Forms.Label
+    Friend WithEvents gridSources As Janus.Windows.GridEX.GridEX
+    Friend WithEvents contextmenuCloozSources As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SelectForAttachmentToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemShowSourceDetails As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemMarkSources As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuitemUnmarkSources As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents contextmenuCloozPeople As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemShowPeopleDetails As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemMarkPeople As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuitemUnmarkPeople As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents contextmenuOtherPeople As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemShowOtherDetails As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemMarkOther As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuitemUnmarkOther As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblAction As System.Windows.Forms.Label
+    Friend WithEvents vendorImageList As System.Windows.Forms.ImageList
+    Friend WithEvents gridOtherSources As Janus.Windows.GridEX.GridEX
+    Friend WithEvents contextmenuOtherSources As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemShowOtherSourceDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuitemMarkOtherSources As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuitemUnmarkOtherSources As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAllToClooz As Janus.Windows.EditControls.UIButton
+    Friend WithEvents txtCustom As System.Windows.Forms.TextBox
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents SqLiteConnection1 As Devart.Data.SQLite.SQLiteConnection
+    Friend WithEvents btnClearFilter As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnFilterData As Janus.Windows.EditControls.UIButton
+    Friend WithEvents menuitemDeleteSource As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,40 @@
+Imports Janus.Windows.GridEX
+
+Public Class frmInput
+    ''' <summary>
+    ''' True only after OK. Cancel clears txtValue, while closing from the title bar leaves its
+    ''' text.
+    ''' </summary>
+    Public IsClosedOK As Boolean = False
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub frmInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        txtValue.Text = gstrUserName
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        IsClosedOK = True
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        txtValue.Text = ""
+        Me.Hide()
+    End Sub
+    Private Sub frmInput_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Hiding instead of closing keeps the form alive, so the caller can still read txtValue
+        ' and IsClosedOK afterwards.
+        e.Cancel = True
+        Me.Hide()
+    End Sub
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grdMainContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents editToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeleteItemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents addtlSeparatorToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_Txfr_RMDB As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFileTxfr_TMG As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuEdit_Lists_Relationships As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelBottom As System.Windows.Forms.Panel
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ShowToolStripToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowGroupingAreaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents GridToolStrip As Clooz.gridToolStripView
+    Friend WithEvents PanelTop As System.Windows.Forms.Panel
+    Friend WithEvents MenuItem73 As System.Windows.Forms.MenuItem
+    Friend WithEvents menuitemCheckUpdates As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem74 As System.Windows.Forms.MenuItem
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents panelUpdate As System.Windows.Forms.Panel
+    Friend WithEvents UpdateDisplay1 As Kjs.AppLife.Update.Controller.UpdateDisplay
+    Friend WithEvents ToolStripUpdate As System.Windows.Forms.ToolStrip
+    Friend WithEvents ShowAlternateIDToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncIDToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncIDToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncIDToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncIDToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectSyncFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtSrcToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents primaryfileToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents userToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents filterToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MenuItem75 As System.Windows.Forms.MenuItem
+    Friend WithEvents menuitemResetGrid As System.Windows.Forms.MenuItem
+    Friend WithEvents menuitemResetGridSettings As System.Windows.Forms.MenuItem
+    Friend WithEvents vtBindingSource As System.Windows.Forms.BindingSource
+    Private WithEvents CloozUpdateController As Kjs.AppLife.Update.Controller.UpdateController
+    Private WithEvents vtMain As Clooz.CloozVirtualTree
+    Friend WithEvents colMain1 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colMain2 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colMain3 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colMain4 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colAlternatePersonID As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colSyncID As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colSyncID2 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colSyncID3 As Infralution.Controls.VirtualTree.Column
+    Friend WithEvents colSyncID4 As Infralution.Controls.VirtualTree.Column
+
+    Friend WithEvents XferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemFind As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemFilter As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem78 As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' All behavior is in the designer file: OK and Cancel only set DialogResult.
+''' </summary>
+Public Class frmMemoEditor
+
+
+End Class
