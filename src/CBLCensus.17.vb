@@ -7,7 +7,7 @@ Partial Public Class CBLCensus
     ''' Fills the shared command's parameters from one Canadian census record. Ids and flags that
     ''' are blank go in as 0, while free-text and measured values go in as a database null.
     ''' </summary>
-    Public Sub CANCensusDetailParametersFill(ByVal Actiontype As frmMain.enmActionTypes, ByVal CANCensus As CANCensusDetails)
+    Public Sub CANCensusDetailParametersFill_3(ByVal Actiontype As frmMain.enmActionTypes, ByVal CANCensus As CANCensusDetails)
         ' These are appended to whatever parameters the shared command already holds, so any left
         ' from an earlier call stay in front. OleDb binds parameters by position, not by name, so
         ' the order here must match the order of placeholders in the command text.

@@ -10,6 +10,7 @@ Public Class CBLCommon
     ''' The numbers are explicit, and ViewDataGet selects its query by these values.
     ''' </summary>
     Enum enmViewTypes
+        Browse = 0
         vtPeople = 1
         vtBusinesses = 2
         vtBuildings = 3
@@ -970,17 +971,10 @@ Public Class CBLCommon
     End Sub
 
     ''' <summary>
-    ''' Left-pads with spaces to maxwidth, so number-like strings sort in numeric order as text. For
-    ''' example, "7" becomes "    7" and sorts before "   12". A string already longer than maxwidth
-    ''' comes back unchanged. Nothing or an empty string gives "".
+    ''' Same as MCommon.PaddedStr.
     ''' </summary>
     Public Function PaddedStr(ByVal aStr As String, Optional ByVal maxwidth As Integer = 5) As String
-        'Used to sort a string increasing order; may need to bump up size of maxWidth
-        If String.IsNullOrEmpty(aStr) Then
-            Return ""
-        Else
-            Return CStr(aStr.PadLeft(maxwidth))
-        End If
+        Return MCommon.PaddedStr(aStr, maxwidth)
     End Function
 
     Private Sub test()

@@ -322,7 +322,7 @@ Public Class CBLDictionary
     Public Const MEDIATYPE_SP_UPDATE As String = "qryMediaTypeUpdate"
     Public Const MEDIATYPE_SP_DELETE As String = "qryMediaTypeDeleteByID"
 
-    Public Function DictionaryDataAdd(ByVal DictionaryMode As DictionaryModesEnum, ByVal ID As Integer, ByVal NewValue() As String) As Integer
+    Public Function DictionaryDataAdd(ByVal DictionaryMode As DictionaryModesEnum, ByVal ID As Integer, ByVal ParamArray NewValue() As String) As Integer
         Dim arlParameters As New ArrayList
         Dim oleDBParameter As OleDbParameter
         Dim iResult As Integer

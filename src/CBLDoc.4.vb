@@ -64,7 +64,7 @@ Partial Public Class CBLDoc
         Else
             ' When the connection is closed, nothing is written and the method returns 0. The
             ' warning shown here is the only signal to the user.
-            MsgBox("Connection to DB is not open", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+            MsgBox("Connection to DB is not open", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Error")
 
         End If
 

@@ -17,7 +17,8 @@ Partial Public Class CBLDoc
     ''' PeopleFileLinkDocument. iDocumentDetailType is not used in this body, so every document type
     ''' reads the same column set.
     ''' </summary>
-    Public Function DocumentDetailsGet(ByVal iDocumentDetailType As DocTypeEnum, ByVal iDocumentID As Integer, ByVal daClooz As COLEDBDataAccess) As PeopleFileLinkDocument
+    Public Function DocumentDetailsGet(ByVal iDocumentDetailType As DocTypeEnum, ByVal iDocumentID As Integer, Optional ByVal daClooz As COLEDBDataAccess = Nothing) As PeopleFileLinkDocument
+        If daClooz Is Nothing Then daClooz = gclsDAClooz
         Dim colParam As ArrayList
         Dim paramID As OleDbParameter
 

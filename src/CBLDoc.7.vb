@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports COLEDBDataAccess
+Imports Clooz.COLEDBDataAccess
 Imports Clooz.CommonEnums
 Imports Clooz.CBLDoc
 

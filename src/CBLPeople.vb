@@ -395,7 +395,7 @@ Public Class CBLPeople
 
             ' If there are no linked documents the links would stay in the lookup table,
             ' so make sure we delete the links from the lookup table
-            DelectBaseRecords(MDelete.BaseRecordsEnum.brPeople, CInt(PersonID), CBLDoc.DocTypeEnum.dtUnknown)
+            DelectBaseRecords(MDelete.BaseRecordsEnum.brPeople, CInt(PersonID), CBLDoc.DocTypeEnum.dtNothing)
 
             ' Clear parameters
             gclsDAClooz.mcomCommand.Parameters.Clear()
@@ -741,8 +741,8 @@ Public Class CBLPeople
                     pers.DocumentTypeID = CInt(IIf(IsDBNull(pers.DocumentTypeID) = True OrElse pers.DocumentTypeID = 0, CInt(cloozDoc.DocumentGetType(pers.DocumentID, MCommon.gclsDAClooz)), pers.DocumentTypeID))
                     ' The link and the update both use the mapped type, so this mapping must come
                     ' before CensusLink.
-                    If pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtFreemenFalse) Then
-                        pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtFreemenTrue)
+                    If pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold) Then
+                        pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtUS1840Census)
                     End If
                     pers.PersonID = newPersonID
 
@@ -772,8 +772,8 @@ Public Class CBLPeople
                     pers.DocumentTypeID = CInt(IIf(IsDBNull(pers.DocumentTypeID) = True OrElse pers.DocumentTypeID = 0, CInt(cloozDoc.DocumentGetType(pers.DocumentID, MCommon.gclsDAClooz)), pers.DocumentTypeID))
                     ' The link and the update both use the mapped type, so this mapping must come
                     ' before CensusLink.
-                    If pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtTenNineFalse) Then
-                        pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtTenNineTrue)
+                    If pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtAllCensusesEveryMember) Then
+                        pers.DocumentTypeID = CInt(CBLDoc.DocTypeEnum.dtUS1900Census)
                     End If
                     pers.PersonID = newPersonID
                     cloozCensus.CensusLink(CType(pers.DocumentTypeID, CBLDoc.DocTypeEnum), CStr(pers.DocumentID), CStr(newPersonID), "People", NewLinkID)
@@ -1010,7 +1010,7 @@ Public Class CBLPeople
         Dim aPersonClass As New CBLPeople
 
         ' The review form works on the new record; Pfl and ImageLinks are passed as Nothing.
-        baseForm.PersonManage(frmMain.enmActionTypes.atModify, cloozPerson, frmBasePerson.BasePersonProcessingEnum.bppMerge, Pfl, ImageLinks)
+        baseForm.PersonManage(frmMain.enmActionTypes.atUpdate, cloozPerson, frmBasePerson.BasePersonProcessingEnum.bpMerge, Pfl, ImageLinks)
 
         If baseForm.DialogResult = DialogResult.OK Then
 
@@ -1105,7 +1105,7 @@ Public Class CBLPeople
         Dim baseForm As New frmBasePerson
         Dim aPersonClass As New CBLPeople
 
-        baseForm.PersonManage(frmMain.enmActionTypes.atModify, cloozPerson, frmBasePerson.BasePersonProcessingEnum.bppClone, Pfl, ImageLinks)
+        baseForm.PersonManage(frmMain.enmActionTypes.atUpdate, cloozPerson, frmBasePerson.BasePersonProcessingEnum.bpSplit, Pfl, ImageLinks)
 
         If baseForm.DialogResult = DialogResult.OK Then
 

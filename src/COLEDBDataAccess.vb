@@ -81,7 +81,7 @@ Public Class COLEDBDataAccess
             Throw exError
         End Try
     End Function
-    Public Function SPExecute(ByVal SPName As String, ByVal ExecuteType As CommandExecuteEnum, Optional ByVal Parameters As ArrayList = Nothing) As Object
+    Public Function SPExecute(ByVal SPName As String, Optional ByVal ExecuteType As CommandExecuteEnum = CommandExecuteEnum.enmExecuteQuery, Optional ByVal Parameters As ArrayList = Nothing) As Object
         If String.IsNullOrEmpty(SPName) Then
             Throw New Exception("Project Name: CLOOZ." & vbCrLf & "Module Name: " & MODULE_NAME & vbCrLf & "Description: Stored procedure name is zero length.")
         End If

@@ -1,5 +1,5 @@
 Imports System.io
-Imports CBLDoc
+Imports Clooz.CBLDoc
 Imports Janus.Windows.GridEX
 Imports Infralution.Controls
 Imports System.Text

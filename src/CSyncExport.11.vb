@@ -319,10 +319,10 @@ Partial Public Class CSyncExport
             ' With no page, the source detail is included only when a source is set (SourceID >
             ' 0).
             If String.IsNullOrEmpty(pageRange) Then
-                evtperson.SrcDetail.f = ""
+                evtperson.SrcDetail.SourceDetail = ""
                 evtperson.SrcDetail.IncSrcDetail = (Me.Source.SourceID > 0)
             Else
-                evtperson.SrcDetail.f = pageRange
+                evtperson.SrcDetail.SourceDetail = pageRange
             End If
             evtperson.AKANote = ""
             evtperson.IncAltName = GetIncAltName(evtperson)

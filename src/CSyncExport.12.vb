@@ -3,12 +3,12 @@ Imports System.Linq
 Imports System.Text
 Imports Devart.Data.SQLite
 
-Imports CBLPeople
+Imports Clooz.CBLPeople
 Imports System.Data.OleDb
 Imports CBLEvent
-Imports CBLDoc
+Imports Clooz.CBLDoc
 Imports CBLEvent.tblEvent
-Imports MCommon
+Imports Clooz.MCommon
 Imports System.Windows.Forms
 Imports Devart.Data
 

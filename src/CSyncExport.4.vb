@@ -244,7 +244,7 @@ Partial Public Class CSyncExport
             reventPerson.Suffix = cperson.Suffix
             reventPerson.Remarks = ""
             reventPerson.SrcDetail.SourceDetailComment = ""
-            reventPerson.SrcDetail.Detail = sourcedetail
+            reventPerson.SrcDetail.SourceDetail = sourcedetail
             reventPerson.FilingRef = docFileRef
             reventPerson.ActualGiven = _cDict.GetDictString(actGivenNameID, CBLDictionary.DictionaryModesEnum.dmGiven)
             reventPerson.ActualSurname = _cDict.GetDictString(actSurnameID, CBLDictionary.DictionaryModesEnum.dmSurname)
@@ -302,7 +302,7 @@ Partial Public Class CSyncExport
         reventPerson.AKANote = aeperson.AKANote
         reventPerson.FilingRef = aeperson.FilingRef
         reventPerson.Remarks = aeperson.Remarks
-        reventPerson.SrcDetail.Detail = aeperson.SrcDetail.Detail
+        reventPerson.SrcDetail.SourceDetail = aeperson.SrcDetail.SourceDetail
         reventPerson.SrcDetail.SourceDetailMedia = aeperson.SrcDetail.SourceDetailMedia
         reventPerson.SrcDetail.SourceDetailComment = aeperson.SrcDetail.SourceDetailComment
         reventPerson.SrcDetail.SourceDetailText = aeperson.SrcDetail.SourceDetailText
@@ -412,12 +412,12 @@ Partial Public Class CSyncExport
         reventPerson.Prefix = cperson.Prefix
         reventPerson.Suffix = cperson.Suffix
         reventPerson.SrcDetail.SourceDetailComment = ""
-        reventPerson.SrcDetail.Detail = ""
+        reventPerson.SrcDetail.SourceDetail = ""
         reventPerson.FilingRef = docFileRef
         reventPerson.Remarks = ""
         reventPerson.ActualGiven = _cDict.GetDictString(actGivenNameID, CBLDictionary.DictionaryModesEnum.dmGiven)
         reventPerson.ActualSurname = _cDict.GetDictString(actSurnameID, CBLDictionary.DictionaryModesEnum.dmSurname)
-        reventPerson.SrcDetail.Detail = sourcedetail
+        reventPerson.SrcDetail.SourceDetail = sourcedetail
         ' The caller may change the role, but it stays locked and Primary either way.
         reventPerson.Role = evtRole
         reventPerson.LockRole = True

@@ -84,7 +84,7 @@ Partial Public Class CSyncExport
         ePerson.AKANote = aeperson.AKANote
         ePerson.FilingRef = aeperson.FilingRef
         ePerson.Remarks = aeperson.Remarks
-        ePerson.SrcDetail.f = aeperson.SrcDetail.f
+        ePerson.SrcDetail.SourceDetail = aeperson.SrcDetail.SourceDetail
         ePerson.SrcDetail.SourceDetailMedia = aeperson.SrcDetail.SourceDetailMedia
         ePerson.SrcDetail.SourceDetailComment = aeperson.SrcDetail.SourceDetailComment
         ePerson.SrcDetail.SourceDetailText = aeperson.SrcDetail.SourceDetailText

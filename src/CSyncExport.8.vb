@@ -4,7 +4,6 @@ Imports System.Text
 Partial Public Class CSyncExport
 
 
-    Friend WithEvents Document As CBLDoc.Document
 
 #Region "Persons"
 #Region "Up"

@@ -4,11 +4,11 @@ Partial Public Class CSyncExport
 #Region "Process"
 
     ''' <summary>
-    ''' Builds one Census event listing every linked person and queues the per-person Birth,
+    ''' Builds one Census event (or one of EventType) listing every linked person and queues the per-person Birth,
     ''' Occupation, Death, Immigration, Religion and Residence events. Returns False only when no
     ''' people are loaded. Otherwise the event is added even if every row was skipped.
     ''' </summary>
-    Private Function ProcessCensus(ByVal detailType As System.Type, Optional ByVal CensusDesc As String = "") As Boolean
+    Private Function ProcessCensus(ByVal detailType As System.Type, Optional ByVal CensusDesc As String = "", Optional ByVal EventType As CloozEventType = CloozEventType.Census) As Boolean
         ' Nothing is added to _events on this path.
         If _people Is Nothing OrElse _people.Count = 0 Then Return False
         Dim cellCensus, cellCensus2 As CBLCensus.CommonCensusDetails
@@ -43,7 +43,7 @@ Partial Public Class CSyncExport
         repository = ""
         Dim cEvent As New DocumentEvent, cep As New EventPerson
 
-        cEvent.CloozEventType = CloozEventType.Census
+        cEvent.CloozEventType = EventType
         cEvent.EventTypeName = CloozEventNames(cEvent.CloozEventType)
         For Each li As String In _evtLocList
             cEvent.EventLocList.Add(li)
@@ -129,6 +129,9 @@ Partial Public Class CSyncExport
                     Dim cellFORCensus As CBLCensus.FORCensusDetails = _cCen.FORCensusGet(_document.DocumentTypeID, LID, 0)
                     ConvertFORToCommon(cellFORCensus, cellCensus, cEvent)
                     repository = "" 'foreign census case does not have a repository (link to the eventCEN record itself)
+                Case "Clooz.CBLCensus+CensusSubstDetails"
+                    Dim cellSubst As CBLCensus.CensusSubstDetails = _cCen.CensusSubstGet(_document.DocumentTypeID, LID)
+                    ConvertSubstToCommon(cellSubst, cellCensus, cEvent)
             End Select
             Dim ind As Integer = GetPeopleIndex(PID)
             Dim cPerson As CBLPeople.Person
@@ -365,12 +368,12 @@ Partial Public Class CSyncExport
 
             If cellCensus.Remarks.Length > 0 Then cep.Remarks = cellCensus.Remarks
             If String.IsNullOrEmpty(cellCensus.SourceDetail) Then
-                cep.SrcDetail.f = ""
+                cep.SrcDetail.SourceDetail = ""
                 ' With no source detail text, the source detail is still included whenever a
                 ' source is attached (SourceID > 0).
                 cep.SrcDetail.IncSrcDetail = Me.Source.SourceID > 0
             Else
-                cep.SrcDetail.f = cellCensus.SourceDetail
+                cep.SrcDetail.SourceDetail = cellCensus.SourceDetail
             End If
             cep.AKANote = ""
             cep.IncAltName = GetIncAltName(cep)

@@ -392,7 +392,7 @@ Partial Public Class CSyncExport
                     sSecDetail = sSecDetail.Trim()
 
                     If String.IsNullOrEmpty(sSecDetail) Then
-                        eventPerson.SrcDetail.SourceDetailAsString = ""
+                        eventPerson.SrcDetail.SourceDetail = ""
                         ' With no detail text, the citation detail is still included when the
                         ' document has a source.
                         If Source.SourceID > 0 Then
@@ -401,7 +401,7 @@ Partial Public Class CSyncExport
                             eventPerson.SrcDetail.IncSrcDetail = False
                         End If
                     Else
-                        eventPerson.SrcDetail.SourceDetailAsString = sSecDetail
+                        eventPerson.SrcDetail.SourceDetail = sSecDetail
                     End If
                     eventPerson.AKANote = ""
                     eventPerson.Primary = bIsPrim
@@ -1288,10 +1288,10 @@ Partial Public Class CSyncExport
                     evp.Remarks = sRem
                 End If
                 If String.IsNullOrEmpty(sCharDoc) Then
-                    evp.SrcDetail.SourceDetailAsString = ""
+                    evp.SrcDetail.SourceDetail = ""
                     evp.SrcDetail.IncSrcDetail = (Source.SourceID > 0)
                 Else
-                    evp.SrcDetail.SourceDetailAsString = sCharDoc
+                    evp.SrcDetail.SourceDetail = sCharDoc
                 End If
                 evp.AKANote = ""
                 evp.IncAltName = GetIncAltName(evp)

@@ -112,3 +112,11 @@ Public Interface IExtDataAccess
 
 #End Region
 End Interface
+
+''' <summary>
+''' Values of IExtDataAccess.AdvancedExport: where a person's alternate ID goes on export.
+''' </summary>
+Public Enum eExportAdvancedOptions
+    ExportRefIDToRefNo = 1
+    ExportRefIDToAFN = 2
+End Enum

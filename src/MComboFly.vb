@@ -629,27 +629,6 @@ Module MComboFly
     End Sub
 
     ''' <summary>
-    ''' The FieldID column is made the primary key so that Rows.Find can be used on the table. It
-    ''' then becomes the combo's value member.
-    ''' </summary>
-    Private Sub ComboInit(ByRef Combo As Janus.Windows.EditControls.UIComboBox,
-                          ByRef DataSet As DataSet,
-                          ByVal FieldID As String,
-                             ByVal FieldToShow As String)
-
-        Dim FieldsID(0) As DataColumn
-        FieldsID(0) = DataSet.Tables(0).Columns(FieldID)
-        DataSet.Tables(0).PrimaryKey = FieldsID
-
-        With Combo
-            .DataSource = DataSet
-            .DataMember = DataSet.Tables(0).TableName
-            .DisplayMember = FieldToShow
-            .ValueMember = FieldID
-        End With
-    End Sub
-
-    ''' <summary>
     ''' This copies the chosen street's number and former name into the address boxes. It only does
     ''' so when a listed street was picked and no street write is in progress.
     ''' </summary>

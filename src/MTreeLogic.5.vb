@@ -1,3 +1,4 @@
+Imports Clooz.CBLCommon
 Partial Module MTreeLogic
 
 #Region "Tree Methods"

@@ -66,7 +66,7 @@ Partial Friend Module MTreeLogic
 				Tc(0) = Tcount.Columns("SourceID")
 				Tcount.PrimaryKey = Tc
 			Case eTypeRecord.Document
-				If Tr.DocType = eDocumentType.Photo Then
+				If Tr.DocType = CBLDoc.DocTypeEnum.dtBuilding Then
 					DSCount = gclsDAClooz.SPExecute("qryCountPeopleBusByBuilding", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery)
 					Tcount = DSCount.Tables(0)
 					ReDim Tc(0)
@@ -306,7 +306,7 @@ Partial Friend Module MTreeLogic
 			End If
 			' s still holds the role here. Age 45 and occupation Farmer give "  (Age: 45;
 			' Farmer)". Occupation alone gives "  (Age: Farmer)".
-			If DocType = eDocumentType.Military Then
+			If DocType = CBLDoc.DocTypeEnum.dtGenericDocument Then
 				' 12/09/2011 Military Age
 				If s.ToLower.StartsWith("father") Then
 					s = CStr(IIf(IsDBNull(dr.Item("Age")), "", dr.Item("Age")))
@@ -328,7 +328,7 @@ Partial Friend Module MTreeLogic
 			oTr.Column3 = oSb.ToString
 
 			' Marriage rows show no location.
-			If DocType = eDocumentType.Marriage Then
+			If DocType = CBLDoc.DocTypeEnum.dtMarriageRecord Then
 				oTr.Column4 = ""
 			Else
 				oTr.Column4 = GetStdLocation(dr)
@@ -378,8 +378,8 @@ Partial Friend Module MTreeLogic
 					IIf(IsDBNull(dr.Item("PhotoFile")), "", "(" & dr.Item("PhotoFile") & ")"))
 
 
-			' MapChart and Gravestone both show as "(Map) "; every other type shows as "(Photo) ".
-			If DocType = eDocumentType.MapChart Or DocType = eDocumentType.Gravestone Then ' means is map/chart or marker
+			' Maps of people and of businesses both show as "(Map) "; every other type shows as "(Photo) ".
+			If DocType = CBLDoc.DocTypeEnum.dtMap Or DocType = CBLDoc.DocTypeEnum.dtMapBus Then
 				oTr.Column2 = "(Map) "
 			Else
 				oTr.Column2 = "(Photo) " ' leave it at Photo

@@ -128,7 +128,7 @@ Partial Public Class cCloozDataAccess
 				' Only photo and map/sketch links are written and counted. Any other type is
 				' logged and the row is dropped.
 				Select Case intMapPhotoTypeID
-					Case CInt(CBLDoc.DocTypeEnum.doPhoto), CInt(CBLDoc.DocTypeEnum.doMapSketch)
+					Case CInt(CBLDoc.DocTypeEnum.dtPhoto), CInt(CBLDoc.DocTypeEnum.dtMap)
 						image.Link(CInt(intMapPhotoTypeID), CStr(intPhotoFileIDNew), CStr(intPersonIDNew))
 						image.ImageDetailUpdate(CInt(intMapPhotoTypeID), oImageDetail)
 						intCount = intCount + 1

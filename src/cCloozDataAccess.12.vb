@@ -335,7 +335,7 @@ Partial Public Class cCloozDataAccess
                         ' theme passed to FORCensusGet picks the variant.
                         Dim fr As FORCensusDetails
 
-                        fr = census.FORCensusGet(docTypeID, oldID, ThemeEnum.themeGermany, mDAClooz)
+                        fr = census.FORCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtGRCensuses, mDAClooz)
                         ID = MCommon.MaxIDGet("tblPeopleFileLinkFORCensus", "ID") + 1
 
                         'Create link only
@@ -388,7 +388,7 @@ Partial Public Class cCloozDataAccess
 
                         ' Irish census rows use the same table and ID sequence as the German and
                         ' North Rhine-Westphalia rows, with the Ireland theme.
-                        ir = census.FORCensusGet(docTypeID, oldID, ThemeEnum.themeIreland, mDAClooz)
+                        ir = census.FORCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtIRCensuses, mDAClooz)
                         ID = MCommon.MaxIDGet("tblPeopleFileLinkFORCensus", "ID") + 1
 
                         'Create link only
@@ -441,7 +441,7 @@ Partial Public Class cCloozDataAccess
 
                         ' North Rhine-Westphalia rows share tblPeopleFileLinkFORCensus with the
                         ' German and Irish rows. They differ only by theme.
-                        de = census.FORCensusGet(docTypeID, oldID, ThemeEnum.themeNorthRhineWestfalen, mDAClooz)
+                        de = census.FORCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtNRWCensuses, mDAClooz)
                         ID = MCommon.MaxIDGet("tblPeopleFileLinkFORCensus", "ID") + 1
 
                         'Create link only
@@ -625,7 +625,7 @@ Partial Public Class cCloozDataAccess
                         Try
                             Dim us As USCensusDetails
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails)
                             ID = MCommon.MaxIDGet("tblPeopleFileLinkUSCensus", "ID") + 1
 
                             'Create link only
@@ -675,7 +675,7 @@ Partial Public Class cCloozDataAccess
                         Try
                             Dim us As USCensusDetails
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails)
                             ID = MCommon.MaxIDGet("tblPeopleFileLinkUSCensus_A", "ID") + 1
 
                             'Create link only
@@ -740,7 +740,7 @@ Partial Public Class cCloozDataAccess
                                 templinkType = "Business"
                             End If
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails)
                             ' The business-linked US schedules take IDs from the _B table.
                             ID = MCommon.MaxIDGet("tblPeopleFileLinkUSCensus_B", "ID") + 1
 
@@ -798,7 +798,7 @@ Partial Public Class cCloozDataAccess
                         Try
                             Dim us As USCensusDetails
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails)
                             ' The later US population censuses take IDs from the _C table.
                             ID = MCommon.MaxIDGet("tblPeopleFileLinkUSCensus_C", "ID") + 1
 
@@ -866,7 +866,7 @@ Partial Public Class cCloozDataAccess
                         Try
                             Dim us As USCensusDetails
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails)
                             ' Only the 1880 DDD census uses the _D table.
                             ID = MCommon.MaxIDGet("tblPeopleFileLinkUSCensus_D", "ID") + 1
 
@@ -923,7 +923,7 @@ Partial Public Class cCloozDataAccess
                                 templinkType = "Business"
                             End If
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails_E)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails_E)
 
                             ' Part-one rows of the 1880/1885 agricultural and manufacturing
                             ' censuses record their new ID under the old link ID in trans1880EF.
@@ -996,7 +996,7 @@ Partial Public Class cCloozDataAccess
                                 templinkType = "Business"
                             End If
 
-                            us = CType(census.USCensusGet(docTypeID, oldID, ThemeEnum.themeUs, mDAClooz), USCensusDetails_F)
+                            us = CType(census.USCensusGet(docTypeID, oldID, CBLCommon.enmViewTypes.vtUSCensuses, mDAClooz), USCensusDetails_F)
 
                             ' A second-part row is matched to part one only by having the same old
                             ' link ID. It never allocates an ID of its own.

@@ -129,7 +129,7 @@ Partial Public Class cCloozDataAccess
                             ' A return below 1 counts as a failed write. The old ID is then mapped
                             ' to 0 but is still counted in lngRecordsAdded, so the additions total
                             ' includes failures.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.CityCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmCities, lngNewKey, strList) < 1 Then
                                 ' Cities alone report a failed write with a message box, which
                                 ' halts the conversion until the user dismisses it and leaves
                                 ' nothing in the log.
@@ -209,7 +209,7 @@ Partial Public Class cCloozDataAccess
 
                             ' A failed country write is logged rather than shown, and the old ID
                             ' maps to 0.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.CountryCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmCountry, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding country list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -269,7 +269,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest CountyID of 40, the new county is offered 41.
                             lngNewKey = CBLCommon.MaxIDGet("tblCounty", "CountyID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.CountyCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmCounty, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding county list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -326,7 +326,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest DistrictID of 9, the new district is offered 10.
                             lngNewKey = CBLCommon.MaxIDGet("tblDistrict", "DistrictID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.DistrictPM, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmDistrict, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding district list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -384,7 +384,7 @@ Partial Public Class cCloozDataAccess
                             ' With a highest EstablishmentID of 120, the new establishment is
                             ' offered 121.
                             lngNewKey = CBLCommon.MaxIDGet("tblEstablishment", "EstablishmentID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.EstabCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmEstablishment, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding establishment list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -441,7 +441,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest FarmID of 3, the new farm is offered 4.
                             lngNewKey = CBLCommon.MaxIDGet("tblFarm", "FarmID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.FarmCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmFarm, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding farm list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -501,7 +501,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest GivenID of 800, the new entry is offered 801.
                             lngNewKey = CBLCommon.MaxIDGet("tblGiven", "GivenID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.AlternateGivenName, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmGiven, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding given names list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -559,7 +559,7 @@ Partial Public Class cCloozDataAccess
                             ' With a highest NameID of 250, the new name is offered 251.
                             lngNewKey = CBLCommon.MaxIDGet("tblName", "NameID") + 1
                             ' Names are added under the OccupantName mode.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.OccupantName, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmName, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding name list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -617,7 +617,7 @@ Partial Public Class cCloozDataAccess
                             ' With a highest NationalityID of 15, the new nationality is offered
                             ' 16.
                             lngNewKey = CBLCommon.MaxIDGet("tblNationality", "NationalityID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Nationality, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmNationality, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding nationality list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -677,7 +677,7 @@ Partial Public Class cCloozDataAccess
                             ' With a highest OccupationID of 300, the new occupation is offered
                             ' 301.
                             lngNewKey = CBLCommon.MaxIDGet("tblOccupation", "OccupationID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Occupation, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmOccupation, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding occupation list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -735,7 +735,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest ParishID of 60, the new parish is offered 61.
                             lngNewKey = CBLCommon.MaxIDGet("tblParish", "ParishID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.ParishCode, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmParish, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding parish list record: {0}; '{1}.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -792,7 +792,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest PlaceID of 1000, the new place is offered 1001.
                             lngNewKey = CBLCommon.MaxIDGet("tblPlace", "PlaceID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Place, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmPlace, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding place list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -849,7 +849,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest ReligionID of 7, the new religion is offered 8.
                             lngNewKey = CBLCommon.MaxIDGet("tblReligion", "ReligionID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Religion, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmReligion, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding religion list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -904,7 +904,7 @@ Partial Public Class cCloozDataAccess
                         strClean = String.Format("Relation = '{0}'", strClean)
                         rowCardinal = dtbl.Select(strClean)
                         If rowCardinal.Length = 0 Then
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.PeopleRelation, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmRelationship, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding Relation list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -966,7 +966,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest RoleID of 20, the new role is offered 21.
                             lngNewKey = CBLCommon.MaxIDGet("tblRole", "RoleID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.RoleType, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmRole, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding role list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1023,7 +1023,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest StateID of 50, the new state is offered 51.
                             lngNewKey = CBLCommon.MaxIDGet("tblState", "StateID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.State, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmState, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding state list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1088,7 +1088,7 @@ Partial Public Class cCloozDataAccess
                             lngNewKey = CBLCommon.MaxIDGet("tblStreet", "StreetID") + 1
                             ' The street number and former name are written only when a new row is
                             ' added. A matched target row keeps its own values for both.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Street, lngNewKey, strStreetNo, strList, strFSName) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmStreet, lngNewKey, strStreetNo, strList, strFSName) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding street name list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1145,7 +1145,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest SubjectID of 33, the new subject is offered 34.
                             lngNewKey = CBLCommon.MaxIDGet("tblSubject", "SubjectID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.SubjectKey, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmSubject, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding subject list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1203,7 +1203,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest SurnameID of 900, the new surname is offered 901.
                             lngNewKey = CBLCommon.MaxIDGet("tblSurname", "SurnameID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Surname, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmSurname, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding surname list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1260,7 +1260,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest TownshipID of 18, the new township is offered 19.
                             lngNewKey = CBLCommon.MaxIDGet("tblTownship", "TownshipID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Township, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmTownship, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding township list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1317,7 +1317,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest VillageID of 75, the new village is offered 76.
                             lngNewKey = CBLCommon.MaxIDGet("tblVillage", "VillageID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Village, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmVillage, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding village list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1375,7 +1375,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest ID of 5, the new item type is offered 6.
                             lngNewKey = CBLCommon.MaxIDGet("tblItemType", "ID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.ItemType, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmItemType, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding ItemType list record: {0}; '{1}.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1436,7 +1436,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest ID of 4, the new media type is offered 5.
                             lngNewKey = CBLCommon.MaxIDGet("tblMediaType", "ID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.MediaType, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmMediaType, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding MediaType list record: {0}; '{1}.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1495,7 +1495,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' With a highest TypeID of 11, the new building type is offered 12.
                             lngNewKey = CBLCommon.MaxIDGet("tblType", "TypeID") + 1
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.BuildingType, lngNewKey, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmType, lngNewKey, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding Building Type list record: {0}; '{1}.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1555,7 +1555,7 @@ Partial Public Class cCloozDataAccess
                             ' For events, 0 is passed as the key. On success the recorded key
                             ' comes from MComboFly.CloozIdentityGet, and on failure the old ID
                             ' maps to 0.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Event, 0, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmEvent, 0, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding event list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0
@@ -1617,7 +1617,7 @@ Partial Public Class cCloozDataAccess
                         If rowCardinal.Length = 0 Then
                             ' Locations also pass 0 as the key and take the recorded key from
                             ' MComboFly.CloozIdentityGet after a successful add.
-                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.Location, 0, strList) < 1 Then
+                            If dict.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmLocation, 0, strList) < 1 Then
                                 Dim strCount As String = lngID.ToString
                                 WriteToLog(String.Format("Error adding location list record: {0}; '{1}'.", strCount, strList), "Unknown dictionary issue.", MCommon.eTypeLogMessage.Error)
                                 lngNewKey = 0

@@ -176,10 +176,7 @@ Partial Public Class cCloozDataAccess
 
     Public Function QuoteDoubler(ByVal astr As String) As String
 
-        ' Doubles each double quote, so a"b becomes a""b. Nothing is returned unchanged.
-        If Not astr Is Nothing AndAlso astr.IndexOf(Chr(34)) > -1 Then astr = astr.Replace("""", """""")
-
-        QuoteDoubler = astr
+        QuoteDoubler = MCommon.QuoteDoubler(astr)
 
 
     End Function

@@ -588,7 +588,7 @@ Public Class cDBUpgrade
                         'write to the corresponding list:
                         ReDim strValues(0)
                         strValues(0) = strEventTypeLegacy
-                        intRespCode = cD.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmEventType, 0, strValues)
+                        intRespCode = cD.DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmEvent, 0, strValues)
 
                         ' A value the list rejects is reported and skipped. It gets no entry in
                         ' the map.

@@ -446,7 +446,7 @@ Partial Public Class cLegacyDataAccess
 			'|| We have two columns; SourceDetailText holds the actual TEXT of the 
 			'   document details; and SourceDetailComment holds a COMMENT about the 
 			'   source in Clooz. In Legacy we combine these to fit this.
-			sSourceDetail = IIf(IsDBNull(eperson.SrcDetail.f), "", eperson.SrcDetail.f)
+			sSourceDetail = IIf(IsDBNull(eperson.SrcDetail.SourceDetail), "", eperson.SrcDetail.SourceDetail)
 			LimitStringLength(sSourceDetail, 255)
 			' Values go into double-quoted SQL literals, so embedded quotes are doubled.
 			' Truncation happens before doubling.

@@ -105,7 +105,7 @@ Partial Public Class cLegacyDataAccess
         If SyncExport.ImageRec Is Nothing Then
             Exit Sub
         End If
-        Dim evt As New CBLDoc.DocumentEvent
+        Dim evt As New DocumentEvent
         If SyncExport.Events.Count > 0 Then
             evt = SyncExport.Events(0)
         End If
@@ -591,8 +591,8 @@ Partial Public Class cLegacyDataAccess
         Dim persevt As EventPerson
         For Each docevt In SyncExport.Events
             For Each persevt In docevt.EventPersons
-                If persevt.CloozPersonID = personid And Not String.IsNullOrEmpty(persevt.SrcDetail.f) Then
-                    Return persevt.SrcDetail.f
+                If persevt.CloozPersonID = personid And Not String.IsNullOrEmpty(persevt.SrcDetail.SourceDetail) Then
+                    Return persevt.SrcDetail.SourceDetail
                 End If
             Next
         Next
@@ -625,7 +625,7 @@ Partial Public Class cLegacyDataAccess
             End If
             str.Append("~%2")
         End If
-        If Not String.IsNullOrEmpty(eperson.SrcDetail.f) Then
+        If Not String.IsNullOrEmpty(eperson.SrcDetail.SourceDetail) Then
             If str.Length > 0 Then
                 str.Append(", ")
             End If

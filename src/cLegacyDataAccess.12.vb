@@ -326,7 +326,7 @@ Partial Public Class cLegacyDataAccess
                         ' don't allow any other source citation info
                         sCitName.SrcDetail.IncSrcComment = False
                         sCitName.SrcDetail.IncSrcDetail = True
-                        sCitName.SrcDetail.SourceDetailDetail = ""
+                        sCitName.SrcDetail.SourceDetail = ""
                         sCitName.SrcDetail.SourceDetailComment = ""
 
                         '>> If you have created a citation source name (even though you may not include it), its full citation should be included in the Source Detail
@@ -335,7 +335,7 @@ Partial Public Class cLegacyDataAccess
                         sCitName.SrcDetail.IncSrcMedia = False
                         ' With no events the detail stays blank.
                         If SyncExport.Events.Count > 0 Then
-                            sCitName.SrcDetail.SourceDetailDetail = FindSrcDetail(SyncExport, oPerson.PersonID)
+                            sCitName.SrcDetail.SourceDetail = FindSrcDetail(SyncExport, oPerson.PersonID)
 
                         End If
                         sCitName.SrcDetail.FullCitation = GetFullCitation(IDSS, sCitName)
@@ -371,8 +371,8 @@ Partial Public Class cLegacyDataAccess
                             sCitUnspec.SrcDetail.SourceDetailMedia = SyncExport.CiteMedia
                         End If
                         If SyncExport.Events.Count > 0 Then
-                            sCitUnspec.SrcDetail.SourceDetailDetail = FindSrcDetail(SyncExport, oPerson.PersonID)
-                        Else : sCitUnspec.SrcDetail.SourceDetailDetail = ""
+                            sCitUnspec.SrcDetail.SourceDetail = FindSrcDetail(SyncExport, oPerson.PersonID)
+                        Else : sCitUnspec.SrcDetail.SourceDetail = ""
                         End If
                         sCitUnspec.SrcDetail.FullCitation = GetFullCitation(IDSS, sCitUnspec)
 
@@ -419,9 +419,9 @@ Partial Public Class cLegacyDataAccess
                 Continue For
             End If
 
-            ' Any type above Unspecified indexes LegacyEventNames by its enum value. The array
+            ' Any type above GenericEventType indexes LegacyEventNames by its enum value. The array
             ' must hold an entry for each such value, or this throws IndexOutOfRangeException.
-            If oEvent.CloozEventType > CloozEventTypes.Unspecified Then ' not custom so legacy
+            If oEvent.CloozEventType > CloozEventType.GenericEventType Then ' not custom so legacy
                 oEvent.EventTypeName = LegacyEventNames(oEvent.CloozEventType)
             End If
 

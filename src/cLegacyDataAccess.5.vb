@@ -7,12 +7,6 @@ Imports Clooz.MCommon
 
 Partial Public Class cLegacyDataAccess
     Implements IExtDataAccess
-    Private Event PeopleStart As IExtDataAccess.PeopleStartEventHandler _
-    Implements IExtDataAccess.PeopleStart
-    Private Event PeopleRowConverted As IExtDataAccess.PeopleRowConvertedEventHandler _
-    Implements IExtDataAccess.PeopleRowConverted
-    Private Event PeopleEnd As IExtDataAccess.PeopleEndEventHandler _
-    Implements IExtDataAccess.PeopleEnd
 
     ''' <summary>
     ''' Each checked grid row is sent to Legacy as a source, and the per-file link between the two

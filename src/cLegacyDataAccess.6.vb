@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports CBLDoc
+Imports Clooz.CBLDoc
 Imports System.IO
 Imports System.Data.OleDb
 Imports Devart.Data.SQLite
@@ -312,7 +312,7 @@ Partial Public Class cLegacyDataAccess
     ''' Every message goes to Transfer.txt. The LogMessage event carries the error text for errors
     ''' and the full string for information and warnings. Other message types raise no event.
     ''' </summary>
-    Private Sub WriteToLog(ByVal FullString As String, ByVal [Error] As String, ByVal e As MCommon.eTypeLogMessage)
+    Private Sub WriteToLog(ByVal FullString As String, Optional ByVal [Error] As String = "", Optional ByVal e As MCommon.eTypeLogMessage = MCommon.eTypeLogMessage.Information)
         MCommon.OutputToLog(FullString, [Error], e, "Transfer.txt")
         Select Case e
             Case MCommon.eTypeLogMessage.Information

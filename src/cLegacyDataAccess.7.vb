@@ -30,7 +30,7 @@ Partial Public Class cLegacyDataAccess
     ''' <param name="idtype">Parent record type</param>
     ''' <param name="media">Digital file's mediarec</param>
     ''' <returns>True if the file was added to Legacy</returns>
-    Friend Function AddFileToLegacy(ByVal FilePath As String, ByVal idir As Integer, ByVal idtype As Byte, ByVal media As cMedia.MediaRec) As Boolean
+    Friend Function AddFileToLegacy(ByVal FilePath As String, ByVal idir As Integer, ByVal idtype As Byte, ByVal media As MediaRec) As Boolean
         'Define variables for SQL strings and return
         Dim strEventDateText As String = ""
         Dim strFileName As String = ""      ' Without path
@@ -216,7 +216,7 @@ Partial Public Class cLegacyDataAccess
             ' Media are attached only to a newly added repository. An existing external repository
             ' keeps the media it already has, so they are not added a second time.
             If SyncExport.IncReposMedia = True And SyncExport.UseExternalRepos = False Then
-                For Each m As cMedia.MediaRec In SyncExport.ReposMedia
+                For Each m As MediaRec In SyncExport.ReposMedia
                     If m.Include = True Then
                         'Export digital media to Legacy
                         If AddFileToLegacy(m.FilePath, rtnVal, 70, m) = True Then
@@ -332,7 +332,7 @@ Partial Public Class cLegacyDataAccess
         ' Unlike repository media, source media are exported whether the source was added or
         ' reused. AnchorSourceID is used as the parent record ID.
         If SyncExport.IncSourceMedia Then
-            For Each m As cMedia.MediaRec In SyncExport.SourceMedia
+            For Each m As MediaRec In SyncExport.SourceMedia
                 If m.Include = True Then
                     If AddFileToLegacy(m.FilePath, AnchorSourceID, 40, m) = True Then
                         'Export digital media to Legacy
@@ -389,9 +389,9 @@ Partial Public Class cLegacyDataAccess
 
         Try
             'If advanced export, put appropriate identifier
-            If mAdvancedExport = eAdvExport.REFNOTRUE Then
+            If mAdvancedExport = eExportAdvancedOptions.ExportRefIDToRefNo Then
                 udtPerson.RefNo = udtPerson.AlternatePersonID
-            ElseIf mAdvancedExport = eAdvExport.AFNTRUE Then
+            ElseIf mAdvancedExport = eExportAdvancedOptions.ExportRefIDToAFN Then
                 udtPerson.AFN = udtPerson.AlternatePersonID
             End If
             ' The comparison is textual. An empty UniqueID, "0" or any value that sorts at or

@@ -1,7 +1,7 @@
 Imports System.Text
 Imports System.Windows.Forms
 Imports System.Data.OleDb
-Imports CBLPeople
+Imports Clooz.CBLPeople
 Imports Clooz.CeleObject
 Imports System.Collections.Generic
 Imports System.IO

@@ -7,9 +7,9 @@ Imports Kjs.AppLife.Log
 Imports System
 Imports System.Runtime.InteropServices
 Imports modGeneralRoutines
-Imports modOpenDatabase
+Imports Clooz.modOpenDatabase
 Imports System.Text.RegularExpressions
-Imports modDateRoutines
+Imports Clooz.modDateRoutines
 
 ''' <summary>
 ''' Reads a family-tree SQLite file through a read-only connection and fills the people and source

@@ -22,6 +22,7 @@ Partial Public Class CSyncExport
     ''' </summary>
     Private _ExportType As SyncExportType = SyncExportType.Document
     Private _image As CBLImage.ImageStruct = New CBLImage.ImageStruct()
+    Private _document As CBLDoc.Document
     Private _imageRec As MediaRec  'to hold image media record
     Private _source As CBLDoc.Source
     Private _externalsource As CBLDoc.Source
@@ -389,8 +390,8 @@ Partial Public Class CSyncExport
                     If Not String.IsNullOrEmpty(lValues.DeathYear) Then aPerson.IncDeath = False
                     ' In RM mode RefNo is still sent when the external record has one, and in AFN
                     ' mode AFN is. The mode-specific block at the end then decides both flags.
-                    If Not String.IsNullOrEmpty(lValues.RefNo) And Not _advancedExport = cExportCritView.Exportmode.RM Then aPerson.IncRefNo = False
-                    If Not String.IsNullOrEmpty(lValues.AFN) And Not _advancedExport = cExportCritView.Exportmode.AFN Then aPerson.IncAFN = False
+                    If Not String.IsNullOrEmpty(lValues.RefNo) And Not _advancedExport = eExportAdvancedOptions.ExportRefIDToRefNo Then aPerson.IncRefNo = False
+                    If Not String.IsNullOrEmpty(lValues.AFN) And Not _advancedExport = eExportAdvancedOptions.ExportRefIDToAFN Then aPerson.IncAFN = False
 
                     'special case to handle rin changes
                     'if we're using rin changes need to null out the rin in the synclink for the person being changed
@@ -471,10 +472,10 @@ Partial Public Class CSyncExport
         aPerson.IncCiteUnspecified = False
         'now load the values based on advanced export mode
         'if advd export: if rm selected - set refno = false if blank value not false if altIDs empty
-        If _advancedExport = cExportCritView.Exportmode.RM Then
+        If _advancedExport = eExportAdvancedOptions.ExportRefIDToRefNo Then
             If String.IsNullOrEmpty(aPerson.AlternatePersonID) Then aPerson.IncRefNo = False
             If String.IsNullOrEmpty(aPerson.AFN) Then aPerson.IncAFN = False
-        ElseIf _advancedExport = cExportCritView.Exportmode.AFN Then
+        ElseIf _advancedExport = eExportAdvancedOptions.ExportRefIDToAFN Then
             If String.IsNullOrEmpty(aPerson.RefNo) Then aPerson.IncRefNo = False
             If String.IsNullOrEmpty(aPerson.AlternatePersonID) Then aPerson.IncAFN = False
         Else

@@ -1,6 +1,6 @@
 Option Explicit On
 Imports System.IO
-Imports ICSharpCode.SharpZipLib.Checksums
+Imports ICSharpCode.SharpZipLib.Checksum
 Imports ICSharpCode.SharpZipLib.Core
 Imports ICSharpCode.SharpZipLib.Zip
 
@@ -229,7 +229,7 @@ Public Class cZIPFile
             Dim aryBlob() As Byte
 
             Dim strName() As String
-            Dim objCrc32 As ICSharpCode.SharpZipLib.Checksums.Crc32
+            Dim objCrc32 As ICSharpCode.SharpZipLib.Checksum.Crc32
             Dim objZipEntry As ZipEntry
             Dim strmReader As FileStream
             Dim strFileName As String

@@ -500,7 +500,7 @@ Partial Public Class cGEDCOMDataAccess
         ' Nothing is written when IDSR is 0 or less, not even the page.
         If IDSR > 0 Then
             If SrcDetail.IncSrcDetail And Not bNoteAdded Then
-                Citation.CitPage = SrcDetail.SourceDetailPage
+                Citation.CitPage = SrcDetail.SourceDetail
             End If
             Citation.CitDate = ""
             ' The note is made of the file ID line, then the detail text, then the detail comment,

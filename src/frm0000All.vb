@@ -105,7 +105,7 @@ Public Class frm0000All
                 ' Directory is passed ByRef, so the new ID set inside DataManage reaches
                 ' mudtCensus.
                 Call DataManage(CType(frmMain.enmActionTypes.atAdd, frmMain.enmActionTypes), mudtCensus)
-                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Census, picImage, mudtCensus.File)
+                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, picImage, mudtCensus.File)
                 TemplateHandle()
                 LinkGrid()
 
@@ -120,7 +120,7 @@ Public Class frm0000All
                 End If
                 ControlsInit()
                 LinkGrid()
-                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Census, picImage, mudtCensus.File)
+                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, picImage, mudtCensus.File)
                 FormDataFill((mudtCensus))
                 mblnValueChange = False
             Case frmMain.enmActionTypes.atDelete
@@ -313,7 +313,7 @@ Public Class frm0000All
     ''' </summary>
     Private Sub UpdateVitals()
 
-        Dim _clsUpdateVitals As New CSyncExport(CInt(mintDocumentID), CSyncExport.SyncExportType.DocumentVitals, menmAllCensusType, Nothing, False, True, 0)
+        Dim _clsUpdateVitals As New CSyncExport(CInt(mintDocumentID), CSyncExport.SyncExportType.Document, menmAllCensusType, Nothing, False, True, 0)
 
         _clsUpdateVitals.CheckVitalUpdates(mdsLinkToPeople, mudtCensus)
         _clsUpdateVitals = Nothing

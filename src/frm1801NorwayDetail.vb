@@ -36,7 +36,7 @@ Public Class frm1801NorwayDetail
         ControlsInit()
 
         Dim lcls As New CBLCensus
-        mudtFORCensusDetail = lcls.FORCensusGet(CBLDoc.DocTypeEnum.dtNRW1801Census, ID, CBLCensus.CountryTypeEnum.NW)
+        mudtFORCensusDetail = lcls.FORCensusGet(CBLDoc.DocTypeEnum.dtNRW1801Census, ID, 13)
 
         FormDataFill(mudtFORCensusDetail)
 
@@ -46,7 +46,7 @@ Public Class frm1801NorwayDetail
         If CopyDataID <> -1 Then
             Dim result As CBLCensus.FORCensusDetails
             FormDataClear(Me)
-            result = lcls.FORCensusGet(CBLDoc.DocTypeEnum.dtNRW1801Census, CopyDataID, CBLCensus.CountryTypeEnum.NW)
+            result = lcls.FORCensusGet(CBLDoc.DocTypeEnum.dtNRW1801Census, CopyDataID, 13)
             FormDataFillCopy(result)
 
         End If
@@ -163,7 +163,7 @@ Public Class frm1801NorwayDetail
         mudtFORCensusDetail.OccupationID = IIf(cboOccupation.Text.Length = 0, 0, cboOccupation.SelectedValue)
         mudtFORCensusDetail.Surname = cboSurname.Text
         mudtFORCensusDetail.GivenName = cboGiven.Text
-        mudtFORCensusDetail.CountryType = CBLCensus.CountryTypeEnum.NW
+        mudtFORCensusDetail.CountryType = 13
 
 
         ' The update stamp is only set when the form holds data; otherwise it gets the default

@@ -38,14 +38,14 @@ Partial Public Class frm1870AgDetail
         clsCensus = New CBLCensus
         ' CInt throws OverflowException if ID is outside the Integer range, even though the
         ' parameter is a Long.
-        mudtUSCensusDetail = CType(clsCensus.USCensusGet(CBLDoc.DocTypeEnum.dtUS1870AgCensus, CInt(ID), CBLCensus.USCensusSchedules.schedueleAg), CBLCensus.USCensusDetails)
+        mudtUSCensusDetail = CType(clsCensus.USCensusGet(CBLDoc.DocTypeEnum.dtUS1870AgCensus, CInt(ID), 15), CBLCensus.USCensusDetails)
         Call FormDataFill(mudtUSCensusDetail)
 
         ' -1 means no copy. Otherwise the fields loaded for this entry are cleared and replaced
         ' with the other entry's values.
         If CopyDataID <> -1 Then
             Call MCommon.FormDataClear(Me)
-            udtUSCensusDetail = CType(clsCensus.USCensusGet(CBLDoc.DocTypeEnum.dtUS1870AgCensus, CopyDataID, CBLCensus.USCensusSchedules.schedueleAg), CBLCensus.USCensusDetails)
+            udtUSCensusDetail = CType(clsCensus.USCensusGet(CBLDoc.DocTypeEnum.dtUS1870AgCensus, CopyDataID, 15), CBLCensus.USCensusDetails)
             Call FormDataFillCopy(udtUSCensusDetail)
         End If
 

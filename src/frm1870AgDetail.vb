@@ -6,7 +6,7 @@ Imports CBLNameDates
 Imports CBLDates
 Imports CBLPlaceInfo
 Imports CBLReferences
-Imports CBLCensus
+Imports Clooz.CBLCensus
 Imports CBLDocMain
 Imports System.Text.RegularExpressions.Regex
 

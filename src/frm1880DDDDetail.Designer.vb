@@ -1,6 +1,10 @@
 Partial Class frm1880DDDDetail
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Friend WithEvents txtHomeless_Respectable As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents txtHomeless_Convicted As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents txtHomeless_EverArested As Janus.Windows.GridEX.EditControls.EditBox

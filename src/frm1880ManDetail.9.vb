@@ -1,5 +1,5 @@
 #Region " Imports "
-Imports CBLCensus.USCensusDetails_E
+Imports Clooz.CBLCensus.USCensusDetails_E
 #End Region
 
 Partial Public Class frm1880ManDetail

@@ -2,10 +2,11 @@ Option Explicit On
 
 Imports System.ComponentModel
 
-Imports CBLCensus.USCensusDetails
-Imports CBLDictionary.DictionaryModesEnum
-Imports CBLDoc.DocTypeEnum
-Imports MComboFly
+Imports Clooz.CBLCensus
+Imports Clooz.CBLDictionary.DictionaryModesEnum
+Imports Clooz.CBLDoc
+Imports Clooz.CBLDoc.DocTypeEnum
+Imports Clooz.MComboFly
 
 ''' <summary>
 ''' Modal dialog for one line of the 1880 mortality census. It is opened through ShowModal, and

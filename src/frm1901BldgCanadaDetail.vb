@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.windows.forms
 Imports System.Collections.Generic
 Imports Microsoft.VisualBasic.DateAndTime
-Imports CBLCensus
+Imports Clooz.CBLCensus
 
 Partial Public Class frm1901BldgCanadaDetail
     Inherits System.Windows.Forms.Form

@@ -221,7 +221,7 @@ Partial Public Class frmBirthDetail
             FormDataGet()
             ' FormDataGet must run first so the structure holds the form's current values when it
             ' is written.
-            ilngDocID = oCDB.DocumentUpdate(CBLDoc.DocTypeEnum.PeopleFileLink, mudtPFLDocument)
+            ilngDocID = oCDB.DocumentUpdate(CBLDoc.DocTypeEnum.dtBirthRecord, mudtPFLDocument)
             ' Reached only when DocumentUpdate returns without an exception. Clearing
             ' mblnValueChange next stops the Closing handler from asking to save again.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -121,7 +121,7 @@ Partial Public Class frmBuildings
             picImage.Width = mimImage.Width / mdecHRatio
             picImage.Image = mimImage
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                   "Description: Can't open image file " & FilePath, MsgBoxStyle.Critical, "Error")
         End Try
@@ -131,7 +131,7 @@ Partial Public Class frmBuildings
         Try
             Me.Close()
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -169,11 +169,11 @@ Partial Public Class frmBuildings
             Me.Close()
 
         Catch ex As System.Data.OleDb.OleDbException
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                       "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                       "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -449,7 +449,7 @@ Partial Public Class frmBuildings
             End If
 
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -525,7 +525,7 @@ Partial Public Class frmBuildings
             System.GC.Collect()
 
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -553,7 +553,7 @@ Partial Public Class frmBuildings
             LinkGrid()
 
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -637,11 +637,11 @@ Partial Public Class frmBuildings
             If e.Cancel = False Then MComboFly.AddHandlerToComboEditBox(Me, False) 'remove handlers
 
         Catch ex As System.Data.OleDb.OleDbException
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                        "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                        "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -683,7 +683,7 @@ Partial Public Class frmBuildings
             mudtBuilding = frmBuildingInfo.Building
 
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -759,7 +759,7 @@ Partial Public Class frmBuildings
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
             Me.Cursor = Cursors.Arrow
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -896,7 +896,7 @@ Partial Public Class frmBuildings
             grdLink.Select()
 
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
@@ -1044,43 +1044,43 @@ Partial Public Class frmBuildings
 
                 If lngDocType = 0 Then lngDocType = 97
                 Select Case lngDocType
-                    Case CBLDoc.DocTypeEnum.dtSourceBook
+                    Case CBLDoc.DocTypeEnum.dtSourcesBook
                         Dim frmSourceBook As New frmSourceBook
                         frmSourceBook.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceBook.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceCertificate
+                    Case CBLDoc.DocTypeEnum.dtSourcesCertificate
                         Dim frmSourceCertificate As New frmSourceCertificate
                         frmSourceCertificate.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceCertificate.IsClosedOK
 
-                    ' Birth, marriage and death sources all use the same register form.
-                    Case CBLDoc.DocTypeEnum.dtSourceBirth
+                    ' Register, document and image sources all use the same register form.
+                    Case CBLDoc.DocTypeEnum.dtSourcesRegister
                         Dim frmSourceRegister As New frmSourceRegister
                         frmSourceRegister.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceRegister.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceMarriage
+                    Case CBLDoc.DocTypeEnum.dtSourcesDocument
                         Dim frmSourceRegister As New frmSourceRegister
                         frmSourceRegister.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceRegister.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceDeath
+                    Case CBLDoc.DocTypeEnum.dtSourcesImage
                         Dim frmSourceRegister As New frmSourceRegister
                         frmSourceRegister.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceRegister.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceJournal
+                    Case CBLDoc.DocTypeEnum.dtSourcesJournal
                         Dim frmSourceJournal As New frmSourceJournal
                         frmSourceJournal.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceJournal.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceNewspaper
+                    Case CBLDoc.DocTypeEnum.dtSourcesNewspaper
                         Dim frmSourceNewspaper As New frmSourceNewspaper
                         frmSourceNewspaper.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceNewspaper.IsClosedOK
 
-                    Case CBLDoc.DocTypeEnum.dtSourceWebSite
+                    Case CBLDoc.DocTypeEnum.dtSourcesWebsite
                         Dim frmSourceWeb As New frmSourceWeb
                         frmSourceWeb.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngDocType, CBLDoc.DocTypeEnum), CStr(lngID), 0, True)
                         blnRefresh = frmSourceWeb.IsClosedOK
@@ -1095,7 +1095,7 @@ Partial Public Class frmBuildings
                 End If
             End If
         Catch ex As Exception
-            MsgBox("Project Name: " & gstrPROJECT_NAME & vbCrLf & _
+            MsgBox("Project Name: " & PROJECT_NAME & vbCrLf & _
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

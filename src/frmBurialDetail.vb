@@ -420,7 +420,7 @@ Public Class frmBurialDetail
             Call FormDataGet()
 
             ' Update data
-            lintReturn = lclsCBLDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtBurialRecord, mudtPFLDocument)
+            lintReturn = lclsCBLDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtFuneralRecord, mudtPFLDocument)
 
             DialogResult = DialogResult.OK
             ' This is cleared so the Closing handler that follows does not offer to save a second

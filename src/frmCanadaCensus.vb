@@ -58,7 +58,7 @@ Public Class frmCanadaCensus
                 ' DataManage takes Directory ByRef, so the ID it assigns is already in
                 ' mudtCensus.ID here. LoadView, TemplateHandle and LinkGrid all key on that ID, so
                 ' none of them can move above the DataManage call.
-                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.drtDirectory, picImage, mudtCensus.File)
+                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, picImage, mudtCensus.File)
                 TemplateHandle()
                 LinkGrid()
 
@@ -80,7 +80,7 @@ Public Class frmCanadaCensus
                 ' therefore open in business mode when the record has business links but no people
                 ' links.
                 LinkGrid()
-                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.drtDirectory, picImage, mudtCensus.File)
+                DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, picImage, mudtCensus.File)
                 FormDataFill(mudtCensus)
 
                 mblnValueChange = False
@@ -1268,7 +1268,7 @@ Public Class frmCanadaCensus
     ''' businesses, whichever grid is shown.
     ''' </summary>
     Private Sub UpdateVitals()
-        Dim clsVit As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.etLinksOnly, menmCANCensusType, Nothing, False, True, 0)
+        Dim clsVit As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmCANCensusType, Nothing, False, True, 0)
         clsVit.CheckVitalUpdates(mdsLink, mudtCensus)
         clsVit = Nothing
     End Sub

@@ -138,21 +138,21 @@ Public Class frmConversion
     ''' Image file problems count as warnings and set WarningFlag.
     ''' </summary>
     Private Sub con_ImageFileError(ByVal DataRow As System.Data.DataRow, ByVal RowIndex As Integer, ByVal Message As String) Handles con.ImageFileError
-        con_LogMessage(Message, clsConversion.eTypeLogMessage.Warning)
+        con_LogMessage(Message, MCommon.eTypeLogMessage.Warning)
     End Sub
     ''' <summary>
     ''' Flags only ever get set here, never cleared, so one run can report success, warnings and
     ''' errors together. Any other message type changes no flag.
     ''' </summary>
-    Private Sub con_LogMessage(ByVal message As String, ByVal TypeMessage As clsConversion.eTypeLogMessage) Handles con.LogMessage
+    Private Sub con_LogMessage(ByVal message As String, ByVal TypeMessage As MCommon.eTypeLogMessage) Handles con.LogMessage
         Dim lvi As New System.Windows.Forms.ListViewItem(message)
-        If TypeMessage = clsConversion.eTypeLogMessage.Information Then
+        If TypeMessage = MCommon.eTypeLogMessage.Information Then
             lvi.StateImageIndex = 0
             SuccessfulFlag = True
-        ElseIf TypeMessage = clsConversion.eTypeLogMessage.Error Then
+        ElseIf TypeMessage = MCommon.eTypeLogMessage.Error Then
             lvi.StateImageIndex = 1
             ErrorFlag = True
-        ElseIf TypeMessage = clsConversion.eTypeLogMessage.Warning Then
+        ElseIf TypeMessage = MCommon.eTypeLogMessage.Warning Then
             lvi.StateImageIndex = 2
             WarningFlag = True
         End If

@@ -17,6 +17,10 @@ Partial Public Class frmDBUpgrade
         MyBase.Dispose(disposing)
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     'Required by the Windows Form Designer
 
     'NOTE: The following procedure is required by the Windows Form Designer

@@ -340,7 +340,7 @@ Partial Public Class frmDBUpgrade
             End If
 
             '-- Person re-fields
-            If mUserCloozDbVersion < eCloozVersion.v40 Then
+            If mUserCloozDbVersion < eCloozVersion.v304 Then
 
                 ' The version test above only works if eCloozVersion values rise with each
                 ' release. Prefix, Suffix and MarriedNames are dropped and added back empty, with

@@ -30,7 +30,7 @@ Partial Friend Class frmDataTransferMgr
     Dim mSyncFileID As Integer = 0
     Dim mSyncCloozRecType As cDB_Sync.eSyncRecType = cDB_Sync.eSyncRecType.Person
 
-    Dim WithEvents OtherDBAccess As ExtDataAccess.IExtDataAccess
+    Dim WithEvents OtherDBAccess As IExtDataAccess
 
     Public Event DataLoadStart As DataLoadStartEventHandler
     Public Event DataLoadDone As DataLoadDoneEventHandler

@@ -356,12 +356,12 @@ GoExit:
     ''' Any Information message counts as success; an error or warning in the same run still takes
     ''' priority in the handlers above.
     ''' </summary>
-    Private Sub tfr_LogMessage(ByVal message As String, ByVal TypeMessage As Conversion.clsConversion.eTypeLogMessage)
-        If TypeMessage = Conversion.clsConversion.eTypeLogMessage.Information Then
+    Private Sub tfr_LogMessage(ByVal message As String, ByVal TypeMessage As MCommon.eTypeLogMessage)
+        If TypeMessage = MCommon.eTypeLogMessage.Information Then
             Me.SuccessfulFlag = True
-        ElseIf TypeMessage = Conversion.clsConversion.eTypeLogMessage.Error Then
+        ElseIf TypeMessage = MCommon.eTypeLogMessage.Error Then
             Me.ErrorFlag = True
-        ElseIf TypeMessage = Conversion.clsConversion.eTypeLogMessage.Warning Then
+        ElseIf TypeMessage = MCommon.eTypeLogMessage.Warning Then
             Me.WarningFlag = True
         End If
     End Sub

@@ -4,8 +4,8 @@ Imports System.IO
 Imports ICSharpCode.SharpZipLib.Zip
 Imports ICSharpCode.SharpZipLib.Core
 Imports System.Text.RegularExpressions
-Imports CBLPeople
-Imports CBLDoc
+Imports Clooz.CBLPeople
+Imports Clooz.CBLDoc
 Imports System.Windows.Forms
 Imports Janus.Windows.GridEX
 Imports CBLEventGroup

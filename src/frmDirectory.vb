@@ -97,7 +97,7 @@ Public Class frmDirectory
                 DataManage(frmMain.enmActionTypes.atAdd, mudtDirectory)
                 ' Runs after DataManage, which has written the new ID into mudtDirectory through
                 ' its ByRef parameter.
-                DigitalFilesView.LoadView(Me.mudtDirectory.ID, DigitalFilesView.eRefType.vOwner, picImage, Me.mudtDirectory.File)
+                DigitalFilesView.LoadView(Me.mudtDirectory.ID, DigitalFilesView.eRefType.Document, picImage, Me.mudtDirectory.File)
                 ' Links people and businesses to the inserted document, so it needs the ID
                 ' assigned above.
                 Me.TemplateHandle()
@@ -118,7 +118,7 @@ Public Class frmDirectory
 
                 'Set the grid mode as people
                 menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople
-                DigitalFilesView.LoadView(Me.mudtDirectory.ID, DigitalFilesView.eRefType.vOwner, picImage, Me.mudtDirectory.File)
+                DigitalFilesView.LoadView(Me.mudtDirectory.ID, DigitalFilesView.eRefType.Document, picImage, Me.mudtDirectory.File)
 
                 ControlsInit()
                 GridFill()
@@ -1325,7 +1325,7 @@ Public Class frmDirectory
     ''' run it after saving.
     ''' </summary>
     Private Sub UpdateVitals()
-        Dim ImportExport As New CSyncExport(Me.mintDocumentID, CSyncExport.SyncExportType.etDirectory, Me.menmDocType, Nothing, False, True, 0)
+        Dim ImportExport As New CSyncExport(Me.mintDocumentID, CSyncExport.SyncExportType.Document, Me.menmDocType, Nothing, False, True, 0)
         ImportExport.CheckVitalUpdates(Me.mdsLinkToPeople, Me.mudtDirectory)
         ImportExport = Nothing
     End Sub
@@ -1420,40 +1420,39 @@ Public Class frmDirectory
                 Dim dmsResult As DataSet = CType(gclsDAClooz.SPExecute("qrySourceGetByID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery, arParam), DataSet)
                 ' Rows(0) throws when the ID has no source row, and the catch below reports it.
                 Dim lngDocTypeID As Long = CLng(dmsResult.Tables(0).Rows(0)("DocumentTypeID"))
-                ' A type of 0 is treated as a general source, which has no form in the list below,
-                ' so nothing opens for it.
-                If lngDocTypeID = 0 Then lngDocTypeID = DocTypeEnum.dtSourceGeneral
+                ' A type of 0 is treated as a document source (97), which opens the register form.
+                If lngDocTypeID = 0 Then lngDocTypeID = DocTypeEnum.dtSourcesDocument
                 Select Case lngDocTypeID
-                    Case DocTypeEnum.dtSourceBook 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesBook 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceBook
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceCertificate 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesCertificate 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceCertificate
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceRegister 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesRegister 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceRegister
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    ' Government records and archives use the register form.
-                    Case DocTypeEnum.dtSourceGovernmentRecord  'Creates detail form and passes the correct ID as parameter
+                    ' Document and image sources use the register form too.
+                    Case DocTypeEnum.dtSourcesDocument  'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceRegister
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceArchive   'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesImage   'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceRegister
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceJournalArticle 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesJournal 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceJournal
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceNewspaperArticle 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesNewspaper 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceNewspaper
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK
-                    Case DocTypeEnum.dtSourceWeb 'Creates detail form and passes the correct ID as parameter
+                    Case DocTypeEnum.dtSourcesWebsite 'Creates detail form and passes the correct ID as parameter
                         Dim source As New frmSourceWeb
                         source.ShowModal(2, lngDocTypeID, lngSourceID, 0, True)
                         isUpdated = source.IsClosedOK

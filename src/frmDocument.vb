@@ -86,7 +86,7 @@ Partial Public Class frmDocument
                 ' linking people from the grid. The Closing handler deletes the row again if the
                 ' user discards it or leaves without changes.
                 DataManage(frmMain.enmActionTypes.atAdd, mudtDocument)
-                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.etDocument, Me.picImage, mudtDocument.File)
+                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.Document, Me.picImage, mudtDocument.File)
                 TemplateHandle()
                 Me.radSent.Checked = True
                 Me.radReceived.Checked = False
@@ -101,7 +101,7 @@ Partial Public Class frmDocument
                 End If
                 ControlsInit()
                 FormDataFill(mudtDocument)
-                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.etDocument, Me.picImage, mudtDocument.File)
+                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.Document, Me.picImage, mudtDocument.File)
                 mblnValueChange = False
             Case frmMain.enmActionTypes.atDelete
                 Exit Sub
@@ -1505,7 +1505,7 @@ Partial Public Class frmDocument
     Private Sub UpdateVitals()
         ' Runs after saving. It passes the people links from the last GridFill together with the
         ' current document.
-        Dim clsSynch As New CSyncExport(Me.mintDocumentID, CSyncExport.SyncExportType.vtDocument, Me.menmDocType, Nothing, False, True, 0)
+        Dim clsSynch As New CSyncExport(Me.mintDocumentID, CSyncExport.SyncExportType.Document, Me.menmDocType, Nothing, False, True, 0)
         clsSynch.CheckVitalUpdates(Me.mdsLinkToPeople, Me.mudtDocument)
         clsSynch = Nothing
     End Sub

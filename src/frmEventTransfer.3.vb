@@ -419,7 +419,7 @@ Partial Public Class frmEventTransfer
                     ' is enabled. A disabled checkbox also makes the row read-only and
                     ' unselectable.
                     DetailRecord.Column1 = "Source Detail:"
-                    DetailRecord.Column2 = ThisEvent.EventPersons(ThisNode.SubID).SrcDetail.f
+                    DetailRecord.Column2 = ThisEvent.EventPersons(ThisNode.SubID).SrcDetail.SourceDetail
                     DetailRecord.Checked = ThisEvent.EventPersons(ThisNode.SubID).SrcDetail.IncSrcDetail And cbIncludeSource.Enabled
                     If Not cbIncludeSource.Enabled Then
                         DetailRecord.Editable2 = False

@@ -1010,7 +1010,7 @@ Public Class frmGermanyCensus : Implements IEsourceHoster
         Dim clsSync As CSyncExport
         Dim RefInfo As IExtDataAccess = Nothing
         Dim blnResult As Boolean
-        clsSync = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.ExportPeopleVitals, menmGRCensusType, RefInfo, blnResult, True, 0)
+        clsSync = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmGRCensusType, RefInfo, blnResult, True, 0)
         ' Vitals are checked against the link data from the most recent LinkGrid call.
         clsSync.CheckVitalUpdates(mdsLinkToPeople, Me.mudtCensus)
         clsSync = Nothing

@@ -835,7 +835,7 @@ Public Class frmIrishCensus
     End Sub
 
     Private Sub UpdateVitals()
-        Dim clsSync As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.CheckForUpdateOnSave, menmIRCensusType, Nothing, False, True, 0)
+        Dim clsSync As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmIRCensusType, Nothing, False, True, 0)
         ' Uses the people links as last loaded by LinkGrid.
         clsSync.CheckVitalUpdates(mdsLinkToPeople, mudtCensus)
         clsSync = Nothing
@@ -912,36 +912,36 @@ Public Class frmIrishCensus
                 ' below.
                 Dim lngDocTypeId As Long = CLng(dsSource.Tables(0).Rows(0)("DocumentTypeID"))
                 If lngDocTypeId = 0 Then lngDocTypeId = Convert.ToInt64(CBLDoc.DocTypeEnum.dtNothing)
-                ' Types outside dtBook to dtWeb open no form, and blnRetVal stays False.
+                ' Types outside dtSourcesBook to dtSourcesWebsite open no form, and blnRetVal stays False.
                 Select Case lngDocTypeId
-                    Case CBLDoc.DocTypeEnum.dtBook To CBLDoc.DocTypeEnum.dtWeb
+                    Case CBLDoc.DocTypeEnum.dtSourcesBook To CBLDoc.DocTypeEnum.dtSourcesWebsite
                         Select Case lngDocTypeId
-                            Case CInt(CBLDoc.DocTypeEnum.dtBook)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesBook)
                                 Dim frmDlg As New frmSourceBook
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK
 
-                            Case CInt(CBLDoc.DocTypeEnum.dtCertificate)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesCertificate)
                                 Dim frmDlg As New frmSourceCertificate
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK
 
-                            Case CInt(CBLDoc.DocTypeEnum.dtChurch), 98, CInt(CBLDoc.DocTypeEnum.dtMilitaryRegister), CInt(CBLDoc.DocTypeEnum.dtGraveyard)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesDocument), 98, CInt(CBLDoc.DocTypeEnum.dtSourcesRegister)
                                 Dim frmDlg As New frmSourceRegister
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK
 
-                            Case CInt(CBLDoc.DocTypeEnum.dtNewspaper)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesJournal)
                                 Dim frmDlg As New frmSourceJournal
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK
 
-                            Case CInt(CBLDoc.DocTypeEnum.dtJournal)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesNewspaper)
                                 Dim frmDlg As New frmSourceNewspaper
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK
 
-                            Case CInt(CBLDoc.DocTypeEnum.dtWeb)
+                            Case CInt(CBLDoc.DocTypeEnum.dtSourcesWebsite)
                                 Dim frmDlg As New frmSourceWeb
                                 frmDlg.ShowModal(frmMain.enmActionTypes.atUpdate, CInt(lngDocTypeId), CStr(lngSrcId), 0, True)
                                 blnRetVal = frmDlg.IsClosedOK

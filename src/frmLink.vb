@@ -200,125 +200,14 @@ Public Class frmLink
                 , MCommon.GetFindExcludes)
     End Sub
     Private Sub SetPeopleGridColumnWidth(ByVal IncludeDetails As Boolean)
-        Dim TotalActionBarWidth As Integer
-        Dim ElementsTotalWidth As Integer
-        Dim WidthCorrection As Integer
-
-        TotalActionBarWidth = grdMain.ClientSize.Width
-
         ' Set while widths change so frmLink_Resize returns early instead of recomputing the
         ' widths again in the middle of this pass.
         mResizingMode = True
-        'if given name is narrow, then give a "bonus" factor to increase
-        WidthCorrection = TotalActionBarWidth
-        ' Above 775 pixels only half of the extra width feeds the percentages. Example: a 975 wide
-        ' grid gives 775 + (200 * 0.5) = 875, so Select becomes 875 * 0.045 = 39 pixels.
-        If WidthCorrection > 775 Then
-            WidthCorrection = 775
-            WidthCorrection = WidthCorrection + ((TotalActionBarWidth - WidthCorrection) * 0.5)
-        End If
-
-
-        With grdMain.RootTable
-            .Columns("Select").Width = WidthCorrection * 0.045F
-            ElementsTotalWidth = .Columns("Select").Width
-            .Columns("PersonID").Width = WidthCorrection * 0.06F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("PersonID").Width
-
-            .Columns("Surname").Width = WidthCorrection * 0.115F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("Surname").Width
-            .Columns("AltSurnames").Width = WidthCorrection * 0.133F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("AltSurnames").Width
-            .Columns("SortBirth").Width = WidthCorrection * 0.124F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("SortBirth").Width
-            .Columns("SortMarriage").Width = WidthCorrection * 0.124F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("SortMarriage").Width
-            .Columns("SortDeath").Width = WidthCorrection * 0.124F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("SortDeath").Width
-
-            ' Every call shown passes False; passing True requires a Details column in the data.
-            If IncludeDetails Then
-                .Columns("Details").Width = WidthCorrection * 0.053F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("Details").Width
-            End If
-
-            'add in width of other possibly displayed IDs
-            If gbAlternateIDType And eIDType.RIN Then
-                .Columns("SyncID").Width = WidthCorrection * 0.06F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("SyncID").Width
-            End If
-            If gbAlternateIDType And eIDType.UserRef Then
-                .Columns("SyncID2").Width = WidthCorrection * 0.06F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("SyncID2").Width
-            End If
-            If gbAlternateIDType And eIDType.AFN Then
-                .Columns("SyncID3").Width = WidthCorrection * 0.06F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("SyncID3").Width
-            End If
-            If gbAlternateIDType And eIDType.FSID Then
-                .Columns("SyncID4").Width = WidthCorrection * 0.06F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("SyncID4").Width
-            End If
-
-            ' The Alternate ID column gets 40% of whatever width is left after the fixed columns,
-            ' with a floor of 30 pixels when its flag is on and zero when it is off, so it never
-            ' pushes the Given column out of the leftover space.
-            If TotalActionBarWidth > ElementsTotalWidth And gbAlternateIDType And eIDType.AlternateID Then
-                .Columns("AlternatePersonID").Width = (TotalActionBarWidth - ElementsTotalWidth) * 0.4
-                If .Columns("AlternatePersonID").Width < 30 Then
-                    .Columns("AlternatePersonID").Width = 30
-                End If
-            Else
-                If gbAlternateIDType And eIDType.AlternateID Then
-                    .Columns("AlternatePersonID").Width = 30
-                Else
-                    .Columns("AlternatePersonID").Width = 0
-                End If
-            End If
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("AlternatePersonID").Width
-            ' Given takes all remaining width and is never narrower than 60, so the columns
-            ' together can come out wider than the grid's client area.
-            If TotalActionBarWidth > ElementsTotalWidth Then
-                .Columns("Given").Width = TotalActionBarWidth - ElementsTotalWidth
-                If .Columns("Given").Width < 60 Then
-                    .Columns("Given").Width = 60
-                End If
-            Else
-                .Columns("Given").Width = 60
-            End If
-        End With
+        MCommon.SetPeopleGridColumnWidth(grdMain, IncludeDetails)
         mResizingMode = False
     End Sub
     Private Sub SetBusinessGridColumnWidth(ByVal IncludeDetails As Boolean)
-        Dim ElementsTotalWidth As Integer
-        Dim TotalActionBarWidth As Integer
-        TotalActionBarWidth = grdMain.ClientSize.Width
-
-        With grdMain.RootTable
-            ' The fixed shares add up to 0.781 of the width, or 0.862 with Details, and Alternate
-            ' ID receives the rest.
-            .Columns("Select").Width = TotalActionBarWidth * 0.065F
-            ElementsTotalWidth = .Columns("Select").Width
-
-            .Columns("ID").Width = TotalActionBarWidth * 0.058F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("ID").Width
-
-            .Columns("Business/Organization Name").Width = TotalActionBarWidth * 0.24F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("Business/Organization Name").Width
-
-            .Columns("Owner Name").Width = TotalActionBarWidth * 0.172F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("Owner Name").Width
-            .Columns("Date Opened").Width = TotalActionBarWidth * 0.127F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("Date Opened").Width
-            .Columns("Date Closed").Width = TotalActionBarWidth * 0.119F
-            ElementsTotalWidth = ElementsTotalWidth + .Columns("Date Closed").Width
-            If IncludeDetails Then
-                .Columns("Details").Width = TotalActionBarWidth * 0.081F
-                ElementsTotalWidth = ElementsTotalWidth + .Columns("Details").Width
-            End If
-            ' Alternate ID absorbs the remainder, about 22% of the width when Details is off.
-            .Columns("Alternate ID").Width = TotalActionBarWidth - ElementsTotalWidth
-        End With
+        MCommon.SetBusinessGridColumnWidth(grdMain, IncludeDetails)
     End Sub
     Private Sub btnLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLink.Click
         Dim r As Janus.Windows.GridEX.GridEXRow
@@ -419,7 +308,7 @@ Public Class frmLink
 
                 typPerson = Nothing
 
-                objPrsn.PersonManage(frmMain.enmActionTypes.atAdd, typPerson, frmBasePerson.BasePersonProcessingEnum.BasePersonProcessingAdd, Nothing, Nothing)
+                objPrsn.PersonManage(frmMain.enmActionTypes.atAdd, typPerson, frmBasePerson.BasePersonProcessingEnum.bpEdit, Nothing, Nothing)
 
                 ' An empty or missing PersonID after PersonManage means nothing was added, so the
                 ' grid is left as it was.

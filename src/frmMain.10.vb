@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On
 Imports Infralution.Controls.VirtualTree
-Imports CBLCommon
-Imports CBLDoc.DocTypeEnum
-Imports CBLDoc
+Imports Clooz.CBLCommon
+Imports Clooz.CBLDoc.DocTypeEnum
+Imports Clooz.CBLDoc
 
 Partial Public Class frmMain
 #Region "Methods - View Creation"

@@ -1,7 +1,7 @@
 Option Explicit On
 
-Imports CBLCommon
-Imports CBLDoc
+Imports Clooz.CBLCommon
+Imports Clooz.CBLDoc
 Imports Clooz.CBLUtilFuncs
 
 Imports Clooz.Fam
@@ -93,7 +93,7 @@ Partial Public Class frmMain
             Select Case e.Item.Group.Key
                 Case EXP_GROUP_KEY_PEOPLE
                     Dim fm As New frmBasePerson
-                    fm.PersonManage(enmActionTypes.atAdd, Nothing, frmBasePerson.BasePersonProcessingEnum.bppNormal, Nothing, Nothing)
+                    fm.PersonManage(enmActionTypes.atAdd, Nothing, frmBasePerson.BasePersonProcessingEnum.bpEdit, Nothing, Nothing)
                     genmViewType = CBLCommon.enmViewTypes.vtPeople
                 Case EXP_GROUP_KEY_BUSINESSES
                     Dim fm As New frmBaseBusiness
@@ -180,28 +180,28 @@ Partial Public Class frmMain
                     Select Case e.Item.Key
                         Case "Book"
                             Dim newframe As New frmSourceBook
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtBook, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesBook, "", -1, True)
                         Case "Certificate"
                             Dim newframe As New frmSourceCertificate
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtCertificate, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesCertificate, "", -1, True)
                         Case "Document"
                             Dim newframe As New frmSourceRegister
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtDocument, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesDocument, "", -1, True)
                         Case "Image"
                             Dim newframe As New frmSourceRegister
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtImage, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesImage, "", -1, True)
                         Case "Register"
                             Dim newframe As New frmSourceRegister
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtRegister, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesRegister, "", -1, True)
                         Case "Journal"
                             Dim newframe As New frmSourceJournal
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtJournal, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesJournal, "", -1, True)
                         Case "Newspaper"
                             Dim newframe As New frmSourceNewspaper
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtNewspaper, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesNewspaper, "", -1, True)
                         Case "Website"
                             Dim newframe As New frmSourceWeb
-                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtWeb, "", -1, True)
+                            newframe.ShowModal(enmActionTypes.atAdd, DocTypeEnum.dtSourcesWebsite, "", -1, True)
                     End Select
                     genmViewType = CBLCommon.enmViewTypes.vtSources
                 Case EXP_GROUP_KEY_RESEARCH

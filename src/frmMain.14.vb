@@ -736,7 +736,7 @@ Partial Public Class frmMain
                         Dim clsP As New CBLPeople
                         ' The person is loaded by ID and passed to the form in update mode. No
                         ' processing flags or extra objects are passed.
-                        objfrmPerson.PersonManage(enmActionTypes.atUpdate, clsP.PersonGet(m_ID), frmBasePerson.BasePersonProcessingEnum.Normal, Nothing, Nothing)
+                        objfrmPerson.PersonManage(enmActionTypes.atUpdate, clsP.PersonGet(m_ID), frmBasePerson.BasePersonProcessingEnum.bpEdit, Nothing, Nothing)
 
                     ElseIf ChildType = MTreeLogic.eTypeRecord.Business Then
                         Dim objfrmB As New frmBaseBusiness

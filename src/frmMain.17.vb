@@ -1,6 +1,6 @@
 Imports Infralution.Controls.VirtualTree
 Imports System.Data.SqlClient
-Imports CBLDoc.Document
+Imports Clooz.CBLDoc.Document
 Imports System.ComponentModel
 Imports Janus.Windows.GridEX
 

@@ -4,7 +4,7 @@ Imports Janus.Windows.GridEX
 Imports Janus.Windows.GridEX.EditControls
 Imports Infralution.Controls.VirtualTree
 
-Imports CBLCommon
+Imports Clooz.CBLCommon
 Imports Clooz.modInterop
 
 #End Region

@@ -1,11 +1,11 @@
 #Region "Imports"
 
 Imports System.Data.OleDb
-Imports COLEDBDataAccess
+Imports Clooz.COLEDBDataAccess
 
 #End Region
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region " Menu Event Handlers "
@@ -58,7 +58,7 @@ Partial Friend Class frmMain
                     End If
                 Case Is = "All Censuses"
                     'search for a census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusGeneral, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtAllCensuses, iDocType)
                     If iSearchKey > 0 Then
                         ' Each document type must appear in exactly one Case here. A type added to
                         ' CBLDoc.DocTypeEnum but not listed opens nothing from All Censuses, even
@@ -95,7 +95,7 @@ Partial Friend Class frmMain
                     End If
                 Case Is = "Canadian Censuses"
                     'search for a canadian census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusCanada, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCANCensuses, iDocType)
                     If iSearchKey > 0 Then
                         ' The country-specific searches open the country form without checking
                         ' iDocType. Whatever type the search returned is handed straight to the
@@ -105,49 +105,49 @@ Partial Friend Class frmMain
                     End If
                 Case Is = "French Censuses"
                     'search for a french census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusFrance, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtFRCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmFranceCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "German Censuses"
                     'search for a german census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusGermany, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtGRCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmGermanyCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "Irish Censuses"
                     'search for an irish census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusIrish, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtIRCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmIrishCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "Norwegian Censuses"
                     'search for a norwegian census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusNorway, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtNRWCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmNorwayCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "U.K. Censuses"
                     'search for a UK census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusUK, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtUKCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmUKCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "U.S. Censuses"
                     'search for a US census
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusUS, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtUSCensuses, iDocType)
                     If iSearchKey > 0 Then
                         Dim fCensus As New frmUSCensus
                         fCensus.ShowModal(enmActionTypes.atUpdate, iDocType, iSearchKey)
                     End If
                 Case Is = "Census Substitutes"
                     'search for other
-                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtOther, iDocType)
+                    iSearchKey = Me.GetFoundRecordID(CBLCommon.enmViewTypes.vtCensusSubst, iDocType)
                     If iSearchKey > 0 Then
 
                         ' Only the listed substitute types open an editor. Directory types go to
@@ -252,32 +252,32 @@ Partial Friend Class frmMain
                         lngSourceID = SourceDataSet.Tables(0).Rows(0).Item("SourceID")
 
                         ' The Long type ID is compared against enum members. A source type not
-                        ' listed here opens no editor and gives no message. Census, directory and
-                        ' stone sources all share frmSourceRegister.
+                        ' listed here opens no editor and gives no message. Register, document and
+                        ' image sources all share frmSourceRegister.
                         Select Case lngDocumentTypeID
-                            Case CBLDoc.DocTypeEnum.dtSourceBook
+                            Case CBLDoc.DocTypeEnum.dtSourcesBook
                                 Dim fSource As New frmSourceBook
                                 ' The fourth argument is skipped so its declared default applies.
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceCertificate
+                            Case CBLDoc.DocTypeEnum.dtSourcesCertificate
                                 Dim fSource As New frmSourceCertificate
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceCensus
+                            Case CBLDoc.DocTypeEnum.dtSourcesRegister
                                 Dim fSource As New frmSourceRegister
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceDirectory
+                            Case CBLDoc.DocTypeEnum.dtSourcesDocument
                                 Dim fSource As New frmSourceRegister
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceStone
+                            Case CBLDoc.DocTypeEnum.dtSourcesImage
                                 Dim fSource As New frmSourceRegister
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceJournal
+                            Case CBLDoc.DocTypeEnum.dtSourcesJournal
                                 Dim fSource As New frmSourceJournal
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceNewspaper
+                            Case CBLDoc.DocTypeEnum.dtSourcesNewspaper
                                 Dim fSource As New frmSourceNewspaper
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
-                            Case CBLDoc.DocTypeEnum.dtSourceInternet
+                            Case CBLDoc.DocTypeEnum.dtSourcesWebsite
                                 Dim fSource As New frmSourceWeb
                                 fSource.ShowModal(enmActionTypes.atUpdate, lngDocumentTypeID, lngSourceID, , True)
                         End Select

@@ -1,7 +1,7 @@
 Imports System.Runtime.InteropServices
 Imports System.IO
 Imports Janus.Windows.ExplorerBar
-Imports CBLCommon.enmViewTypes
+Imports Clooz.CBLCommon.enmViewTypes
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -13,10 +13,6 @@ Partial Public Class frmMain
 
 #Region " Update Declarations "
 #End Region
-
-    Private Const URL_CLOOZ_WEBSITE As String = "http://www.genealogy-software.example"
-    Private Const URL_CLOOZ_KB As String = "http://www.genealogy-software.example/support/"
-    Private Const URL_CLOOZ_SUPPORT As String = "mailto:support@genealogy-software.example"
 
 #End Region
 

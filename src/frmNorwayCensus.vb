@@ -65,7 +65,7 @@ Public Class frmNorwayCensus
                 ' if the user leaves without saving.
                 DataManage(frmMain.enmActionTypes.atAdd, mudtCensus)
                 ' Must follow DataManage, which assigns mudtCensus.ID.
-                Me.DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.eDocument, Nothing, "")
+                Me.DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, Nothing, "")
                 TemplateHandle()
                 LinkGrid()
             Case frmMain.enmActionTypes.atUpdate
@@ -77,7 +77,7 @@ Public Class frmNorwayCensus
                     mudtCensus.File = ""
                     mudtCensus.FileType = ""
                 End If
-                Me.DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.eDocument, Nothing, "")
+                Me.DigitalFilesView.LoadView(mudtCensus.ID, DigitalFilesView.eRefType.Document, Nothing, "")
                 ControlsInit()
 
                 LinkGrid()
@@ -857,7 +857,7 @@ Public Class frmNorwayCensus
     ''' Vitals are checked against the people loaded by the last LinkGrid call.
     ''' </summary>
     Private Sub UpdateVitals()
-        Dim objSync As CSyncExport = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.etCensus _
+        Dim objSync As CSyncExport = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document _
             , menmNRWCensusType, Nothing, False, True, 0)
         objSync.CheckVitalUpdates(mdsLinkToPeople, mudtCensus)
         objSync = Nothing

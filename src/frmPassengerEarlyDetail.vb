@@ -253,7 +253,7 @@ Public Class frmPassengerEarlyDetail
             FormDataGet()
 
             ' The record object is the one loaded in ShowModal, updated in place by FormDataGet.
-            Value = lclsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtPassengerList, mudtPFLDocument)
+            Value = lclsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtPassengerListEarly, mudtPFLDocument)
 
             Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False

@@ -685,33 +685,6 @@ Public Class frmPhoto
     End Sub
 #End Region 'Select
 
-#Region "Get default browser"
-    Private Function getDefaultBrowser() As String
-        Dim browser As String = String.Empty
-        Dim key As RegistryKey = Nothing
-        Try
-            ' Reads the default value of HTTP\shell\open\command, lower-cased and without quotes.
-            ' Any failure, including a missing key, is swallowed and an empty string is returned.
-            key = Registry.ClassesRoot.OpenSubKey("HTTP\shell\open\command", False)
-            'trim off quotes
-            browser = key.GetValue(Nothing).ToString().ToLower().Replace("""", "")
-            ' Keeps the text up to the last .exe; for example, c:\tools\viewer.exe -url %1 becomes
-            ' c:\tools\viewer.exe.
-            If Not browser.EndsWith(".exe") Then
-                'get rid of everything after the ".exe"
-                browser = browser.Substring(0, browser.LastIndexOf(".exe") + 4)
-            End If
-        Catch ex As Exception
-        Finally
-            ' The key is closed whether or not reading it failed.
-            If key IsNot Nothing Then
-                key.Close()
-            End If
-        End Try
-        Return browser
-    End Function
-#End Region
-
 #Region "Double Click file entry"
     '******************************************************************************************************
     'The txtDigitalFile_DoubleClick subroutine handles searching for default viewer
@@ -1031,12 +1004,12 @@ Public Class frmPhoto
 #Region "UnLink Button"
     '******************************************************************************************************
     'The btnUnlink_Click subroutine unlinks the highlighted person or business
-    'when the user clicks the UnLink button.
+    'when the user picks Unlink in the link grid's context menu.
     'Date: 09/15/2008
     'Input: None
     'Output: unlinks records
     '*********************************************************************************************************
-    Private Sub btnUnLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnlink.Click, ToolStripMenuItemUnlink.Click
+    Private Sub btnUnLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemUnlink.Click
         Try
             ' Needs a current row; in either mode it also needs a selection.
             If grdLink.GetRow Is Nothing Then
@@ -1883,42 +1856,42 @@ Public Class frmPhoto
                 ' The source's document type picks its editor. A type not listed opens nothing and
                 ' leaves the combo as it is.
                 Select Case intSourceType
-                    Case CType(CBLDoc.DocTypeEnum.dtBook, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesBook, Long)
                         Dim frmBook As New frmSourceBook
                         frmBook.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmBook.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtCertificate, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesCertificate, Long)
                         Dim frmCert As New frmSourceCertificate
                         frmCert.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmCert.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtCensus, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesRegister, Long)
                         Dim frmCens As New frmSourceRegister
                         frmCens.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmCens.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtCemetery, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesImage, Long)
                         Dim frmCem As New frmSourceRegister
                         frmCem.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmCem.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtChurch, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesDocument, Long)
                         Dim frmChurch As New frmSourceRegister
                         frmChurch.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmChurch.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtJournal, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesJournal, Long)
                         Dim frmJournal As New frmSourceJournal
                         frmJournal.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmJournal.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtNewspaper, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesNewspaper, Long)
                         Dim frmNewsPaper As New frmSourceNewspaper
                         frmNewsPaper.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update
                         blnReturn = frmNewsPaper.IsClosedOK
-                    Case CType(CBLDoc.DocTypeEnum.dtWebSite, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesWebsite, Long)
                         Dim frmWeb As New frmSourceWeb
                         frmWeb.ShowModal(frmMain.enmActionTypes.atUpdate, CType(intSourceType, CBLDoc.DocTypeEnum), CStr(lngSrcID), 0, True)
                         'Obtain result of update

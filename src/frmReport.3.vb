@@ -312,329 +312,328 @@ Partial Public Class frmReport
                         ' "DocumentTypeID=" followed by that number. The filter narrows the
                         ' freshly created view to one document type. It must be set after
                         ' CreateView so it applies to the new view.
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGENHeadOfHousehold)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Generic\Every Member"
                         CreateView(CBLCommon.enmViewTypes.vtGENCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGENEveryMember)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtAllCensusesEveryMember)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1790"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1790)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1790Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1800"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1800)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1800Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1810"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1810)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1810Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1820"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1820)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1820Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1830"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1830)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1830Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1840"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1840)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1840Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1850"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1850)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1850Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1860"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1860)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1860Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1870"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1870)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1870Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1880" 'df #710
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1880)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1885"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1885)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1885Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1890"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1890)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1890Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1900"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1900)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1900Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1910"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1910)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1910Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1920"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1920)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1920Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1930"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1930)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1930Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Population\1940"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        ' The 1940 node maps to dtUSAPart1, not to a year-named member.
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAPart1)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1940Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                         'USA mortality schedules:
                     Case "Censuses\Censuses by Country\USA\Mortality\1850"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAMort1850)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1850MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Mortality\1860"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAMort1860)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1860MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Mortality\1870"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAMort1870)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1870MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Mortality\1880"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAMort1880)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Mortality\1885"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1885Mort)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1885MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                         'USA agricultural schedules:
                     Case "Censuses\Censuses by Country\USA\Agricultural\1850"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAAgri1850)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1850AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Agricultural\1860"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAAgri1860)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1860AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Agricultural\1870"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAAgri1870)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1870AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Agricultural\1880"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1880Agri)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Agricultural\1885"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSAAgri1885)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1885AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                         'usa manufacturing schedules:
                     Case "Censuses\Censuses by Country\USA\Manufacturing\1850"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1850Manuf)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1850ManCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Manufacturing\1860"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1860Manuf)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1860ManCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Manufacturing\1870"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1870Manuf)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1870ManCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     ' All four 1880 manufacturing parts share one document type, so each part node
                     ' shows the same rows. The 1885 parts below work the same way.
                     Case "Censuses\Censuses by Country\USA\Manufacturing\1880\Part1", "Censuses\Censuses by Country\USA\Manufacturing\1880\Part2", "Censuses\Censuses by Country\USA\Manufacturing\1880\Part3", "Censuses\Censuses by Country\USA\Manufacturing\1880\Part4"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1880Manuf)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880ManCensus1)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\USA\Manufacturing\1885\Part1", "Censuses\Censuses by Country\USA\Manufacturing\1885\Part2", "Censuses\Censuses by Country\USA\Manufacturing\1885\Part3", "Censuses\Censuses by Country\USA\Manufacturing\1885\Part4"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1885Manuf)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1885ManCensus1)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                         'USA Population Census Supplements
                     Case "Censuses\Censuses by Country\USA\DDD\1880"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUSA1880DDD)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880DDDCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                         'start German census nodes
                     Case "Censuses\Censuses by Country\Germany\1819"
                         CreateView(CBLCommon.enmViewTypes.vtGRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGR1819)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGR1819Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end German census nodes
                         'start Ireland
                     Case "Censuses\Censuses by Country\Ireland\1901"
                         CreateView(CBLCommon.enmViewTypes.vtIRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIR1901)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIR1901Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Ireland\1911"
                         CreateView(CBLCommon.enmViewTypes.vtIRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIR1911)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIR1911Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end Ireland census nodes
                         'start Norway
                     Case "Censuses\Censuses by Country\Norway\1801"
                         CreateView(CBLCommon.enmViewTypes.vtNRWCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1801)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1801Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Norway\1865"
                         CreateView(CBLCommon.enmViewTypes.vtNRWCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1865)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1865Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Norway\1875"
                         CreateView(CBLCommon.enmViewTypes.vtNRWCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1875)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1875Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Norway\1900"
                         CreateView(CBLCommon.enmViewTypes.vtNRWCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1900)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNRW1900Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end Norway census nodes
                         'start UK census nodes
                     Case "Censuses\Censuses by Country\UK\1841"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1841)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1841Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1851"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1851)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1851Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1861"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1861)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1861Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1871"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1871Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1881"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1881)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1881Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1891"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1891)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1891Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1901"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1901)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1901Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\UK\1911"
                         CreateView(CBLCommon.enmViewTypes.vtUKCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1911)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUK1911Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end UK census nodes
                         'start Canada
                     Case "Censuses\Censuses by Country\Canada\Population\1836"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1836)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1836Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1851"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1851)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1851Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1861"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1861)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1861Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1881"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1881)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1881Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1891"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1891)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1891Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1901"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1901)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1901Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                     Case "Censuses\Censuses by Country\Canada\Population\1906"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1906)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1906Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1911"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1911)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1911Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1916"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1916)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1916Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1921"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1921)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1921Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
@@ -642,17 +641,17 @@ Partial Public Class frmReport
                     ' appear under the plain 1921 node.
                     Case "Censuses\Censuses by Country\Canada\Population\1921 (Newfoundland)"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1921NFLD)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1921CensusNL)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1935 (Newfoundland)"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1935NFLD)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1935CensusNL)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Population\1945 (Newfoundland)"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1945NFLD)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1945CensusNL)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
@@ -661,41 +660,41 @@ Partial Public Class frmReport
                     ' differs.
                     Case "Censuses\Censuses by Country\Canada\Agricultural\1861"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANAgri1861)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1861AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Agricultural\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANAgri1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871AgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                     Case "Censuses\Censuses by Country\Canada\Building\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANBuild1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871BldgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\Canada\Building\1901"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANBuild1901)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1901BldgCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                     Case "Censuses\Censuses by Country\Canada\Business\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANBus1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871IndustrialCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                     Case "Censuses\Censuses by Country\Canada\Mortality\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANMort1871)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871MortCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
 
                     Case "Censuses\Censuses by Country\Canada\Manufacturing\1871"
                         CreateView(CBLCommon.enmViewTypes.vtCANCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        Me.mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCANManuf1871)
+                        Me.mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCAN1871ManCensus)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end Canada
@@ -750,7 +749,7 @@ Partial Public Class frmReport
                     ' dtNothing, and only the row filter narrows them.
                     Case "Census Substitutes\Directories\Religious"
                         CreateView(CBLCommon.enmViewTypes.vtCensusSubst, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtDirReligion) 'religious org.
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtDirReligious) 'religious org.
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Census Substitutes\Directories\School"
@@ -765,17 +764,17 @@ Partial Public Class frmReport
                         btnClear.Visible = False
                     Case "Census Substitutes\Irish Valuation"
                         CreateView(CBLCommon.enmViewTypes.vtCensusSubst, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIRValuation)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIrishValuation)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Census Substitutes\Irish Tithe Applotments"
                         CreateView(CBLCommon.enmViewTypes.vtCensusSubst, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIRTitheApplots)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtIrishTithe)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Census Substitutes\Voter List"
                         CreateView(CBLCommon.enmViewTypes.vtCensusSubst, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCensusSubstVoterList)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtVotersList)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Documents\All Documents\By Event", "Documents\All Documents\By Personal File #", "Documents\All Documents\By Year", "Documents\All Documents\By Surname"
@@ -793,12 +792,12 @@ Partial Public Class frmReport
                         ' Generic People and Generic Business apply the same document-type filter.
                         ' Only the node path handed to CreateView differs between them.
                         CreateView(CBLCommon.enmViewTypes.vtDocuments, CBLDoc.DocTypeEnum.dtNothing, TreeView1.SelectedNode.FullPath)
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGeneric)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGenericDocument)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Documents\Generic\Business"
                         CreateView(CBLCommon.enmViewTypes.vtDocuments, CBLDoc.DocTypeEnum.dtNothing, TreeView1.SelectedNode.FullPath)
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGeneric)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtGenericDocument)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Documents\Birth Record"
@@ -830,7 +829,7 @@ Partial Public Class frmReport
                         btnClear.Visible = False
                     Case "Documents\Funeral/Burial Record"
                         CreateView(CBLCommon.enmViewTypes.vtDocuments, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFuneralBurialRecord)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFuneralRecord)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Documents\Marriage Record"
@@ -861,77 +860,77 @@ Partial Public Class frmReport
                         'the next 15 case statements address France. DF 1501
                     Case "Censuses\Censuses by Country\France\1831"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFRance1831)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1831Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1836"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1836)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1836Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1841"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1841)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1841Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1846"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1846)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1846Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1851"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1851)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1851Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1856"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1856)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1856Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1861"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1861)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1861Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1866"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1866)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1866Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1872"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1872)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1872Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1876"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1876)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1876Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1881"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1881)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1881Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1886"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1886)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1886Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1891"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1891)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1891Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1896"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1896)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1896Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                     Case "Censuses\Censuses by Country\France\1901"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
-                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFrance1901)
+                        mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1901Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
                         'end France.
@@ -994,21 +993,21 @@ Partial Public Class frmReport
                             'modified the if...else to handle
                             mdvDataView.RowFilter = "Location IS NOT NULL"
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Books") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtBook)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesBook)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Certificates") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCertificate)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesCertificate)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Documents") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtDocument)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesDocument)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Images") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtImage)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesImage)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Journals") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtJournal)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesJournal)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Newspapers") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNewspaper)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesNewspaper)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Registers") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtRegister)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesRegister)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("All Websites") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtWebSite)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesWebsite)
                         End If
                         ' Sort order follows the full node path, so for example By Title and By
                         ' Author under the same branch differ only here.
@@ -1023,21 +1022,21 @@ Partial Public Class frmReport
                         If TreeView1.SelectedNode.FullPath.IndexOf("All Sources") > 0 Then
                             'DO NOTHING
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Book") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtBook)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesBook)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Certificate") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtCertificate)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesCertificate)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Document") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtDocument)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesDocument)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Image") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtImage)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesImage)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Journal") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtJournal)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesJournal)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Newspaper") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtNewspaper)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesNewspaper)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Register") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtRegister)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesRegister)
                         ElseIf TreeView1.SelectedNode.FullPath.IndexOf("Website") > 0 Then
-                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtWebSite)
+                            mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSourcesWebsite)
                         End If
                         'case statements handle menu item View Individual Events
                     Case "Research Logs\Research Log\People", "Research Logs\Research Log\Business" 'called from menu item View Individual Events

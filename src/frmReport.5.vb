@@ -84,7 +84,7 @@ Partial Public Class frmReport
                         Dim CloozRecType As New OleDb.OleDbParameter("@CloozRecType", cDB_Sync.eSyncRecType.Person)
                         params.Add(FileIDParam)
                         params.Add(CloozRecType)
-                        dsRV = gclsDAClooz.SPExecute("qryPeopleGetAllwithSync", CommandExecuteEnum.enmExecuteQuery, params)
+                        dsRV = gclsDAClooz.SPExecute("qryPeopleGetAllwithSync", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery, params)
                     Else
                         dsRV = gclsDAClooz.SPExecute("qryPeopleGetAll")
                     End If

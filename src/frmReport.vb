@@ -1,6 +1,6 @@
 #Region "Imports"
 
-Imports CBLCommon
+Imports Clooz.CBLCommon
 Imports CBLConst
 
 #End Region

@@ -33,11 +33,11 @@ Public Class frmRepository
 
     Select Case menmActionTypes
       Case frmMain.enmActionTypes.atAdd
-        viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Repository)
+        viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Repository, Nothing)
         Me.btnDelete.Visible = False
       Case frmMain.enmActionTypes.atUpdate
         Me.btnDelete.Visible = True  'if update, allow delete
-        viewDigitalFiles.LoadView(DocumentID, DigitalFilesView.eRefType.Repository)
+        viewDigitalFiles.LoadView(DocumentID, DigitalFilesView.eRefType.Repository, Nothing, "")
         FormDataFill()
       Case frmMain.enmActionTypes.atDelete
         'delete processing is done in the Repository Refernces view.
@@ -238,33 +238,6 @@ Public Class frmRepository
 #End Region
 
 #Region "Digital Files"
-  ''' <summary>
-  ''' Reads the default value of HKCR\HTTP\shell\open\command, lowercases it and strips quotes. For
-  ''' example, "C:\B\b.exe" -1 "%1" becomes c:\b\b.exe -1 %1. The text after the last ".exe" is then
-  ''' cut off. Any failure returns an empty string.
-  ''' </summary>
-  Private Function getDefaultBrowser() As String
-    ' Code examples found at: http://www.codeproject.com/gen/design/openwith.asp
-    Dim browser As String = String.Empty
-    Dim key As Microsoft.Win32.RegistryKey = Nothing
-    Try
-      key = Microsoft.Win32.Registry. _
-            ClassesRoot.OpenSubKey("HTTP\shell\open\command", False)
-      'trim off quotes
-      browser = key.GetValue(Nothing).ToString().ToLower().Replace("""", "")
-      If Not browser.EndsWith(".exe") Then
-        'get rid of everything after the ".exe"
-        browser = browser.Substring(0, browser.LastIndexOf(".exe") + 4)
-      End If
-    Catch ex As Exception
-    Finally
-      If Not key Is Nothing Then
-        key.Close()
-      End If
-    End Try
-    Return browser
-  End Function
-
   Private Function DetermineType(ByVal path As String) As String
     Dim strFileType As String
     If path.ToLower.StartsWith("http") Or path.ToLower.StartsWith("www.") Then

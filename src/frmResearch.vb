@@ -83,7 +83,7 @@ Public Class frmResearch
                 DataManage(frmMain.enmActionTypes.atAdd, mudtDocument)
                 ' Must follow DataManage, which assigns the new ID through its ByRef argument.
                 ' Before that call the ID is still mintDocumentID's default of -1.
-                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.RefType_Document, Nothing, "")
+                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.Document, Nothing, "")
 
             Case frmMain.enmActionTypes.atUpdate
                 Dim clsDoc As New CBLDoc
@@ -94,7 +94,7 @@ Public Class frmResearch
                     mudtDocument.File = ""
                     mudtDocument.FileType = ""
                 End If
-                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.RefType_Document, Nothing, "")
+                Me.DigitalFilesView.LoadView(mudtDocument.ID, DigitalFilesView.eRefType.Document, Nothing, "")
                 ControlsInit()
                 FormDataFill(mudtDocument)
                 mblnValueChange = False
@@ -1174,74 +1174,74 @@ Public Class frmResearch
                 If lngSourceQualifierDocumentTypeId = 0 Then
                     lngSourceQualifierDocumentTypeId = 97
                 End If
-                ' Types outside the dtBook to dtParishBookMaps range, and types inside it that
+                ' Types outside the dtSourcesBook to dtSourcesWebsite range, and types inside it that
                 ' have no case below, open no editor and leave blnIsSaved False.
                 Select Case lngSourceQualifierDocumentTypeId
-                    Case CBLDoc.DocTypeEnum.dtBook To _
-                         CBLDoc.DocTypeEnum.dtParishBookMaps
+                    Case CBLDoc.DocTypeEnum.dtSourcesBook To _
+                         CBLDoc.DocTypeEnum.dtSourcesWebsite
                         Select Case lngSourceQualifierDocumentTypeId
-                            Case CBLDoc.DocTypeEnum.dtBook
+                            Case CBLDoc.DocTypeEnum.dtSourcesBook
                                 Dim frmSourceBook As New frmSourceBook
                                 frmSourceBook.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                        CBLDoc.DocTypeEnum.dtBook,
+                                                        CBLDoc.DocTypeEnum.dtSourcesBook,
                                                         lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceBook.IsClosedOK
-                            Case CBLDoc.DocTypeEnum.dtBookLocalHistory
+                            Case CBLDoc.DocTypeEnum.dtSourcesCertificate
 
                                 Dim frmSourceBookHistory As New frmSourceCertificate
                                 frmSourceBookHistory.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                               CBLDoc.DocTypeEnum.dtBookLocalHistory,
+                                                               CBLDoc.DocTypeEnum.dtSourcesCertificate,
                                                                lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceBookHistory.IsClosedOK
-                            Case CBLDoc.DocTypeEnum.dtCensus
+                            Case CBLDoc.DocTypeEnum.dtSourcesDocument
 
-                                ' Census, parish register and parish sundry share
+                                ' Document, register and image sources share
                                 ' frmSourceRegister, and the DocTypeEnum argument tells it which
                                 ' type to edit.
                                 Dim frmSourceCensus As New frmSourceRegister
                                 frmSourceCensus.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                          CBLDoc.DocTypeEnum.dtCensus,
+                                                          CBLDoc.DocTypeEnum.dtSourcesDocument,
                                                           lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceCensus.IsClosedOK
 
-                            Case CBLDoc.DocTypeEnum.dtParishRegister
+                            Case CBLDoc.DocTypeEnum.dtSourcesRegister
 
                                 Dim frmSourceRegister As New frmSourceRegister
                                 frmSourceRegister.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                            CBLDoc.DocTypeEnum.dtParishRegister,
+                                                            CBLDoc.DocTypeEnum.dtSourcesRegister,
                                                             lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceRegister.IsClosedOK
-                            Case CBLDoc.DocTypeEnum.dtParishBookSundry
+                            Case CBLDoc.DocTypeEnum.dtSourcesImage
                                 Dim frmSourceParishBookSundry As New frmSourceRegister
                                 frmSourceParishBookSundry.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                                    CBLDoc.DocTypeEnum.dtParishBookSundry,
+                                                                    CBLDoc.DocTypeEnum.dtSourcesImage,
                                                                     lngSaveSourceId, 0, True)
                                 blnIsSaved = frmSourceParishBookSundry.IsClosedOK
-                            Case CBLDoc.DocTypeEnum.dtJournal
+                            Case CBLDoc.DocTypeEnum.dtSourcesJournal
 
                                 Dim frmSourceJournal As New frmSourceJournal
                                 frmSourceJournal.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                           CBLDoc.DocTypeEnum.dtJournal,
+                                                           CBLDoc.DocTypeEnum.dtSourcesJournal,
                                                            lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceJournal.IsClosedOK
 
-                            Case CBLDoc.DocTypeEnum.dtNewspaper
+                            Case CBLDoc.DocTypeEnum.dtSourcesNewspaper
 
                                 Dim frmSourceNewspaper As New frmSourceNewspaper
                                 frmSourceNewspaper.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                             CBLDoc.DocTypeEnum.dtNewspaper,
+                                                             CBLDoc.DocTypeEnum.dtSourcesNewspaper,
                                                              lngSaveSourceId, 0, True)
 
                                 blnIsSaved = frmSourceNewspaper.IsClosedOK
-                            Case CBLDoc.DocTypeEnum.dtWeb
+                            Case CBLDoc.DocTypeEnum.dtSourcesWebsite
                                 Dim frmSourceWeb As New frmSourceWeb
                                 frmSourceWeb.ShowModal(frmMain.enmActionTypes.atUpdate,
-                                                       CBLDoc.DocTypeEnum.dtWeb,
+                                                       CBLDoc.DocTypeEnum.dtSourcesWebsite,
                                                        lngSaveSourceId, 0, True)
                                 blnIsSaved = frmSourceWeb.IsClosedOK
                         End Select

@@ -306,7 +306,7 @@ Public Class frmResearchPeople
             ' Passed as Object. The record is read back afterwards, so any change DocumentUpdate
             ' makes through the argument is kept.
             lobjDocument = mudtPFLDocument
-            lintReturn = lclsDocument.DocumentUpdate(CBLDoc.DocTypeEnum.dtCensusRecord, lobjDocument)
+            lintReturn = lclsDocument.DocumentUpdate(CBLDoc.DocTypeEnum.dtGenericDocument, lobjDocument)
             mudtPFLDocument = lobjDocument
             Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared only after DocumentUpdate returns. If it throws, the flag keeps its value.

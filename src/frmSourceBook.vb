@@ -68,13 +68,13 @@ Public Class frmSourceBook
         ControlsInit()
 
         '' Register the focus and dropdown logic with each and every combo box
-        MComboFly.AddHandlerToComboEditBox(Me)
+        MComboFly.AddHandlerToComboEditBox(Me, True)
 
         Select Case ActionType
             Case frmMain.enmActionTypes.atAdd
                 mudtSource.DocumentTypeID = DocType
                 viewDigitalFiles.LoadViewNew(-1, _
-                                             DigitalFilesView.eRefType.rtSOURCE, _
+                                             DigitalFilesView.eRefType.Source, _
                                              picImage)
             Case frmMain.enmActionTypes.atUpdate
                 Dim clsCBLDoc As New CBLDoc()
@@ -86,7 +86,7 @@ Public Class frmSourceBook
                     mudtSource.FileType = ""
                 End If
                 viewDigitalFiles.LoadView(mudtSource.SourceID, _
-                                          DigitalFilesView.eRefType.rtSOURCE, _
+                                          DigitalFilesView.eRefType.Source, _
                                           picImage, _
                                           mudtSource.DigitalFile)
                 FormDataFill(mudtSource)

@@ -47,7 +47,7 @@ Public Class frmSourceCertificate
                 ' combo.
                 mudtSource.DocumentTypeID = DocType
                 'new source - load existing blobs from default folders - if any
-                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.SourceTbl, picImage, Nothing)
+                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Source, picImage, Nothing)
             Case frmMain.enmActionTypes.atUpdate
                 Dim objCBL As New CBLDoc()
                 mudtSource = objCBL.SourceGet(menmDocType, DocumentID)
@@ -57,7 +57,7 @@ Public Class frmSourceCertificate
                     Me.mudtSource.DigitalFile = ""
                     Me.mudtSource.FileType = ""
                 End If
-                viewDigitalFiles.LoadView(Me.mudtSource.SourceID, DigitalFilesView.eRefType.SourceTbl, picImage, mudtSource.DigitalFile)
+                viewDigitalFiles.LoadView(Me.mudtSource.SourceID, DigitalFilesView.eRefType.Source, picImage, mudtSource.DigitalFile)
                 FormDataFill(Me.mudtSource)
             Case frmMain.enmActionTypes.atDelete
                 Exit Sub

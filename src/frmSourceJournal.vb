@@ -52,7 +52,7 @@ Public Class frmSourceJournal
         Select Case ActionType
             Case frmMain.enmActionTypes.atAdd
                 mudtSource.DocumentTypeID = DocType
-                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.referSource, picImage, Nothing)
+                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Source, picImage, Nothing)
 
             Case frmMain.enmActionTypes.atUpdate
                 objCbL = New CBLDoc
@@ -63,7 +63,7 @@ Public Class frmSourceJournal
                     mudtSource.DigitalFile = ""
                     mudtSource.FileType = ""
                 End If
-                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.referSource, picImage, mudtSource.DigitalFile)
+                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.Source, picImage, mudtSource.DigitalFile)
 
                 Me.FormDataFill(mudtSource)
 

@@ -81,12 +81,12 @@ Public Class frmSourceRegister
                     mudtSource.FileType = ""
                 End If
 
-                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.RT_Sources, picImage, mudtSource.DigitalFile)
+                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.Source, picImage, mudtSource.DigitalFile)
                 Me.FormDataFill(mudtSource)
             Case frmMain.enmActionTypes.atAdd
                 ' This type is kept on save for an add. See FormDataGet.
                 mudtSource.DocumentTypeID = DocType
-                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.RT_Sources, picImage)
+                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Source, picImage)
             Case frmMain.enmActionTypes.atDelete
                 ' Delete returns before the dialog is shown, so SourceID keeps whatever value the
                 ' caller passed in.

@@ -48,7 +48,7 @@ Public Class frmSourceWeb
                 ' For a new record the document type comes from the caller; FormDataGet keeps it
                 ' and ignores the combo.
                 mudtSource.DocumentTypeID = DocType
-                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.eref_ref, picImage, Nothing)
+                viewDigitalFiles.LoadViewNew(-1, DigitalFilesView.eRefType.Source, picImage, Nothing)
             Case frmMain.enmActionTypes.atUpdate
                 Dim clsDoc As New CBLDoc
                 ' DocumentID must be numeric text here, since CInt throws on anything else.
@@ -59,7 +59,7 @@ Public Class frmSourceWeb
                     mudtSource.DigitalFile = ""
                     mudtSource.FileType = ""
                 End If
-                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.eref_ref, picImage, mudtSource.DigitalFile)
+                viewDigitalFiles.LoadView(mudtSource.SourceID, DigitalFilesView.eRefType.Source, picImage, mudtSource.DigitalFile)
                 FormDataFill(mudtSource)
             ' Delete mode returns without showing the dialog.
             Case frmMain.enmActionTypes.atDelete
@@ -123,13 +123,13 @@ Public Class frmSourceWeb
             Select Case Value
                 Case frmMain.enmActionTypes.atAdd
                     menmActionType = frmMain.enmActionTypes.atAdd
-                    MComboFly.set_FormControlsEnabled(Me, True)
+                    MComboFly.FormControlsEnabled(Me) = True
                 Case frmMain.enmActionTypes.atUpdate
                     menmActionType = frmMain.enmActionTypes.atUpdate
-                    MComboFly.set_FormControlsEnabled(Me, True)
+                    MComboFly.FormControlsEnabled(Me) = True
                 Case frmMain.enmActionTypes.atDelete
                     menmActionType = frmMain.enmActionTypes.atDelete
-                    MComboFly.set_FormControlsEnabled(Me, False)
+                    MComboFly.FormControlsEnabled(Me) = False
                     btnCancel.Enabled = True
             End Select
             ' The source number is never editable, whatever the mode.

@@ -1167,7 +1167,7 @@ Public Class frmUKCensus
     ''' runs.
     ''' </summary>
     Private Sub UpdateVitals()
-        Dim clsExp As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Sync, menmUKCensusType, Nothing, False, True, 0)
+        Dim clsExp As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmUKCensusType, Nothing, False, True, 0)
         clsExp.CheckVitalUpdates(mdsLinkToPeople, mudtCensus)
         clsExp = Nothing
     End Sub
@@ -1268,35 +1268,35 @@ Public Class frmUKCensus
                 ' A type not listed here opens nothing. blnClosedOK then stays False and the list
                 ' is not reloaded.
                 Select Case DocumentType
-                    Case CBLDoc.DocTypeEnum.dtSourceArchive
+                    Case CBLDoc.DocTypeEnum.dtSourcesBook
                         Dim frmSourceBook As New frmSourceBook
                         frmSourceBook.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceBook.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceCertificate
+                    Case CBLDoc.DocTypeEnum.dtSourcesCertificate
                         Dim frmSourceCertificate As New frmSourceCertificate
                         frmSourceCertificate.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceCertificate.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceChurch
+                    Case CBLDoc.DocTypeEnum.dtSourcesImage
                         Dim frmSourceChurch As New frmSourceRegister
                         frmSourceChurch.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceChurch.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceCivil
+                    Case CBLDoc.DocTypeEnum.dtSourcesDocument
                         Dim frmSourceCivil As New frmSourceRegister
                         frmSourceCivil.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceCivil.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceRegister
+                    Case CBLDoc.DocTypeEnum.dtSourcesRegister
                         Dim frmSourceReg As New frmSourceRegister
                         frmSourceReg.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceReg.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceJournal
+                    Case CBLDoc.DocTypeEnum.dtSourcesJournal
                         Dim frmSourceJournal As New frmSourceJournal
                         frmSourceJournal.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceJournal.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceNewspaper
+                    Case CBLDoc.DocTypeEnum.dtSourcesNewspaper
                         Dim frmSourceNewspaper As New frmSourceNewspaper
                         frmSourceNewspaper.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceNewspaper.IsClosedOK
-                    Case CBLDoc.DocTypeEnum.dtSourceWebsite
+                    Case CBLDoc.DocTypeEnum.dtSourcesWebsite
                         Dim frmSourceWeb As New frmSourceWeb
                         frmSourceWeb.ShowModal(frmMain.enmActionTypes.atUpdate, DocumentType, iVal, 0, True)
                         blnClosedOK = frmSourceWeb.IsClosedOK

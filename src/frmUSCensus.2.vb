@@ -322,7 +322,7 @@ Partial Public Class frmUSCensus
     ''' and visible fields for the census type in menmUSCensusType.
     ''' </summary>
     Private Sub ControlsInit()
-        FormDataClear(Me)
+        MCommon.FormDataClear(Me)
         txtPersonalFileID.MaxLength = 100
         txtED.MaxLength = 10
         txtSD.MaxLength = 10

@@ -60,7 +60,7 @@ Partial Public Class frmUSCensus
     Private Sub UpdateVitals()
         Dim objSyncExport As CSyncExport
 
-        objSyncExport = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.enmUSCensus, menmUSCensusType,
+        objSyncExport = New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmUSCensusType,
             Nothing, False, True, 0)
         objSyncExport.CheckVitalUpdates(mdsLinkToPeople, mudtCensus)
         objSyncExport = Nothing
@@ -178,53 +178,52 @@ Partial Public Class frmUSCensus
                 ' If no source row comes back, Rows(0) throws and the Catch below shows the error.
                 lngType = CLng(dsTemp.Tables(0).Rows(0)("DocumentTypeID"))
 
-                ' A type of 0 is treated as "other". There is no Case for "other", so no editor
-                ' opens and the combo is not refreshed.
+                ' A type of 0 is treated as a document source (97), as in the other source lookups.
                 If lngType = 0 Then
-                    lngType = CType(CBLDoc.DocTypeEnum.dtSourceOther, Long)
+                    lngType = CType(CBLDoc.DocTypeEnum.dtSourcesDocument, Long)
                 End If
 
                 Select Case lngType
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceBook, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesBook, Long)
                         Dim Source_Book As New frmSourceBook()
-                        Source_Book.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Book.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Book.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceCertificate, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesCertificate, Long)
                         Dim Source_Certificate As New frmSourceCertificate()
-                        Source_Certificate.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Certificate.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Certificate.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceChurch, Long)
-                        ' Church, vital record and cemetery sources share the register form; the
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesRegister, Long)
+                        ' Register, document and image sources share the register form; the
                         ' type passed in tells it which kind to edit.
                         Dim Source_Church As New frmSourceRegister()
-                        Source_Church.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Church.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Church.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceVitalRecord, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesDocument, Long)
                         Dim Source_VitalRecord As New frmSourceRegister()
-                        Source_VitalRecord.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_VitalRecord.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_VitalRecord.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceCemetery, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesImage, Long)
                         Dim Source_Cemetery As New frmSourceRegister()
-                        Source_Cemetery.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Cemetery.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Cemetery.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceJournal, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesJournal, Long)
                         Dim Source_Journal As New frmSourceJournal()
-                        Source_Journal.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Journal.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Journal.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceNewspaper, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesNewspaper, Long)
                         Dim Source_Newspaper As New frmSourceNewspaper()
-                        Source_Newspaper.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Newspaper.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Newspaper.IsClosedOK
 
-                    Case CType(CBLDoc.DocTypeEnum.dtSourceWeb, Long)
+                    Case CType(CBLDoc.DocTypeEnum.dtSourcesWebsite, Long)
                         Dim Source_Web As New frmSourceWeb()
-                        Source_Web.ShowModal(frmMain.enmActionTypes.acEdit, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
+                        Source_Web.ShowModal(frmMain.enmActionTypes.atUpdate, CType(lngType, CBLDoc.DocTypeEnum), CType(lngSourceID, String), 0, True)
                         blnIsClosedOK = Source_Web.IsClosedOK
                 End Select
 

@@ -102,8 +102,8 @@ Partial Module modDateRoutines
 	End Function
 	
 	Public Function DayPeriod() As String
-		' The period is added only for year-month-day order with DayPeriod_ equal to 1.
-		If DateFormat_ = DateFormat.YMD And DayPeriod_ = 1 Then
+		' The period is added only for day-month-year order (the format that calls this) with DayPeriod_ = 1.
+		If DateFormat_ = FORMAT_DDMMMYYYY And DayPeriod_ = 1 Then
 			DayPeriod = "."
 		Else
 			DayPeriod = ""
@@ -148,7 +148,7 @@ Partial Module modDateRoutines
 	Public Function Today(ByVal txtDate As String) As String
 		'Get today's date as a formatted text string
 		
-		If DateInput_ = DateInput.MDY Then
+		If DateInput_ = INPUT_MDY Then
 			' No zero padding: month 3, day 5 gives "3-5-" followed by the year.
 			Today = CStr(SysMonth()) & "-" & CStr(SysDay()) & "-" & CStr(SysYear())
 		Else

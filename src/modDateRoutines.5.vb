@@ -15,16 +15,6 @@ Imports Devart.Data.SQLite
 
 #Region "Date Routines"
 Partial Module modDateRoutines
-    Public Const sError As String = "Error"
-    Public Const MAXLENDates As Integer = 100
-    Dim i, j, Z As Integer
-    Dim s8 As String
-    Public ForeignLanguage_ As String
-    Public LanguageUseLongestMsg_ As Integer
-    Public LanguageUseFirstLetter_ As Integer
-    Public LanguageListAry_() As String
-    Public LanguageFirstLetter_() As String
-    Public gtblMessage As DataTable
 
 #If Not POCKETDBDOWNLOAD Then
     Public Function SystemDate() As String

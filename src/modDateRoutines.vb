@@ -124,6 +124,31 @@ Partial Module modDateRoutines
    Public Const INPUT_MDY As Integer = 0
    Public Const INPUT_DMY As Integer = 1
    Public Const INPUT_YMD As Integer = 2
+   ' The eight foreign month-name tables of MonthNameInternational, in the order ParseDate tries them.
+   Public Enum Languages
+      Norwegian = 1
+      French = 2
+      Dutch = 3
+      Spanish = 4
+      German = 5
+      Danish = 6
+      Finnish = 7
+      Swedish = 8
+   End Enum
+   ' Qualifier codes in the first character of a parsed date that MakeSortDate shifts by one day.
+   Public Enum DateModifier
+      BeforeModifier = 3
+      AfterModifier = 4
+   End Enum
+   ' ParseDate's What argument: -2 only checks the date, 1 returns the coded date.
+   Public Enum ParseDateFormatting
+      FourDigit = -2
+      SimpleFormat = 1
+   End Enum
+   ' Values of EnglishDates_.
+   Public Enum EnglishOutputEnum
+      DefaultDisplay = 0
+   End Enum
    Public Const MAXLENDates As Integer = 100
    Private Const TIME_ZONE_ID_INVALID As Long = -1
    Private Const TIME_ZONE_ID_STANDARD As Long = 1

@@ -18,6 +18,58 @@ Friend Module modRegistration
     End Sub
 
     ''' <summary>
+    ''' The licence gate of Sub Main. A licensed serial starts the program at once. A trial or an
+    ''' expired serial first shows frmDemo in that mode and then starts, an expired one with the
+    ''' program's functions off. With no serial, or one that does not validate, frmDemo offers to
+    ''' enter one: the program starts only when a serial is accepted there, and otherwise False
+    ''' ends it. The flags that frmMain_Load reads are set here.
+    ''' </summary>
+    Friend Function CheckLegality() As Boolean
+        gblnSerialMode = CheckSerial()
+
+        If gblnSerialMode <> frmDemo.CheckActionType.Valid Then
+            Dim dlgDemo As New frmDemo
+            dlgDemo.ShowModal(gblnSerialMode)
+            ' frmDemo sets gblnSerialMode itself when it accepts a new serial.
+            If (gblnSerialMode = frmDemo.CheckActionType.NotFound OrElse gblnSerialMode = frmDemo.CheckActionType.Invalid) _
+                AndAlso Not dlgDemo.IsNewSerialEntered Then
+                Return False
+            End If
+        End If
+
+        Select Case gblnSerialMode
+            Case frmDemo.CheckActionType.Valid
+                gblnShowEnterSerial = False
+                gblnShowLicense = True
+                gblnShowRegistration = Not CheckRegistration()
+                ' SerialNotExpired clears it when the update support has run out.
+                gblnAllowUpdates = True
+                SerialNotExpired()
+            Case frmDemo.CheckActionType.Demonstration
+                gblnShowEnterSerial = True
+                gblnShowLicense = False
+                gblnShowRegistration = False
+                gblnAllowUpdates = False
+            Case frmDemo.CheckActionType.Expired
+                gblnExpiredLicense = True
+                gblnShowEnterSerial = False
+                gblnShowLicense = True
+                gblnShowRegistration = False
+                gblnAllowUpdates = False
+            Case Else
+                Return False
+        End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The serial check of CheckSerial and frmSerial; see cSerial.ValidateRegCode.
+    ''' </summary>
+    Friend Function ValidateRegCode(ByVal RegCode As String) As Boolean
+        Return cSerial.ValidateRegCode(RegCode)
+    End Function
+
+    ''' <summary>
     ''' Reloads ghtSettings and gblnSerial. Returns NotFound for an empty serial and Demonstration
     ''' for an unexpired "D" trial. Other serials starting with a letter give Valid or Expired from
     ''' CheckBuildDate; everything else gives Invalid.

@@ -202,7 +202,7 @@ Partial Public Class clsConversion
                 PR(Year) & ", " &
                 PR(Remarks) & ", " &
                 PR(DW) & ", " &
-                PR(Fam, eEnumTypeData.IsLong) & ", " &
+                PR(Fam, eEnumTypeData.IsOriginal) & ", " &
                 PR(Color) & ", " &
                 PR(Sex) & ", " &
                 PR(Age) & ", " &
@@ -220,7 +220,7 @@ Partial Public Class clsConversion
                 PR(OccupationID) & ", " &
                 PR(Male) & ", " &
                 PR(MN) & ", " &
-                PR(Line, eEnumTypeData.IsLong) & ", " &
+                PR(Line, eEnumTypeData.IsOriginal) & ", " &
                 PR(UpdateDateC) & ", " &
                 PR(UpdatedBy) & ")"
 

@@ -25,7 +25,7 @@ Namespace Conversion
         ''' errors, the [Error] text is written and raised instead of FullString. Any other message
         ''' type is neither written nor raised.
         ''' </summary>
-        Private Sub WriteToLog(ByVal FullString As String, ByVal [Error] As String, ByVal e As eTypeLogMessage)
+        Private Sub WriteToLog(ByVal FullString As String, Optional ByVal [Error] As String = "", Optional ByVal e As eTypeLogMessage = eTypeLogMessage.Information)
             Dim strm As FileStream
             If File.Exists(MSettings.User_App_Data_Path & "\Conversion.txt") Then
                 strm = New FileStream(MSettings.User_App_Data_Path & "\Conversion.txt", FileMode.Append, FileAccess.Write, _

@@ -41,12 +41,6 @@ Namespace Conversion
 			Custom = 2
 		End Enum
 
-		Public Enum eTypeLogMessage As Integer
-			Information = 1
-			[Error] = 2
-			Warning = 3
-		End Enum
-
 		''' <summary>
 		''' Any number outside 1 to 12 falls through and returns Nothing.
 		''' </summary>

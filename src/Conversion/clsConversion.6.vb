@@ -256,7 +256,7 @@ Namespace Conversion
             Dim DocDB As CBLDoc
             Try
                 DocDB = New CBLDoc
-                iRetVal = DocDB.DocumentUpdate(CLOOZDatabaseEnums.etPeople_File_Link_Document, oDocRowPFL)
+                iRetVal = DocDB.DocumentUpdate(DocType, oDocRowPFL)
             Catch ex As Exception
                 ' Only the message is kept, prefixed with the source PersonalFileID so the failing
                 ' old record can be found.

@@ -213,7 +213,7 @@ Namespace Conversion
                         WriteToLog("Converted successful InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName & "; CountRows=" & CU)
                         System.Windows.Forms.Application.DoEvents()
                     Catch ex As Exception
-                        WriteToLog("InputTable=" & st.InputTableName & "; OutputTable=" & st.OutputTableName, String.Format("({0}) {1}", st.InputTableName, ex.Message), clsConversion.eTypeLogMessage.Error)
+                        WriteToLog("InputTable=" & st.InputTableName & "; OutputTable=" & st.OutputTableName, String.Format("({0}) {1}", st.InputTableName, ex.Message), MCommon.eTypeLogMessage.Error)
                         System.Windows.Forms.Application.DoEvents()
                         RaiseEvent ErrorConvertion(ex.Message)
                     End Try
@@ -235,7 +235,7 @@ Namespace Conversion
                 System.Windows.Forms.Application.DoEvents()
                 RaiseEvent EndConvertion()
             Catch exThread As ThreadAbortException
-                WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, exThread.Message, clsConversion.eTypeLogMessage.Error)
+                WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, exThread.Message, MCommon.eTypeLogMessage.Error)
                 System.Windows.Forms.Application.DoEvents()
                 Me.oOldCloozConnect.Close()
                 Me.oNewCloozConnect.Close()
@@ -243,7 +243,7 @@ Namespace Conversion
                 ' Errors land here only from outside the per-table loop, such as opening the
                 ' connections or loading tblEvent. Failures inside a single table are handled by
                 ' the inner Try.
-                WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, ex.Message, clsConversion.eTypeLogMessage.Error)
+                WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, ex.Message, MCommon.eTypeLogMessage.Error)
                 System.Windows.Forms.Application.DoEvents()
                 Me.oOldCloozConnect.Close()
                 Me.oNewCloozConnect.Close()

@@ -236,7 +236,7 @@ Partial Public Class clsConversion
                     PR(Infirmities) & ", " & _
                     PR(OccupationID) & ", " & _
                     PR(ReligionID) & ", " & _
-                    PR(LineNo, Clooz.Conversion.clsConversion.eEnumTypeData.etdLong) & ", " & _
+                    PR(LineNo, Clooz.Conversion.clsConversion.eEnumTypeData.IsOriginal) & ", " & _
                     PR(DocumentTypeID) & ", " & _
                     PR(UpdatedDate) & ", " & _
                     PR(UpdatedBy) & "," & _

@@ -8,8 +8,8 @@ Imports Clooz
 
 #Region " Imports "
 
-Imports CBLCensus.CBLCensus
-Imports CBLDoc.CBLDoc
+Imports Clooz.CBLCensus
+Imports Clooz.CBLDoc
 
 #End Region
 
@@ -62,7 +62,7 @@ Public Class frm1900NorwayDetail
         'Controls Initialization
         ControlsInit()
         Dim clsCensusLoad As New CBLCensus
-        mudtFORCensusDetail = clsCensusLoad.FORCensusGet(DocTypeEnum.dtNRW1900Census, CType(ID, Integer), CBLCensus.CensusTypes.ctNorway1900)
+        mudtFORCensusDetail = clsCensusLoad.FORCensusGet(DocTypeEnum.dtNRW1900Census, CType(ID, Integer), 13)
 
         FormDataFill(mudtFORCensusDetail)
         ' The record loaded for ID stays in mudtFORCensusDetail, so saving writes the copied
@@ -70,7 +70,7 @@ Public Class frm1900NorwayDetail
         If CopyDataID <> -1 Then
             Dim udtTemp As FORCensusDetails
             MCommon.FormDataClear(Me)
-            udtTemp = clsCensusLoad.FORCensusGet(DocTypeEnum.dtNRW1900Census, CopyDataID, CBLCensus.CensusTypes.ctNorway1900)
+            udtTemp = clsCensusLoad.FORCensusGet(DocTypeEnum.dtNRW1900Census, CopyDataID, 13)
             ' Line number, sex, given name and relationship are not taken from the copied row.
             FormDataFillCopy(udtTemp)
         End If

@@ -1,0 +1,252 @@
+''' <summary>
+''' Detail form for one person of the 1880 US population schedule, also used for the 1885
+''' state censuses, saved through USCensusDetailParametersFill_C.
+''' </summary>
+Public Class frm1880Detail
+    Inherits System.Windows.Forms.Form
+
+    Private mbRequireName As Boolean = False
+    Public mblnValueChange As Boolean
+    Private mudtCensusDetail As CBLCensus.USCensusDetails
+    Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtUS1880Census
+    Private mclsDict As New CBLDictionary
+    Private mdsStreetName As New DataSet
+    Private mdsSurname As New DataSet
+    Private mdsGiven As New DataSet
+    Private mdsRelation As New DataSet
+    Private mdsOccupation As New DataSet
+
+    ''' <summary>
+    ''' The entry as loaded, or as last saved by FormDataGet.
+    ''' </summary>
+    Public ReadOnly Property DetailData() As CBLCensus.USCensusDetails
+        Get
+            Return mudtCensusDetail
+        End Get
+    End Property
+
+    Public Property RequireName() As Boolean
+        Get
+            Return mbRequireName
+        End Get
+        Set(ByVal Value As Boolean)
+            mbRequireName = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' DocType is dtUS1880Census or dtUS1885Census; it picks the census year and the detail
+    ''' table.
+    ''' </summary>
+    Public Sub ShowModal(ByRef Form As Form, ByVal ID As Long, ByVal DocType As CBLDoc.DocTypeEnum, Optional ByVal CopyDataID As Integer = -1)
+        menmDocType = DocType
+        MComboFly.AddHandlerToComboEditBox(Me, True)
+        ' The combos must be bound before FormDataFill selects their values.
+        ControlsInit()
+        Dim clsCensus As New CBLCensus
+        mudtCensusDetail = clsCensus.USCensusGet(menmDocType, CInt(ID), 15)
+        FormDataFill(mudtCensusDetail)
+        ' -1 means no entry to copy from. The copied values go onto the cleared form, but the save
+        ' still writes the entry loaded for ID.
+        If CopyDataID <> -1 Then
+            MCommon.FormDataClear(Me)
+            FormDataFillCopy(clsCensus.USCensusGet(menmDocType, CopyDataID, 15))
+        End If
+        ' Filling the controls does not count as an edit.
+        mblnValueChange = False
+        Me.ShowDialog()
+    End Sub
+
+    Private Sub ControlsInit()
+        MCommon.FormDataClear(Me)
+        txtPage.MaxLength = 10
+        txtDay.MaxLength = 10
+        txtLine.MaxLength = 10
+        cboStreetName.TextBox.MaxLength = 100
+        txtStreetNumber.MaxLength = 10
+        txtDW.MaxLength = 10
+        txtFam.MaxLength = 10
+        cboSurname.TextBox.MaxLength = 100
+        cboGiven.TextBox.MaxLength = 100
+        txtColor.MaxLength = 50
+        txtSex.MaxLength = 10
+        txtAge.MaxLength = 10
+        cboRelation.TextBox.MaxLength = 100
+        txtWD.MaxLength = 10
+        cboOccupation.TextBox.MaxLength = 100
+        txtNumMonths.MaxLength = 10
+        txtSick.MaxLength = 100
+        txtBirthPlace.MaxLength = 100
+        txtFatherPlace.MaxLength = 100
+        txtMotherPlace.MaxLength = 100
+        txtRemarks.MaxLength = 65535
+        mdsStreetName = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmStreetName)
+        mdsSurname = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmSurname)
+        mdsGiven = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmGiven)
+        mdsRelation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmRelationship)
+        mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
+        MCommon.MonthComboFill(cboMonth)
+        MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
+        MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
+        MCommon.ComboInit(cboGiven, mdsGiven, "GivenID", "AlternateGiven")
+        MCommon.MonthComboFill(cboBirthMonth)
+        MCommon.ComboInit(cboRelation, mdsRelation, "RelationID", "Relation")
+        MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
+        lblDate.Text = IIf(menmDocType = CBLDoc.DocTypeEnum.dtUS1885Census, "1885", "1880")
+    End Sub
+
+    Private Sub FormDataFill(ByVal CensusDetail As CBLCensus.USCensusDetails)
+        txtPage.Text = CensusDetail.Page.Trim
+        txtDay.Text = CensusDetail.Day
+        cboMonth.SelectedValue = IIf(CensusDetail.Month = 0, Nothing, CensusDetail.Month)
+        txtLine.Text = CensusDetail.Line.Trim
+        cboStreetName.SelectedValue = IIf(CensusDetail.StreetID = 0, Nothing, CensusDetail.StreetID)
+        txtStreetNumber.Text = CensusDetail.House
+        txtDW.Text = CensusDetail.Dw
+        txtFam.Text = CensusDetail.Fam
+        cboSurname.SelectedValue = IIf(CensusDetail.SurnameID = 0, Nothing, CensusDetail.SurnameID)
+        cboGiven.SelectedValue = IIf(CensusDetail.GivenID = 0, Nothing, CensusDetail.GivenID)
+        txtColor.Text = CensusDetail.Color
+        txtSex.Text = CensusDetail.Sex
+        txtAge.Text = CensusDetail.Age
+        cboBirthMonth.SelectedValue = IIf(CensusDetail.BirthMonth = 0, Nothing, CensusDetail.BirthMonth)
+        cboRelation.SelectedValue = IIf(CensusDetail.RelationID = 0, Nothing, CensusDetail.RelationID)
+        txtWD.Text = CensusDetail.MartialStatus
+        cboOccupation.SelectedValue = IIf(CensusDetail.OccupationID = 0, Nothing, CensusDetail.OccupationID)
+        txtNumMonths.Text = CensusDetail.NumMonths
+        txtSick.Text = CensusDetail.Sick
+        chkBlind.Checked = CensusDetail.Blind
+        chkDeaf.Checked = CensusDetail.Deaf
+        chkIdiotic.Checked = CensusDetail.Idiots_Epileptic
+        chkInsane.Checked = CensusDetail.Insane
+        chkDisabled.Checked = CensusDetail.DisailityChk
+        chkSchool.Checked = CensusDetail.School
+        chkRead.Checked = CensusDetail.Read
+        chkWrite.Checked = CensusDetail.Write
+        txtBirthPlace.Text = CensusDetail.BirthPlace
+        txtFatherPlace.Text = CensusDetail.FatherPlace
+        txtMotherPlace.Text = CensusDetail.MotherPlace
+        txtRemarks.Text = CensusDetail.Remarks
+    End Sub
+
+    Private Sub FormDataFillCopy(ByVal CensusDetail As CBLCensus.USCensusDetails)
+        txtPage.Text = CensusDetail.Page.Trim
+        txtDay.Text = CensusDetail.Day
+        cboMonth.SelectedValue = IIf(CensusDetail.Month = 0, Nothing, CensusDetail.Month)
+        cboStreetName.SelectedValue = IIf(CensusDetail.StreetID = 0, Nothing, CensusDetail.StreetID)
+        txtStreetNumber.Text = CensusDetail.House
+        txtDW.Text = CensusDetail.Dw
+        txtFam.Text = CensusDetail.Fam
+        cboSurname.SelectedValue = IIf(CensusDetail.SurnameID = 0, Nothing, CensusDetail.SurnameID)
+        txtColor.Text = CensusDetail.Color
+        txtRemarks.Text = CensusDetail.Remarks
+    End Sub
+
+    ''' <summary>
+    ''' Saves, then always closes, so the Closing handler (and its name check) runs even after a
+    ''' failed save.
+    ''' </summary>
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        Try
+            mudtCensusDetail = FormDataGet()
+            Dim clsCensus As New CBLCensus
+            clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+            ' Cleared so the Closing handler does not offer to save a second time.
+            mblnValueChange = False
+        Catch ex As Exception
+            MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
+                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+        Finally
+            Me.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the form into the entry loaded in ShowModal; fields the form does not show keep their
+    ''' loaded values.
+    ''' </summary>
+    Private Function FormDataGet() As CBLCensus.USCensusDetails
+        mudtCensusDetail.Page = MCommon.PaddedStr(txtPage.Text, 5)
+        mudtCensusDetail.Day = txtDay.Text
+        mudtCensusDetail.Month = CInt(IIf(cboMonth.Text.Length = 0, 0, cboMonth.SelectedValue))
+        mudtCensusDetail.Year = lblDate.Text
+        mudtCensusDetail.Line = MCommon.PaddedStr(txtLine.Text, 5)
+        mudtCensusDetail.StreetID = CInt(IIf(cboStreetName.Text.Length = 0, 0, cboStreetName.SelectedValue))
+        mudtCensusDetail.House = txtStreetNumber.Text
+        mudtCensusDetail.Dw = txtDW.Text
+        mudtCensusDetail.Fam = txtFam.Text
+        mudtCensusDetail.SurnameID = CInt(IIf(cboSurname.Text.Length = 0, 0, cboSurname.SelectedValue))
+        mudtCensusDetail.Surname = cboSurname.Text
+        mudtCensusDetail.GivenID = CInt(IIf(cboGiven.Text.Length = 0, 0, cboGiven.SelectedValue))
+        mudtCensusDetail.GivenName = cboGiven.Text
+        mudtCensusDetail.Color = txtColor.Text
+        mudtCensusDetail.Sex = txtSex.Text
+        mudtCensusDetail.Age = txtAge.Text
+        mudtCensusDetail.BirthMonth = CInt(IIf(cboBirthMonth.Text.Length = 0, 0, cboBirthMonth.SelectedValue))
+        mudtCensusDetail.RelationID = CInt(IIf(cboRelation.Text.Length = 0, 0, cboRelation.SelectedValue))
+        mudtCensusDetail.Relationship = cboRelation.Text
+        mudtCensusDetail.Relatinship = cboRelation.Text
+        mudtCensusDetail.MartialStatus = txtWD.Text
+        mudtCensusDetail.OccupationID = CInt(IIf(cboOccupation.Text.Length = 0, 0, cboOccupation.SelectedValue))
+        mudtCensusDetail.NumMonths = txtNumMonths.Text
+        mudtCensusDetail.Sick = txtSick.Text
+        mudtCensusDetail.Blind = chkBlind.Checked
+        mudtCensusDetail.Deaf = chkDeaf.Checked
+        mudtCensusDetail.Idiots_Epileptic = chkIdiotic.Checked
+        mudtCensusDetail.Insane = chkInsane.Checked
+        mudtCensusDetail.DisailityChk = chkDisabled.Checked
+        mudtCensusDetail.School = chkSchool.Checked
+        mudtCensusDetail.Read = chkRead.Checked
+        mudtCensusDetail.Write = chkWrite.Checked
+        mudtCensusDetail.BirthPlace = txtBirthPlace.Text
+        mudtCensusDetail.FatherPlace = txtFatherPlace.Text
+        mudtCensusDetail.MotherPlace = txtMotherPlace.Text
+        mudtCensusDetail.Remarks = txtRemarks.Text
+        ' An entry with nothing filled in gets the default date and no user instead of an update stamp.
+        If MCommon.IsFormDataFilled(Me) Then
+            mudtCensusDetail.UpdateDate = Now.Date
+            mudtCensusDetail.UpdatedBy = MCommon.gstrUserName
+        Else
+            mudtCensusDetail.UpdateDate = MCommon.GetDefDate
+            mudtCensusDetail.UpdatedBy = ""
+        End If
+        Return mudtCensusDetail
+    End Function
+
+    ''' <summary>
+    ''' The button's Cancel result skips the name check in Closing; clearing the flag skips the save
+    ''' prompt.
+    ''' </summary>
+    Public Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        mblnValueChange = False
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Handles every close: Ok, Cancel or the window's close box. Unsaved edits are offered for
+    ''' saving, then an OK close is refused while a required name is missing.
+    ''' </summary>
+    Private Sub frm1880Detail_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        Try
+            If mblnValueChange Then
+                If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
+                    mudtCensusDetail = FormDataGet()
+                    Dim clsCensus As New CBLCensus
+                    clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                End If
+            End If
+            If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+                MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                e.Cancel = True
+            End If
+            ' A refused close leaves the dialog open, so its handlers stay attached.
+            If Not e.Cancel Then MComboFly.AddHandlerToComboEditBox(Me, False)
+        Catch ex As Exception
+            MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
+                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+End Class

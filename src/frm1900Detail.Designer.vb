@@ -1,0 +1,232 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm1900Detail
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents txtPage As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtDay As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboMonth As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtYear As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtLine As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboStreetName As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtStreetNumber As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtDW As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFam As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboSurname As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents cboGiven As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents cboRelation As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtColor As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtSex As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboBirthMonth As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtYears As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtAge As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtWD As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtYearsMarried As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtChildrenBorn As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtChildren As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtBirthPlace As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFatherPlace As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtMotherPlace As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtYearImmigranted As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtYearUS As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtNAt As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cboOccupation As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents txtNumMonths As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtSchools As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents chkRead As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkWrite As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkEnglish As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents txtOr As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtMF As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFH As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtFarm As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtRemarks As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents btnExit As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnCancel As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmsCombos As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiListEditor As System.Windows.Forms.ToolStripMenuItem
+
+    'The fields are placed by MCensusDetailLayout: one caption beside each control.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.txtPage = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtDay = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cboMonth = New Janus.Windows.EditControls.UIComboBox
+        Me.txtYear = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtLine = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cboStreetName = New Janus.Windows.EditControls.UIComboBox
+        Me.txtStreetNumber = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtDW = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtFam = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cboSurname = New Janus.Windows.EditControls.UIComboBox
+        Me.cboGiven = New Janus.Windows.EditControls.UIComboBox
+        Me.cboRelation = New Janus.Windows.EditControls.UIComboBox
+        Me.txtColor = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtSex = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cboBirthMonth = New Janus.Windows.EditControls.UIComboBox
+        Me.txtYears = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtAge = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtWD = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtYearsMarried = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtChildrenBorn = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtChildren = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtBirthPlace = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtFatherPlace = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtMotherPlace = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtYearImmigranted = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtYearUS = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtNAt = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cboOccupation = New Janus.Windows.EditControls.UIComboBox
+        Me.txtNumMonths = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtSchools = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.chkRead = New Janus.Windows.EditControls.UICheckBox
+        Me.chkWrite = New Janus.Windows.EditControls.UICheckBox
+        Me.chkEnglish = New Janus.Windows.EditControls.UICheckBox
+        Me.txtOr = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtMF = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtFH = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtFarm = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.txtRemarks = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.btnExit = New Janus.Windows.EditControls.UIButton
+        Me.btnCancel = New Janus.Windows.EditControls.UIButton
+        Me.cmsCombos = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.tsmiCopy = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiPaste = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.tsmiListEditor = New System.Windows.Forms.ToolStripMenuItem
+        Me.cmsCombos.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmsCombos
+        '
+        Me.cmsCombos.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCopy, Me.tsmiPaste, Me.ToolStripMenuItem1, Me.tsmiListEditor})
+        Me.cmsCombos.Name = "cmsCombos"
+        Me.tsmiCopy.Name = "tsmiCopy"
+        Me.tsmiCopy.Text = "Copy"
+        Me.tsmiPaste.Name = "tsmiPaste"
+        Me.tsmiPaste.Text = "Paste"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.tsmiListEditor.Name = "tsmiListEditor"
+        Me.tsmiListEditor.Text = "List Editor"
+        '
+        'fields
+        '
+        Me.txtPage.Name = "txtPage"
+        Me.txtDay.Name = "txtDay"
+        Me.cboMonth.Name = "cboMonth"
+        Me.cboMonth.ContextMenuStrip = Me.cmsCombos
+        Me.txtYear.Name = "txtYear"
+        Me.txtYear.Enabled = False
+        Me.txtLine.Name = "txtLine"
+        Me.cboStreetName.Name = "cboStreetName"
+        Me.cboStreetName.ContextMenuStrip = Me.cmsCombos
+        Me.txtStreetNumber.Name = "txtStreetNumber"
+        Me.txtDW.Name = "txtDW"
+        Me.txtFam.Name = "txtFam"
+        Me.cboSurname.Name = "cboSurname"
+        Me.cboSurname.ContextMenuStrip = Me.cmsCombos
+        Me.cboGiven.Name = "cboGiven"
+        Me.cboGiven.ContextMenuStrip = Me.cmsCombos
+        Me.cboRelation.Name = "cboRelation"
+        Me.cboRelation.ContextMenuStrip = Me.cmsCombos
+        Me.txtColor.Name = "txtColor"
+        Me.txtSex.Name = "txtSex"
+        Me.cboBirthMonth.Name = "cboBirthMonth"
+        Me.cboBirthMonth.ContextMenuStrip = Me.cmsCombos
+        Me.txtYears.Name = "txtYears"
+        Me.txtAge.Name = "txtAge"
+        Me.txtWD.Name = "txtWD"
+        Me.txtYearsMarried.Name = "txtYearsMarried"
+        Me.txtChildrenBorn.Name = "txtChildrenBorn"
+        Me.txtChildren.Name = "txtChildren"
+        Me.txtBirthPlace.Name = "txtBirthPlace"
+        Me.txtFatherPlace.Name = "txtFatherPlace"
+        Me.txtMotherPlace.Name = "txtMotherPlace"
+        Me.txtYearImmigranted.Name = "txtYearImmigranted"
+        Me.txtYearUS.Name = "txtYearUS"
+        Me.txtNAt.Name = "txtNAt"
+        Me.cboOccupation.Name = "cboOccupation"
+        Me.cboOccupation.ContextMenuStrip = Me.cmsCombos
+        Me.txtNumMonths.Name = "txtNumMonths"
+        Me.txtSchools.Name = "txtSchools"
+        Me.chkRead.Name = "chkRead"
+        Me.chkWrite.Name = "chkWrite"
+        Me.chkEnglish.Name = "chkEnglish"
+        Me.txtOr.Name = "txtOr"
+        Me.txtMF.Name = "txtMF"
+        Me.txtFH.Name = "txtFH"
+        Me.txtFarm.Name = "txtFarm"
+        Me.txtRemarks.Name = "txtRemarks"
+        Me.txtRemarks.Multiline = True
+        Me.txtRemarks.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Text = "Ok"
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Text = "Cancel"
+        '
+        'frm1900Detail
+        '
+        Me.KeyPreview = True
+        Me.Name = "frm1900Detail"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "1900 Census Detail"
+        MCensusDetailLayout.DetailFormLayout(Me, 3, Me.txtRemarks, Me.btnExit, Me.btnCancel, _
+            "Page", Me.txtPage, _
+            "Day taken", Me.txtDay, _
+            "Month taken", Me.cboMonth, _
+            "Census year", Me.txtYear, _
+            "Line #", Me.txtLine, _
+            "Street", Me.cboStreetName, _
+            "House #", Me.txtStreetNumber, _
+            "Dwelling #", Me.txtDW, _
+            "Family #", Me.txtFam, _
+            "Surname", Me.cboSurname, _
+            "Given name", Me.cboGiven, _
+            "Relationship to head", Me.cboRelation, _
+            "Color", Me.txtColor, _
+            "Sex", Me.txtSex, _
+            "Month of birth", Me.cboBirthMonth, _
+            "Year of birth", Me.txtYears, _
+            "Age", Me.txtAge, _
+            "S/M/Wd/D", Me.txtWD, _
+            "Years married", Me.txtYearsMarried, _
+            "Children born", Me.txtChildrenBorn, _
+            "Children living", Me.txtChildren, _
+            "Birth place", Me.txtBirthPlace, _
+            "Father's birth place", Me.txtFatherPlace, _
+            "Mother's birth place", Me.txtMotherPlace, _
+            "Year of immigration", Me.txtYearImmigranted, _
+            "Years in the US", Me.txtYearUS, _
+            "Naturalization", Me.txtNAt, _
+            "Occupation", Me.cboOccupation, _
+            "Months not employed", Me.txtNumMonths, _
+            "Months in school", Me.txtSchools, _
+            "Can read?", Me.chkRead, _
+            "Can write?", Me.chkWrite, _
+            "Can speak English?", Me.chkEnglish, _
+            "Owned or rented", Me.txtOr, _
+            "Owned free or mortgaged", Me.txtMF, _
+            "Farm or house", Me.txtFH, _
+            "Farm schedule #", Me.txtFarm)
+        Me.cmsCombos.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

@@ -1,0 +1,291 @@
+''' <summary>
+''' Detail form for one person of the 1900 US population schedule, saved through
+''' USCensusDetailParametersFill_C. The all-census form uses it for every household member with
+''' the year box unlocked, so there the year is typed in.
+''' </summary>
+Public Class frm1900Detail
+    Inherits System.Windows.Forms.Form
+
+    Private mbRequireName As Boolean = False
+    Public mblnValueChange As Boolean
+    Private mudtCensusDetail As CBLCensus.USCensusDetails
+    Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtUS1900Census
+    Private mclsDict As New CBLDictionary
+    Private mdsStreetName As New DataSet
+    Private mdsSurname As New DataSet
+    Private mdsGiven As New DataSet
+    Private mdsRelation As New DataSet
+    Private mdsOccupation As New DataSet
+
+    ''' <summary>
+    ''' The entry as loaded, or as last saved by FormDataGet.
+    ''' </summary>
+    Public ReadOnly Property DetailData() As CBLCensus.USCensusDetails
+        Get
+            Return mudtCensusDetail
+        End Get
+    End Property
+
+    Public Property RequireName() As Boolean
+        Get
+            Return mbRequireName
+        End Get
+        Set(ByVal Value As Boolean)
+            mbRequireName = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Callers set txtYear (locked and "1900" for the 1900 census) before this call.
+    ''' </summary>
+    Public Sub ShowModal(ByRef Form As Form, ByVal ID As Long, Optional ByVal CopyDataID As Integer = -1)
+        MComboFly.AddHandlerToComboEditBox(Me, True)
+        ' The combos must be bound before FormDataFill selects their values.
+        ControlsInit()
+        Dim clsCensus As New CBLCensus
+        mudtCensusDetail = clsCensus.USCensusGet(menmDocType, CInt(ID), 15)
+        FormDataFill(mudtCensusDetail)
+        ' -1 means no entry to copy from. The copied values go onto the cleared form, but the save
+        ' still writes the entry loaded for ID.
+        If CopyDataID <> -1 Then
+            MCommon.FormDataClear(Me)
+            FormDataFillCopy(clsCensus.USCensusGet(menmDocType, CopyDataID, 15))
+        End If
+        ' Filling the controls does not count as an edit.
+        mblnValueChange = False
+        Me.ShowDialog()
+    End Sub
+
+    Private Sub ControlsInit()
+        MCommon.FormDataClear(Me)
+        txtPage.MaxLength = 10
+        txtDay.MaxLength = 10
+        txtYear.MaxLength = 10
+        txtLine.MaxLength = 10
+        cboStreetName.TextBox.MaxLength = 100
+        txtStreetNumber.MaxLength = 10
+        txtDW.MaxLength = 10
+        txtFam.MaxLength = 10
+        cboSurname.TextBox.MaxLength = 100
+        cboGiven.TextBox.MaxLength = 100
+        cboRelation.TextBox.MaxLength = 100
+        txtColor.MaxLength = 50
+        txtSex.MaxLength = 10
+        txtYears.MaxLength = 10
+        txtAge.MaxLength = 10
+        txtWD.MaxLength = 10
+        txtYearsMarried.MaxLength = 10
+        txtChildrenBorn.MaxLength = 10
+        txtChildren.MaxLength = 10
+        txtBirthPlace.MaxLength = 100
+        txtFatherPlace.MaxLength = 100
+        txtMotherPlace.MaxLength = 100
+        txtYearImmigranted.MaxLength = 10
+        txtYearUS.MaxLength = 10
+        txtNAt.MaxLength = 10
+        cboOccupation.TextBox.MaxLength = 100
+        txtNumMonths.MaxLength = 10
+        txtSchools.MaxLength = 10
+        txtOr.MaxLength = 10
+        txtMF.MaxLength = 10
+        txtFH.MaxLength = 10
+        txtFarm.MaxLength = 10
+        txtRemarks.MaxLength = 65535
+        mdsStreetName = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmStreetName)
+        mdsSurname = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmSurname)
+        mdsGiven = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmGiven)
+        mdsRelation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmRelationship)
+        mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
+        MCommon.MonthComboFill(cboMonth)
+        MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
+        MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
+        MCommon.ComboInit(cboGiven, mdsGiven, "GivenID", "AlternateGiven")
+        MCommon.ComboInit(cboRelation, mdsRelation, "RelationID", "Relation")
+        MCommon.MonthComboFill(cboBirthMonth)
+        MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
+    End Sub
+
+    Private Sub FormDataFill(ByVal CensusDetail As CBLCensus.USCensusDetails)
+        txtPage.Text = CensusDetail.Page.Trim
+        txtDay.Text = CensusDetail.Day
+        cboMonth.SelectedValue = IIf(CensusDetail.Month = 0, Nothing, CensusDetail.Month)
+        ' While the year box is locked the census year is fixed; unlocked (all-census use) it
+        ' shows the stored year.
+        If txtYear.Enabled Then txtYear.Text = CensusDetail.Year Else txtYear.Text = "1900"
+        txtLine.Text = CensusDetail.Line.Trim
+        cboStreetName.SelectedValue = IIf(CensusDetail.StreetID = 0, Nothing, CensusDetail.StreetID)
+        txtStreetNumber.Text = CensusDetail.House
+        txtDW.Text = CensusDetail.Dw
+        txtFam.Text = CensusDetail.Fam
+        cboSurname.SelectedValue = IIf(CensusDetail.SurnameID = 0, Nothing, CensusDetail.SurnameID)
+        cboGiven.SelectedValue = IIf(CensusDetail.GivenID = 0, Nothing, CensusDetail.GivenID)
+        cboRelation.SelectedValue = IIf(CensusDetail.RelationID = 0, Nothing, CensusDetail.RelationID)
+        txtColor.Text = CensusDetail.Color
+        txtSex.Text = CensusDetail.Sex
+        cboBirthMonth.SelectedValue = IIf(CensusDetail.BirthMonth = 0, Nothing, CensusDetail.BirthMonth)
+        txtYears.Text = CensusDetail.Years
+        txtAge.Text = CensusDetail.Age
+        txtWD.Text = CensusDetail.MartialStatus
+        txtYearsMarried.Text = CensusDetail.YearsMarried
+        txtChildrenBorn.Text = CensusDetail.ChildrenBorn
+        txtChildren.Text = CensusDetail.Children
+        txtBirthPlace.Text = CensusDetail.BirthPlace
+        txtFatherPlace.Text = CensusDetail.FatherPlace
+        txtMotherPlace.Text = CensusDetail.MotherPlace
+        txtYearImmigranted.Text = CensusDetail.YearImmigranted
+        txtYearUS.Text = CensusDetail.YearUS
+        txtNAt.Text = CensusDetail.Nat
+        cboOccupation.SelectedValue = IIf(CensusDetail.OccupationID = 0, Nothing, CensusDetail.OccupationID)
+        txtNumMonths.Text = CensusDetail.NumMonths
+        txtSchools.Text = CensusDetail.Schools
+        chkRead.Checked = CensusDetail.Read
+        chkWrite.Checked = CensusDetail.Write
+        chkEnglish.Checked = CensusDetail.English
+        txtOr.Text = CensusDetail.ORS
+        txtMF.Text = CensusDetail.MF
+        txtFH.Text = CensusDetail.FH
+        txtFarm.Text = CensusDetail.Farm
+        txtRemarks.Text = CensusDetail.Remarks
+    End Sub
+
+    Private Sub FormDataFillCopy(ByVal CensusDetail As CBLCensus.USCensusDetails)
+        txtPage.Text = CensusDetail.Page.Trim
+        txtDay.Text = CensusDetail.Day
+        cboMonth.SelectedValue = IIf(CensusDetail.Month = 0, Nothing, CensusDetail.Month)
+        ' While the year box is locked the census year is fixed; unlocked (all-census use) it
+        ' shows the stored year.
+        If txtYear.Enabled Then txtYear.Text = CensusDetail.Year Else txtYear.Text = "1900"
+        cboStreetName.SelectedValue = IIf(CensusDetail.StreetID = 0, Nothing, CensusDetail.StreetID)
+        txtStreetNumber.Text = CensusDetail.House
+        txtDW.Text = CensusDetail.Dw
+        txtFam.Text = CensusDetail.Fam
+        cboSurname.SelectedValue = IIf(CensusDetail.SurnameID = 0, Nothing, CensusDetail.SurnameID)
+        txtColor.Text = CensusDetail.Color
+        txtOr.Text = CensusDetail.ORS
+        txtMF.Text = CensusDetail.MF
+        txtFH.Text = CensusDetail.FH
+        txtFarm.Text = CensusDetail.Farm
+        txtRemarks.Text = CensusDetail.Remarks
+    End Sub
+
+    ''' <summary>
+    ''' Saves, then always closes, so the Closing handler (and its name check) runs even after a
+    ''' failed save.
+    ''' </summary>
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        Try
+            mudtCensusDetail = FormDataGet()
+            Dim clsCensus As New CBLCensus
+            clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+            ' Cleared so the Closing handler does not offer to save a second time.
+            mblnValueChange = False
+        Catch ex As Exception
+            MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
+                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+        Finally
+            Me.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the form into the entry loaded in ShowModal; fields the form does not show keep their
+    ''' loaded values.
+    ''' </summary>
+    Private Function FormDataGet() As CBLCensus.USCensusDetails
+        mudtCensusDetail.Page = MCommon.PaddedStr(txtPage.Text, 5)
+        mudtCensusDetail.Day = txtDay.Text
+        mudtCensusDetail.Month = CInt(IIf(cboMonth.Text.Length = 0, 0, cboMonth.SelectedValue))
+        mudtCensusDetail.Line = MCommon.PaddedStr(txtLine.Text, 5)
+        mudtCensusDetail.StreetID = CInt(IIf(cboStreetName.Text.Length = 0, 0, cboStreetName.SelectedValue))
+        mudtCensusDetail.House = txtStreetNumber.Text
+        mudtCensusDetail.Dw = txtDW.Text
+        mudtCensusDetail.Fam = txtFam.Text
+        mudtCensusDetail.SurnameID = CInt(IIf(cboSurname.Text.Length = 0, 0, cboSurname.SelectedValue))
+        mudtCensusDetail.Surname = cboSurname.Text
+        mudtCensusDetail.GivenID = CInt(IIf(cboGiven.Text.Length = 0, 0, cboGiven.SelectedValue))
+        mudtCensusDetail.GivenName = cboGiven.Text
+        mudtCensusDetail.RelationID = CInt(IIf(cboRelation.Text.Length = 0, 0, cboRelation.SelectedValue))
+        mudtCensusDetail.Relationship = cboRelation.Text
+        mudtCensusDetail.Relatinship = cboRelation.Text
+        mudtCensusDetail.Color = txtColor.Text
+        mudtCensusDetail.Sex = txtSex.Text
+        mudtCensusDetail.BirthMonth = CInt(IIf(cboBirthMonth.Text.Length = 0, 0, cboBirthMonth.SelectedValue))
+        mudtCensusDetail.Years = txtYears.Text
+        mudtCensusDetail.Age = txtAge.Text
+        mudtCensusDetail.MartialStatus = txtWD.Text
+        mudtCensusDetail.YearsMarried = txtYearsMarried.Text
+        mudtCensusDetail.ChildrenBorn = txtChildrenBorn.Text
+        mudtCensusDetail.Children = txtChildren.Text
+        mudtCensusDetail.BirthPlace = txtBirthPlace.Text
+        mudtCensusDetail.FatherPlace = txtFatherPlace.Text
+        mudtCensusDetail.MotherPlace = txtMotherPlace.Text
+        mudtCensusDetail.YearImmigranted = txtYearImmigranted.Text
+        mudtCensusDetail.YearUS = txtYearUS.Text
+        mudtCensusDetail.Nat = txtNAt.Text
+        mudtCensusDetail.OccupationID = CInt(IIf(cboOccupation.Text.Length = 0, 0, cboOccupation.SelectedValue))
+        mudtCensusDetail.NumMonths = txtNumMonths.Text
+        mudtCensusDetail.Schools = txtSchools.Text
+        mudtCensusDetail.Read = chkRead.Checked
+        mudtCensusDetail.Write = chkWrite.Checked
+        mudtCensusDetail.English = chkEnglish.Checked
+        mudtCensusDetail.ORS = txtOr.Text
+        mudtCensusDetail.MF = txtMF.Text
+        mudtCensusDetail.FH = txtFH.Text
+        mudtCensusDetail.Farm = txtFarm.Text
+        mudtCensusDetail.Remarks = txtRemarks.Text
+        ' A locked year box stores the census year. It is emptied before IsFormDataFilled, so the
+        ' fixed year alone does not count as data entered.
+        If txtYear.Enabled Then
+            mudtCensusDetail.Year = txtYear.Text
+        Else
+            txtYear.Text = ""
+            mudtCensusDetail.Year = "1900"
+        End If
+        ' An entry with nothing filled in gets the default date and no user instead of an update stamp.
+        If MCommon.IsFormDataFilled(Me) Then
+            mudtCensusDetail.UpdateDate = Now.Date
+            mudtCensusDetail.UpdatedBy = MCommon.gstrUserName
+        Else
+            mudtCensusDetail.UpdateDate = MCommon.GetDefDate
+            mudtCensusDetail.UpdatedBy = ""
+        End If
+        Return mudtCensusDetail
+    End Function
+
+    ''' <summary>
+    ''' The button's Cancel result skips the name check in Closing; clearing the flag skips the save
+    ''' prompt.
+    ''' </summary>
+    Public Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        mblnValueChange = False
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Handles every close: Ok, Cancel or the window's close box. Unsaved edits are offered for
+    ''' saving, then an OK close is refused while a required name is missing.
+    ''' </summary>
+    Private Sub frm1900Detail_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        Try
+            If mblnValueChange Then
+                If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
+                    mudtCensusDetail = FormDataGet()
+                    Dim clsCensus As New CBLCensus
+                    clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                End If
+            End If
+            If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+                MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                e.Cancel = True
+            End If
+            ' A refused close leaves the dialog open, so its handlers stay attached.
+            If Not e.Cancel Then MComboFly.AddHandlerToComboEditBox(Me, False)
+        Catch ex As Exception
+            MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
+                   "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+End Class
