@@ -25,7 +25,8 @@ Partial Public Class CBLCensus
     ''' </summary>
     Public Function USCensusGet(ByVal CensusType As CBLDoc.DocTypeEnum, ByVal ID As Integer, ByVal CountryType As Integer, ByVal daClooz As COLEDBDataAccess) As Object
         Dim strSQL As String
-        Dim details As Object = New USCensusDetails
+        ' Held as ValueType, not Object: VB copies a boxed structure read from an Object, and SetValue would fill the copy.
+        Dim details As ValueType = New USCensusDetails
         Select Case CensusType
             Case CBLDoc.DocTypeEnum.dtUS1830Census, CBLDoc.DocTypeEnum.dtUS1840Census
                 strSQL = PFL_US_CENSUS_GET_BY_ID_A

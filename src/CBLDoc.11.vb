@@ -148,6 +148,9 @@ Partial Public Class CBLDoc
     Public Function ReposManage(ByVal iActiontype As frmMain.enmActionTypes, ByVal iRepos As Repository) As Integer
         MCommon.gclsDAClooz.mcomCommand.Parameters.Clear()
         With MCommon.gclsDAClooz.mcomCommand.Parameters
+            ' qryReposUpdate declares @IDAR in its PARAMETERS clause, which makes it the first
+            ' parameter by position.
+            If iActiontype = frmMain.enmActionTypes.atUpdate Then .Add(FieldNameToParamName(REPOS_COL_IDAR), iRepos.IDAR)
             .Add(FieldNameToParamName(REPOS_COL_AddrName), IIf(iRepos.AddrName Is Nothing, "", iRepos.AddrName))
             .Add(FieldNameToParamName(REPOS_COL_Address1), IIf(iRepos.Address1 Is Nothing, "", iRepos.Address1))
             .Add(FieldNameToParamName(REPOS_COL_Address2), IIf(iRepos.Address2 Is Nothing, "", iRepos.Address2))
@@ -165,7 +168,6 @@ Partial Public Class CBLDoc
             Case frmMain.enmActionTypes.atAdd
                 ReposManage = MCommon.gclsDAClooz.SPExecute(CLOOZ_REPOS_SP_INSERT, COLEDBDataAccess.CommandExecuteEnum.enmExecuteNonQuery, Nothing)
             Case frmMain.enmActionTypes.atUpdate
-                MCommon.gclsDAClooz.mcomCommand.Parameters.Add(FieldNameToParamName(REPOS_COL_IDAR), iRepos.IDAR)
                 ReposManage = MCommon.gclsDAClooz.SPExecute(CLOOZ_REPOS_SP_UPDATE, COLEDBDataAccess.CommandExecuteEnum.enmExecuteNonQuery, Nothing)
         End Select
         MCommon.gclsDAClooz.mcomCommand.Parameters.Clear()

@@ -49,7 +49,7 @@ Public Class COLEDBDataAccess
             Throw New Exception("Connection is already open")
         End If
     End Sub
-    Default Public ReadOnly Property ConnectionString(ByVal iFileDataBaseName As String) As String
+    Default Public ReadOnly Property Item(ByVal iFileDataBaseName As String) As String
         Get
             Dim Conn As String
             ' The path is appended without quoting. "C:\t.mdb" gives "...Data Source = C:\t.mdb".

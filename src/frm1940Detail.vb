@@ -18,6 +18,7 @@ Public Class frm1940Detail
     Private mdsCounty As New DataSet
     Private mdsState As New DataSet
     Private mdsOccupation As New DataSet
+    Private mdsUsualOccupation As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -112,6 +113,7 @@ Public Class frm1940Detail
         mdsCounty = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmCounty)
         mdsState = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmState)
         mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
+        mdsUsualOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
         MCommon.MonthComboFill(cboMonth)
         MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
         MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
@@ -121,7 +123,7 @@ Public Class frm1940Detail
         MCommon.ComboInit(cboCounty1, mdsCounty, "CountyID", "County")
         MCommon.ComboInit(cboState1, mdsState, "StateID", "State")
         MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
-        MCommon.ComboInit(cboUsualOccupation, mdsOccupation, "OccupationID", "Occupation")
+        MCommon.ComboInit(cboUsualOccupation, mdsUsualOccupation, "OccupationID", "Occupation")
         lblDate.Text = "1940"
     End Sub
 

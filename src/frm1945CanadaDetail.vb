@@ -17,6 +17,7 @@ Public Class frm1945CanadaDetail
     Private mdsReligion As New DataSet
     Private mdsNationality As New DataSet
     Private mdsOccupation As New DataSet
+    Private mdsOccupation1 As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -103,6 +104,7 @@ Public Class frm1945CanadaDetail
         mdsReligion = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmReligion)
         mdsNationality = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmNationality)
         mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
+        mdsOccupation1 = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
         MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
         MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
         MCommon.ComboInit(cboGiven, mdsGiven, "GivenID", "AlternateGiven")
@@ -110,7 +112,7 @@ Public Class frm1945CanadaDetail
         MCommon.ComboInit(cboReligion, mdsReligion, "ReligionID", "Religion")
         MCommon.ComboInit(cboNationality, mdsNationality, "NationalityID", "Nationality")
         MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
-        MCommon.ComboInit(cboOccupation1, mdsOccupation, "OccupationID", "Occupation")
+        MCommon.ComboInit(cboOccupation1, mdsOccupation1, "OccupationID", "Occupation")
     End Sub
 
     Private Sub FormDataFill(ByVal CensusDetail As CBLCensus.CANCensusDetails)

@@ -427,10 +427,10 @@ Partial Public Class frmDBUpgrade
             clsDBUpgrade.AddQuery("qryRelationGetAll", "", Me.qryRelationGetAll)
             clsDBUpgrade.AddQuery("qryRelationUpdate", "[@RelationID] INT", Me.qryRelationUpdate)
             clsDBUpgrade.AddQuery("qryPeopleFileLinkCANCensusUpdate_1", "", Me.qryPeopleFileLinkCANCensusUpdate_1)
-            clsDBUpgrade.AddQuery("qryPeopleFileLinkCANCensusUpdate_2", "", Me.qryPeopleFileLinkCANCensusUpdate_2)
-            clsDBUpgrade.AddQuery("qryPeopleFileLinkUSCensusUpdate_C", "", Me.qryPeopleFileLinkUSCensusUpdate_C)
+            clsDBUpgrade.AddQuery("qryPeopleFileLinkCANCensusUpdate_2", "", qryPeopleFileLinkCANCensusUpdate_2)
+            clsDBUpgrade.AddQuery("qryPeopleFileLinkUSCensusUpdate_C", "", qryPeopleFileLinkUSCensusUpdate_C)
             clsDBUpgrade.AddQuery("qryPeopleFileLinkUSCensusUpdate_D", "", Me.qryPeopleFileLinkUSCensusUpdate_D)
-            clsDBUpgrade.AddQuery("qryPeopleFileLinkFRCensusUpdate", "", Me.qryPeopleFileLinkFRCensusUpdate)
+            clsDBUpgrade.AddQuery("qryPeopleFileLinkFRCensusUpdate", "", qryPeopleFileLinkFRCensusUpdate)
             clsDBUpgrade.AddQuery("qryPeopleFileLinkFORCensusUpdate", "", Me.qryPeopleFileLinkFORCensusUpdate)
 
         Catch sqlEx As Exception

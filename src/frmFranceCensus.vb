@@ -22,7 +22,6 @@ Public Class frmFranceCensus
     ''' -1 means no detail form has been opened yet.
     ''' </summary>
     Private mintPrevDetailId As Integer = -1
-    Private mbFormLoaded As Boolean = False
 
     Private mclsDict As New CBLDictionary
     Public mdsCity, mdsDistrict, mdsCounty, mdsCountry, mdsSource As New DataSet
@@ -81,7 +80,6 @@ Public Class frmFranceCensus
         ' Without a research-log template a new record starts unchanged, so closing it without
         ' edits deletes it with no prompt.
         If MResearchLogTemplate.gblnUseTemplate Then mblnValueChange = True Else mblnValueChange = False
-        mbFormLoaded = True
         Me.ShowDialog()
     End Sub
 

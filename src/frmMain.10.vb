@@ -334,7 +334,7 @@ Partial Public Class frmMain
             ' rest are hidden.
             Select Case MCommon.genmViewType
                 Case CBLCommon.enmViewTypes.vtPeople
-                    If (gbAlternateIDType And PersonID.AlternateID) > 0 Then
+                    If (gbAlternateIDType And eIDType.AlternateID) > 0 Then
                         grdMain.RootTable.Columns("AlternatePersonID").Visible = True
                         vtMain.Columns("colAlternatePersonID").Active = True
                         vtMain.Columns("colAlternatePersonID").Sortable = True
@@ -342,7 +342,7 @@ Partial Public Class frmMain
                         grdMain.RootTable.Columns("AlternatePersonID").Visible = False
                         vtMain.Columns("colAlternatePersonID").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.RIN) > 0 Then
+                    If (gbAlternateIDType And eIDType.RIN) > 0 Then
                         grdMain.RootTable.Columns("SyncID").Visible = True
                         vtMain.Columns("colSyncID").Active = True
                         vtMain.Columns("colSyncID").Sortable = True
@@ -353,7 +353,7 @@ Partial Public Class frmMain
                     ' SyncID is compared as a number, so 10 sorts after 9 rather than before it as
                     ' text would. This applies even while the column is hidden.
                     grdMain.RootTable.Columns("SyncID").CompareTarget = Janus.Windows.GridEX.ColumnCompareTarget.Numeric
-                    If (gbAlternateIDType And PersonID.Ancestry) > 0 Then
+                    If (gbAlternateIDType And eIDType.UserRef) > 0 Then
                         grdMain.RootTable.Columns("SyncID2").Visible = True
                         vtMain.Columns("colSyncID2").Active = True
                         vtMain.Columns("colSyncID2").Sortable = True
@@ -361,7 +361,7 @@ Partial Public Class frmMain
                         grdMain.RootTable.Columns("SyncID2").Visible = False
                         vtMain.Columns("colSyncID2").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.AFN) > 0 Then
+                    If (gbAlternateIDType And eIDType.AFN) > 0 Then
                         grdMain.RootTable.Columns("SyncID3").Visible = True
                         vtMain.Columns("colSyncID3").Active = True
                         vtMain.Columns("colSyncID3").Sortable = True
@@ -369,7 +369,7 @@ Partial Public Class frmMain
                         grdMain.RootTable.Columns("SyncID3").Visible = False
                         vtMain.Columns("colSyncID3").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.FamilySearch) > 0 Then
+                    If (gbAlternateIDType And eIDType.FSID) > 0 Then
                         grdMain.RootTable.Columns("SyncID4").Visible = True
                         vtMain.Columns("colSyncID4").Active = True
                         vtMain.Columns("colSyncID4").Sortable = True
@@ -400,31 +400,31 @@ Partial Public Class frmMain
                 ' In these record views the ID columns can be shown in the tree but are left
                 ' unsortable, unlike the People view where they can be sorted.
                 Case CBLCommon.enmViewTypes.vtDocuments, CBLCommon.enmViewTypes.vtImages, CBLCommon.enmViewTypes.vtCensusSubst, CBLCommon.enmViewTypes.vtAllCensuses, CBLCommon.enmViewTypes.vtUKCensuses, CBLCommon.enmViewTypes.vtFRCensuses, CBLCommon.enmViewTypes.vtGRCensuses, CBLCommon.enmViewTypes.vtIRCensuses, CBLCommon.enmViewTypes.vtCANCensuses, CBLCommon.enmViewTypes.vtUSCensuses, CBLCommon.enmViewTypes.vtResearch, CBLCommon.enmViewTypes.vtRepository
-                    If (gbAlternateIDType And PersonID.AlternateID) > 0 Then
+                    If (gbAlternateIDType And eIDType.AlternateID) > 0 Then
                         vtMain.Columns("colAlternatePersonID").Active = True
                         vtMain.Columns("colAlternatePersonID").Sortable = False
                     Else
                         vtMain.Columns("colAlternatePersonID").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.RIN) > 0 Then
+                    If (gbAlternateIDType And eIDType.RIN) > 0 Then
                         vtMain.Columns("colSyncID").Active = True
                         vtMain.Columns("colSyncID").Sortable = False
                     Else
                         vtMain.Columns("colSyncID").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.Ancestry) > 0 Then
+                    If (gbAlternateIDType And eIDType.UserRef) > 0 Then
                         vtMain.Columns("colSyncID2").Active = True
                         vtMain.Columns("colSyncID2").Sortable = False
                     Else
                         vtMain.Columns("colSyncID2").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.AFN) > 0 Then
+                    If (gbAlternateIDType And eIDType.AFN) > 0 Then
                         vtMain.Columns("colSyncID3").Active = True
                         vtMain.Columns("colSyncID3").Sortable = False
                     Else
                         vtMain.Columns("colSyncID3").Active = False
                     End If
-                    If (gbAlternateIDType And PersonID.FamilySearch) > 0 Then
+                    If (gbAlternateIDType And eIDType.FSID) > 0 Then
                         vtMain.Columns("colSyncID4").Active = True
                         vtMain.Columns("colSyncID4").Sortable = False
                     Else

@@ -64,9 +64,9 @@ Partial Public Class frmReport
                 Case CBLCommon.enmViewTypes.vtSources
 
                     Dim ds1 As DataSet = gclsDAClooz.SPExecute("qryReportSources")
-                    ' The source details are added to the stored procedure's result before it is
+                    ' The location names are filled into the stored procedure's result before it is
                     ' returned, and the table name is left as the procedure gives it.
-                    FillDSWithSourceInfo(ds1)
+                    FillDSWithLocationNames(ds1)
                     dsRV = ds1
 
 

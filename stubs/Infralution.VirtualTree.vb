@@ -4,9 +4,11 @@
 ' GetChildren / GetChildPolicy (or an ObjectRowBinding), for cell contents through GetCellData, hands edits back
 ' through SetCellValue, and paints the rows through CellWidget / RowWidget, which the program may subclass.
 Imports System.Collections
+Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Drawing
+Imports System.Linq
 Imports System.Windows.Forms
 Imports System.Xml
 Imports Infralution.Controls
@@ -767,6 +769,8 @@ Namespace Global.Infralution.Controls.VirtualTree
         Private _tipText As String
         Private _editRow As Row, _editCol As Column, _editCtl, _editParent As Control, _editDock As DockStyle, _editOld As Object
         Private _resizeCol As Column, _resizeLeft As Integer
+        Private WithEvents _vbar As New VScrollBar With {.Dock = DockStyle.Right, .Visible = False}
+        Private WithEvents _hbar As New HScrollBar With {.Dock = DockStyle.Bottom, .Visible = False}
 
         Public ReadOnly Property Columns As ColumnList
         Public ReadOnly Property SelectedRows As RowSelectionList
@@ -774,8 +778,6 @@ Namespace Global.Infralution.Controls.VirtualTree
         Public ReadOnly Property RowBindings As New Collection(Of ObjectRowBinding)
         Public ReadOnly Property HeaderStyle As New Style With {.BackColor = SystemColors.Control, .ForeColor = SystemColors.ControlText,
             .BorderColor = SystemColors.ControlDark, .BorderSide = Border3DSide.Right Or Border3DSide.Bottom}
-        Public ReadOnly Property HeaderHotStyle As New Style
-        Public ReadOnly Property HeaderPressedStyle As New Style
         Public ReadOnly Property RowEvenStyle As New Style With {.BackColor = SystemColors.Window, .ForeColor = SystemColors.WindowText}
         Public ReadOnly Property RowOddStyle As New Style With {.BackColor = SystemColors.Window, .ForeColor = SystemColors.WindowText}
         Public Property CellWidgetCreator As CellWidgetCreatorDelegate
@@ -788,6 +790,8 @@ Namespace Global.Infralution.Controls.VirtualTree
         ''' <summary>Sorting by a header click keeps expanded and selected rows (UpdateRows) instead of rebinding.</summary>
         Public Property MaintainStateOnSort As Boolean = True
         ' Set by the designers; not used by this stand-in.
+        Public ReadOnly Property HeaderHotStyle As New Style
+        Public ReadOnly Property HeaderPressedStyle As New Style
         Public Property AllowRowResize As Boolean
         Public Property AllowIndividualRowResize As Boolean
         Public Property AllowUserPinnedColumns As Boolean
@@ -802,7 +806,13 @@ Namespace Global.Infralution.Controls.VirtualTree
             SelectedRows = New RowSelectionList(Me)
             SetStyle(ControlStyles.Selectable Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw, True)
             BackColor = SystemColors.Window
-            AutoScroll = True
+            Controls.Add(_vbar)
+            Controls.Add(_hbar)
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _tip.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -973,10 +983,10 @@ Namespace Global.Infralution.Controls.VirtualTree
 
         Public Property TopRowIndex As Integer
             Get
-                Return -AutoScrollPosition.Y \ RowHeight
+                Return _vbar.Value
             End Get
             Set(ByVal value As Integer)
-                AutoScrollPosition = New Point(-AutoScrollPosition.X, Math.Max(0, value) * RowHeight)
+                _vbar.Value = Math.Max(0, Math.Min(value, VisibleRows.Count - PageRows))
                 Invalidate()
             End Set
         End Property
@@ -993,7 +1003,7 @@ Namespace Global.Infralution.Controls.VirtualTree
 
         Private ReadOnly Property PageRows As Integer
             Get
-                Return Math.Max(1, (ClientSize.Height - HeaderHeight) \ RowHeight)
+                Return Math.Max(1, (ClientSize.Height - If(_hbar.Visible, _hbar.Height, 0) - HeaderHeight) \ RowHeight)
             End Get
         End Property
 
@@ -1096,8 +1106,28 @@ Namespace Global.Infralution.Controls.VirtualTree
             Invalidate()
         End Sub
 
+        ''' <summary>Shows the scroll bars that are needed; the vertical one scrolls by rows.</summary>
         Private Sub UpdateScroll()
-            AutoScrollMinSize = New Size(RowHeaderWidth + _displayColumns.Sum(Function(c) c.Width), HeaderHeight + VisibleRows.Count * RowHeight)
+            Dim rows = VisibleRows.Count, width = RowHeaderWidth + _displayColumns.Sum(Function(c) c.Width)
+            _hbar.Visible = width > ClientSize.Width
+            _vbar.Visible = rows > PageRows
+            _hbar.Visible = width > ClientSize.Width - If(_vbar.Visible, _vbar.Width, 0)
+            _vbar.LargeChange = PageRows
+            _vbar.Maximum = Math.Max(0, rows - 1)
+            _vbar.Value = Math.Max(0, Math.Min(_vbar.Value, rows - PageRows))
+            _hbar.LargeChange = Math.Max(1, ClientSize.Width - If(_vbar.Visible, _vbar.Width, 0))
+            _hbar.Maximum = Math.Max(0, width - 1)
+            _hbar.Value = Math.Max(0, Math.Min(_hbar.Value, width - _hbar.LargeChange))
+        End Sub
+
+        Private Sub Bar_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles _vbar.Scroll, _hbar.Scroll
+            EndEdit(True)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            If _vbar IsNot Nothing Then UpdateScroll()
         End Sub
 
         Public Property SortColumn As Column
@@ -1116,7 +1146,7 @@ Namespace Global.Infralution.Controls.VirtualTree
         End Sub
 
         Private Function ColumnAt(ByVal x As Integer) As Column
-            Dim left = AutoScrollPosition.X + RowHeaderWidth
+            Dim left = RowHeaderWidth - _hbar.Value
             For Each c As Column In _displayColumns
                 If x >= left AndAlso x < left + c.Width Then Return c
                 left += c.Width
@@ -1235,14 +1265,14 @@ Namespace Global.Infralution.Controls.VirtualTree
                 Next
                 _widgets(row) = rw
             End If
-            rw.Layout(New Rectangle(AutoScrollPosition.X + RowHeaderWidth, HeaderHeight + AutoScrollPosition.Y + index * RowHeight,
+            rw.Layout(New Rectangle(RowHeaderWidth - _hbar.Value, HeaderHeight + (index - TopRowIndex) * RowHeight,
                                     _displayColumns.Sum(Function(c) c.Width), RowHeight), index Mod 2 = 1)
             Return rw
         End Function
 
         Private Function HitTest(ByVal p As Point) As CellWidget
             If p.Y < HeaderHeight Then Return Nothing
-            Dim i = (p.Y - HeaderHeight - AutoScrollPosition.Y) \ RowHeight
+            Dim i = TopRowIndex + (p.Y - HeaderHeight) \ RowHeight
             If i < 0 OrElse i >= VisibleRows.Count Then Return Nothing
             For Each c As CellWidget In LayoutRow(i).Cells
                 If c.RtlTranslateRect(c.Bounds).Contains(p) Then Return c
@@ -1263,7 +1293,7 @@ Namespace Global.Infralution.Controls.VirtualTree
             Using b As New SolidBrush(HeaderStyle.BackColor)
                 g.FillRectangle(b, 0, 0, ClientSize.Width, HeaderHeight)
             End Using
-            Dim x = AutoScrollPosition.X + RowHeaderWidth
+            Dim x = RowHeaderWidth - _hbar.Value
             For Each c As Column In _displayColumns
                 Dim s As New Style(HeaderStyle, c.HeaderStyle)
                 If s.Font Is Nothing Then s.Font = Font
@@ -1282,11 +1312,6 @@ Namespace Global.Infralution.Controls.VirtualTree
                 s.DrawString(g, c.Caption, r, False)
                 x += c.Width
             Next
-        End Sub
-
-        Protected Overrides Sub OnScroll(ByVal se As ScrollEventArgs)
-            MyBase.OnScroll(se)
-            Invalidate()
         End Sub
 
         Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)

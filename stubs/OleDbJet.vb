@@ -57,6 +57,7 @@ Namespace Global.System.Data.OleDb
         Public Text As String
         Public Kind As Integer ' 0 unknown, 1 text, 2 number
         Public Simple As Boolean
+        Public Name As String ' the column of a simple reference
         Public Sub New(ByVal text As String, ByVal kind As Integer, Optional ByVal simple As Boolean = False)
             Me.Text = text : Me.Kind = kind : Me.Simple = simple
         End Sub
@@ -299,6 +300,8 @@ Namespace Global.System.Data.OleDb
             Dim inSelect As Boolean = False
             Dim setTarget As Boolean = False
             Dim setMode As Boolean = False
+            Dim orderMode As Boolean = False
+            Dim compound As Boolean = False
             Dim column As Integer = 0
             Dim limit As String = Nothing
             While Not AtEnd()
@@ -372,6 +375,8 @@ Namespace Global.System.Data.OleDb
                         Case Else ' WHERE GROUP HAVING ORDER UNION
                             sb.Append(u).Append(" ")
                             inSelect = False : setMode = False : fromMode = False
+                            orderMode = (u = "ORDER")
+                            If u = "UNION" Then compound = True
                     End Select
                     Continue While
                 End If
@@ -406,10 +411,20 @@ Namespace Global.System.Data.OleDb
                     Continue While
                 End If
                 Dim e As JetExpr = ParseExpr(0)
-                sb.Append(e.Text).Append(" ")
-                If inSelect AndAlso Not e.Simple AndAlso Cur().Upper() <> "AS" Then
-                    ' Jet names an unnamed expression after its position: Expr1000, Expr1001 …
-                    sb.Append("AS ").Append(Quote("Expr" & (1000 + column).ToString())).Append(" ")
+                If orderMode AndAlso compound AndAlso e.Name IsNot Nothing Then
+                    ' Jet sorts a UNION by the output column's name, qualified or not
+                    sb.Append(Quote(e.Name)).Append(" ")
+                Else
+                    sb.Append(e.Text).Append(" ")
+                End If
+                If inSelect AndAlso Cur().Upper() <> "AS" Then
+                    If Not e.Simple Then
+                        ' Jet names an unnamed expression after its position: Expr1000, Expr1001 …
+                        sb.Append("AS ").Append(Quote("Expr" & (1000 + column).ToString())).Append(" ")
+                    ElseIf e.Name IsNot Nothing AndAlso e.Text.Contains("].[") Then
+                        ' named outright, so that ORDER BY of a UNION finds the column by its name
+                        sb.Append("AS ").Append(Quote(e.Name)).Append(" ")
+                    End If
                 End If
                 If mPos < mToks.Count AndAlso Cur() Is t Then
                     ' a token no clause or expression takes: pass it on and let SQLite judge
@@ -637,16 +652,21 @@ Namespace Global.System.Data.OleDb
             mPos += 1
             If Not Cur().IsOp(".") AndAlso mDeclared.Contains(t.Text) Then Return New JetExpr(Slot(t.Text), 0)
             Dim sb As New StringBuilder(Quote(t.Text))
+            Dim last As String = t.Text
             While Cur().IsOp(".")
                 mPos += 1
                 If Cur().IsOp("*") Then
                     sb.Append(".*")
+                    last = Nothing
                 Else
                     sb.Append(".").Append(Quote(Cur().Text))
+                    last = Cur().Text
                 End If
                 mPos += 1
             End While
-            Return New JetExpr(sb.ToString(), 0, True)
+            Dim r As New JetExpr(sb.ToString(), 0, True)
+            r.Name = last
+            Return r
         End Function
 
         Private Function ParseCall() As JetExpr
