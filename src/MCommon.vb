@@ -1144,7 +1144,7 @@ Public Module MCommon
     ''' </summary>
     Public Sub CompactAccessDB(ByVal DatabasePath As String)
         Dim clsDA As New COLEDBDataAccess
-        Dim con As New OleDbConnection(clsDA.ConnectionString(DatabasePath))
+        Dim con As New OleDbConnection(clsDA.Item(DatabasePath))
         Try
             con.Open()
             Dim cmd As New OleDbCommand("VACUUM", con)

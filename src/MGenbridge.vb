@@ -7,6 +7,7 @@ Module MGenbridge
 #Region " Declarations "
 
 
+#If GBFUNC_DLL Then
 #Region " API Calls "
 
 	''' <summary>
@@ -118,6 +119,7 @@ Module MGenbridge
 	End Function
 
 #End Region
+#End If
 
 	''' <summary>
 	''' The capacity of sbDest and iBufferSize must stay equal. GbInit is told iBufferSize as the

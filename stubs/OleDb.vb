@@ -223,6 +223,10 @@ Namespace Global.System.Data.OleDb
             Return DirectCast(BeginDbTransaction(IsolationLevel.Unspecified), OleDbTransaction)
         End Function
 
+        Public Shadows Function BeginTransaction(ByVal isolationLevel As IsolationLevel) As OleDbTransaction
+            Return DirectCast(BeginDbTransaction(isolationLevel), OleDbTransaction)
+        End Function
+
         Protected Overrides Function BeginDbTransaction(ByVal isolationLevel As IsolationLevel) As DbTransaction
             If mInner Is Nothing Then Throw New InvalidOperationException("BeginTransaction requires an open and available Connection. The connection's current state is Closed.")
             Return New OleDbTransaction(Me, mInner.BeginTransaction())
@@ -476,6 +480,7 @@ Namespace Global.System.Data.OleDb
         Private Function Execute(ByVal behavior As CommandBehavior) As OleDbDataReader
             If mConn Is Nothing Then Throw New InvalidOperationException("ExecuteReader: Connection property has not been initialized.")
             If mConn.State <> ConnectionState.Open Then Throw New InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is Closed.")
+            If mText.Trim() = "" Then Throw New InvalidOperationException("ExecuteReader: CommandText property has not been initialized")
             Try
                 Dim plan As JetPlan = JetSql.Plan(mConn, mText, mType)
                 If plan.Action <> JetAction.Normal Then
