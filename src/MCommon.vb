@@ -912,6 +912,26 @@ Public Module MCommon
     ''' without the person's own surname.
     ''' </summary>
     Public Sub UpdateAltSurnames(ByVal PersonID As Integer)
+        Dim con As OleDbConnection = gclsDAClooz.Connection
+        Dim cmd As New OleDbCommand("SELECT AltSurnames FROM tblPeople WHERE PersonID = ?", con)
+        cmd.Parameters.AddWithValue("@PersonID", PersonID)
+        Dim objStored As Object = cmd.ExecuteScalar
+        If objStored Is Nothing Then Exit Sub
+
+        Dim strAlts As String = String.Join(" | ", GetNameForms(PersonID).ToArray(GetType(String)))
+        If strAlts <> SetToString(objStored) Then
+            cmd = New OleDbCommand("UPDATE tblPeople SET AltSurnames = ? WHERE PersonID = ?", con)
+            cmd.Parameters.AddWithValue("AltSurnames", strAlts)
+            cmd.Parameters.AddWithValue("PersonID", PersonID)
+            cmd.ExecuteNonQuery()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The other surnames of a person: those of the document and census links, each once and
+    ''' without the person's own surname (compared without case), in the order found.
+    ''' </summary>
+    Public Function GetNameForms(ByVal PersonID As Integer) As ArrayList
         Dim astrTables() As String = {"tblPeopleFileLink", "tblPeopleFileLinkAllCensus", "tblPeopleFileLinkCANCensus", _
             "tblPeopleFileLinkCANCensus_A", "tblPeopleFileLinkCensusSubst", "tblPeopleFileLinkDocument", _
             "tblPeopleFileLinkFORCensus", "tblPeopleFileLinkFRCensus", "tblPeopleFileLinkUKCensus", _
@@ -919,19 +939,11 @@ Public Module MCommon
             "tblPeopleFileLinkUSCensus_C", "tblPeopleFileLinkUSCensus_D", "tblPeopleFileLinkUSCensus_E", _
             "tblPeopleFileLinkUSCensus_F"}
         Dim con As OleDbConnection = gclsDAClooz.Connection
-        Dim cmd As New OleDbCommand("SELECT Surname, AltSurnames FROM tblPeople WHERE PersonID = ?", con)
+        Dim cmd As New OleDbCommand("SELECT Surname FROM tblPeople WHERE PersonID = ?", con)
         cmd.Parameters.AddWithValue("@PersonID", PersonID)
-        Dim strOwn As String, strStored As String
-        Dim rdr As OleDbDataReader = cmd.ExecuteReader
-        Try
-            If Not rdr.Read Then Exit Sub
-            strOwn = SetToString(rdr("Surname")).Trim
-            strStored = SetToString(rdr("AltSurnames"))
-        Finally
-            rdr.Close()
-        End Try
-
-        Dim lstNames As New List(Of String)
+        Dim strOwn As String = SetToString(cmd.ExecuteScalar).Trim
+        Dim lstNames As New ArrayList
+        Dim rdr As OleDbDataReader
         For Each strTable As String In astrTables
             cmd = New OleDbCommand("SELECT tblSurname.Surname FROM " & strTable & " INNER JOIN tblSurname ON " & strTable & _
                                    ".SurnameID = tblSurname.SurnameID WHERE " & strTable & ".PersonID = ?", con)
@@ -941,21 +953,14 @@ Public Module MCommon
                 While rdr.Read
                     Dim strName As String = SetToString(rdr(0)).Trim
                     If strName = "" OrElse strName.ToUpper = strOwn.ToUpper Then Continue While
-                    If Not lstNames.Exists(Function(n As String) n.ToUpper = strName.ToUpper) Then lstNames.Add(strName)
+                    If Not lstNames.Cast(Of String).Any(Function(n As String) n.ToUpper = strName.ToUpper) Then lstNames.Add(strName)
                 End While
             Finally
                 rdr.Close()
             End Try
         Next
-
-        Dim strAlts As String = String.Join(" | ", lstNames.ToArray)
-        If strAlts <> strStored Then
-            cmd = New OleDbCommand("UPDATE tblPeople SET AltSurnames = ? WHERE PersonID = ?", con)
-            cmd.Parameters.AddWithValue("AltSurnames", strAlts)
-            cmd.Parameters.AddWithValue("PersonID", PersonID)
-            cmd.ExecuteNonQuery()
-        End If
-    End Sub
+        Return lstNames
+    End Function
 #End Region
 
 #Region "System settings (tblSystem)"
@@ -1112,6 +1117,25 @@ Public Module MCommon
             End Using
         Catch ex As Exception
             Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' True when another database of this program is at the current version, so that it can be
+    ''' read for a transfer (the test cCloozDataAccess.Open makes on opening it).
+    ''' </summary>
+    Public Function CheckCloozDBVersion(ByVal CloozPath As String) As Boolean
+        Dim clsDA As New COLEDBDataAccess
+        Try
+            clsDA.ConnectionOpen(clsDA(CloozPath))
+            Dim cmd As New OleDbCommand("SELECT [Value] FROM tblSystem WHERE [Parameter] = ?", clsDA.Connection)
+            cmd.Parameters.AddWithValue("@Parameter", SYSTEM_DB_VERSION)
+            Dim iVersion As frmDBUpgrade.eCloozVersion = CType(CInt(frmDBUpgrade.GetDBVersion(SetToString(cmd.ExecuteScalar))), frmDBUpgrade.eCloozVersion)
+            Return iVersion >= frmDBUpgrade.eCurrentCloozDBVersion AndAlso iVersion <> frmDBUpgrade.eCloozVersion.v99
+        Catch ex As Exception
+            Return False
+        Finally
+            If clsDA.Connection IsNot Nothing AndAlso clsDA.Connection.State <> ConnectionState.Closed Then clsDA.ConnectionClose()
         End Try
     End Function
 

@@ -544,4 +544,24 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Brings the open database to the current version. An older one is upgraded by frmDBUpgrade,
+    ''' which backs the file up first and restores it on error; with blnAskFirst the user is asked
+    ''' before. False when the database can't be used: an unknown version, or no upgrade done.
+    ''' </summary>
+    Private Function DBUpgrade(ByVal blnAskFirst As Boolean) As Boolean
+        Dim sVersionLabel As String = "", sVersion As String = ""
+        SystemDBInfoGet(sVersionLabel, sVersion)
+        Dim CloozVersion As frmDBUpgrade.eCloozVersion = CType(frmDBUpgrade.GetDBVersion(sVersionLabel), frmDBUpgrade.eCloozVersion)
+        If CloozVersion = frmDBUpgrade.eCloozVersion.v99 Then
+            MessageBox.Show("The database version (" & sVersionLabel & ") is not known to this version of Clooz.", "Database Version", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
+        If CloozVersion >= frmDBUpgrade.eCurrentCloozDBVersion Then Return True
+        If blnAskFirst AndAlso MessageBox.Show("This database must be upgraded to version " & frmDBUpgrade.CurrentCloozDBVersion & ". Upgrade it now?", _
+                                               "Database Upgrade", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Return False
+        Dim frmUpgrade As New frmDBUpgrade
+        Return frmUpgrade.UpgradeDB(gclsDAClooz.Connection, CloozVersion)
+    End Function
+
 End Class
