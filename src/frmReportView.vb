@@ -384,10 +384,11 @@ Public Class frmReportView
             dt = SavedQueryTable("Images", "qryReportImageAll")
             If FullPath.IndexOf("All Maps") > 0 Then
                 dt = RowsIn(dt, "DocumentTypeID", New HashSet(Of String)(New String() {"129", "130"}))
-            ElseIf FullPath.IndexOf("All Photos with People") > 0 Then
-                dt = RowsIn(dt, "PhotoFileID", KeySet("SELECT DISTINCT PhotoFileID FROM tblPeoplePhotoLink", Nothing))
             ElseIf FullPath.IndexOf("All Photos") > 0 Then
                 dt = RowsIn(dt, "DocumentTypeID", New HashSet(Of String)(New String() {"127", "128"}))
+                If FullPath.IndexOf("All Photos with People") > 0 Then
+                    dt = RowsIn(dt, "PhotoFileID", KeySet("SELECT DISTINCT PhotoFileID FROM tblPeoplePhotoLink", Nothing))
+                End If
             End If
             dt.TableName = "Images"
         ElseIf FullPath.StartsWith("Research Logs") Then

@@ -9,14 +9,15 @@ Friend Module TestEnv
     Private mblnSetUp As Boolean = False
 
     ''' <summary>
-    ''' Sets up the settings folder once per run from the default settings beside the program,
-    ''' as MMain.Main does before the licence gate.
+    ''' Sets up the settings once per run from the default settings beside the program, as
+    ''' MMain.Main does before the licence gate, in folders of the run's own so that the settings
+    ''' and logs of the program's users are left alone.
     ''' </summary>
     Sub Init()
         If mblnSetUp Then Return
-        Dim strConfig As String = MSettings.App_Data_Path & "\CLOOZ Config.xml"
-        If File.Exists(strConfig) Then File.Delete(strConfig)
+        MSettings.App_Data_Path = TempFolder()
         MSettings.SetupAppData()
+        MSettings.User_App_Data_Path = TempFolder()
         MSettings.ghtSettings = MSettings.SettingsGet()
         mblnSetUp = True
     End Sub
