@@ -199,7 +199,7 @@ Public Class GedcomReader
             If text Is Nothing Then Return Nothing
             mLineNumber += 1
             If mAnsel Then text = AnselToUnicode(text)
-        Loop While text.Trim.Length = 0
+        Loop While text.Trim(" "c, ControlChars.Tab, ChrW(26)).Length = 0      ' blank lines and a DOS end-of-file mark
 
         Dim m As Match = rxLine.Match(text)
         If Not m.Success Then

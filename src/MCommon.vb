@@ -907,9 +907,9 @@ Public Module MCommon
     End Function
 
     ''' <summary>
-    ''' Rebuilds tblPeople.AltSurnames of one person: the other surnames (by SurnameID) under which
-    ''' the person is linked in the documents and censuses, joined with " | ", without repeats and
-    ''' without the person's own surname.
+    ''' Rebuilds tblPeople.AltSurnames of one person: the other surnames of GetNameForms (married
+    ''' names and the surnames under which the person is linked in the documents and censuses),
+    ''' joined with " | ".
     ''' </summary>
     Public Sub UpdateAltSurnames(ByVal PersonID As Integer)
         Dim con As OleDbConnection = gclsDAClooz.Connection
@@ -918,7 +918,7 @@ Public Module MCommon
         Dim objStored As Object = cmd.ExecuteScalar
         If objStored Is Nothing Then Exit Sub
 
-        Dim strAlts As String = String.Join(" | ", GetNameForms(PersonID).ToArray(GetType(String)))
+        Dim strAlts As String = String.Join(" | ", CType(GetNameForms(PersonID).ToArray(GetType(String)), String()))
         If strAlts <> SetToString(objStored) Then
             cmd = New OleDbCommand("UPDATE tblPeople SET AltSurnames = ? WHERE PersonID = ?", con)
             cmd.Parameters.AddWithValue("AltSurnames", strAlts)
@@ -928,8 +928,9 @@ Public Module MCommon
     End Sub
 
     ''' <summary>
-    ''' The other surnames of a person: those of the document and census links, each once and
-    ''' without the person's own surname (compared without case), in the order found.
+    ''' The other surnames of a person: the married names (joined with "|" in tblPeople), then
+    ''' those of the document and census links, each once and without the person's own surname
+    ''' (compared without case), in the order found.
     ''' </summary>
     Public Function GetNameForms(ByVal PersonID As Integer) As ArrayList
         Dim astrTables() As String = {"tblPeopleFileLink", "tblPeopleFileLinkAllCensus", "tblPeopleFileLinkCANCensus", _
@@ -939,11 +940,26 @@ Public Module MCommon
             "tblPeopleFileLinkUSCensus_C", "tblPeopleFileLinkUSCensus_D", "tblPeopleFileLinkUSCensus_E", _
             "tblPeopleFileLinkUSCensus_F"}
         Dim con As OleDbConnection = gclsDAClooz.Connection
-        Dim cmd As New OleDbCommand("SELECT Surname FROM tblPeople WHERE PersonID = ?", con)
+        Dim cmd As New OleDbCommand("SELECT Surname, MarriedNames FROM tblPeople WHERE PersonID = ?", con)
         cmd.Parameters.AddWithValue("@PersonID", PersonID)
-        Dim strOwn As String = SetToString(cmd.ExecuteScalar).Trim
+        Dim strOwn As String = ""
         Dim lstNames As New ArrayList
-        Dim rdr As OleDbDataReader
+        Dim AddName = Sub(strForm As String)
+                          Dim strName As String = strForm.Trim
+                          If strName = "" OrElse strName.ToUpper = strOwn.ToUpper Then Return
+                          If Not lstNames.Cast(Of String).Any(Function(n As String) n.ToUpper = strName.ToUpper) Then lstNames.Add(strName)
+                      End Sub
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader
+        Try
+            If rdr.Read Then
+                strOwn = SetToString(rdr(0)).Trim
+                For Each strMarried As String In SetToString(rdr(1)).Split("|"c)
+                    AddName(strMarried)
+                Next
+            End If
+        Finally
+            rdr.Close()
+        End Try
         For Each strTable As String In astrTables
             cmd = New OleDbCommand("SELECT tblSurname.Surname FROM " & strTable & " INNER JOIN tblSurname ON " & strTable & _
                                    ".SurnameID = tblSurname.SurnameID WHERE " & strTable & ".PersonID = ?", con)
@@ -951,9 +967,7 @@ Public Module MCommon
             rdr = cmd.ExecuteReader
             Try
                 While rdr.Read
-                    Dim strName As String = SetToString(rdr(0)).Trim
-                    If strName = "" OrElse strName.ToUpper = strOwn.ToUpper Then Continue While
-                    If Not lstNames.Cast(Of String).Any(Function(n As String) n.ToUpper = strName.ToUpper) Then lstNames.Add(strName)
+                    AddName(SetToString(rdr(0)))
                 End While
             Finally
                 rdr.Close()

@@ -419,10 +419,9 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
 
 
                     'Sort original line by CR/LF
-                    Lines = originalline.Split(vbCrLf)
-                    ' Split receives only the first character of vbCrLf, so pieces are cut at
-                    ' CR. Each piece after the first starts with LF, which is stripped below.
-                    ' The piece after the final CRLF becomes empty.
+                    Lines = originalline.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+                    ' The record was gathered with AppendLine, whose line end is the system's (CRLF
+                    ' or LF), so both are cut. The piece after the final line end becomes empty.
                     UB = Lines.GetUpperBound(0)
                     For I = 0 To UB
                         If Lines(I).StartsWith(vbLf) Then Lines(I) = Lines(I).Substring(1).Trim
@@ -548,7 +547,8 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
                     If names.Count > 0 Then
 
                         For I2 = 0 To names.Count - 1
-                            swCloozGEDCOM.WriteLine(names.Item(I2).Print)
+                            ' Print ends with its own line end.
+                            swCloozGEDCOM.Write(names.Item(I2).Print)
                         Next I2
 
                     End If
@@ -615,7 +615,7 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
 
 
                     'Sort original line by CR/LF
-                    Lines = originalline.Split(vbCrLf)
+                    Lines = originalline.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
                     UB = Lines.GetUpperBound(0)
                     For I = 0 To UB
                         If Lines(I).StartsWith(vbLf) Then Lines(I) = Lines(I).Substring(1).Trim

@@ -367,7 +367,8 @@ Partial Public Class cLegacyDataAccess
                 udtPerson.PersonID = IIf(IsDBNull(dr("PersonID")), "", dr("PersonID"))
                 ' An empty or "0" UniqueID means the person has no record in Legacy yet.
                 udtPerson.UniqueID = IIf(IsDBNull(dr("SyncUniqueID")), "", dr("SyncUniqueID"))
-                udtPerson.LinkedID = IIf(IsDBNull(dr("SyncID")), "", dr("SyncID"))
+                ' The grid pads the ID with spaces for sorting; the ID itself has none.
+                udtPerson.LinkedID = CStr(IIf(IsDBNull(dr("SyncID")), "", dr("SyncID"))).Trim
                 udtPerson.AlternatePersonID = IIf(IsDBNull(dr("AlternatePersonID")), "", dr("AlternatePersonID"))
                 udtPerson.Surname = QuoteDoubler(IIf(IsDBNull(dr("Surname")), "", dr("Surname")))
                 udtPerson.Given = QuoteDoubler(IIf(IsDBNull(dr("Given")), "", dr("Given")))

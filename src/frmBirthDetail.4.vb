@@ -224,8 +224,8 @@ Partial Public Class frmBirthDetail
             ilngDocID = oCDB.DocumentUpdate(CBLDoc.DocTypeEnum.dtBirthRecord, mudtPFLDocument)
             ' Reached only when DocumentUpdate returns without an exception. Clearing
             ' mblnValueChange next stops the Closing handler from asking to save again.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch oExcept As Exception
             ' Errors from FormDataGet or DocumentUpdate end here. DialogResult and mblnValueChange
             ' then keep their earlier values.

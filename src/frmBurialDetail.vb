@@ -422,10 +422,10 @@ Public Class frmBurialDetail
             ' Update data
             lintReturn = lclsCBLDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtFuneralRecord, mudtPFLDocument)
 
-            DialogResult = DialogResult.OK
             ' This is cleared so the Closing handler that follows does not offer to save a second
             ' time.
             mblnValueChange = False
+            DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

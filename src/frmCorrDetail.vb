@@ -164,10 +164,10 @@ Public Class frmCorrDetail
             'Update data with the form fields' values
             FormDataGet()
             clsDoc = New CBLDoc
-            lngDocumentID = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
-            Me.DialogResult = DialogResult.OK
+            lngDocumentID = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtCorrespondence, mudtPFLDocument)
             'Signal that no value change is in progress, no unsaved data are on the form
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message, _

@@ -6,8 +6,8 @@ Partial Public Class frmDBUpgrade
 
 
     Private WithEvents clsDBUpgrade As cDBUpgrade
-    Private WithEvents mclsUpgradeTimer As Timer
-    Private WithEvents mclsInitializeTimer As Timer
+    Private WithEvents mclsUpgradeTimer As New Timer
+    Private WithEvents mclsInitializeTimer As New Timer
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -227,7 +227,7 @@ Partial Public Class frmDBUpgrade
     ''' The mode must be set before ShowDialog. The 100 ms timer lets the dialog appear before the
     ''' long work starts. Any other mode starts nothing.
     ''' </summary>
-    Private Sub frmDBUpgrade_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmDBUpgrade_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If mstrMode = "Upgrade" Then
             mclsUpgradeTimer.Interval = 100
             mclsUpgradeTimer.Enabled = True

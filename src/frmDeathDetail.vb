@@ -389,12 +389,12 @@ Partial Public Class frmDeathDetail
         Try
             Dim clsCBL As New CBLDoc
             FormDataGet()
-            Dim i As Integer = clsCBL.DocumentUpdate(DocTypeEnum.dtTaxRecord, mudtPFLDocument)
+            Dim i As Integer = clsCBL.DocumentUpdate(DocTypeEnum.dtDeathRecord, mudtPFLDocument)
 
 
-            DialogResult = DialogResult.OK
             ' Cleared only after a successful update, so a failed write still counts as unsaved.
             mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
             "Source: " & ex.TargetSite.ReflectedType.Name & _

@@ -454,9 +454,9 @@ Partial Public Class frmDeedBusDetail
 
             ' On success the form reports OK and the pending-edit flag is cleared, so closing does
             ' not prompt.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
             mblnValueChange = False         'set the value to false before showing the form
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch objException As Exception
 

@@ -312,10 +312,10 @@ Public Class frmDeedDetail
 
             ' The controls are copied into the record before it is written.
             FormDataGet()
-            lintError = cls2Doc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
+            lintError = cls2Doc.DocumentUpdate(CBLDoc.DocTypeEnum.dtDeed, mudtPFLDocument)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbCrLf & "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")

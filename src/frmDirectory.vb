@@ -458,9 +458,6 @@ Public Class frmDirectory
                     End If
                 End If
 
-                ' Setting DialogResult on a form shown with ShowDialog closes it once this handler
-                ' returns.
-                Me.DialogResult = DialogResult.OK
                 Me.SaveLayout()
                 ' The record already exists, because add mode inserts it when the form opens, so
                 ' the save is always an update. This also makes frmDirectorys_Closing see an

@@ -149,8 +149,8 @@ Public Class frmDirectoryBusDetail
             lngResult = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
             ' DialogResult is set to OK before the Finally block closes the form, so the Closing
             ' handler applies the company name check.
-            DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
 
             mblnDataSavedWithError = True

@@ -147,9 +147,9 @@ Public Class frmDirectoryBusDetailFarm
             clsDoc = New CBLDoc
             lRetVal = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
         Finally

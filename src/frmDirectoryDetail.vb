@@ -239,8 +239,8 @@ Public Class frmDirectoryDetail
             mudtSubst = FormDataGet()
             Dim objCensus As New CBLCensus()
             Dim iResult As Int32 = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
-            DialogResult = DialogResult.OK
             mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                     "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & ControlChars.CrLf & _

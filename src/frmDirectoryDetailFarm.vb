@@ -191,9 +191,9 @@ Public Class frmDirectoryDetailFarm
 
 
             obsRetVal = objDoc.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
-            Me.DialogResult = DialogResult.OK
             ' The flag is cleared so the Close in Finally does not ask to save again.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch excExc As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                     "Source: " & excExc.TargetSite.ReflectedType.Name & "." & excExc.TargetSite.Name & _

@@ -285,10 +285,10 @@ Public Class frmDirectoryDetailReligious
             clsSubst = New CBLCensus
             iRet = clsSubst.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared after a successful save so the Closing handler triggered by Close below does
             ' not offer to save again.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _

@@ -189,8 +189,8 @@ Public Class frmDirectoryDetailSchool
 
             iResult = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, CObj(mudtSubst))
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _

@@ -473,9 +473,6 @@ Partial Public Class frmDocument
                         End If
                     End If
                 End If
-                ' On a modal form, setting DialogResult closes it once this handler returns. That
-                ' still happens if a later step raises and the Catch reports the error.
-                Me.DialogResult = Windows.Forms.DialogResult.OK
                 SaveLayout()
 
                 ' On Add the document row was already inserted when the form opened, so saving is
@@ -490,6 +487,8 @@ Partial Public Class frmDocument
                 ' ask to save a second time.
                 mblnValueChange = False
                 Me.DigitalFilesView.ValueChange = False
+                ' Set once saved: setting it runs the Closing handler at once on a modal form.
+                Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             End If
         Catch oEx As System.Data.OleDb.OleDbException

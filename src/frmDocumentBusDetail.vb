@@ -300,9 +300,9 @@ Public Class frmDocumentBusDetail
             ' DetailData.
             mudtDocBusDetails = updItemData
             'Update Success. Now close the detail form.
-            Me.DialogResult = DialogResult.OK
             'Form is saved now so changes are all saved
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _

@@ -378,11 +378,11 @@ Public Class frmDocumentDetail
             Dim intResult As Integer
             'using the enumerator activate the personForm before calling this routine.
             FormDataGet()
-            intResult = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
+            intResult = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtGenericDocument, mudtPFLDocument)
             ' Setting DialogResult and clearing the flag lets the following close pass the Closing
             ' checks without a save prompt.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & _

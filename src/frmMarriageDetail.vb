@@ -337,11 +337,11 @@ Public Class frmMarriageDetail
             Dim clsDoc As CBLDoc = New CBLDoc()
 
             FormDataGet()
-            intNewID = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
+            intNewID = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtMarriageRecord, mudtPFLDocument)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Close that follows does not prompt about unsaved data.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

@@ -358,9 +358,9 @@ Public Class frmNaturalizeDetail
             ' FormDataGet must run first. It copies the controls into mudtPFLDocument, which
             ' DocumentUpdate then sends.
             FormDataGet()
-            iRet = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
-            DialogResult = Windows.Forms.DialogResult.OK
+            iRet = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtNaturalization, mudtPFLDocument)
             mblnValueChange = False
+            DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")

@@ -340,11 +340,11 @@ Partial Public Class frmPassengerDetail
 
             ' Get all form data. 
             FormDataGet()
-            lngDocID = objCBLDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLDocument)
-            Me.DialogResult = DialogResult.OK
+            lngDocID = objCBLDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtPassengerListLater, mudtPFLDocument)
             ' Cleared only after DocumentUpdate returns. If it throws, the flag stays set and
             ' closing still warns about unsaved data.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")

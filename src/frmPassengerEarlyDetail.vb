@@ -255,8 +255,8 @@ Public Class frmPassengerEarlyDetail
             ' The record object is the one loaded in ShowModal, updated in place by FormDataGet.
             Value = lclsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtPassengerListEarly, mudtPFLDocument)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
 

@@ -318,13 +318,14 @@ Partial Public Class frmReport
                 If ds.Tables(0).Rows.Count > 0 Then
 
                     For Each row As DataRow In ds.Tables(0).Rows
-                        sParameter += row(0) & ","
+                        If Not IsDBNull(row(0)) Then sParameter += row(0) & ","
                     Next row
                     If sParameter.EndsWith(",") Then
                         sParameter = sParameter.Substring(0, sParameter.Length - 1)
                     End If
-                Else
-                    ' An empty first result still leaves a value inside IN (...), so the second
+                End If
+                If sParameter = "" Then
+                    ' With no event ID found a value is still put inside IN (...), so the second
                     ' query stays well formed.
                     sParameter = "-1"
                 End If

@@ -1123,7 +1123,6 @@ Partial Public Class frmReport
         'AltIDComboBox
         '
         Me.AltIDComboBox.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
-        UiComboBoxItem1.FormatStyle.Alpha = 0
         UiComboBoxItem1.Text = "Clooz Alternate ID"
         UiComboBoxItem1.Value = 0
         Me.AltIDComboBox.Items.AddRange(New Janus.Windows.EditControls.UIComboBoxItem() {UiComboBoxItem1})

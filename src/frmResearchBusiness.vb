@@ -356,9 +356,9 @@ Public Class frmResearchBusiness
             ' save/update record
             Dim iRet As Integer = ogenDoc1.DocumentBusinessUpdate(DocTypeEnum.dtDirBusPopulation, mudtDocBusDetails)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' reset value change
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

@@ -308,9 +308,9 @@ Public Class frmResearchPeople
             lobjDocument = mudtPFLDocument
             lintReturn = lclsDocument.DocumentUpdate(CBLDoc.DocTypeEnum.dtGenericDocument, lobjDocument)
             mudtPFLDocument = lobjDocument
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared only after DocumentUpdate returns. If it throws, the flag keeps its value.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _

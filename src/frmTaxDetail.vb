@@ -224,8 +224,8 @@ Public Class frmTaxDetail
             Dim newID As Integer
             newID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
 
-            Me.DialogResult = DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
         Finally

@@ -269,10 +269,10 @@ Public Class frmTitheDetail
             oCensus = New CBLCensus
             lngRtn = oCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
             ' Set before Close so the Closing handler applies the name rule to this save.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             'No value change
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch objException As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf _

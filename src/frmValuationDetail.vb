@@ -234,8 +234,8 @@ Public Class frmValuationDetail
             Dim udtCB As CBLCensus = New CBLCensus
             Dim lngResult As Integer
             lngResult = udtCB.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
-            DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            DialogResult = Windows.Forms.DialogResult.OK
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                    "Source: " & exc.TargetSite.ReflectedType.Name & "." & _

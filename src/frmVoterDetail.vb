@@ -259,9 +259,9 @@ Public Class frmVoterDetail
             mudtSubst = FormDataGet()
             Dim clsCensus As New CBLCensus
             n = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
-            DialogResult = DialogResult.OK
             ' Cleared so the Closing handler does not ask to save again.
             mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         Finally

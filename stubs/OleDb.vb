@@ -493,7 +493,7 @@ Namespace Global.System.Data.OleDb
                         cmd.Parameters.Add(New SqliteParameter("@p" & i.ToString(), ToSqlite(mParams(i).Value)))
                     Next
                     Using r As SqliteDataReader = cmd.ExecuteReader(behavior And (CommandBehavior.KeyInfo Or CommandBehavior.SchemaOnly))
-                        Return New OleDbDataReader(Me, r, behavior, If(plan.IsSelect, -1, 0))
+                        Return New OleDbDataReader(Me, r, behavior, If(plan.IsSelect, -1, 0), plan.Aliases)
                     End Using
                 End Using
             Catch ex As SqliteException

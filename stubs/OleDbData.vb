@@ -26,7 +26,7 @@ Namespace Global.System.Data.OleDb
         Private mRow As Integer = -1
         Private mClosed As Boolean
 
-        Friend Sub New(ByVal command As OleDbCommand, ByVal r As SqliteDataReader, ByVal behavior As CommandBehavior, ByVal records As Integer)
+        Friend Sub New(ByVal command As OleDbCommand, ByVal r As SqliteDataReader, ByVal behavior As CommandBehavior, ByVal records As Integer, Optional ByVal aliases As Dictionary(Of Integer, String) = Nothing)
             mCommand = command
             mBehavior = behavior
             Dim n As Integer = If(r Is Nothing, 0, r.VisibleFieldCount)
@@ -40,7 +40,7 @@ Namespace Global.System.Data.OleDb
             Next
             If r IsNot Nothing Then
                 If (behavior And (CommandBehavior.KeyInfo Or CommandBehavior.SchemaOnly)) <> 0 Then mSchema = r.GetSchemaTable()
-                QualifyRepeatedNames(r)
+                QualifyRepeatedNames(r, aliases)
                 If (behavior And CommandBehavior.SchemaOnly) = 0 Then
                     While r.Read()
                         Dim row(n - 1) As Object
@@ -65,8 +65,11 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
-        ''' <summary>Columns of one name from two tables (SELECT * over a join) are named table.column, as Jet named them.</summary>
-        Private Sub QualifyRepeatedNames(ByVal r As SqliteDataReader)
+        ''' <summary>
+        ''' Columns of one name from two tables (SELECT * over a join) are named table.column, as Jet named them;
+        ''' a column the select list names with AS keeps that name.
+        ''' </summary>
+        Private Sub QualifyRepeatedNames(ByVal r As SqliteDataReader, ByVal aliases As Dictionary(Of Integer, String))
             Dim seen As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Dim repeated As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             For Each s As String In mNames
@@ -81,6 +84,7 @@ Namespace Global.System.Data.OleDb
                 Next
                 If tables.Count < 2 OrElse tables.Contains("") Then Continue For
                 For i As Integer = 0 To mNames.Length - 1
+                    If aliases IsNot Nothing AndAlso aliases.ContainsKey(i) Then Continue For
                     If String.Equals(mNames(i), name, StringComparison.OrdinalIgnoreCase) Then mNames(i) = schema.Rows(i)("BaseTableName").ToString() & "." & mNames(i)
                 Next
             Next

@@ -51,6 +51,8 @@ Namespace Global.System.Data.OleDb
         Public Table As String
         Public Item As String
         Public Definition As String
+        ' the columns the outermost select list names with AS, by position (those before any *)
+        Public Aliases As New Dictionary(Of Integer, String)
     End Class
 
     Friend Class JetExpr
@@ -107,6 +109,7 @@ Namespace Global.System.Data.OleDb
                 Case Else
                     If first = "UPDATE" Then j.RewriteUpdateJoin()
                     p.IsSelect = (first = "SELECT" OrElse (j.mPos < j.mToks.Count AndAlso j.mToks(j.mPos).IsOp("(")))
+                    If first = "SELECT" Then j.ReadAliases(p.Aliases)
                     p.Sql = j.Seq(False)
                     If j.mPos < j.mToks.Count Then Throw OleDbException.Syntax(text)
             End Select
@@ -288,6 +291,22 @@ Namespace Global.System.Data.OleDb
             If Not AtEnd() Then mPos += 1
         End Sub
 
+        ''' <summary>The columns the select list at mPos names with AS, by position, up to the first * or FROM.</summary>
+        Private Sub ReadAliases(ByVal aliases As Dictionary(Of Integer, String))
+            Dim depth As Integer = 0
+            Dim column As Integer = 0
+            For i As Integer = mPos + 1 To mToks.Count - 2
+                Dim t As JetTok = mToks(i)
+                If t.IsOp("(") Then depth += 1
+                If t.IsOp(")") Then depth -= 1
+                If depth = 0 Then
+                    If t.IsOp("*") OrElse t.Upper() = "FROM" Then Return
+                    If t.IsOp(",") Then column += 1
+                    If t.Upper() = "AS" Then aliases(column) = mToks(i + 1).Text
+                End If
+            Next
+        End Sub
+
 #End Region
 
 #Region "Statements"
@@ -435,36 +454,62 @@ Namespace Global.System.Data.OleDb
             Return sb.ToString()
         End Function
 
-        ''' <summary>UPDATE a INNER JOIN b ON c SET … WHERE w  →  UPDATE a SET … FROM b WHERE (c) AND (w)</summary>
+        ''' <summary>
+        ''' UPDATE a INNER JOIN b ON c [INNER JOIN d ON e] SET … WHERE w  →  UPDATE a SET … FROM b, d WHERE (c) AND (e) AND (w);
+        ''' brackets round the first join, (a INNER JOIN b ON c) INNER JOIN d ON e, change nothing in an inner join and go.
+        ''' </summary>
         Private Sub RewriteUpdateJoin()
+            While mPos + 1 < mToks.Count AndAlso mToks(mPos + 1).IsOp("(")
+                Dim level As Integer = 0, close As Integer = -1
+                For k As Integer = mPos + 1 To mToks.Count - 1
+                    If mToks(k).IsOp("(") Then level += 1
+                    If mToks(k).IsOp(")") Then level -= 1
+                    If level = 0 Then close = k : Exit For
+                Next
+                If close < 0 Then Return
+                mToks.RemoveAt(close)
+                mToks.RemoveAt(mPos + 1)
+            End While
             Dim depth As Integer = 0
-            Dim joinAt As Integer = -1, onAt As Integer = -1, setAt As Integer = -1, whereAt As Integer = -1
+            Dim targetEnd As Integer = -1, setAt As Integer = -1, whereAt As Integer = -1
+            Dim tables As New List(Of List(Of JetTok)), conds As New List(Of List(Of JetTok))
+            Dim part As List(Of JetTok) = Nothing
             For k As Integer = mPos + 1 To mToks.Count - 1
                 Dim t As JetTok = mToks(k)
                 If t.IsOp("(") Then depth += 1
                 If t.IsOp(")") Then depth -= 1
-                If depth <> 0 Then Continue For
                 Dim u As String = t.Upper()
-                If setAt < 0 Then
-                    If joinAt < 0 AndAlso (u = "INNER" OrElse u = "JOIN") Then joinAt = k
-                    If u = "ON" Then onAt = k
-                    If u = "SET" Then setAt = k
-                ElseIf u = "WHERE" AndAlso whereAt < 0 Then
+                If depth = 0 AndAlso setAt < 0 Then
+                    If u = "SET" Then setAt = k : Continue For
+                    If u = "INNER" OrElse u = "JOIN" Then
+                        If targetEnd < 0 Then targetEnd = k
+                        part = Nothing
+                        If u = "JOIN" Then part = New List(Of JetTok) : tables.Add(part)
+                        Continue For
+                    End If
+                    If u = "ON" Then part = New List(Of JetTok) : conds.Add(part) : Continue For
+                ElseIf depth = 0 AndAlso u = "WHERE" AndAlso whereAt < 0 Then
                     whereAt = k
                 End If
+                If setAt < 0 AndAlso part IsNot Nothing Then part.Add(t)
             Next
-            If joinAt < 0 OrElse onAt < 0 OrElse setAt < 0 Then Return
-            Dim firstTable As Integer = joinAt + If(mToks(joinAt).Upper() = "INNER", 2, 1)
+            If tables.Count = 0 OrElse conds.Count = 0 OrElse setAt < 0 Then Return
             Dim r As New List(Of JetTok)
-            r.AddRange(mToks.GetRange(mPos, joinAt - mPos))
+            r.AddRange(mToks.GetRange(mPos, targetEnd - mPos))
             Dim stopSet As Integer = If(whereAt < 0, mToks.Count, whereAt)
             r.AddRange(mToks.GetRange(setAt, stopSet - setAt))
             r.Add(New JetTok(JetTokKind.Word, "FROM", 0))
-            r.AddRange(mToks.GetRange(firstTable, onAt - firstTable))
+            For i As Integer = 0 To tables.Count - 1
+                If i > 0 Then r.Add(New JetTok(JetTokKind.Op, ",", 0))
+                r.AddRange(tables(i))
+            Next
             r.Add(New JetTok(JetTokKind.Word, "WHERE", 0))
-            r.Add(New JetTok(JetTokKind.Op, "(", 0))
-            r.AddRange(mToks.GetRange(onAt + 1, setAt - onAt - 1))
-            r.Add(New JetTok(JetTokKind.Op, ")", 0))
+            For i As Integer = 0 To conds.Count - 1
+                If i > 0 Then r.Add(New JetTok(JetTokKind.Word, "AND", 0))
+                r.Add(New JetTok(JetTokKind.Op, "(", 0))
+                r.AddRange(conds(i))
+                r.Add(New JetTok(JetTokKind.Op, ")", 0))
+            Next
             If whereAt >= 0 Then
                 r.Add(New JetTok(JetTokKind.Word, "AND", 0))
                 r.Add(New JetTok(JetTokKind.Op, "(", 0))

@@ -314,6 +314,30 @@ Namespace Global.Janus.Windows.EditControls
                 Tips.SetToolTip(Me, value)
             End Set
         End Property
+
+        ''' <summary>
+        ''' A modal form takes the button's DialogResult before the Click handlers and closes after
+        ''' them, as on Windows. Mono's Form runs its Closing handlers the moment DialogResult is
+        ''' set, before the handlers had saved, so the value is put in Mono's field and set through
+        ''' the property (which closes) once the handlers have run and left it.
+        ''' </summary>
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            Dim frm As Form = FindForm()
+            Dim result As DialogResult = DialogResult
+            Dim fld As Reflection.FieldInfo = GetType(Form).GetField("dialog_result", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If frm Is Nothing OrElse result = DialogResult.None OrElse Not frm.Modal OrElse fld Is Nothing Then
+                MyBase.OnClick(e)
+                Return
+            End If
+            fld.SetValue(frm, result)
+            DialogResult = DialogResult.None
+            Try
+                MyBase.OnClick(e)
+            Finally
+                DialogResult = result
+            End Try
+            If frm.Visible AndAlso frm.DialogResult <> DialogResult.None Then frm.DialogResult = frm.DialogResult
+        End Sub
     End Class
 
     Public Class UICheckBox

@@ -1,7 +1,7 @@
 ' Stand-in for the Janus explorer bar (namespace Janus.Windows.ExplorerBar), which no package source here serves: a
 ' scrolling Panel that shows its groups as header buttons, with the items of an expanded group below as links (or
-' plain labels), and raises ItemClick, GroupExpanding and GroupExpanded when the user clicks them. Only the members
-' the program uses.
+' plain labels), and raises ItemClick when the user clicks an item, GroupExpanding and GroupExpanded when a group is
+' expanded (by a click or by code). Only the members the program uses.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -168,15 +168,23 @@ Namespace Global.Janus.Windows.ExplorerBar
             End Set
         End Property
 
-        ''' <summary>Shows or hides the group's items (set by code: no events).</summary>
+        ''' <summary>Shows or hides the group's items; expanding raises the bar's GroupExpanding and GroupExpanded.</summary>
         Public Property Expanded As Boolean
             Get
                 Return mExpanded
             End Get
             Set(ByVal value As Boolean)
-                mExpanded = value : Changed()
+                If value AndAlso Not mExpanded AndAlso mBar IsNot Nothing Then
+                    mBar.Expand(Me)
+                Else
+                    mExpanded = value : Changed()
+                End If
             End Set
         End Property
+
+        Friend Sub SetExpanded()
+            mExpanded = True : Changed()
+        End Sub
 
         Friend Sub Changed()
             If mBar IsNot Nothing Then mBar.Changed()
@@ -314,14 +322,15 @@ Namespace Global.Janus.Windows.ExplorerBar
         ''' collapses it.</summary>
         Private Sub Header_Click(ByVal sender As Object, ByVal e As EventArgs)
             Dim g As ExplorerBarGroup = CType(CType(sender, Control).Tag, ExplorerBarGroup)
-            If g.Expanded Then
-                g.Expanded = False
-                Return
-            End If
+            g.Expanded = Not g.Expanded
+        End Sub
+
+        ''' <summary>Expands a group unless a GroupExpanding handler cancels it.</summary>
+        Friend Sub Expand(ByVal g As ExplorerBarGroup)
             Dim a As New GroupCancelEventArgs(g)
             RaiseEvent GroupExpanding(Me, a)
             If a.Cancel Then Return
-            g.Expanded = True
+            g.SetExpanded()
             RaiseEvent GroupExpanded(Me, New GroupEventArgs(g))
         End Sub
 

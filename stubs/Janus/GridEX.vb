@@ -406,7 +406,9 @@ Namespace Global.Janus.Windows.GridEX
             End Get
         End Property
 
+        ''' <summary>Adds a sort key; a key already on the same column gives way to it (a column sorts one way).</summary>
         Public Function Add(ByVal sortKey As GridEXSortKey) As GridEXSortKey
+            mList.RemoveAll(Function(k) k.Column Is sortKey.Column)
             mList.Add(sortKey) : Changed()
             Return sortKey
         End Function
@@ -1861,7 +1863,8 @@ Namespace Global.Janus.Windows.GridEX
         End Sub
 
         Private Sub mView_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mView.SelectionChanged
-            If mBusy = 0 Then OnSelectionChanged(e)
+            ' The rows are cleared when the grid is disposed; that is no change of selection.
+            If mBusy = 0 AndAlso Not Disposing Then OnSelectionChanged(e)
         End Sub
 
         Protected Overridable Sub OnSelectionChanged(ByVal e As EventArgs)
