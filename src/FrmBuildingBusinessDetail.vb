@@ -123,6 +123,10 @@ Public Class frmBuildingBusinessDetail
   End Sub
 
   Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    ' Setting DialogResult closes the dialog, and the Closing handler may still cancel it; a
+    ' further Close would close it unchecked where setting DialogResult runs the Closing handler
+    ' at once (Mono). DataFromFormSaved shows and swallows its own errors, so DialogResult is set
+    ' to OK even after a failed save.
     Try
       DataFromFormSaved()
       Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -130,10 +134,6 @@ Public Class frmBuildingBusinessDetail
       MsgBox("Project Name: CLOOZ." & vbNewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
              "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-    Finally
-      ' Closes in every case; DataFromFormSaved shows and swallows its own errors, so DialogResult
-      ' is set to OK even after a failed save.
-      Me.Close()
     End Try
 
   End Sub

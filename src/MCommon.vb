@@ -1229,16 +1229,26 @@ Public Module MCommon
     End Function
 
     ''' <summary>
-    ''' Opens a file or a web address with the program the system uses for it.
+    ''' Opens a file or a web address with the program the system uses for it: the shell on
+    ''' Windows, xdg-open elsewhere (Mono's shell start runs programs only), handed a path with
+    ''' forward slashes.
     ''' </summary>
     Public Sub DisplayImage(ByVal FilePath As String)
-        Process.Start(FilePath)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            If Not IsWebAddress(FilePath) Then FilePath = FilePath.Replace("\"c, "/"c)
+            Dim psiOpener As New ProcessStartInfo("xdg-open", "'" & FilePath.Replace("'", "'\''") & "'")
+            psiOpener.UseShellExecute = False
+            Process.Start(psiOpener)
+        Else
+            Process.Start(FilePath)
+        End If
     End Sub
 
     ''' <summary>
     ''' Reads the default value of HKCR\HTTP\shell\open\command, lowercases it and strips quotes. For
     ''' example, "C:\B\b.exe" -1 "%1" becomes c:\b\b.exe -1 %1. The text after the last ".exe" is then
-    ''' cut off. Any failure returns an empty string.
+    ''' cut off. Any failure returns an empty string; outside Windows, where no browser is registered
+    ''' there, it returns the desktop's opener xdg-open, which starts the browser.
     ''' </summary>
     Public Function getDefaultBrowser() As String
         ' Code examples found at: http://www.codeproject.com/gen/design/openwith.asp
@@ -1259,6 +1269,7 @@ Public Module MCommon
                 key.Close()
             End If
         End Try
+        If browser = "" AndAlso Environment.OSVersion.Platform = PlatformID.Unix Then browser = "xdg-open"
         Return browser
     End Function
 

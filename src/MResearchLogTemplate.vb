@@ -81,16 +81,13 @@ Module MResearchLogTemplate
             Return
         End If
 
-        ' Tax, Irish valuation, Irish tithe and voters list records match here, so they open
-        ' frmDirectory under the census-substitute view.
+        ' Directories and tax records open frmDirectory, as the explorer opens them; Irish
+        ' valuation, Irish tithe and voters list records go on to frmDocument below.
         If DocType = CBLDoc.DocTypeEnum.dtDirPopulation Or _
         DocType = CBLDoc.DocTypeEnum.dtDirReligious Or _
             DocType = CBLDoc.DocTypeEnum.dtDirFarm Or _
             DocType = CBLDoc.DocTypeEnum.dtDirSchool Or _
-            DocType = CBLDoc.DocTypeEnum.dtTaxRecord Or _
-            DocType = CBLDoc.DocTypeEnum.dtIrishValuation Or _
-            DocType = CBLDoc.DocTypeEnum.dtIrishTithe Or _
-            DocType = CBLDoc.DocTypeEnum.dtVotersList Then
+            DocType = CBLDoc.DocTypeEnum.dtTaxRecord Then
             Dim frm As New frmDirectory
             frm.ShowModal(DocType, frmMain.enmActionTypes.atAdd, -1)
             genmViewType = CBLCommon.enmViewTypes.vtCensusSubst

@@ -306,8 +306,7 @@ Partial Public Class cGEDCOMDataAccess
                     '   Do we really need to create another person here???
                     .PersonID = CStr(IIf(IsDBNull(ListRow("PersonID")), "", ListRow("PersonID").ToString))
                     .UniqueID = CStr(IIf(IsDBNull(ListRow("SyncUniqueID")), "", ListRow("SyncUniqueID")))
-                    ' The grid pads the ID with spaces for sorting; the ID itself has none.
-                    .LinkedID = CStr(IIf(IsDBNull(ListRow("SyncID")), "", ListRow("SyncID"))).Trim
+                    .LinkedID = CStr(IIf(IsDBNull(ListRow("SyncID")), "", ListRow("SyncID")))
                     .AlternatePersonID = CStr(IIf(IsDBNull(ListRow("AlternatePersonID")), "", ListRow("AlternatePersonID")))
                     .Surname = CStr(IIf(IsDBNull(ListRow("Surname")), "", ListRow("Surname")))
                     .IncSurname = True

@@ -367,8 +367,7 @@ Partial Public Class cLegacyDataAccess
                 udtPerson.PersonID = IIf(IsDBNull(dr("PersonID")), "", dr("PersonID"))
                 ' An empty or "0" UniqueID means the person has no record in Legacy yet.
                 udtPerson.UniqueID = IIf(IsDBNull(dr("SyncUniqueID")), "", dr("SyncUniqueID"))
-                ' The grid pads the ID with spaces for sorting; the ID itself has none.
-                udtPerson.LinkedID = CStr(IIf(IsDBNull(dr("SyncID")), "", dr("SyncID"))).Trim
+                udtPerson.LinkedID = IIf(IsDBNull(dr("SyncID")), "", dr("SyncID"))
                 udtPerson.AlternatePersonID = IIf(IsDBNull(dr("AlternatePersonID")), "", dr("AlternatePersonID"))
                 udtPerson.Surname = QuoteDoubler(IIf(IsDBNull(dr("Surname")), "", dr("Surname")))
                 udtPerson.Given = QuoteDoubler(IIf(IsDBNull(dr("Given")), "", dr("Given")))

@@ -214,8 +214,8 @@ Public Class cMediaTreeRecord
         Dim fname As String
         Dim lvl As Integer
         Dim ra As cMediaTreeRecord
-        'we split on the backslash
-        Dim retvals() As String = filepath.Split(New String() {"\"}, StringSplitOptions.RemoveEmptyEntries)
+        'we split on the backslash, and on the slash of the paths of this system
+        Dim retvals() As String = filepath.Split(New String() {"\", IO.Path.DirectorySeparatorChar}, StringSplitOptions.RemoveEmptyEntries)
         cnt = retvals.Length
         If cnt = 0 Then
             ' An empty path, or one of only backslashes, ends up here; the tree is left unchanged.

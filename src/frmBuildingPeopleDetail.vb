@@ -178,8 +178,9 @@ Public Class frmBuildingPeopleDetail
     Private Sub btnExit_Click(ByVal sender As Object, _
                               ByVal e As System.EventArgs) _
                               Handles UiButton1.Click
-        ' DataFromFormSaved shows its own errors and does not rethrow. Close is in Finally, so a
-        ' close is always attempted and the Closing handler may still cancel it.
+        ' DataFromFormSaved shows its own errors and does not rethrow. Setting DialogResult closes
+        ' the dialog, and the Closing handler may still cancel it (a further Close would close it
+        ' unchecked where setting DialogResult runs the Closing handler at once, as under Mono).
         Try
             DataFromFormSaved()
             'Sets changes flag
@@ -190,8 +191,6 @@ Public Class frmBuildingPeopleDetail
                           "Source: " & Exp.TargetSite.ReflectedType.Name & "." & Exp.TargetSite.Name & vbCrLf & _
                           "Description: " & Exp.Message, _
                           MsgBoxStyle.Critical, "Error")
-        Finally
-            Me.Close()
         End Try
     End Sub
 
@@ -254,10 +253,11 @@ Public Class frmBuildingPeopleDetail
 
             FormDataGet()
             intIndex = clsBuild.PFLDetailUpdate(CBLDoc.DocTypeEnum.dtBuilding, mudtPFLBuilding)
+            ' Cleared after a successful update, before DialogResult starts the close, so the
+            ' Closing handler does not ask to save again.
+            mblnValueChange = False
             'Sets changes flag
             Me.DialogResult = Windows.Forms.DialogResult.OK
-            ' Cleared after a successful update so the Closing handler does not ask to save again.
-            mblnValueChange = False
 
         Catch Exp As Exception
             MsgBox( _

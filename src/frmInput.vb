@@ -23,18 +23,12 @@ Public Class frmInput
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         IsClosedOK = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         txtValue.Text = ""
-        Me.Hide()
-    End Sub
-    Private Sub frmInput_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Hiding instead of closing keeps the form alive, so the caller can still read txtValue
-        ' and IsClosedOK afterwards.
-        e.Cancel = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -329,9 +329,9 @@ Partial Public Class frmMain
     Private Sub mnuHelp_Support_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_Support.Click
         'brings an email task to set support
         Try
-            ' Process.Start hands the mailto URI to the shell, which opens the default mail
-            ' client. If no handler is registered, it throws and the Catch reports it.
-            Process.Start(URL_CLOOZ_SUPPORT)
+            ' DisplayImage hands the mailto URI to the system's opener, which opens the default
+            ' mail client. If no handler is registered, it throws and the Catch reports it.
+            DisplayImage(URL_CLOOZ_SUPPORT)
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _

@@ -256,8 +256,8 @@ Public Class frmMediaFixer
       _fileCheckCount = 0
       _progressUpdateCycle = 0
 
-      ' Backslash appended so the search path ends with a folder separator.
-      _SearchFolder = filename & "\"
+      ' The system's folder separator is appended so the search path ends with one.
+      _SearchFolder = filename & IO.Path.DirectorySeparatorChar
 
       '' make progress bar visible to show off total progress
       UiProgressBar1.Visible = True

@@ -163,11 +163,10 @@ Public Class frmPhotoBusDetail
     '/////////////////quit form////////////////////////////
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
-            ' Set before saving so the Closing handler sees OK and applies the name check. The
-            ' save runs before Close, so that check can keep the dialog open but comes after the
-            ' save.
-            Me.DialogResult = DialogResult.OK
             DataFromFormSaved()
+            ' Set once saved (setting it runs the Closing handler at once on a modal form), so that
+            ' handler sees OK and applies the name check after the save.
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                      "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _

@@ -216,10 +216,6 @@ Public Class frmReportView
     Public Sub ShowSelectedReport(ByVal FullPath As String, ByVal AltIDItem As Integer)
         Dim strSelection As String = FullPath.Substring(FullPath.LastIndexOf("\") + 1)
         Dim hsSelected As HashSet(Of String) = SelectedValues()
-        If hsSelected.Count = 0 Then
-            MsgBox("Please select at least one item from the list.", MsgBoxStyle.Critical, strSelection)
-            Return
-        End If
 
         Dim dt As DataTable = FamilyTable(FullPath)
         Dim strColumn As String = ""

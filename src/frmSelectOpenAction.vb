@@ -53,12 +53,12 @@ Public Class frmSelectOpenAction
             Me.menmOpenAction = OpenActionEnum.ExitApplication
         End If
         Me.mblnIsClosedOK = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Public Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.mblnIsClosedOK = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>

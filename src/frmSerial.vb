@@ -67,7 +67,7 @@ Public Class frmSerial
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         On Error Resume Next
-        System.Diagnostics.Process.Start("http://www.product-site.example/register/register.htm")
+        DisplayImage("http://www.product-site.example/register/register.htm")
         ' The click alone stores Registered = "True", which CheckRegistration accepts once the
         ' serial mode is Valid.
         ghtSettings("Registered") = "True"

@@ -54,14 +54,14 @@ Public Class frmTaxBusDetail
   End Property
 
   ''' <summary>
-  ''' ID selects the record to load. A CopyDataID of -1 means no copy. Form must be a frmDirectory,
-  ''' or the CType below throws.
+  ''' ID selects the record to load. A CopyDataID of -1 means no copy. Form is the frmDirectory or
+  ''' frmDocument that opens the detail.
   ''' </summary>
   Public Sub ShowModal(ByRef Form As Windows.Forms.Form, ByVal ID As Long, Optional ByVal CopyDataID As Integer = -1)
     Dim clsBusinessDocument As CBLDoc
     Dim udtBusinessDocument As BusinessDocumentDetail
 
-    mclsForm = CType(Form, frmDirectory)
+    mclsForm = TryCast(Form, frmDirectory)
 
     ' Handlers are attached before any control is filled. They are removed in Closing only when
     ' the close goes ahead.
@@ -242,14 +242,14 @@ Public Class frmTaxBusDetail
     Try
       mudtPFLBusinessDocument = FormDataGet()
 
-      ' DialogResult is set to OK before saving, so the name checks in Closing run on this path.
-      DialogResult = Windows.Forms.DialogResult.OK
-
       clsBusinessCensus = New CBLDoc
       lngReturn = clsBusinessCensus.DocumentBusinessUpdate(DocTypeEnum.dtTaxRecord, mudtPFLBusinessDocument)
 
       ' If the update throws, this line is skipped, and Closing may offer to save again.
       mblnValueChange = False
+      ' DialogResult is set to OK once saved (setting it runs Closing at once on a modal form), so
+      ' the name checks in Closing run on this path.
+      DialogResult = Windows.Forms.DialogResult.OK
 
     Catch ex As Exception
       MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
@@ -269,9 +269,9 @@ Public Class frmTaxBusDetail
                   "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
 
           mudtPFLBusinessDocument = Me.FormDataGet
-          Dim clsBusinessCensus As New CBLCensus
+          Dim clsBusinessCensus As New CBLDoc
           Dim lngReturn As Integer
-          lngReturn = clsBusinessCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLBusinessDocument)
+          lngReturn = clsBusinessCensus.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLBusinessDocument)
           DialogResult = Windows.Forms.DialogResult.OK
         End If
       End If

@@ -27,12 +27,12 @@ Public Class frmTaxDetail
     End Property
     ''' <summary>
     ''' Loads record ID, optionally takes some fields from CopyDataID, and shows the dialog modally.
-    ''' Form must be a frmDirectory.
+    ''' Form is the frmDirectory or frmDocument that opens the detail.
     ''' </summary>
     Public Overloads Sub ShowModal(ByRef Form As Form, ByVal ID As Long, Optional ByVal CopyDataID As Integer = -1)
         Dim clsCensus As CBLCensus
 
-        mclsForm = CType(Form, frmDirectory)
+        mclsForm = TryCast(Form, frmDirectory)
         MComboFly.AddHandlerToComboEditBox(Me, True)
         ' Combos must be bound before FormDataFill sets their SelectedValue.
         Me.ControlsInit()

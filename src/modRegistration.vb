@@ -249,8 +249,8 @@ Friend Module modRegistration
         lngYear = lngYear + 2000
         Dim dtFinalDay As New Date(lngYear, lngMonth, lngDay)
         lngYear = lngYear + 1
-        ' The licence ends one year past the serial's date. A 29 February date throws here.
-        Dim dtBuild As New Date(lngYear, lngMonth, lngDay)
+        ' The licence ends one year past the serial's date (a 29 February date on 28 February).
+        Dim dtBuild As Date = dtFinalDay.AddYears(lngYear - dtFinalDay.Year)
 
         Dim today As New Date(2015, 04, 1)
 
@@ -266,7 +266,7 @@ Friend Module modRegistration
         If dtFinalDay <= endDate And dtBuild >= releaseDate Then
             lngYear = lngYear + 1
 
-            dtBuild = New Date(lngYear, lngMonth, lngDay)
+            dtBuild = dtFinalDay.AddYears(lngYear - dtFinalDay.Year)
         End If
 
         ' Adds 25 to lngYear after any earlier bump, so meeting both tests ends 27 years after the
@@ -274,7 +274,7 @@ Friend Module modRegistration
         If dtFinalDay >= releaseDateV5 Then
             lngYear = lngYear + 25
 
-            dtBuild = New Date(lngYear, lngMonth, lngDay)
+            dtBuild = dtFinalDay.AddYears(lngYear - dtFinalDay.Year)
         End If
 
 

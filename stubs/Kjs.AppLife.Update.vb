@@ -1,7 +1,7 @@
 ' Stand-in for Kjs.AppLife.Update.Controller (the AppLife Update client: UpdateController, UpdateDisplay). The
-' update service can't be had: a check tries the update location the code sets (or the one in the environment
-' variable CLOOZ_UPDATE_LOCATION, which points runs and tests at this machine) and then reports through
-' CheckForUpdateCompleted that no update could be checked. Own code written from the callers in src/.
+' update service can't be had: a check tries only the update location in the environment variable
+' CLOOZ_UPDATE_LOCATION (which points runs and tests at this machine), never the host the code sets, and then
+' reports through CheckForUpdateCompleted that no update could be checked. Own code written from the callers in src/.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -58,19 +58,25 @@ Namespace Global.Kjs.AppLife.Update.Controller
             container.Add(Me)
         End Sub
 
-        ''' <summary>Checks for an update: tries the update location and reports that no update could be checked.</summary>
+        ''' <summary>
+        ''' Checks for an update: tries the location set in the environment, if any, and reports that no
+        ''' update could be checked.
+        ''' </summary>
         Public Sub UpdateInteractive()
             Dim location = Environment.GetEnvironmentVariable("CLOOZ_UPDATE_LOCATION")
-            If String.IsNullOrEmpty(location) Then location = UpdateLocation
             Dim failure As Exception = Nothing
-            Try
-                Dim request = Net.WebRequest.Create(location)
-                request.Timeout = 5000
-                If TypeOf request Is Net.HttpWebRequest AndAlso BypassProxyOnLocal Then request.Proxy = Nothing
-                request.GetResponse().Close()
-            Catch ex As Exception
-                failure = ex
-            End Try
+            If String.IsNullOrEmpty(location) Then
+                location = UpdateLocation
+            Else
+                Try
+                    Dim request = Net.WebRequest.Create(location)
+                    request.Timeout = 5000
+                    If TypeOf request Is Net.HttpWebRequest AndAlso BypassProxyOnLocal Then request.Proxy = Nothing
+                    request.GetResponse().Close()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End If
             RaiseEvent CheckForUpdateCompleted(Me, New CheckForUpdateCompletedEventArgs(
                 New InvalidOperationException("No update could be checked at " & location & ": this build has no update service client.", failure)))
         End Sub

@@ -67,7 +67,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>
         ''' Columns of one name from two tables (SELECT * over a join) are named table.column, as Jet named them;
-        ''' a column the select list names with AS keeps that name.
+        ''' a column the select list names with AS keeps that name (and a table's column of that name is qualified).
         ''' </summary>
         Private Sub QualifyRepeatedNames(ByVal r As SqliteDataReader, ByVal aliases As Dictionary(Of Integer, String))
             Dim seen As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
@@ -82,7 +82,21 @@ Namespace Global.System.Data.OleDb
                 For i As Integer = 0 To mNames.Length - 1
                     If String.Equals(mNames(i), name, StringComparison.OrdinalIgnoreCase) Then tables.Add(schema.Rows(i)("BaseTableName").ToString())
                 Next
-                If tables.Count < 2 OrElse tables.Contains("") Then Continue For
+                If tables.Count < 2 OrElse tables.Contains("") Then
+                    ' one table: a column of * named again with AS (SELECT *, PersonID AS UniqueID) keeps the name,
+                    ' and the table's own column is named table.column, as Jet named it
+                    Dim renamed As New List(Of Integer)
+                    For i As Integer = 0 To mNames.Length - 1
+                        If Not String.Equals(mNames(i), name, StringComparison.OrdinalIgnoreCase) Then Continue For
+                        If String.Equals(schema.Rows(i)("BaseColumnName").ToString(), mNames(i), StringComparison.OrdinalIgnoreCase) AndAlso
+                           schema.Rows(i)("BaseTableName").ToString() <> "" Then renamed.Add(i)
+                    Next
+                    If renamed.Count = 0 OrElse renamed.Count = mNames.Count(Function(s) String.Equals(s, name, StringComparison.OrdinalIgnoreCase)) Then Continue For
+                    For Each i As Integer In renamed
+                        mNames(i) = schema.Rows(i)("BaseTableName").ToString() & "." & mNames(i)
+                    Next
+                    Continue For
+                End If
                 For i As Integer = 0 To mNames.Length - 1
                     If aliases IsNot Nothing AndAlso aliases.ContainsKey(i) Then Continue For
                     If String.Equals(mNames(i), name, StringComparison.OrdinalIgnoreCase) Then mNames(i) = schema.Rows(i)("BaseTableName").ToString() & "." & mNames(i)
@@ -132,6 +146,8 @@ Namespace Global.System.Data.OleDb
             Try
                 If t Is GetType(Boolean) Then Return Convert.ToDouble(v, CultureInfo.InvariantCulture) <> 0
                 If t Is GetType(Guid) Then Return If(TypeOf v Is Byte(), New Guid(DirectCast(v, Byte())), New Guid(v.ToString()))
+                ' text stored in a binary column (the code sends "" for a missing picture) comes back as its bytes, as from Jet
+                If t Is GetType(Byte()) AndAlso TypeOf v Is String Then Return System.Text.Encoding.Unicode.GetBytes(CStr(v))
                 Return Convert.ChangeType(v, t, CultureInfo.InvariantCulture)
             Catch ex As Exception
                 Return v

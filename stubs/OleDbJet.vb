@@ -106,6 +106,9 @@ Namespace Global.System.Data.OleDb
             Select Case first
                 Case "CREATE", "ALTER", "DROP"
                     j.PlanDdl(p)
+                Case "VACUUM"
+                    ' compaction of the file (MCommon.CompactAccessDB, in place of Jet's CompactDatabase)
+                    p.Sql = "VACUUM"
                 Case Else
                     If first = "UPDATE" Then j.RewriteUpdateJoin()
                     p.IsSelect = (first = "SELECT" OrElse (j.mPos < j.mToks.Count AndAlso j.mToks(j.mPos).IsOp("(")))

@@ -27,14 +27,19 @@ Public Class DatabaseFileTests
                                      If known.Contains(frm) OrElse Not frm.Visible OrElse Not frm.Modal Then Continue For
                                      If TypeOf frm Is frmDBUpgrade OrElse TypeOf frm Is frmConversion Then Continue For
                                      known.Add(frm)
-                                     seen.Add(frm.Text)
+                                     Dim fldText As Reflection.FieldInfo = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                     seen.Add(frm.Text & If(fldText Is Nothing, "", ": " & CStr(fldText.GetValue(frm))))
                                      If onDialog IsNot Nothing Then onDialog(frm)
                                      Dim all As List(Of Control) = AllControls(frm)
                                      Dim btn As Button = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
-                                     If btn IsNot Nothing AndAlso qPaths.Count = 0 Then
+                                     Dim ok As Button = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                                     If ok IsNot Nothing AndAlso all.OfType(Of TreeView)().Any() Then
+                                         ok.PerformClick()
+                                     ElseIf btn IsNot Nothing AndAlso qPaths.Count = 0 Then
                                          all.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
                                      ElseIf btn IsNot Nothing Then
-                                         all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = qPaths.Dequeue()
+                                         Dim cbo As ComboBox = all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                         cbo.Text = qPaths.Dequeue().Replace("{name}", cbo.Text)
                                          btn.PerformClick()
                                      Else
                                          frm.DialogResult = If(qAnswers.Count > 0, qAnswers.Dequeue(), DialogResult.No)
@@ -165,6 +170,79 @@ Public Class DatabaseFileTests
         Assert.False(File.Exists(strBackup))
     End Sub
 
+    ''' <summary>Opens a database through File > Open Database, as the user picks it in the dialog.</summary>
+    Private Shared Sub OpenThroughMenu(ByVal frm As frmMain, ByVal strPath As String)
+        Drive(Sub() frm.mnuFile_Open.PerformClick(), {strPath})
+        Assert.Equal(strPath, gstrCloozDBName)
+    End Sub
+
+    <Fact>
+    Public Sub OpenDatabaseShowsItsPeopleAndRemembersIt()
+        Dim strPath As String = MakeDatabase("family.cdb", People)
+        Using frm As frmMain = NewMain()
+            OpenThroughMenu(frm, strPath)
+            Console.WriteLine(frm.Text)
+            Assert.Equal(2, frm.grdMain.RowCount)
+            Assert.Equal(strPath, frm.mnuMRU1.Text)
+            Assert.True(frm.mnuFile_Close.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CloseDatabaseClosesItAndAsksWhatToOpen()
+        Dim strPath As String = MakeDatabase("family.cdb", People)
+        Using frm As frmMain = NewMain()
+            OpenThroughMenu(frm, strPath)
+            Dim seen = Drive(Sub() frm.mnuFile_Close.PerformClick(), answers:={DialogResult.Cancel, DialogResult.OK})
+            Console.WriteLine(String.Join(" | ", seen))
+            Assert.Equal(ConnectionState.Closed, gclsDAClooz.Connection.State)
+            Assert.Equal("Clooz", frm.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveThenRestoreGivesBackTheSameRows()
+        Dim strPath As String = MakeDatabase("family.cdb", People)
+        Dim strArchiveDir As String = TestEnv.TempFolder(), strRestoreDir As String = TestEnv.TempFolder()
+        ghtSettings("Append date to archive filenames") = True
+        Using frm As frmMain = NewMain()
+            OpenThroughMenu(frm, strPath)
+            Dim seen = Drive(Sub() frm.mnuFile_Archive.PerformClick(), {Path.Combine(strArchiveDir, "{name}")})
+            Console.WriteLine(String.Join(" | ", seen))
+            Console.WriteLine(String.Join(" | ", Directory.GetFiles(strArchiveDir)))
+            Dim strZip As String = Path.Combine(strArchiveDir, String.Format("family {0}-{1}-{2}.zip", Now.Year, Now.Month, Now.Day))
+            Assert.True(File.Exists(strZip))
+            Assert.Equal(ConnectionState.Open, gclsDAClooz.Connection.State)
+            Assert.Equal(2, frm.grdMain.RowCount)
+
+            frm.dlgFolder.SelectedPath = strRestoreDir
+            Dim strRestored As String = Path.Combine(strRestoreDir, "family.cdb")
+            seen = Drive(Sub() frm.mnuFile_Restore.PerformClick(), {strZip, strRestored}, {DialogResult.Yes, DialogResult.Yes})
+            Console.WriteLine(String.Join(" | ", seen))
+            Console.WriteLine(String.Join(" | ", Directory.GetFiles(strRestoreDir)))
+            Assert.Equal(strRestored, gstrCloozDBName)
+            Assert.Equal(2, frm.grdMain.RowCount)
+            Assert.Equal("Anne,John", String.Join(",", TestEnv.Query("SELECT Given FROM tblPeople ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompactDatabaseKeepsTheRows()
+        Dim strPath As String = MakeDatabase("family.cdb", People)
+        Exec(strPath, "CREATE TABLE tblScratch (ID LONG, Filler MEMO)")
+        Exec(strPath, Enumerable.Range(1, 200).Select(Function(i) "INSERT INTO tblScratch (ID, Filler) VALUES (" & i & ", '" & New String("x"c, 2000) & "')").ToArray())
+        Exec(strPath, "DROP TABLE tblScratch")
+        Dim lngBefore As Long = New FileInfo(strPath).Length
+        Using frm As frmMain = NewMain()
+            OpenThroughMenu(frm, strPath)
+            Dim seen = Drive(Sub() frm.mnuFile_Compact.PerformClick())
+            Console.WriteLine(String.Join(" | ", seen))
+            Assert.Empty(seen)
+            Assert.Equal(2, frm.grdMain.RowCount)
+        End Using
+        Assert.True(New FileInfo(strPath).Length < lngBefore)
+    End Sub
+
     <Theory>
     <InlineData("3.0.14")>
     <InlineData("2.0.0")>
@@ -176,5 +254,18 @@ Public Class DatabaseFileTests
             Console.WriteLine(String.Join(" | ", seen))
         End Using
         Console.WriteLine(File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, "DB_Upgrade.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ScratchSql()
+        Dim strPath As String = MakeDatabase("x.cdb")
+        For Each q In {"UPDATE (tblPeopleFileLinkCANCensus_A INNER JOIN tblBusiness ON [tblPeopleFileLinkCANCensus_A].[InstitutionID] = [tblBusiness].[BusinessID]) INNER JOIN tblDocuments ON [tblPeopleFileLinkCANCensus_A].[DocumentID] = [tblDocuments].[DocumentID] SET [tblPeopleFileLinkCANCensus_A].[Company] = [tblBusiness].[Business/Organization Name] WHERE (([tblDocuments].[DocumentTypeID] = 62) OR ([tblDocuments].[DocumentTypeID] = 63))"}
+            Try
+                Exec(strPath, q)
+                Console.WriteLine("OK")
+            Catch ex As Exception
+                Console.WriteLine(ex.ToString())
+            End Try
+        Next
     End Sub
 End Class

@@ -111,11 +111,31 @@ Friend Class DocDrive
         Try
             m.Invoke(f, New Object() {If(sender, f), EventArgs.Empty})
         Catch ex As TargetInvocationException
-            Throw ex.InnerException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
         End Try
     End Sub
 
+    ''' <summary>Clicks the button; OK and Cancel are found under the other names some forms give them.</summary>
+    ''' <summary>Calls a handler that takes event data of its own (drag and drop, grid events).</summary>
+    Public Shared Sub HandlerWith(ByVal f As Object, ByVal name As String, ByVal e As EventArgs)
+        Dim m As MethodInfo = f.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Try
+            m.Invoke(f, New Object() {f, e})
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
+    End Sub
+
+    ''' <summary>In the open-file dialog (Mono's own form): types the file name and clicks Open.</summary>
+    Public Shared Sub ChooseFile(ByVal f As Form, ByVal strPath As String)
+        Dim dlg As Object = Field(f, "owner")
+        CType(Field(dlg, "fileNameComboBox"), ComboBox).Text = strPath
+        CType(Field(dlg, "openSaveButton"), Button).PerformClick()
+    End Sub
+
     Public Shared Sub Click(ByVal f As Control, ByVal name As String)
+        Dim other As New Dictionary(Of String, String) From {{"btnExit", "UiButton2"}, {"btnCancel", "UiButton1"}}
+        If f.Controls.Find(name, True).Length = 0 AndAlso other.ContainsKey(name) Then name = other(name)
         Dim c As Control = Ctl(f, name)
         Assert.True(c.Visible AndAlso c.Enabled, name & " is not visible and enabled")
         Log("click " & name & " on " & f.Name)
@@ -188,6 +208,21 @@ Friend Class DocDrive
         Assert.True(diffs.Count = 0, String.Join("; ", diffs))
     End Sub
 
+    ''' <summary>
+    ''' Right-click on a combo and List Editor (the fly-out that opens the list's editor, or for
+    ''' sources and repositories the host form's own).
+    ''' </summary>
+    Public Shared Sub ComboListEditor(ByVal f As Form, ByVal comboName As String)
+        Dim cbo As Control = Ctl(f, comboName)
+        Dim cms As ContextMenuStrip = cbo.ContextMenuStrip
+        cms.Show(cbo, Drawing.Point.Empty)
+        Try
+            cms.Items("tsmiListEditor").PerformClick()
+        Finally
+            cms.Close()
+        End Try
+    End Sub
+
     ''' <summary>In frmLink: ticks the rows whose first ID column is in ids and links them.</summary>
     Public Shared Sub LinkRows(ByVal f As Form, ByVal ParamArray ids() As Integer)
         Dim grd As Janus.Windows.GridEX.GridEX = CType(Ctl(f, "grdMain"), Janus.Windows.GridEX.GridEX)
@@ -245,7 +280,7 @@ Public Class DocumentTests
     ''' record again and read every field back. show(action, id) opens the editor; idField is the
     ''' form's field that holds the record's ID.
     ''' </summary>
-    Friend Shared Sub LinkedRecordReopens(ByVal show As Action(Of frmMain.enmActionTypes, Integer), ByVal idField As String, ByVal business As Boolean)
+    Friend Shared Sub LinkedRecordReopens(ByVal show As Action(Of frmMain.enmActionTypes, Integer), ByVal idField As String, ByVal business As Boolean, Optional ByVal typeMore As Action(Of Form, Dictionary(Of String, String)) = Nothing)
         TestEnv.NewDatabase()
         Dim linkId As Integer = If(business, AddBusiness("Acme Mill"), AddPerson("Walsh", "Mary"))
         Dim key As String = If(business, "BusinessID", "PersonID")
@@ -262,6 +297,7 @@ Public Class DocumentTests
         Dim add As New DocDrive
         add.Then(Sub(f)
                      header = DocDrive.FillAll(f, 100)
+                     If typeMore IsNot Nothing Then typeMore(f, header)
                      If business Then CType(DocDrive.Ctl(f, "radioBusiness"), RadioButton).Checked = True
                      DocDrive.Handler(f, "btnLink_Click")
                      openDetail(f)
@@ -312,6 +348,7 @@ Public Class DocumentTests
     <InlineData(CBLDoc.DocTypeEnum.dtIrishValuation, False)>
     <InlineData(CBLDoc.DocTypeEnum.dtIrishTithe, False)>
     <InlineData(CBLDoc.DocTypeEnum.dtVotersList, False)>
+    <InlineData(CBLDoc.DocTypeEnum.dtTaxRecord, False)>
     <InlineData(CBLDoc.DocTypeEnum.dtGenericDocument, True)>
     <InlineData(CBLDoc.DocTypeEnum.dtDeed, True)>
     <InlineData(CBLDoc.DocTypeEnum.dtTaxRecord, True)>
@@ -334,5 +371,400 @@ Public Class DocumentTests
     <InlineData(CBLDoc.DocTypeEnum.dtTaxRecord, True)>
     Public Sub DirectoryWithLinkedPersonReopens(ByVal docType As CBLDoc.DocTypeEnum, ByVal business As Boolean)
         LinkedRecordReopens(Sub(act, id) Call New frmDirectory().ShowModal(docType, act, id), "mintDocumentID", business)
+    End Sub
+
+    Friend Shared Function NewPicture(ByVal folder As String, ByVal name As String) As String
+        Dim strPath As String = Path.Combine(folder, name)
+        Using bmp As New Drawing.Bitmap(8, 6)
+            bmp.Save(strPath, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return strPath
+    End Function
+
+    ''' <summary>
+    ''' Job 31: a map and a photo (Images > Map / Photo) with a picture file attached and a linked
+    ''' person or business with the detail line of its kind.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtMap, False)>
+    <InlineData(CBLDoc.DocTypeEnum.dtPhoto, False)>
+    <InlineData(CBLDoc.DocTypeEnum.dtMap, True)>
+    <InlineData(CBLDoc.DocTypeEnum.dtPhoto, True)>
+    Public Sub ImageWithFileAndLinkedPersonReopens(ByVal docType As CBLDoc.DocTypeEnum, ByVal business As Boolean)
+        Dim strFile As String = NewPicture(TestEnv.TempFolder(), "farm.png")
+        LinkedRecordReopens(Sub(act, id) Call New frmPhoto().ShowModal(docType, act, id, True), "mintImageID", business,
+                            Sub(f, header)
+                                DocDrive.SetText(f, "txtDigitalFile", strFile)
+                                DocDrive.Handler(f, "txtDigitalFile_Leave")
+                                header("txtDigitalFile") = strFile
+                                Assert.NotNull(CType(DocDrive.Ctl(f, "picImage"), PictureBox).Image)
+                            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Puts a stand-in for the system's opener (xdg-open) first on the PATH, one that writes
+    ''' what it is handed to a file; returns that file.
+    ''' </summary>
+    Friend Shared Function FakeOpener() As String
+        Dim strDir As String = TestEnv.TempFolder()
+        Dim strLog As String = Path.Combine(strDir, "opened.txt")
+        File.WriteAllText(Path.Combine(strDir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & strLog & "'" & vbLf)
+        Process.Start("chmod", "+x '" & Path.Combine(strDir, "xdg-open") & "'").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", strDir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return strLog
+    End Function
+
+    Friend Shared Function Opened(ByVal strLog As String) As String
+        For i As Integer = 1 To 50
+            If File.Exists(strLog) AndAlso File.ReadAllText(strLog) <> "" Then Return File.ReadAllText(strLog).Trim()
+            Threading.Thread.Sleep(50)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Job 32: the digital files of a record (here a new document): a file added with New, one
+    ''' dropped on the list, one pasted as a new entry; one set as primary, one viewed, one removed;
+    ''' the document opens again with the two files left and the primary picture shown.
+    ''' </summary>
+    <Fact>
+    Public Sub DigitalFilesAddViewPrimaryRemoveReopen()
+        TestEnv.NewDatabase()
+        Dim strDir As String = TestEnv.TempFolder()
+        Dim strPic1 As String = NewPicture(strDir, "front.png")
+        Dim strPic2 As String = NewPicture(strDir, "back.jpg")
+        Dim strText As String = Path.Combine(strDir, "letter.txt")
+        File.WriteAllText(strText, "Dear Mary")
+        Dim strLog As String = FakeOpener()
+        Dim docId As Integer
+        Dim rowFiles = Function(grd As Janus.Windows.GridEX.GridEX) grd.GetRows().Select(Function(r) CStr(r.Cells("keyFilePath").Value)).OrderBy(Function(s) s).ToArray()
+
+        Dim add As New DocDrive
+        add.Then(Sub(f)
+                     docId = CInt(DocDrive.Field(f, "mintDocumentID"))
+                     DocDrive.SetText(f, "txtPersonalFileID", "PF-7")
+                     Dim dfv As Control = DocDrive.Ctl(f, "DigitalFilesView")
+                     Dim grd = CType(DocDrive.Ctl(dfv, "grdDigitalFiles"), Janus.Windows.GridEX.GridEX)
+                     DocDrive.Click(dfv, "btnDFNew")
+                     Dim drop As New DataObject(DataFormats.FileDrop, New String() {strPic2})
+                     DocDrive.HandlerWith(dfv, "grdDigitalFiles_DragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy))
+                     Clipboard.SetText(strText)
+                     DocDrive.Handler(dfv, "PasteAsNewEntryToolStripMenuItem_Click")
+                     Assert.Equal(New String() {strPic2, strPic1, strText}.OrderBy(Function(s) s).ToArray(), rowFiles(grd))
+
+                     DocDrive.GoToRow(grd, "keyFilePath", strPic1)
+                     DocDrive.Click(dfv, "btnDFPrimary")
+                     Assert.Equal(strPic1, CType(dfv, DigitalFilesView).PreferredImage)
+                     DocDrive.GoToRow(grd, "keyFilePath", strPic2)
+                     DocDrive.Click(dfv, "btnDFView")
+                     Assert.Equal(strPic2, Opened(strLog))
+                     DocDrive.GoToRow(grd, "keyFilePath", strText)
+                     DocDrive.Click(dfv, "btnDFRemove")
+                     DocDrive.Click(f, "btnExit")
+                 End Sub) _
+           .Then(Sub(f) DocDrive.ChooseFile(f, strPic1))
+        add.RunAll(Sub() Call New frmDocument().ShowModal(CBLDoc.DocTypeEnum.dtGenericDocument, frmMain.enmActionTypes.atAdd, -1))
+
+        Dim reopen As New DocDrive
+        reopen.Then(Sub(f)
+                        Dim dfv As Control = DocDrive.Ctl(f, "DigitalFilesView")
+                        Assert.Equal(New String() {strPic2, strPic1}.OrderBy(Function(s) s).ToArray(), rowFiles(CType(DocDrive.Ctl(dfv, "grdDigitalFiles"), Janus.Windows.GridEX.GridEX)))
+                        Assert.Equal(strPic1, CType(dfv, DigitalFilesView).PreferredImage)
+                        Assert.NotNull(CType(DocDrive.Ctl(f, "picImage"), PictureBox).Image)
+                        DocDrive.Click(f, "btnCancel")
+                    End Sub)
+        reopen.RunAll(Sub() Call New frmDocument().ShowModal(CBLDoc.DocTypeEnum.dtGenericDocument, frmMain.enmActionTypes.atUpdate, docId))
+        ' The removed text file's row is gone with its link.
+        Assert.Equal(0, TestEnv.Query("SELECT COUNT(*) FROM tblPhotoFiles WHERE File LIKE '%letter.txt'").Rows(0)(0))
+    End Sub
+
+    Private Shared Function AddImageRecord(ByVal strFile As String) As Integer
+        Dim img As New CBLImage
+        Dim rec As New CBLImage.ImageStruct
+        rec.PhotoFileID = img.MaxDocIDGet() + 1
+        rec.PhotoFile = "IMG-" & rec.PhotoFileID
+        rec.File = strFile
+        rec.FileType = "Picture"
+        rec.DocumentTypeID = CBLDoc.DocTypeEnum.dtPhoto
+        rec.UpdateDate = Now.Date
+        rec.UpdatedBy = "test"
+        img.ImageManage(frmMain.enmActionTypes.atAdd, rec)
+        Return rec.PhotoFileID
+    End Function
+
+    ''' <summary>The tree row of the media file with that name, the folders above it expanded.</summary>
+    Private Shared Function MediaRow(ByVal row As Infralution.Controls.VirtualTree.Row, ByVal strName As String) As Infralution.Controls.VirtualTree.Row
+        row.Expand()
+        For i As Integer = 0 To row.NumChildren - 1
+            Dim child = row.ChildRowByIndex(i)
+            Dim rec = CType(child.Item, cMediaTreeRecord)
+            DocDrive.Log("media row " & rec.LocType.ToString() & " " & rec.FName & " / " & rec.FilePath)
+            If rec.LocType = cMediaTreeRecord.MTRecType.File AndAlso rec.FName = strName Then Return child
+            Dim found = MediaRow(child, strName)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Job 33: File > Maintenance > Media Location Tool. Two pictures whose files were moved show
+    ''' as missing; one is relinked by browsing to it (under another name, confirmed), the other
+    ''' found by searching a folder and its subfolders; its file details show in frmMediaInfo; the
+    ''' database then holds the new paths and nothing is missing.
+    ''' </summary>
+    <Fact>
+    Public Sub MediaToolFindsAndRelinksMovedFiles()
+        TestEnv.NewDatabase()
+        Dim strOld As String = TestEnv.TempFolder()
+        Dim strNew As String = TestEnv.TempFolder()
+        Directory.CreateDirectory(Path.Combine(strNew, "scans"))
+        Dim id1 As Integer = AddImageRecord(Path.Combine(strOld, "church.png"))
+        Dim id2 As Integer = AddImageRecord(Path.Combine(strOld, "grave.png"))
+        Dim strMoved1 As String = NewPicture(strNew, "church-1890.png")
+        Dim strMoved2 As String = NewPicture(Path.Combine(strNew, "scans"), "grave.png")
+        Dim strInfo As String = Nothing
+
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       Assert.Equal("2", DocDrive.GetText(f, "labelNotFoundTotal"))
+                       CType(DocDrive.Ctl(f, "radioShowMissing"), RadioButton).Checked = True
+                       Dim vt = CType(DocDrive.Ctl(f, "vtMedia"), Infralution.Controls.VirtualTree.VirtualTree)
+                       vt.SelectedRow = MediaRow(vt.RootRow, "church.png")
+                       DocDrive.Handler(f, "btnFind_Click")
+                       CType(DocDrive.Ctl(f, "chkAutoCheck"), CheckBox).Checked = True
+                       CType(DocDrive.Field(f, "FolderBrowserDialog1"), FolderBrowserDialog).SelectedPath = strNew
+                       CType(DocDrive.Field(f, "tsbtnSearch"), ToolStripButton).PerformClick()
+                       Dim until As DateTime = Now.AddSeconds(20)
+                       While Not DocDrive.Ctl(f, "btnClose").Enabled AndAlso Now < until
+                           Application.DoEvents()
+                           Threading.Thread.Sleep(20)
+                       End While
+                       DocDrive.Log("searched " & CStr(DocDrive.Field(f, "_SearchFolder")) & " auto " & CStr(DocDrive.Field(f, "_bAutoCheck")))
+                       Assert.Equal("0", DocDrive.GetText(f, "labelNotFoundTotal"))
+                       CType(DocDrive.Ctl(f, "radioShowAll"), RadioButton).Checked = True
+                       vt.SelectedRow = MediaRow(vt.RootRow, "grave.png")
+                       DocDrive.Handler(f, "btnMoreInfo_Click")
+                       DocDrive.Click(f, "btnClose")
+                   End Sub) _
+             .Then(Sub(f) DocDrive.ChooseFile(f, strMoved1)) _
+             .Answer(DialogResult.Yes) _
+             .Then(Sub(f) CType(DocDrive.Field(DocDrive.Field(f, "owner"), "okButton"), Button).PerformClick()) _
+             .Then(Sub(f)
+                       strInfo = DocDrive.GetText(f, "lblFilePath") & " " & DocDrive.GetText(f, "lblFileSize")
+                       f.Close()
+                   End Sub)
+        drive.RunAll(Sub() Call New frmMediaFixer().ShowModal())
+
+        Assert.Contains("different", drive.Messages(0))
+        Assert.Equal(strMoved1, CStr(TestEnv.Query("SELECT File FROM tblPhotoFiles WHERE PhotoFileID = " & id1).Rows(0)(0)))
+        Dim strFound As String = CStr(TestEnv.Query("SELECT File FROM tblPhotoFiles WHERE PhotoFileID = " & id2).Rows(0)(0))
+        Assert.Equal(Path.GetFullPath(strMoved2), Path.GetFullPath(strFound.Replace("\"c, "/"c)))
+        Assert.StartsWith(strFound & " ", strInfo)
+        Assert.EndsWith(" bytes", strInfo)
+    End Sub
+
+    ''' <summary>
+    ''' Job 34: a source of each type, as the explorer's Sources group opens it (the register form
+    ''' serves documents, images and registers): OK with the title empty is refused with the
+    ''' form's message; with every field typed in it is saved, and opened again it shows them.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmSourceBook", CBLDoc.DocTypeEnum.dtSourcesBook)>
+    <InlineData("frmSourceCertificate", CBLDoc.DocTypeEnum.dtSourcesCertificate)>
+    <InlineData("frmSourceRegister", CBLDoc.DocTypeEnum.dtSourcesDocument)>
+    <InlineData("frmSourceRegister", CBLDoc.DocTypeEnum.dtSourcesImage)>
+    <InlineData("frmSourceRegister", CBLDoc.DocTypeEnum.dtSourcesRegister)>
+    <InlineData("frmSourceJournal", CBLDoc.DocTypeEnum.dtSourcesJournal)>
+    <InlineData("frmSourceNewspaper", CBLDoc.DocTypeEnum.dtSourcesNewspaper)>
+    <InlineData("frmSourceWeb", CBLDoc.DocTypeEnum.dtSourcesWebsite)>
+    Public Sub SourceOfEachTypeReopens(ByVal formName As String, ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim formType As Type = GetType(CBLDoc).Assembly.GetType("Clooz." & formName)
+        Dim values As Dictionary(Of String, String) = Nothing
+        Dim sourceId As Integer = -1
+
+        Dim add As New DocDrive
+        add.Then(Sub(f)
+                     values = DocDrive.FillAll(f, 300)
+                     DocDrive.SetText(f, "txtSourceTitle", "")
+                     DocDrive.Click(f, "btnExit")
+                     Assert.True(f.Visible)
+                     DocDrive.SetText(f, "txtSourceTitle", values("txtSourceTitle"))
+                     DocDrive.Click(f, "btnExit")
+                 End Sub) _
+           .Answer(DialogResult.OK)
+        add.RunAll(Sub()
+                       Dim frm As Object = Activator.CreateInstance(formType)
+                       frm.ShowModal(frmMain.enmActionTypes.atAdd, docType, "", sourceId, True)
+                       Assert.True(CBool(frm.IsClosedOK))
+                   End Sub)
+        Assert.Equal("Invalid Entry", add.Messages(0).Split("'"c)(1))
+        Assert.True(sourceId > 0, "no source number handed back")
+        Assert.Equal(CInt(docType), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblSource WHERE SourceID = " & sourceId).Rows(0)(0)))
+
+        Dim again As Dictionary(Of String, String) = Nothing
+        Dim reopen As New DocDrive
+        reopen.Then(Sub(f)
+                        again = DocDrive.ReadAll(f, values.Keys)
+                        DocDrive.Click(f, "btnCancel")
+                    End Sub)
+        reopen.RunAll(Sub()
+                          Dim frm As Object = Activator.CreateInstance(formType)
+                          frm.ShowModal(frmMain.enmActionTypes.atUpdate, docType, CStr(sourceId), -1, True)
+                      End Sub)
+        DocDrive.SameValues(values, again)
+    End Sub
+
+    ''' <summary>
+    ''' Job 34, the source fly-out: in a new document, List Editor on the source combo offers the
+    ''' source types (frmSources); a book made there is put in the combo and saved with the
+    ''' document.
+    ''' </summary>
+    <Fact>
+    Public Sub SourceFlyOutMakesTheDocumentsSource()
+        TestEnv.NewDatabase()
+        Dim docId As Integer
+        Dim sourceId As Object = Nothing
+        Dim add As New DocDrive
+        add.Then(Sub(f)
+                     docId = CInt(DocDrive.Field(f, "mintDocumentID"))
+                     DocDrive.SetText(f, "txtPersonalFileID", "PF-9")
+                     DocDrive.ComboListEditor(f, "cboSource")
+                     sourceId = CType(DocDrive.Ctl(f, "cboSource"), ComboBox).SelectedValue
+                     DocDrive.Click(f, "btnExit")
+                 End Sub) _
+           .Then(Sub(f)
+                     CType(DocDrive.Ctl(f, "radBook"), RadioButton).Checked = True
+                     DocDrive.Click(f, "btnCreate")
+                 End Sub) _
+           .Then(Sub(f)
+                     DocDrive.SetText(f, "txtSourceTitle", "Parish of Kilmore, baptisms")
+                     DocDrive.Click(f, "btnExit")
+                 End Sub)
+        add.RunAll(Sub() Call New frmDocument().ShowModal(CBLDoc.DocTypeEnum.dtGenericDocument, frmMain.enmActionTypes.atAdd, -1))
+        Assert.NotNull(sourceId)
+        Assert.Equal(CInt(sourceId), CInt(TestEnv.Query("SELECT TitleID FROM tblDocuments WHERE DocumentID = " & docId).Rows(0)(0)))
+
+        Dim strShown As String = Nothing
+        Dim reopen As New DocDrive
+        reopen.Then(Sub(f)
+                        strShown = DocDrive.GetText(f, "cboSource")
+                        DocDrive.Click(f, "btnCancel")
+                    End Sub)
+        reopen.RunAll(Sub() Call New frmDocument().ShowModal(CBLDoc.DocTypeEnum.dtGenericDocument, frmMain.enmActionTypes.atUpdate, docId))
+        Assert.Contains("Parish of Kilmore", strShown)
+    End Sub
+
+    ''' <summary>
+    ''' Job 35: Repositories > Add Repository refuses an empty name, saves one with every field
+    ''' typed and shows them when opened again; List Editor on a book's repository combo adds a
+    ''' repository that the book keeps.
+    ''' </summary>
+    <Fact>
+    Public Sub RepositoryReopensAndComesFromTheSourceFlyOut()
+        TestEnv.NewDatabase()
+        Dim values As Dictionary(Of String, String) = Nothing
+        Dim repoId As Integer = -1
+        Dim add As New DocDrive
+        add.Then(Sub(f)
+                     DocDrive.Click(f, "btnExit")
+                     values = DocDrive.FillAll(f, 400)
+                     DocDrive.Click(f, "btnExit")
+                 End Sub) _
+           .Answer(DialogResult.OK)
+        add.RunAll(Sub() Call New frmRepository().ShowModal(frmMain.enmActionTypes.atAdd, repoId, True))
+        Assert.Contains("Repository Name is empty", add.Messages(0))
+        Assert.True(repoId > 0)
+
+        Dim again As Dictionary(Of String, String) = Nothing
+        Dim reopen As New DocDrive
+        reopen.Then(Sub(f)
+                        again = DocDrive.ReadAll(f, values.Keys)
+                        DocDrive.Click(f, "btnCancel")
+                    End Sub)
+        reopen.RunAll(Sub() Call New frmRepository().ShowModal(frmMain.enmActionTypes.atUpdate, repoId, True))
+        DocDrive.SameValues(values, again)
+
+        Dim sourceId As Integer = -1
+        Dim fly As New DocDrive
+        fly.Then(Sub(f)
+                     DocDrive.SetText(f, "txtSourceTitle", "Griffith's Valuation")
+                     DocDrive.ComboListEditor(f, "cboRepository")
+                     DocDrive.Click(f, "btnExit")
+                 End Sub) _
+           .Then(Sub(f)
+                     DocDrive.SetText(f, "txtRepository", "County Library")
+                     DocDrive.Click(f, "btnExit")
+                 End Sub)
+        fly.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atAdd, CBLDoc.DocTypeEnum.dtSourcesBook, "", sourceId, True))
+        Dim shown As String = Nothing
+        Dim reopenSource As New DocDrive
+        reopenSource.Then(Sub(f)
+                              shown = DocDrive.GetText(f, "cboRepository")
+                              DocDrive.Click(f, "btnCancel")
+                          End Sub)
+        reopenSource.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atUpdate, CBLDoc.DocTypeEnum.dtSourcesBook, CStr(sourceId), -1, True))
+        Assert.Equal("County Library", shown)
+    End Sub
+
+    ''' <summary>
+    ''' Job 36: Research Log > Add Research Log with a linked person (or business) and the detail
+    ''' line of its kind, reopened.
+    ''' </summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ResearchLogWithLinkedPersonReopens(ByVal business As Boolean)
+        LinkedRecordReopens(Sub(act, id) Call New frmResearch().ShowModal(CBLDoc.DocTypeEnum.dtResearch, act, id), "mintDocumentID", business)
+    End Sub
+
+    ''' <summary>
+    ''' Job 37: a research log with a Personal File #, a linked person and an attached file is
+    ''' turned into a new record of the type picked in frmTemplate; the editor of that type opens
+    ''' with the log's Personal File #, person and file, and is saved.
+    ''' </summary>
+    <Theory>
+    <InlineData("Birth Record", "frmDocument", CBLDoc.DocTypeEnum.dtBirthRecord)>
+    <InlineData("Irish Valuation", "frmDocument", CBLDoc.DocTypeEnum.dtIrishValuation)>
+    <InlineData("Farm Directory", "frmDirectory", CBLDoc.DocTypeEnum.dtDirFarm)>
+    Public Sub ResearchLogBecomesADocumentThroughTheTemplate(ByVal typeName As String, ByVal formName As String, ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim personId As Integer = AddPerson("Dunne", "Patrick")
+        Dim strPic As String = NewPicture(TestEnv.TempFolder(), "register.png")
+        Dim newId As Integer
+        Dim shown As New List(Of String)
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtSD", "LOG-1")
+                       DocDrive.SetText(f, "txtRoll", "PF-42")
+                       DocDrive.Handler(f, "btnLink_Click")
+                       Dim dfv As Control = DocDrive.Ctl(f, "DigitalFilesView")
+                       DocDrive.HandlerWith(dfv, "grdDigitalFiles_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {strPic}), 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy))
+                       DocDrive.Click(f, "btnTemplate")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f) DocDrive.LinkRows(f, personId)) _
+             .Then(Sub(f)
+                       Dim lst = CType(DocDrive.Ctl(f, "lstDocType"), ListBox)
+                       lst.SelectedIndex = lst.FindStringExact(typeName)
+                       DocDrive.Click(f, "btnOK")
+                   End Sub) _
+             .Then(Sub(f)
+                       shown.Add(f.GetType().Name)
+                       newId = CInt(DocDrive.Field(f, "mintDocumentID"))
+                       shown.Add(DocDrive.GetText(f, "txtPersonalFileID"))
+                       Dim grd = CType(DocDrive.Ctl(f, "grdLink"), Janus.Windows.GridEX.GridEX)
+                       shown.Add(String.Join(",", grd.GetRows().Select(Function(r) CStr(r.Cells("PersonID").Value))))
+                       Dim dfv = CType(DocDrive.Ctl(f, "DigitalFilesView"), DigitalFilesView)
+                       shown.Add(String.Join(",", dfv.FileLinks.Cast(Of PhotoLink)().Select(Function(l) l.File)))
+                       DocDrive.Click(f, "btnExit")
+                   End Sub)
+        drive.RunAll(Sub() Call New frmResearch().ShowModal(CBLDoc.DocTypeEnum.dtResearch, frmMain.enmActionTypes.atAdd, -1))
+
+        Assert.Equal(New String() {formName, "PF-42", CStr(personId), strPic}, shown.ToArray())
+        Dim row As DataRow = TestEnv.Query("SELECT DocumentTypeID, PersonalFileID FROM tblDocuments WHERE DocumentID = " & newId).Rows(0)
+        Assert.Equal(CInt(docType), CInt(row("DocumentTypeID")))
+        Assert.Equal("PF-42", CStr(row("PersonalFileID")))
+        Assert.False(gblnUseTemplate)
     End Sub
 End Class
