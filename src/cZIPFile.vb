@@ -243,7 +243,7 @@ Public Class cZIPFile
                 ' We strip the path by getting the
                 ' filename part only and use that
 
-                strName = mstrFileName.Split(CChar("\"))
+                strName = mstrFileName.Split("\"c, "/"c)
                 ' "C:\data\family.mdb" gives the entry name "family.mdb", so folders are not kept
                 ' in the zip.
                 strFileName = strName(UBound(strName))

@@ -124,14 +124,11 @@ Public Class frm1790Detail
             mudtUSCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             intIndex = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1790Census, mudtUSCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' Cleared before closing so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message & "", MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even when the save failed, and the close still passes through the Closing
-            ' handler and its name check.
             Me.Close()
         End Try
     End Sub

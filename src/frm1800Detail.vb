@@ -179,16 +179,14 @@ Partial Class frm1800Detail
             lngRecordsAffected = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1800Census, mudtUSCensusDetail)
 
             ' Setting the flag to False keeps the Closing handler from asking to save again. If
-            ' the update throws, the flag keeps its value, and the Close in Finally may bring up
-            ' the prompt.
-            Me.DialogResult = DialogResult.OK
+            ' the update throws, the flag keeps its value, and the Close after the error may bring
+            ' up the prompt.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch Except As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & Except.TargetSite.ReflectedType.Name & "." & Except.TargetSite.Name _
             & vbCrLf & "Description: " & Except.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' The form closes even after a failed save, once the error has been shown.
             Me.Close()     'Close the form
         End Try
 

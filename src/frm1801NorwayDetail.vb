@@ -130,18 +130,16 @@ Public Class frm1801NorwayDetail
             Dim lcls As New CBLCensus
 
             Dim lngID As Integer = lcls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1801Census, mudtFORCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' Only cleared on a successful save, so after a failed save the Closing handler still
             ' offers to save.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
 
         Catch excp As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf &
                    "Source: " & excp.TargetSite.ReflectedType.Name & "." & excp.TargetSite.Name & vbCrLf &
                    "Description: " & excp.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs whether or not the save succeeded, so the dialog always attempts to close.
             Me.Close()
         End Try
     End Sub

@@ -163,16 +163,14 @@ Public Class frm1819GermanyDetail
 
                 Dim mclsCensus As New CBLCensus         'Census class
                 mclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtGR1819Census, mudtFORCensusDetail)
-                Me.DialogResult = Windows.Forms.DialogResult.OK
                 ' Cleared before closing so the Closing handler does not ask to save again.
                 mblnValueChange = False
+                Me.DialogResult = Windows.Forms.DialogResult.OK
             Catch ex As Exception
                 strError = "Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message
                 MsgBox(strError, MsgBoxStyle.Critical, "Error")
-            Finally
-                ' The form closes even when the update throws, after the error message is shown.
                 Me.Close()
             End Try
         End With

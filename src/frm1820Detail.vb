@@ -283,16 +283,12 @@ Public Class frm1820Detail
             ' This save happens before Closing runs the name check. If that check cancels the
             ' close, the record is already written.
             censusBLObject.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1820Census, mudtUSCensusDetail)
-            DialogResult = DialogResult.OK
             ' Cleared after a successful save so Closing does not ask again.
             mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                    ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-
-        Finally
-            ' Runs even when the save throws, so the dialog always tries to close and Closing
-            ' still runs its checks.
             Me.Close()
         End Try
     End Sub

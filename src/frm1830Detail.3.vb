@@ -18,17 +18,13 @@ Partial Public Class frm1830Detail
 			mudtUSCensusDetail = FormDataGet()
 			Dim clsCensus As New CBLCensus
 			clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1830Census, mudtUSCensusDetail)
-			DialogResult = Windows.Forms.DialogResult.OK
-			' Cleared after the save so the Closing handler, raised by Close below, does not ask
-			' to save again.
+			' Cleared after the save and before DialogResult closes the form, so the Closing
+			' handler does not ask to save again.
 			mblnValueChange = False
+			DialogResult = Windows.Forms.DialogResult.OK
 		Catch exc As Exception
-			' Shows the error text. The Finally block still closes the form.
+			' Shows the error text, then closes the form.
 			MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
-		Finally
-			' Runs after a failed save too, so the form closes even when CensusUpdate throws. In
-			' that case mblnValueChange is still set, and the Closing handler offers to save
-			' again.
 			Me.Close()
 		End Try
 	End Sub

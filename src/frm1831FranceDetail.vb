@@ -212,10 +212,10 @@ Public Class frm1831FranceDetail
 			mudtFRCensusDetail = FormDataGet()
 			Dim censusCbl As CBLCensus = New CBLCensus()
 			Dim censusId As Integer = censusCbl.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
-			DialogResult = System.Windows.Forms.DialogResult.OK
 			' Closing runs after this; with the flag cleared, it does not ask again whether to
 			' save.
 			Me.mblnValueChange = False
+			DialogResult = System.Windows.Forms.DialogResult.OK
 			' this is required since the close function checks for this value to assume the user changed data
 		Catch objException As Exception
 			MsgBox("" _
@@ -224,8 +224,6 @@ Public Class frm1831FranceDetail
 			 & "." & objException.TargetSite.Name _
 			 & ControlChars.CrLf & "Description: " & objException.Message, _
 			 MsgBoxStyle.Critical, "Error")
-		Finally
-			' Close runs even after an error, so a failed save still ends in the Closing checks.
 			Close()
 		End Try
 	End Sub

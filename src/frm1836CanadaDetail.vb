@@ -11,9 +11,9 @@ Public Class frm1836CanadaDetail
     Private mudtCensusDetail As CBLCensus.CANCensusDetails
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtCAN1836Census
     Private mclsDict As New CBLDictionary
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
-    Private mdsOccupation As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsOccupation As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -142,13 +142,12 @@ Public Class frm1836CanadaDetail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -26,8 +26,8 @@ Partial Public Class frm1840Detail
     ''' this screen also pays for creating those objects.
     ''' </summary>
     Private mclsForm As New frmUSCensus
-    Private mdsGiven As New DataSet
-    Private mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsSurname As New DataSet
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

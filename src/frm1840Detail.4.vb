@@ -132,18 +132,17 @@ Partial Public Class frm1840Detail
             Dim eReturn As Integer
             eReturn = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1840Census, mudtUSCensusDetail)
             ' DialogResult OK makes the Closing handler run the required-name check.
-            Me.DialogResult = DialogResult.OK
             ' Clearing the flag before Close stops the Closing handler from asking to save again.
             ' If anything above throws, the flag keeps its old value, and Close may then ask to
             ' save.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             ' The same message format is used in the Closing handler.
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                               "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                               "Description: " & ex.Message, _
                               MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -181,11 +181,10 @@ Public Class frm1841UKDetail
             Dim ucenCensus As New CBLCensus
             Dim lngID As Integer
             lngID = ucenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1841Census, mudtUKCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbNewLine & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
 

@@ -289,15 +289,12 @@ Partial Public Class frm1850AgDetail
             clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850AgCensus, mudtUSCensusDetail)
             ' Only a successful update reaches this line. The edit flag is cleared along with it,
             ' so the entry counts as saved.
-            DialogResult = Windows.Forms.DialogResult.OK
             Me.mblnValueChange = False
+            DialogResult = Windows.Forms.DialogResult.OK
         Catch oExcept As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                           "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & ControlChars.CrLf & _
                           "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' The form closes whether or not the save succeeded. After a failure DialogResult is
-            ' not set to OK, so the caller can tell that nothing was stored.
             Me.Close()
         End Try
 

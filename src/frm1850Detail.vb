@@ -184,18 +184,15 @@ Public Class frm1850Detail
             ' update stamp for that case.
             UScensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)  'If new record, this also calls MCommon.NewDataSave which sets up DocTypeIDIndex.
 
-            Me.DialogResult = DialogResult.OK
-
             ' Cleared only after a successful save; if CensusUpdate throws, the flag is kept and
             ' Closing offers to save again.
             mblnValueChange = False  'Clear change flag so will not prompt for save when closing the form.
+            Me.DialogResult = DialogResult.OK
+
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
              ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Closes on success and on failure alike, which runs the Closing handler and its name
-            ' check.
             Me.Close()
         End Try
     End Sub

@@ -12,9 +12,9 @@ Public Class frm1850ManDetail
     Private mudtCensusDetail As CBLCensus.USCensusDetails
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtUS1850ManCensus
     Private mclsDict As New CBLDictionary
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
-    Private mdsEstablishment As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsEstablishment As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -153,13 +153,12 @@ Public Class frm1850ManDetail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

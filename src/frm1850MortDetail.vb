@@ -161,16 +161,15 @@ Partial Public Class frm1850MortDetail
             mudtUSCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             Dim intRetval As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850MortCensus, mudtUSCensusDetail)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
-            ' The flag is cleared before Close so the Closing handler does not ask to save again.
-            ' Close in Finally runs even when saving fails.
+            ' The flag is cleared before DialogResult closes the form, so the Closing handler does
+            ' not ask to save again. A failed save closes the form after its message.
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch eException As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & eException.TargetSite.ReflectedType.Name & _
                 "." & eException.TargetSite.Name & ControlChars.CrLf & _
                 "Description: " & eException.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

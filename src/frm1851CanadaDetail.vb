@@ -208,18 +208,15 @@ Public Class frm1851CanadaDetail
             ' The button's designer DialogResult is already OK, and it is set again here after the
             ' save.
             lngRecID = clsCensus.CensusUpdate(DocTypeEnum.dtCAN1851Census, mudtCANCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' Cleared after a successful save so the Closing handler does not offer to save again.
             mblnValueChange = False 'Reset this field.
+            Me.DialogResult = DialogResult.OK
 
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                 "Source: " & exc.TargetSite.ReflectedType.Name & "." & _
                 exc.TargetSite.Name & vbNewLine & _
                 "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even when the save fails, so the Closing handler still runs its unsaved-data
-            ' prompt and name check.
             Me.Close()
         End Try
     End Sub

@@ -226,15 +226,13 @@ Partial Public Class frm1851FranceDetail
             Dim objCens As New CBLCensus
             Dim RetVal As Integer
             RetVal = objCens.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' The flag is cleared before Close so that Closing does not ask to save again. If the
             ' save throws, the flag stays set and Closing asks instead.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & "Description: " & exp.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
-        Finally
-            ' The form closes whether or not the save succeeded.
             Me.Close()
         End Try
 

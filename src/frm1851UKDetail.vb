@@ -176,17 +176,14 @@ Public Class frm1851UKDetail
             mudtUKCensusDetail = FormDataGet()
             Doc = New CBLCensus
             Doc.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1851Census, mudtUKCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & _
                    "Description: " & excError.Message, _
             MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even after a failed save, so the dialog closes with the error message as its
-            ' only notice.
             Me.Close()
         End Try
     End Sub

@@ -286,14 +286,10 @@ Partial Public Class frm1860AgDetail
             llngIndex = lclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860AgCensus, mudtUSCensusDetail)
             ' OK is reported only when CensusUpdate returns without an exception. Callers can use
             ' this to tell a saved record from a failed one.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox(("Project Name: CLOOZ." & ControlChars.CrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & "Description: " & ex.Message), MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Error")
-
-        Finally
-            ' Runs whether or not the save succeeded, so a failed save still closes the window
-            ' after the error message. In that case DialogResult is not set to OK.
             Me.Close()
         End Try
 

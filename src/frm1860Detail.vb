@@ -193,15 +193,14 @@ Public Class frm1860Detail
 
             intCensusID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860Census, mudtUSCensusDetail)
 
-            Me.DialogResult = DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf _
                    & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
                    & "Description: " & ex.Message _
                    , MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -374,19 +374,15 @@ Partial Public Class frm1861AgCanadaDetail
 
 			' Only reached when CensusUpdate returned without an exception, so OK tells the caller
 			' the entry was written.
-			Me.DialogResult = System.Windows.Forms.DialogResult.OK
-
 			'Reset Value Changed Variable
 			mblnValueChange = False
+			Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
 		Catch exExcept As Exception
 			' Names the method that threw, taken from the exception's TargetSite.
 			MsgBox("Project Name: CLOOZ." & vbCrLf _
 				   & "Source: " & exExcept.TargetSite.ReflectedType.Name & "." & exExcept.TargetSite.Name & vbCrLf _
 				   & "Description: " & exExcept.Message, MsgBoxStyle.Critical, "Error")
-		Finally
-			' Runs in Finally, so the dialog closes whether or not the save succeeded. A failed
-			' save only shows the message box, and DialogResult is not set to OK.
 			Call Me.Close()
 		End Try
 	End Sub

@@ -263,16 +263,12 @@ Partial Public Class frm1861CanadaDetail
             mudtCANCensusDetail = Me.FormDataGet
             clsCensus = New CBLCensus
             Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861Census, mudtCANCensusDetail)
-            Me.DialogResult = DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             Call MsgBox("Project Name: CLOOZ." & vbNewLine & _
                         "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                         "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Close runs on success and on failure alike. After a failed save the dialog still
-            ' closes, but DialogResult was never set to OK, so callers can tell from the result
-            ' whether the entry reached the database.
             Me.Close()
         End Try
 

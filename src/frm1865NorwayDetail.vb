@@ -190,15 +190,13 @@ Public Class frm1865NorwayDetail
             Dim objCensus As New CBLCensus
             Dim intCensusID As Integer = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1865Census, mudtFORCensusDetail)
             ' The flag is cleared so the Closing handler does not offer to save a second time.
-            Me.DialogResult = DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch exError As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & exError.TargetSite.ReflectedType.Name & "." & exError.TargetSite.Name & vbCrLf & _
                    "Description: " & exError.Message, _
                    MsgBoxStyle.Critical, "Error")
-        Finally
-            ' The form closes even when saving throws, after the error box is shown.
             Me.Close()
         End Try
     End Sub

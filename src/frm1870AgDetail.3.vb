@@ -303,15 +303,12 @@ Partial Public Class frm1870AgDetail
             ' Writes the edited entry back under the 1870 agricultural census type. An exception
             ' here skips the lines below and goes to the message box.
             Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870AgCensus, mudtUSCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared only after the update returns. A failed save leaves the flag as it was.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name _
                 & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs on both success and failure. After an error the window still closes without
-            ' DialogResult being set to OK, so the caller cannot treat a failed save as saved.
             Me.Close()
         End Try
     End Sub

@@ -181,14 +181,13 @@ Public Class frm1870ManDetail
             Dim clsCensus As CBLCensus = New CBLCensus
             Dim retval As Integer
             retval = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870ManCensus, mudtUSCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                             ex.TargetSite.Name & ControlChars.CrLf & _
                "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -166,16 +166,12 @@ Partial Public Class frm1870MortDetail
             Dim intReturn As Integer
             Dim cenCensus As CBLCensus = New CBLCensus
             intReturn = cenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870Census, mudtUSCensusDetail)
-            DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
             & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Close runs even after a failed save, which fires the Closing handler and its name
-            ' check. The flag is cleared before that on success so Closing does not offer to save
-            ' a second time.
             Me.Close()
         End Try
     End Sub

@@ -331,9 +331,9 @@ Partial Public Class frm1871AgCanadaDetail
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
-            ' Save and close are one step. The Finally block closes the form even when FormDataGet
-            ' or CensusUpdate throws, in which case the error box appears first and DialogResult
-            ' is never set to OK.
+            ' Save and close are one step. The form also closes when FormDataGet or CensusUpdate
+            ' throws, in which case the error box appears first and DialogResult is never set to
+            ' OK.
             mudtCANCensusDetail = FormDataGet()
 
             Dim lclsCensus As New CBLCensus
@@ -343,9 +343,9 @@ Partial Public Class frm1871AgCanadaDetail
 
             ' DialogResult is set to OK only after CensusUpdate returns without throwing, so the
             ' caller can tell whether the save happened.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             ' Cleared after a successful save so the saved values do not count as pending changes.
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             ' The message names the type and method where the exception was raised, taken from
@@ -353,7 +353,6 @@ Partial Public Class frm1871AgCanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

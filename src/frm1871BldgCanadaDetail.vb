@@ -165,15 +165,12 @@ Public Class frm1871BldgCanadaDetail
             Dim clsCensus As New CBLCensus
             Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871BldgCensus, mudtCANCensusDetail)
 
-            Me.DialogResult = DialogResult.OK
             ' Cleared before Close so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Close runs even when the save fails. The flag is then still set, so Closing asks
-            ' again whether to save.
             Me.Close()
         End Try
     End Sub

@@ -226,16 +226,14 @@ Public Class frm1871CanadaDetail
             lngDOCID = mclsCensus.CensusUpdate(Me.menmDocType, Me.mudtCANCensusDetail)
 
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             ' Cleared only after a successful update; if CensusUpdate throws, the flag keeps its
             ' value and Closing may offer to save again.
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
-        Finally
-            ' Runs even after an error, so a failed save still attempts to close the dialog.
             Me.Close()
         End Try
     End Sub

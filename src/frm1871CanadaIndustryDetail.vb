@@ -198,12 +198,11 @@ Public Class frm1871CanadaIndustryDetail
             Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871IndustrialCensus, mudtCANCensusDetail)
 
             'Now close the data entry tool
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Clearing the flag stops Closing from asking to save a second time after this save.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -156,15 +156,14 @@ Public Class frm1871CanadaMortDetail
             Dim clsCensus As New CBLCensus
             'save record
             EntryID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871MortCensus, mudtCANCensusDetail)
-            DialogResult = DialogResult.OK
             'reset modify flag
             mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch excError As Exception
             'display error message
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                                      "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & ControlChars.CrLf & _
                                    "Description: " & excError.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
-        Finally
             Me.Close()
         End Try
 

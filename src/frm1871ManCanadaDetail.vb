@@ -11,8 +11,8 @@ Public Class frm1871ManCanadaDetail
     Private mudtCensusDetail As CBLCensus.CANCensusDetails_A
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtCAN1871ManCensus
     Private mclsDict As New CBLDictionary
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -306,13 +306,12 @@ Public Class frm1871ManCanadaDetail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -183,12 +183,11 @@ Public Class frm1871UKDetail
             mudtUKCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             lngID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1871Census, mudtUKCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' This is cleared so the Closing handler does not ask to save what was just stored.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -242,11 +242,10 @@ Public Class frm1872FranceDetail
             Dim lngRecordCount As Integer
             lngRecordCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
 
-            Me.DialogResult = DialogResult.OK
-
-            ' Cleared before Close runs in Finally so the Closing handler does not offer to save a
-            ' second time.
+            ' Cleared before DialogResult closes the form, so the Closing handler does not offer to
+            ' save a second time.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
             Exit Sub
 
         Catch ex As Exception
@@ -254,11 +253,8 @@ Public Class frm1872FranceDetail
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, _
                     MsgBoxStyle.Critical, "Error")
-            Exit Sub
-        Finally
-            ' This runs on both success and error, so the Closing prompt and the name check follow
-            ' every OK click.
             Close()
+            Exit Sub
         End Try
     End Sub
 

@@ -267,16 +267,13 @@ Public Class frm1875NorwayDetail
             Dim cls As New CBLCensus
             Dim lngID As Integer
             lngID = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1875Census, mudtFORCensusDetail)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch exError As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & exError.TargetSite.ReflectedType.Name & "." & _
                     exError.TargetSite.Name & vbCrLf & _
                     "Description: " & exError.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even when the save throws. mblnValueChange is then still set, so Closing offers
-            ' to save again.
             Me.Close()
         End Try
     End Sub

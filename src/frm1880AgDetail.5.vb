@@ -138,19 +138,18 @@ Partial Public Class frm1880AgDetail
             mudtUSCensusDetail = FormDataGet()
 
             ' If FormDataGet or CensusUpdate throws, the message box is shown, DialogResult and
-            ' mblnValueChange are left unchanged, and the form still closes in Finally.
+            ' mblnValueChange are left unchanged, and the form still closes after it.
             Dim objCensus As New CBLCensus
             Dim ilngSaved As Integer = objCensus.CensusUpdate(menmDocType, mudtUSCensusDetail)
 
             ' These are reached only when the save did not throw.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -154,17 +154,16 @@ Partial Public Class frm1880DDDDetail
             ' Setting OK before Close makes the Closing handler apply the name check. At that
             ' point the record has already been written, so cancelling the close only keeps the
             ' form open.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Clearing the flag stops the Closing handler from asking to save a second time. If an
             ' exception is thrown before this line, the flag keeps its value and the save prompt
             ' can appear during the close.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
 

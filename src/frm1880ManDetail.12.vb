@@ -254,8 +254,6 @@ Partial Public Class frm1880ManDetail
                                             btnExit7.Click, _
                                             btnExit8.Click
         Try
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
-
             ' Both parts are read from the controls before either save, so an error while reading
             ' leaves the stored record unchanged.
             mudtUSCensusDetail_E = FormDataGetE()
@@ -267,10 +265,10 @@ Partial Public Class frm1880ManDetail
             ' F update throws, the E update has already been stored.
             ret = x.CensusUpdate(menmDocType1, mudtUSCensusDetail_E)
             ret = x.CensusUpdate(menmDocType2, mudtUSCensusDetail_F)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             ' This line is reached only when both updates return, so after an error the change
             ' flag stays set.
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As System.Exception
 
             ' The source line names the type and the method where the exception was thrown, both
@@ -281,9 +279,6 @@ Partial Public Class frm1880ManDetail
                   "Description: " & ex.Message, _
                   MsgBoxStyle.Critical, "Error")
 
-        Finally
-            ' This runs after a successful save and after an error alike. The dialog never stays
-            ' open for a retry, and edits still held only in the controls are dropped.
             Me.Close()
 
         End Try

@@ -5,10 +5,10 @@ Partial Class frm1880ManDetail
     Private mbRequireName As Boolean = False
     Private mclsDict As CBLDictionary = New CBLDictionary
     Private mclsForm As frmUSCensus = New frmUSCensus
-    Private mdsGiven As DataSet = New DataSet
-    Private mdsSurname As DataSet = New DataSet
+    Public mdsGiven As DataSet = New DataSet
+    Public mdsSurname As DataSet = New DataSet
     Private mdsBusiness As DataSet = New DataSet
-    Private mdsEstablishment As DataSet = New DataSet
+    Public mdsEstablishment As DataSet = New DataSet
 
     Public Sub New()
         InitializeComponent()

@@ -207,19 +207,15 @@ Public Class frm1880MortDetail
       intCommand = CensusData.CensusUpdate(dtUS1880MortCensus, Me.mudtUSCensusDetail)
       ' Set return values
       '---------------------------------------------------------------
-      MyBase.DialogResult = System.Windows.Forms.DialogResult.OK
       ' value change property
       '---------------------------------------------------------------
       Me.mblnValueChange = False
+      MyBase.DialogResult = System.Windows.Forms.DialogResult.OK
     Catch exp As Exception
       ' Errors are shown to the user and not rethrown.
       MsgBox("Project Name: CLOOZ." & vbCrLf _
                 & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf _
                 & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
-    Finally
-      ' Close runs even after a failed save, so the Closing handler still fires. After a failed
-      ' save the change flag is untouched, so Closing may offer to save again. After a successful
-      ' save the flag is False and no prompt appears.
       Me.Close()
     End Try
   End Sub

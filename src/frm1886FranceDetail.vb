@@ -229,22 +229,21 @@ Public Class frm1886FranceDetail
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
         Try
-            ' If the save throws, mblnValueChange keeps its value, so the Close in Finally may
+            ' If the save throws, mblnValueChange keeps its value, so the Close after the error may
             ' prompt to save again.
             mudtFRCensusDetail = FormDataGet()
 
             Dim clsFR1831 As New CBLCensus
             Dim intDocID As Integer
             intDocID = clsFR1831.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
-            Me.DialogResult = DialogResult.OK
             ' Cleared so the Closing handler does not ask to save a second time.
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & _
                "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
 

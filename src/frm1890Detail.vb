@@ -163,19 +163,18 @@ Public Class frm1890Detail
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
-            ' Close runs in Finally even when the save fails; mblnValueChange then keeps its
-            ' value, so Closing may offer to save again.
+            ' Close runs after a failed save too; mblnValueChange then keeps its value, so Closing
+            ' may offer to save again.
             mudtUSCensusDetail = FormDataGet()
 
             Dim clsCensus As New CBLCensus
             Dim lngID As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1890Census, mudtUSCensusDetail)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared after the save so the Closing handler does not ask to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch Excep As System.Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & Excep.TargetSite.ReflectedType.Name & "." & Excep.TargetSite.Name & vbCrLf & "Description: " & Excep.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -196,18 +196,15 @@ Public Class frm1891CanadaDetail
                 lngReturnValue = .CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1891Census, mudtCANCensusDetail)
             End With
 
-            DialogResult = DialogResult.OK
-            ' Cleared so that the Closing handler, reached through Me.Close below, does not ask
+            ' Cleared so that the Closing handler, reached when DialogResult is set, does not ask
             ' again about data just saved.
             mblnValueChange = False
+            DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even when the save throws. mblnValueChange is then still set, so Closing offers
-            ' to save the same data again.
             Me.Close()
         End Try
 

@@ -237,17 +237,14 @@ Public Class frm1891UKDetail
             intRC = CLS.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1891Census, mudtUKCensusDetail)
 
 
-            DialogResult = DialogResult.OK
             mblnValueChange = False
+            DialogResult = DialogResult.OK
 
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & Chr(13) & Chr(10) _
             & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & Chr(13) & Chr(10) _
             & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even when the save throws. The flag is then still set, so Closing can ask to
-            ' save once more.
             Me.Close()
         End Try
     End Sub

@@ -11,11 +11,11 @@ Public Class frm1900Detail
     Private mudtCensusDetail As CBLCensus.USCensusDetails
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtUS1900Census
     Private mclsDict As New CBLDictionary
-    Private mdsStreetName As New DataSet
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
-    Private mdsRelation As New DataSet
-    Private mdsOccupation As New DataSet
+    Public mdsStreetName As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsRelation As New DataSet
+    Public mdsOccupation As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -177,13 +177,12 @@ Public Class frm1900Detail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

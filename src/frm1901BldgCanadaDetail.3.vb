@@ -250,17 +250,14 @@ Partial Public Class frm1901BldgCanadaDetail
 
             ' Reached only after the update call succeeded, which lets the caller tell a save from
             ' an error or a cancel.
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Exit Sub
 
         Catch err As Exception
             'Display the error message
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & err.TargetSite.ReflectedType.Name & "." & err.TargetSite.Name & vbCrLf & _
                 "Description: " & err.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs on success and on failure, so the dialog always closes after Exit. DialogResult
-            ' becomes OK only when CensusUpdate returned without throwing.
             Me.Close()
         End Try
     End Sub

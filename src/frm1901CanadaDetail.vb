@@ -250,13 +250,13 @@ Public Class frm1901CanadaDetail
             ' The flag is cleared before Close so the Closing handler does not offer to save a
             ' second time. If the update throws, the flag keeps its value, and Closing may prompt
             ' again.
-            Me.DialogResult = DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception : MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
                "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
                ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally : Me.Close()
+            Me.Close()
         End Try
     End Sub
 

@@ -220,14 +220,13 @@ Public Class frm1901IrelandDetail
             Dim clsCensus As New CBLCensus
             Dim iRetVal As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1901Census, mudtFORCensusDetail)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                                 "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbNewLine & _
                                 "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

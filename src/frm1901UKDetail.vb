@@ -238,17 +238,14 @@ Public Class frm1901UKDetail
             clsUKCensus = New CBLCensus
             lngID = clsUKCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1901Census, mudtUKCensusDetail)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save again.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Close runs in Finally, so the dialog closes even when the save failed, after the
-            ' error box.
             Close()
         End Try
     End Sub

@@ -166,18 +166,14 @@ Public Class frm1906CanadaDetail
             mudtCANCensusDetail = FormDataGet()
             objCensus = New CBLCensus()
             lngDocID = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1906Census, mudtCANCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-
-        Finally
-            ' Close runs even after an error. If the flag is still set, the Closing handler then
-            ' asks whether to save again.
             Me.Close()
         End Try
 

@@ -268,19 +268,16 @@ Public Class frm1911CanadaDetail
             Dim clsCensus As New CBLCensus
             Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' This is cleared before Close so that the Closing handler does not ask about changes
             ' that were just saved.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                     ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Close runs even when the save throws. In that case mblnValueChange is still set, so
-            ' the Closing handler offers to save again.
             Me.Close()
         End Try
 

@@ -230,15 +230,12 @@ Public Class frm1911IrelandDetail
 
             ' The button also has DialogResult OK in the designer, so the result is OK whenever
             ' this handler runs.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-
             ' Cleared so the Closing handler doesn't offer to save again.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+
         Catch oExcept As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbCrLf & "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' This runs even after a failed update. The Closing handler then still applies the
-            ' name check.
             Me.Close()
         End Try
     End Sub

@@ -285,18 +285,15 @@ Public Class frm1911UKDetail
             Dim i As Integer = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1911Census, mudtUKCensusDetail)
 
             ' The flag is cleared so the Closing handler does not offer to save a second time.
+            mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
 
-            mblnValueChange = False
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message _
                    , MsgBoxStyle.Critical, "Error")
-        Finally
-            ' The close runs even when the save fails. The designer also gives this button
-            ' DialogResult OK.
             Me.Close()
         End Try
     End Sub

@@ -214,15 +214,14 @@ Public Class frm1916CanadaDetail
             'write data to DB
             Dim clsCensus As New CBLCensus
             Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1916Census, Me.mudtCANCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-
             ' Cleared so that Closing does not offer to save the same data a second time.
             Me.mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+
         Catch oExcept As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbCrLf & _
                     "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
 

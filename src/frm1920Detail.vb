@@ -236,16 +236,13 @@ Public Class frm1920Detail
       intRecCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1920Census, mudtUSCensusDetail)
 
       ' Clearing the flag keeps the Closing handler from offering to save a second time. If the
-      ' update throws, the flag keeps its value and the close still happens in Finally.
-      Me.DialogResult = DialogResult.OK
+      ' update throws, the flag keeps its value and the close still happens after the error.
       mblnValueChange = False
+      Me.DialogResult = DialogResult.OK
 
     Catch exp As System.Exception
       MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & _
              vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
-    Finally
-      ' Always closes, so the Closing handler, including the name check, runs even after a failed
-      ' save.
       Me.Close()
     End Try
 

@@ -282,8 +282,8 @@ Public Class frm1921CanadaDetail
 
         Dim lngRetVal As Integer
 
-        ' The form closes in Finally even when saving fails. If that happens before
-        ' mblnValueChange is reset, the Closing handler asks again whether to save.
+        ' The form closes even when saving fails. If that happens before mblnValueChange is
+        ' reset, the Closing handler asks again whether to save.
         Try
             'read form data
             mudtCANCensusDetail = FormDataGet()
@@ -294,19 +294,16 @@ Public Class frm1921CanadaDetail
             lngRetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
 
             'set return value
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
-
             'set value of form changed to false
             'this is used to check whether after operation the user wants to save data
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                             "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & _
                             "Description: " & exp.Message _
                             , vbCritical, "Error")
-
-        Finally
-            'close the form
             Me.Close()
         End Try
 

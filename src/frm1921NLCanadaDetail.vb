@@ -194,14 +194,12 @@ Public Class frm1921NLCanadaDetail
             objCBL.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
             ' The flag is cleared before Close, so the Closing handler does not ask to save a
             ' second time.
-            DialogResult = DialogResult.OK
             Me.mblnValueChange = False
+            DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even if the save failed, so the error box is followed by the form closing.
             Me.Close()
         End Try
     End Sub

@@ -218,13 +218,12 @@ Public Class frm1935CanadaDetail
             Dim com As New CBLCensus
             com.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1935CensusNL, mudtCANCensusDetail)
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared before Close so the Closing handler does not ask to save what was just
             ' saved.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch err As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & err.TargetSite.ReflectedType.Name & "." & err.TargetSite.Name & vbCrLf & "Description: " & err.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
 

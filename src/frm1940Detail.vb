@@ -10,15 +10,14 @@ Public Class frm1940Detail
     Private mudtCensusDetail As CBLCensus.USCensusDetails
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtUS1940Census
     Private mclsDict As New CBLDictionary
-    Private mdsStreetName As New DataSet
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
-    Private mdsRelation As New DataSet
-    Private mdsCity As New DataSet
-    Private mdsCounty As New DataSet
-    Private mdsState As New DataSet
-    Private mdsOccupation As New DataSet
-    Private mdsUsualOccupation As New DataSet
+    Public mdsStreetName As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsRelation As New DataSet
+    Public mdsCity As New DataSet
+    Public mdsCounty As New DataSet
+    Public mdsState As New DataSet
+    Public mdsOccupation As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -113,7 +112,6 @@ Public Class frm1940Detail
         mdsCounty = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmCounty)
         mdsState = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmState)
         mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
-        mdsUsualOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
         MCommon.MonthComboFill(cboMonth)
         MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
         MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
@@ -123,7 +121,7 @@ Public Class frm1940Detail
         MCommon.ComboInit(cboCounty1, mdsCounty, "CountyID", "County")
         MCommon.ComboInit(cboState1, mdsState, "StateID", "State")
         MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
-        MCommon.ComboInit(cboUsualOccupation, mdsUsualOccupation, "OccupationID", "Occupation")
+        MCommon.ComboInit(cboUsualOccupation, mdsOccupation, "OccupationID", "Occupation")
         lblDate.Text = "1940"
     End Sub
 
@@ -211,13 +209,12 @@ Public Class frm1940Detail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

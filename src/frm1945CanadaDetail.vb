@@ -10,14 +10,13 @@ Public Class frm1945CanadaDetail
     Private mudtCensusDetail As CBLCensus.CANCensusDetails
     Private menmDocType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtCAN1945CensusNL
     Private mclsDict As New CBLDictionary
-    Private mdsStreetName As New DataSet
-    Private mdsSurname As New DataSet
-    Private mdsGiven As New DataSet
-    Private mdsRelation As New DataSet
-    Private mdsReligion As New DataSet
-    Private mdsNationality As New DataSet
-    Private mdsOccupation As New DataSet
-    Private mdsOccupation1 As New DataSet
+    Public mdsStreetName As New DataSet
+    Public mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsRelation As New DataSet
+    Public mdsReligion As New DataSet
+    Public mdsNationality As New DataSet
+    Public mdsOccupation As New DataSet
 
     ''' <summary>
     ''' The entry as loaded, or as last saved by FormDataGet.
@@ -104,7 +103,6 @@ Public Class frm1945CanadaDetail
         mdsReligion = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmReligion)
         mdsNationality = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmNationality)
         mdsOccupation = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
-        mdsOccupation1 = mclsDict.DictionaryDataGet(CBLDictionary.DictionaryModesEnum.dmOccupation)
         MCommon.ComboInit(cboStreetName, mdsStreetName, "StreetID", "Street")
         MCommon.ComboInit(cboSurname, mdsSurname, "SurnameID", "Surname")
         MCommon.ComboInit(cboGiven, mdsGiven, "GivenID", "AlternateGiven")
@@ -112,7 +110,7 @@ Public Class frm1945CanadaDetail
         MCommon.ComboInit(cboReligion, mdsReligion, "ReligionID", "Religion")
         MCommon.ComboInit(cboNationality, mdsNationality, "NationalityID", "Nationality")
         MCommon.ComboInit(cboOccupation, mdsOccupation, "OccupationID", "Occupation")
-        MCommon.ComboInit(cboOccupation1, mdsOccupation1, "OccupationID", "Occupation")
+        MCommon.ComboInit(cboOccupation1, mdsOccupation, "OccupationID", "Occupation")
     End Sub
 
     Private Sub FormDataFill(ByVal CensusDetail As CBLCensus.CANCensusDetails)
@@ -183,13 +181,12 @@ Public Class frm1945CanadaDetail
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
             Me.Close()
         End Try
     End Sub

@@ -373,16 +373,16 @@ Public Class frmBasePerson
                 objFRMFollowup.ShowDialog()
                 Select Case objFRMFollowup.MergeResult
                     Case frmMergeFollowup.ActionType.Abort
-                        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                         mudtPerson = ucPersonView.PersonGet(mblnValueChange)
                         ' mblnCancel makes frmBase_Closing delete the merged person without
                         ' asking, through the OrElse short circuit. The close is triggered by
-                        ' Me.Close below.
+                        ' Me.Close below. DialogResult is set last: where setting it runs the
+                        ' Closing handler at once (Mono), the flags must already be in place.
                         mblnCancel = True
+                        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                     Case frmMergeFollowup.ActionType.Back
                         Exit Sub
                     Case frmMergeFollowup.ActionType.Save
-                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
                         Select Case menmActionType
                             Case frmMain.enmActionTypes.atAdd
                                 UpdatePerson(Me.ucPersonView.PersonGet(mblnValueChange))
@@ -391,8 +391,10 @@ Public Class frmBasePerson
                         End Select
                         ' Setting the action to atDelete after saving is what stops
                         ' frmBase_Closing from deleting the merged person. The Closing handler
-                        ' deletes it for any other action type.
+                        ' deletes it for any other action type. DialogResult is set after it, as
+                        ' in the abort branch.
                         menmActionType = frmMain.enmActionTypes.atDelete
+                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End Select
 
             ElseIf mIsSplit Then
@@ -403,15 +405,14 @@ Public Class frmBasePerson
 
                 Select Case objFRMFollowup.MergeResult
                     Case frmMergeFollowup.ActionType.Abort
-                        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                         mudtPerson = ucPersonView.PersonGet(mblnValueChange)
                         ' Same as the merge abort: mblnCancel makes the Closing handler delete the
                         ' cloned person with no prompt.
                         mblnCancel = True
+                        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
                     Case frmMergeFollowup.ActionType.Back
                         Exit Sub
                     Case frmMergeFollowup.ActionType.Save
-                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
                         Select Case menmActionType
                             Case frmMain.enmActionTypes.atAdd
                                 UpdatePerson(Me.ucPersonView.PersonGet(mblnValueChange))
@@ -421,6 +422,7 @@ Public Class frmBasePerson
                         ' As with the merge branch, atDelete makes frmBase_Closing skip its delete
                         ' of the cloned person, so a saved clone survives the close.
                         menmActionType = frmMain.enmActionTypes.atDelete
+                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
                 End Select
 

@@ -88,6 +88,8 @@ Namespace Global.Kjs.AppLife.Update.Controller
         Implements ISupportInitialize
 
         Private WithEvents _controller As UpdateController
+        Private WithEvents _hideTimer As New Timer
+        Private _started As Boolean
         Private _status As String = "No update check has run."
         ' Raised when an update is ready to apply, which never happens with this stand-in.
         Public Event UpdateReady As EventHandler
@@ -114,8 +116,27 @@ Namespace Global.Kjs.AppLife.Update.Controller
             End Set
         End Property
 
+        ''' <summary>With AutoStart, the panel starts a check of its controller when it first shows.</summary>
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If AutoStart AndAlso Visible AndAlso Not _started AndAlso _controller IsNot Nothing Then
+                _started = True
+                BeginInvoke(New MethodInvoker(AddressOf _controller.UpdateInteractive))
+            End If
+        End Sub
+
+        ''' <summary>Keeps the result; a visible panel hides AutoHideDelaySeconds later (0 keeps it).</summary>
         Private Sub Controller_CheckForUpdateCompleted(ByVal sender As Object, ByVal e As CheckForUpdateCompletedEventArgs) Handles _controller.CheckForUpdateCompleted
             _status = If(e.Error Is Nothing, If(NoUpdateCustomText, "No update is available."), e.Error.Message)
+            If Visible AndAlso AutoHideDelaySeconds > 0 Then
+                _hideTimer.Interval = AutoHideDelaySeconds * 1000
+                _hideTimer.Start()
+            End If
+        End Sub
+
+        Private Sub HideTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _hideTimer.Tick
+            _hideTimer.Stop()
+            Visible = False
         End Sub
 
         ''' <summary>Shows the result of the last check.</summary>

@@ -130,7 +130,13 @@ Namespace Global.System.Data.OleDb
             If r.IsDBNull(i) Then Return DBNull.Value
             Dim d As Date
             If t Is GetType(Date) Then
-                Dim s As String = r.GetString(i)
+                Dim s As String
+                Try
+                    s = r.GetString(i)
+                Catch ex As InvalidCastException
+                    ' a number in a date column is Jet's day count from 30 Dec 1899 (e.g. SQL text "... 1/1/1900 ...")
+                    Return Date.FromOADate(r.GetDouble(i))
+                End Try
                 If Date.TryParseExact(s, DateFormats, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
                 If Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
                 Return s

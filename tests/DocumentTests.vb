@@ -48,7 +48,9 @@ Friend Class DocDrive
                                                  If mSteps.Count = 0 OrElse (Now - started).TotalSeconds > 60 Then
                                                      Unexpected.Add(Describe(frm))
                                                      Log("unexpected " & Describe(frm) & vbLf & String.Join(vbLf, Environment.StackTrace.Split(CChar(vbLf)).Where(Function(l) l.Contains("Clooz.") OrElse l.Contains("Forms.Form")).Take(14)))
-                                                     frm.DialogResult = DialogResult.Cancel
+                                                     ' Once off the script, message boxes are answered Yes (discard, close) and
+                                                     ' forms cancelled, so that everything closes.
+                                                     frm.DialogResult = If(frm.GetType().Name = "MessageBoxForm", DialogResult.Yes, DialogResult.Cancel)
                                                      Continue For
                                                  End If
                                                  Dim stp As Action(Of Form) = mSteps.Dequeue()
@@ -60,6 +62,7 @@ Friend Class DocDrive
                                                      Errors.Add(New Exception("in " & Describe(frm) & ": " & ex.Message, ex))
                                                      mSteps.Clear()
                                                      If frm.Visible Then frm.DialogResult = DialogResult.Cancel
+                                                     If frm.Visible Then frm.Close()
                                                  Finally
                                                      inner.Stop()
                                                      inner.Dispose()
@@ -215,6 +218,8 @@ Friend Class DocDrive
     Public Shared Sub ComboListEditor(ByVal f As Form, ByVal comboName As String)
         Dim cbo As Control = Ctl(f, comboName)
         Dim cms As ContextMenuStrip = cbo.ContextMenuStrip
+        ' A right click tells the strip its control (Mono's own step, which Show alone skips).
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cms, New Object() {cbo})
         cms.Show(cbo, Drawing.Point.Empty)
         Try
             cms.Items("tsmiListEditor").PerformClick()
@@ -704,6 +709,9 @@ Public Class DocumentTests
                               DocDrive.Click(f, "btnCancel")
                           End Sub)
         reopenSource.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atUpdate, CBLDoc.DocTypeEnum.dtSourcesBook, CStr(sourceId), -1, True))
+        For Each r As DataRow In TestEnv.Query("SELECT * FROM tblAR").Rows
+            DocDrive.Log("AR " & String.Join("|", r.ItemArray.Select(Function(x) CStr(If(IsDBNull(x), "<null>", x)))))
+        Next
         Assert.Equal("County Library", shown)
     End Sub
 

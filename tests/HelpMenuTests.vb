@@ -13,12 +13,18 @@ Public Class HelpMenuTests
     Private Const INVALID_SERIAL As String = "Invalid Serial Number: Serial Number is invalid. Please try again."
     Private ReadOnly mstrPath As String = Environment.GetEnvironmentVariable("PATH")
     Private mstrOpened As String
+    Private ReadOnly mhtSettings As Hashtable
 
+    ''' <summary>The settings are put back as they were after each test, for the tests that follow.</summary>
     Public Sub New()
         TestEnv.Init()
+        mhtSettings = SettingsGet()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        SettingsSave(mhtSettings)
+        ghtSettings = SettingsGet()
+        gblnSerial = ""
         Environment.SetEnvironmentVariable("PATH", mstrPath)
         Environment.SetEnvironmentVariable("CLOOZ_UPDATE_LOCATION", Nothing)
         gblnSerialMode = frmDemo.CheckActionType.Invalid
@@ -63,26 +69,27 @@ Public Class HelpMenuTests
     End Function
 
     ''' <summary>
-    ''' Runs an action and handles each window it opens: a message box is noted as "caption: text"
-    ''' and answered OK; any other form is noted by name and handed to onForm once it shows (or
-    ''' closed). The handling runs from the message loop, so it may open further dialogs.
+    ''' Runs an action and handles each dialog it opens: a message box is noted as "caption: text"
+    ''' and answered OK; any other form is noted by name and, once no message box is over it, handed
+    ''' to onForm (or closed). The handling runs from the message loop, so it may open dialogs.
     ''' </summary>
     Private Shared Function Drive(ByVal action As Action, Optional ByVal onForm As Action(Of Form) = Nothing) As List(Of String)
         Dim notes As New List(Of String)
         Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim text As Func(Of Form, String) = Function(f) CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f))
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                     If seen.Contains(frm) OrElse Not frm.Visible OrElse Not frm.IsHandleCreated Then Continue For
-                                     seen.Add(frm)
-                                     Dim f As Form = frm
-                                     Dim fld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                     If fld IsNot Nothing Then
-                                         notes.Add(f.Text & ": " & CStr(fld.GetValue(f)))
-                                         f.BeginInvoke(New MethodInvoker(Sub() f.DialogResult = DialogResult.OK))
+                                 Dim fresh = Application.OpenForms.Cast(Of Form)().Where(Function(f) Not seen.Contains(f) AndAlso f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated).ToList()
+                                 Dim boxes = fresh.Where(Function(f) text(f) IsNot Nothing).ToList()
+                                 For Each f As Form In If(boxes.Count > 0, boxes, fresh)
+                                     seen.Add(f)
+                                     Dim frm As Form = f
+                                     If boxes.Count > 0 Then
+                                         notes.Add(frm.Text & ": " & text(frm))
+                                         frm.BeginInvoke(New MethodInvoker(Sub() frm.DialogResult = DialogResult.OK))
                                      Else
-                                         notes.Add(f.Name)
-                                         f.BeginInvoke(New MethodInvoker(Sub() If onForm Is Nothing Then f.Close() Else onForm(f)))
+                                         notes.Add(frm.Name)
+                                         frm.BeginInvoke(New MethodInvoker(Sub() If onForm Is Nothing Then frm.Close() Else onForm(frm)))
                                      End If
                                  Next
                              End Sub
@@ -149,7 +156,7 @@ Public Class HelpMenuTests
             Dim notes = Drive(Sub() frm.mnuHelp_License.PerformClick(),
                               Sub(f)
                                   Dim dlg As Fenvalix.frmLicenseStatus = DirectCast(f, Fenvalix.frmLicenseStatus)
-                                  shown.AddRange({dlg.lblSerialNo.Text, dlg.lblSNExpDate.Text, dlg.lblSNExpDate.Visible, dlg.lblExpired.Visible, dlg.btnRenew1.Visible})
+                                  shown.AddRange({dlg.lblSerialNo.Text, dlg.lblSNExpDate.Text, dlg.lblSNExpDate.Visible, dlg.lblExpired.Visible, dlg.btnRenew1.Visible AndAlso dlg.btnRenew1.Enabled})
                                   If dlg.btnRenew1.Visible Then dlg.btnRenew1.PerformClick()
                                   dlg.txtboxSerialNo.Text = "CLZ3-0412-2611-AB"
                                   dlg.btnNewSerial.PerformClick()
@@ -174,6 +181,39 @@ Public Class HelpMenuTests
             Dim notes = Drive(Sub() frm.menuitemCheckUpdates.PerformClick())
             Assert.Single(notes)
             Assert.StartsWith(strMessage, notes(0).Replace(vbCrLf, vbLf))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With updates allowed and "APP Updates" 1, the status panel checks when the main window shows,
+    ''' hides after its delay and gives way to the expiry warning.
+    ''' </summary>
+    <Fact>
+    Public Sub StatusPanelUpdaterChecksAtStartThenShowsTheExpiryWarning()
+        Environment.SetEnvironmentVariable("CLOOZ_UPDATE_LOCATION", New Uri(Path.Combine(TestEnv.TempFolder(), "updates")).AbsoluteUri)
+        StoreSerial(Serial("09", "01", "15"))
+        ghtSettings("APP Updates") = "1"
+        ghtSettings("Use previous User Name") = "True"
+        ghtSettings("User Name") = "Tester"
+        ghtSettings("Use previous DB") = "False"
+        SettingsSave(ghtSettings)
+        gblnAllowUpdates = True
+        gblnDaysTilExpiration = 12
+        Using frm As New frmMain
+            frm.UpdateDisplay1.AutoHideDelaySeconds = 1
+            Dim notes = Drive(Sub()
+                                  frm.Show()
+                                  Dim dtEnd As Date = Now.AddSeconds(10)
+                                  Do Until frm.btnExpWarning.Visible OrElse Now > dtEnd
+                                      Application.DoEvents()
+                                      Threading.Thread.Sleep(20)
+                                  Loop
+                              End Sub)
+            Assert.Equal("Updating expires in 12 days", frm.btnExpWarning.Text)
+            ' No database is opened at the start here; then the updater reports.
+            Assert.Equal(3, notes.Count)
+            Assert.Equal("frmSelectOpenAction", notes(0))
+            Assert.StartsWith("Software Updater Error: Clooz could not complete the check for updates.", notes(2))
         End Using
     End Sub
 

@@ -184,15 +184,12 @@ Public Class frm1900NorwayDetail
             Dim lngID As Integer
 
             lngID = clsCensusCrud.CensusUpdate(DocTypeEnum.dtNRW1900Census, mudtFORCensusDetail)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             ' Cleared so the Closing handler does not offer to save again.
             mblnValueChange = False
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: FENVALIX." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
                           vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            ' Runs even after a failed save. The designer already gives this button
-            ' DialogResult.OK, so the name check in Closing still applies.
             Me.Close()
         End Try
     End Sub

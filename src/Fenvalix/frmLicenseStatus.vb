@@ -26,12 +26,13 @@ Public Class frmLicenseStatus
             lblSNExpDate.Text = gblnExpirationDate
         End If
 
-        ' A negative day count means coverage has ended, so the dates are hidden and only the
-        ' expired warning shows.
+        ' A negative day count means coverage has ended, so the dates are hidden, the expired
+        ' warning shows and Renew can be clicked.
         If gblnDaysTilExpiration < 0 Then
             Label2.Visible = False
             lblSNExpDate.Visible = False
             lblExpired.Visible = True
+            btnRenew1.Enabled = True
         Else
             lblExpired.Visible = False
             Label2.Visible = True

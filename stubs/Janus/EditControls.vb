@@ -280,6 +280,13 @@ Namespace Global.Janus.Windows.EditControls
             MyBase.OnSelectedIndexChanged(e)
             If SelectedIndex >= 0 AndAlso mText.Text <> MyBase.Text Then OnTextChanged(EventArgs.Empty)
         End Sub
+
+        ''' <summary>Keeps the chosen item when rows are added to the bound list (several combos may share one table).</summary>
+        Protected Overrides Sub SetItemsCore(ByVal value As IList)
+            Dim keep As Object = If(SelectedIndex >= 0, SelectedValue, Nothing)
+            MyBase.SetItemsCore(value)
+            If keep IsNot Nothing AndAlso SelectedIndex < 0 Then SelectedValue = keep
+        End Sub
     End Class
 
     Public Class UIButton
