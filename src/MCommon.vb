@@ -381,6 +381,9 @@ Public Module MCommon
             .DataMember = DataSet.Tables(0).TableName
             .DisplayMember = FieldToShow
             .ValueMember = FieldID
+            ' A list just bound has nothing chosen (a bound ComboBox takes its first row); the
+            ' forms choose the record's value themselves, and a new record keeps none.
+            .SelectedValue = Nothing
         End With
     End Sub
 

@@ -17,8 +17,8 @@ Partial Public Class frm1880AgDetail
     ''' Each window gets its own DataSet, which starts with no tables. Code that reads it must fill
     ''' it first, or lookups find nothing.
     ''' </summary>
-    Private mdsGiven As New DataSet
-    Private mdsSurname As New DataSet
+    Public mdsGiven As New DataSet
+    Public mdsSurname As New DataSet
 
     ''' <summary>
     ''' In Visual Basic, the field initializers above run before this body, so the dictionary, the

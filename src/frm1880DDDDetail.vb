@@ -230,7 +230,7 @@ Partial Public Class frm1880DDDDetail
 	''' </summary>
 	Public mblnValueChange As Boolean
 	Private mudtUSCensusDetail As CBLCensus.USCensusDetails
-	Private mclsDict As CBLDictionary
+	Private mclsDict As New CBLDictionary
 	''' <summary>
 	''' Typed to one specific form class rather than Form. It stays Nothing until assigned, and any
 	''' member access before then throws NullReferenceException.

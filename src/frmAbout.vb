@@ -7,6 +7,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim ver As Version
         Dim dateCreated As String = Nothing
         Dim DBFileVersion As String = Nothing
         Dim sInfo As String
@@ -25,6 +26,7 @@ Public Class frmAbout
             sInfo = "Current DB Version: " & DBFileVersion & ",  Date Created: " & dateCreated
             lblSysInfo.Text = sInfo
 
+            ver = New Version(Application.ProductVersion)
             ' Appends to the designer text "Clooz ® Version ".
             Me.lblVersion.Text &= System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString
 

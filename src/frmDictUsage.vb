@@ -61,7 +61,7 @@ Public Class frmDictUsage
             Case CBLDictionary.DictionaryModesEnum.dmNationality
                 Return "Nationalities"
             Case CBLDictionary.DictionaryModesEnum.dmOccupation
-                Return "Occuptations"
+                Return "Occupations"
             Case CBLDictionary.DictionaryModesEnum.dmParish
                 Return "Parishes"
             Case CBLDictionary.DictionaryModesEnum.dmPlace

@@ -228,6 +228,33 @@ Friend Class DocDrive
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Types text into a cell of the grid (the new row when position is the row count) and
+    ''' leaves the row, as a user does; the grid then stores the row.
+    ''' </summary>
+    Public Shared Sub TypeInGrid(ByVal grd As Janus.Windows.GridEX.GridEX, ByVal position As Integer, ByVal columnKey As String, ByVal text As String)
+        Dim dgv As DataGridView = CType(Field(grd, "mView"), DataGridView)
+        Dim vc As DataGridViewColumn = dgv.Columns.Cast(Of DataGridViewColumn)().First(Function(c) CType(c.Tag, Janus.Windows.GridEX.GridEXColumn).Key = columnKey)
+        dgv.CurrentCell = dgv(vc.Index, position)
+        dgv.BeginEdit(True)
+        dgv.EditingControl.Text = text
+        dgv.EndEdit()
+        Log("typed " & text & " at " & position & " cur " & dgv.CurrentCellAddress.Y & " rows " & dgv.RowCount)
+        If dgv.RowCount > 1 Then
+            dgv.CurrentCell = dgv(vc.Index, If(position = 0, 1, 0))
+        Else
+            grd.UpdateData() ' the only row: leaving the grid stores it
+        End If
+        Application.DoEvents()
+    End Sub
+
+    Public Shared Function RowOf(ByVal grd As Janus.Windows.GridEX.GridEX, ByVal column As String, ByVal value As Object) As Integer
+        For Each r As Janus.Windows.GridEX.GridEXRow In grd.GetRows()
+            If CStr(r.Cells(column).Value) = CStr(value) Then Return r.Position
+        Next
+        Return -1
+    End Function
+
     ''' <summary>In frmLink: ticks the rows whose first ID column is in ids and links them.</summary>
     Public Shared Sub LinkRows(ByVal f As Form, ByVal ParamArray ids() As Integer)
         Dim grd As Janus.Windows.GridEX.GridEX = CType(Ctl(f, "grdMain"), Janus.Windows.GridEX.GridEX)
@@ -709,10 +736,8 @@ Public Class DocumentTests
                               DocDrive.Click(f, "btnCancel")
                           End Sub)
         reopenSource.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atUpdate, CBLDoc.DocTypeEnum.dtSourcesBook, CStr(sourceId), -1, True))
-        For Each r As DataRow In TestEnv.Query("SELECT * FROM tblAR").Rows
-            DocDrive.Log("AR " & String.Join("|", r.ItemArray.Select(Function(x) CStr(If(IsDBNull(x), "<null>", x)))))
-        Next
         Assert.Equal("County Library", shown)
+        Assert.Equal(2, TestEnv.Query("SELECT COUNT(*) FROM tblAR").Rows(0)(0))
     End Sub
 
     ''' <summary>
@@ -774,5 +799,175 @@ Public Class DocumentTests
         Assert.Equal(CInt(docType), CInt(row("DocumentTypeID")))
         Assert.Equal("PF-42", CStr(row("PersonalFileID")))
         Assert.False(gblnUseTemplate)
+    End Sub
+
+    ''' <summary>
+    ''' Job 38: Edit > Lists > Occupations. Three entries are added and one renamed; with two
+    ''' detail lines naming two of them, Check Usage shows the use, a used entry is refused for
+    ''' deletion and an unused one deleted, and the two used ones are merged into one that the
+    ''' detail lines then name.
+    ''' </summary>
+    <Fact>
+    Public Sub ListEntriesAddRenameUsageDeleteMerge()
+        TestEnv.NewDatabase()
+        Dim occupation = Function(name As String) TestEnv.Query("SELECT OccupationID FROM tblOccupation WHERE Occupation = '" & name & "'")
+        Dim openList = Sub(drive As DocDrive) drive.RunAll(Sub() Call New frmDictionaries().ShowModal(CBLDictionary.DictionaryModesEnum.dmOccupation))
+        Dim grid = Function(f As Form) CType(DocDrive.Ctl(f, "grdList"), Janus.Windows.GridEX.GridEX)
+
+        Dim edit As New DocDrive
+        edit.Then(Sub(f)
+                      Dim grd = grid(f)
+                      For Each name As String In New String() {"Smyth", "Blacksmith", "Farrier"}
+                          DocDrive.Log("grid rows " & grd.RowCount & " cols " & String.Join(",", grd.RootTable.Columns.Cast(Of Janus.Windows.GridEX.GridEXColumn)().Select(Function(c) c.Key)))
+                          DocDrive.TypeInGrid(grd, grd.RowCount, "Occupation", name)
+                      Next
+                      DocDrive.TypeInGrid(grd, DocDrive.RowOf(grd, "Occupation", "Smyth"), "Occupation", "Smith")
+                      DocDrive.Click(f, "btnExit")
+                  End Sub)
+        openList(edit)
+        DocDrive.Log("OCC " & String.Join(";", TestEnv.Query("SELECT * FROM tblOccupation").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray))))
+        Dim smithId As Integer = CInt(occupation("Smith").Rows(0)(0))
+        Dim farrierId As Integer = CInt(occupation("Farrier").Rows(0)(0))
+        Assert.Equal(0, occupation("Smyth").Rows.Count)
+        Assert.Equal(1, occupation("Blacksmith").Rows.Count)
+
+        ' Two detail lines of a document, one naming Smith and one Farrier.
+        Dim doc As New CBLDoc
+        Dim udtDoc As New CBLDoc.Document
+        udtDoc.ID = doc.MaxDocIDGet() + 1
+        udtDoc.DocumentTypeID = CBLDoc.DocTypeEnum.dtGenericDocument
+        udtDoc.UpdateDate = Now.Date
+        udtDoc.UpdatedBy = "test"
+        doc.DocumentManage(frmMain.enmActionTypes.atAdd, udtDoc)
+        Dim linkIds As New List(Of Integer)
+        For Each occ As Integer In New Integer() {smithId, farrierId}
+            Dim linkId As Integer
+            Call New CBLCensus().CensusLink(CBLDoc.DocTypeEnum.dtGenericDocument, CStr(udtDoc.ID), CStr(AddPerson("Kelly", "John")), "People", linkId)
+            Dim detail As CBLDoc.PeopleFileLinkDocument = doc.DocumentDetailsGet(CBLDoc.DocTypeEnum.dtGenericDocument, linkId)
+            detail.OccupationID = occ
+            detail.UpdateDate = Now.Date
+            detail.UpdatedBy = "test"
+            doc.DocumentUpdate(CBLDoc.DocTypeEnum.dtGenericDocument, detail)
+            linkIds.Add(linkId)
+        Next
+
+        Dim usage As String = Nothing
+        Dim manage As New DocDrive
+        manage.Then(Sub(f)
+                        Dim grd = grid(f)
+                        grd.Row = DocDrive.RowOf(grd, "Occupation", "Smith")
+                        CType(DocDrive.Field(f, "CheckUsageToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+                        grd.Row = DocDrive.RowOf(grd, "Occupation", "Smith")
+                        grd.Delete()
+                        grd.Row = DocDrive.RowOf(grd, "Occupation", "Blacksmith")
+                        grd.Delete()
+                        Dim dgv = CType(DocDrive.Field(grd, "mView"), DataGridView)
+                        dgv.ClearSelection()
+                        dgv.Rows(DocDrive.RowOf(grd, "Occupation", "Smith")).Selected = True
+                        dgv.Rows(DocDrive.RowOf(grd, "Occupation", "Farrier")).Selected = True
+                        CType(DocDrive.Field(f, "MergeItemsToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+                        Assert.Equal(-1, DocDrive.RowOf(grd, "Occupation", "Blacksmith"))
+                        DocDrive.Click(f, "btnExit")
+                    End Sub) _
+              .Then(Sub(f)
+                        usage = DocDrive.GetText(f, "labelUseage")
+                        DocDrive.Click(f, "btnExit")
+                    End Sub) _
+              .Answer(DialogResult.OK) _
+              .Answer(DialogResult.OK) _
+              .Then(Sub(f)
+                        CType(DocDrive.Ctl(f, "MergeCombo"), ComboBox).SelectedIndex = CType(DocDrive.Ctl(f, "MergeCombo"), ComboBox).FindStringExact("Smith")
+                        DocDrive.Click(f, "btnExit")
+                    End Sub) _
+              .Answer(DialogResult.OK)
+        openList(manage)
+
+        Assert.Equal("Usage of 'Smith' (from List: Occupations): 1 occurrences", usage)
+        Assert.Contains("cannot be deleted", manage.Messages(0))
+        Assert.Contains("will be deleted", manage.Messages(1))
+        Assert.Contains("Merge was successfully completed", manage.Messages(2))
+        Dim merged As DataTable = TestEnv.Query("SELECT OccupationID, Occupation FROM tblOccupation ORDER BY Occupation")
+        Assert.Equal(New String() {"Smith"}, merged.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Occupation"))).ToArray())
+        Dim newId As Integer = CInt(merged.Rows(0)("OccupationID"))
+        For Each linkId As Integer In linkIds
+            Assert.Equal(newId, doc.DocumentDetailsGet(CBLDoc.DocTypeEnum.dtGenericDocument, linkId).OccupationID)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Job 30, on save: a birth record whose primary person's line gives another birth date than his own asks through
+    ''' frmVitalUpdates whether to use the document's date; Use changes the person's birth date,
+    ''' Keep leaves it.
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub BirthRecordAsksToOverwriteTheBirthDate(ByVal useDocumentDate As Boolean)
+        TestEnv.NewDatabase()
+        InitPublics() ' the date texts, as File > New Database loads them
+        Dim personId As Integer = AddPerson("Byrne", "Anne")
+        Dim ppl As New CBLPeople
+        Dim p As CBLPeople.Person = ppl.PersonGet(personId)
+        p.BirthYear = "1850"
+        p.SortBirth = MCommon.getSortDate("1850")
+        ppl.PersonUpdate(p)
+        Dim asked As String = Nothing
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtPersonalFileID", "PF-3")
+                       DocDrive.Handler(f, "btnLink_Click")
+                       DocDrive.GoToRow(CType(DocDrive.Ctl(f, "grdLink"), Janus.Windows.GridEX.GridEX), "PersonID", personId)
+                       DocDrive.Handler(f, "grdLink_DoubleClick")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f) DocDrive.LinkRows(f, personId)) _
+             .Then(Sub(f)
+                       CType(DocDrive.Ctl(f, "chkPrimary"), CheckBox).Checked = True
+                       DocDrive.SetText(f, "txtYear", "1852")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f)
+                       asked = f.GetType().Name & ": " & DocDrive.GetText(f, "lblMessage")
+                       DocDrive.Click(f, If(useDocumentDate, "btnChange", "btnKeep"))
+                   End Sub)
+        drive.RunAll(Sub() Call New frmDocument().ShowModal(CBLDoc.DocTypeEnum.dtBirthRecord, frmMain.enmActionTypes.atAdd, -1))
+        Assert.StartsWith("frmVitalUpdates: The birth date for  Anne Byrne ", asked)
+        Assert.Equal(If(useDocumentDate, "1852", "1850"), ppl.PersonGet(personId).BirthYear)
+    End Sub
+
+    ''' <summary>
+    ''' Job 30, New in a document's grid: a blank person is linked and his detail line opened with
+    ''' a name required; OK with no name is refused with the form's message, and with a surname the
+    ''' person is saved under it. Cancel removes the blank person again.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtGenericDocument)>
+    <InlineData(CBLDoc.DocTypeEnum.dtIrishValuation)>
+    Public Sub NewPersonInADocumentNeedsAName(ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim docId As Integer
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       docId = CInt(DocDrive.Field(f, "mintDocumentID"))
+                       DocDrive.SetText(f, "txtPersonalFileID", "PF-5")
+                       DocDrive.Click(f, "btnNew")
+                       DocDrive.Click(f, "btnNew")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f)
+                       DocDrive.Click(f, "btnExit")
+                       Assert.True(f.Visible, "closed without a name")
+                       DocDrive.SetText(f, "cboSurname", "Nolan")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Answer(DialogResult.OK) _
+             .Then(Sub(f) DocDrive.Click(f, "btnCancel"))
+        drive.RunAll(Sub() Call New frmDocument().ShowModal(docType, frmMain.enmActionTypes.atAdd, -1))
+        Assert.Equal(1, drive.Messages.Count)
+        Assert.Contains("must be entered", drive.Messages(0))
+        Dim people As DataTable = TestEnv.Query("SELECT Surname FROM tblPeople")
+        Assert.Equal(New String() {"Nolan"}, people.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Dim linked As DataSet = New CBLCensus().CensusLinkDataGet(docType, docId, "People")
+        Assert.Equal(1, linked.Tables(0).Rows.Count)
     End Sub
 End Class

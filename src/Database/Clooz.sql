@@ -95,7 +95,9 @@ CREATE TABLE [tblBusinessFileLink] (
   [DateSold] TEXT(255) COLLATE NOCASE,
   [SalePrice] TEXT(255) COLLATE NOCASE,
   [SoldTo] TEXT(255) COLLATE NOCASE,
-  [Improvments] MEMO COLLATE NOCASE
+  [Improvments] MEMO COLLATE NOCASE,
+  [OccupationID] LONG,
+  [ReligionID] LONG
 );
 CREATE TABLE [tblBusinessPhotoLink] (
   [ID] INTEGER PRIMARY KEY,
@@ -1787,7 +1789,8 @@ CREATE TABLE [tblPeopleFileLinkUSCensus_B] (
   [FatherBornB] YESNO DEFAULT 0,
   [MotherBornB] YESNO DEFAULT 0,
   [Company] TEXT(255) COLLATE NOCASE,
-  [DocumentTypeID] LONG
+  [DocumentTypeID] LONG,
+  [ReligionID] LONG
 );
 CREATE TABLE [tblPeopleFileLinkUSCensus_C] (
   [ID] INTEGER PRIMARY KEY,

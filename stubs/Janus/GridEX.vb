@@ -1664,6 +1664,9 @@ Namespace Global.Janus.Windows.GridEX
         Private Sub CommitNewRow()
             Dim e As New CancelEventArgs
             mAdding = True
+            ' AddingRecord sees the new row as the current row (GetRow), also when it is stored
+            ' because the user went to another row.
+            If mView.CurrentCellAddress.Y <> mItems.Count Then SetCurrent(mItems.Count, False)
             Try
                 RaiseEvent AddingRecord(Me, e)
             Finally
@@ -1748,7 +1751,9 @@ Namespace Global.Janus.Windows.GridEX
             If mView.IsCurrentCellDirty AndAlso TypeOf mView.CurrentCell Is DataGridViewCheckBoxCell Then mView.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
-        Private Sub mView_RowValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mView.RowValidated
+        ' Mono's DataGridView raises no RowValidated, only RowLeave (after the cell's value is pushed),
+        ' so a row is stored on either; the second finds nothing left to store.
+        Private Sub mView_RowValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mView.RowValidated, mView.RowLeave
             If mBusy > 0 Then Return
             If e.RowIndex = mItems.Count AndAlso mNewItem IsNot Nothing AndAlso mNewDirty Then
                 BeginInvoke(New MethodInvoker(AddressOf UpdateData))
