@@ -248,7 +248,7 @@ Partial Public Class frm1880DDDDetail
     txtPauper_Fother.Text = USCensusDetail.Pauper_Fother
     txtPauper_Sons.Text = USCensusDetail.Pauper_Sons
     txtPauper_Dauther.Text = USCensusDetail.Pauper_Dauther
-    txtPauper_Brothers.Text = USCensusDetail.Pauper_Dauther
+    txtPauper_Brothers.Text = USCensusDetail.Pauper_Brothers
     txtPauper_Sisters.Text = USCensusDetail.Pauper_Sisters
     chkPauper_Blind.Checked = USCensusDetail.Pauper_Blind
     chkPauper_Insane.Checked = USCensusDetail.Pauper_Insane

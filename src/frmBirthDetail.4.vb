@@ -225,7 +225,6 @@ Partial Public Class frmBirthDetail
             ' Reached only when DocumentUpdate returns without an exception. Clearing
             ' mblnValueChange next stops the Closing handler from asking to save again.
             mblnValueChange = False
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch oExcept As Exception
             ' Errors from FormDataGet or DocumentUpdate end here. DialogResult and mblnValueChange
             ' then keep their earlier values.

@@ -425,7 +425,6 @@ Public Class frmBurialDetail
             ' This is cleared so the Closing handler that follows does not offer to save a second
             ' time.
             mblnValueChange = False
-            DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

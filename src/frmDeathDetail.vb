@@ -394,7 +394,6 @@ Partial Public Class frmDeathDetail
 
             ' Cleared only after a successful update, so a failed write still counts as unsaved.
             mblnValueChange = False
-            DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
             "Source: " & ex.TargetSite.ReflectedType.Name & _

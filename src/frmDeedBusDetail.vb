@@ -452,11 +452,10 @@ Partial Public Class frmDeedBusDetail
 
             intResult = objPFL.DocumentBusinessUpdate(DocTypeEnum.dtDeed, mudtPFLBusinessDocument)
 
-            ' On success the form reports OK and the pending-edit flag is cleared, so closing does
-            ' not prompt.
+            ' On success the pending-edit flag is cleared (btnExit_Click then reports OK), so
+            ' closing does not prompt.
 
             mblnValueChange = False         'set the value to false before showing the form
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch objException As Exception
 

@@ -315,7 +315,6 @@ Public Class frmDeedDetail
             lintError = cls2Doc.DocumentUpdate(CBLDoc.DocTypeEnum.dtDeed, mudtPFLDocument)
 
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbCrLf & "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")

@@ -302,7 +302,6 @@ Public Class frmDocumentBusDetail
             'Update Success. Now close the detail form.
             'Form is saved now so changes are all saved
             mblnValueChange = False
-            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _

@@ -379,10 +379,9 @@ Public Class frmDocumentDetail
             'using the enumerator activate the personForm before calling this routine.
             FormDataGet()
             intResult = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtGenericDocument, mudtPFLDocument)
-            ' Setting DialogResult and clearing the flag lets the following close pass the Closing
-            ' checks without a save prompt.
+            ' Clearing the flag lets the close that follows (btnExit_Click sets the DialogResult)
+            ' pass the Closing checks without a save prompt.
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & _

@@ -652,7 +652,8 @@ Partial Public Class frmMain
             If Not colSort Is Nothing Then
                 ' The sort key is rebuilt from the column index in the new root table, because the
                 ' old key belongs to the table CreateView replaced. This relies on the rebuilt
-                ' view having the same column order.
+                ' view having the same column order. The view's own sort keys give way to it.
+                grdMain.RootTable.SortKeys.Clear()
                 grdMain.RootTable.SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey(grdMain.RootTable.Columns(iSortColIdx), vtSortOrder))
             End If
 

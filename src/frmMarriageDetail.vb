@@ -341,7 +341,6 @@ Public Class frmMarriageDetail
 
             ' Cleared so the Close that follows does not prompt about unsaved data.
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

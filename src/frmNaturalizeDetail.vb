@@ -360,7 +360,6 @@ Public Class frmNaturalizeDetail
             FormDataGet()
             iRet = clsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtNaturalization, mudtPFLDocument)
             mblnValueChange = False
-            DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")

@@ -344,7 +344,6 @@ Partial Public Class frmPassengerDetail
             ' Cleared only after DocumentUpdate returns. If it throws, the flag stays set and
             ' closing still warns about unsaved data.
             mblnValueChange = False
-            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")

@@ -256,7 +256,6 @@ Public Class frmPassengerEarlyDetail
             Value = lclsDoc.DocumentUpdate(CBLDoc.DocTypeEnum.dtPassengerListEarly, mudtPFLDocument)
 
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
 

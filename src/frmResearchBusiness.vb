@@ -358,7 +358,6 @@ Public Class frmResearchBusiness
 
             ' reset value change
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _

@@ -310,7 +310,6 @@ Public Class frmResearchPeople
             mudtPFLDocument = lobjDocument
             ' Cleared only after DocumentUpdate returns. If it throws, the flag keeps its value.
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _

@@ -319,7 +319,6 @@ Public Class frmSSDIDetail
             ' Clearing the flag stops the Closing prompt after a successful save. If
             ' DocumentUpdate throws, the flag stays set and the prompt still appears.
             mblnValueChange = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf + "Source: " + ex.TargetSite.ReflectedType.Name + "." + ex.TargetSite.Name & vbCrLf + "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")

@@ -54,7 +54,7 @@ Friend Class DocDrive
                                                      Continue For
                                                  End If
                                                  Dim stp As Action(Of Form) = mSteps.Dequeue()
-                                                 Log("step for " & Describe(frm))
+                                                 Log("step for " & Describe(frm) & vbLf & String.Join(vbLf, Environment.StackTrace.Split(CChar(vbLf)).Where(Function(l) l.Contains("Clooz.") OrElse l.Contains("Forms.Form")).Take(12)))
                                                  Dim inner As Timer = watch()
                                                  Try
                                                      stp(frm)
@@ -72,12 +72,18 @@ Friend Class DocDrive
                     tmr.Start()
                     Return tmr
                 End Function
+        Dim before As New HashSet(Of Form)(seen)
         Dim outer As Timer = watch()
         Try
             action()
         Finally
             outer.Stop()
             outer.Dispose()
+            ' The program leaves closed dialogs to the finalizer, which on Mono lays out their
+            ' owner on a dead GDI+ at the end of the run and ends it before its summary.
+            For Each frm As Form In seen.Where(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso Not x.Visible).ToList()
+                frm.Dispose()
+            Next
         End Try
     End Sub
 
@@ -961,10 +967,11 @@ Public Class DocumentTests
                        DocDrive.Click(f, "btnExit")
                    End Sub) _
              .Answer(DialogResult.OK) _
+             .Answer(DialogResult.No) _
              .Then(Sub(f) DocDrive.Click(f, "btnCancel"))
         drive.RunAll(Sub() Call New frmDocument().ShowModal(docType, frmMain.enmActionTypes.atAdd, -1))
-        Assert.Equal(1, drive.Messages.Count)
-        Assert.Contains("must be entered", drive.Messages(0))
+        Assert.Equal(1, drive.Messages.Where(Function(m) m.Contains("must be entered")).Count())
+        Assert.Contains("Fill in the new entry", drive.Messages(1))
         Dim people As DataTable = TestEnv.Query("SELECT Surname FROM tblPeople")
         Assert.Equal(New String() {"Nolan"}, people.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Dim linked As DataSet = New CBLCensus().CensusLinkDataGet(docType, docId, "People")

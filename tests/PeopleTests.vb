@@ -105,6 +105,11 @@ Public Class PeopleTests
         nextControl.Focus()
     End Sub
 
+    ''' <summary>A click on the selected tab of a tab control, as the forms refill their grids on it.</summary>
+    Private Shared Sub ClickTab(ByVal tab As TabControl)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tab, {EventArgs.Empty})
+    End Sub
+
     Private Shared Function View(ByVal viewType As CBLCommon.enmViewTypes) As DataTable
         Return New CBLCommon().ViewDataGet(viewType).Tables(0)
     End Function
@@ -311,20 +316,37 @@ Public Class PeopleTests
         Dim idBuilding = AddBuilding("B-1")
         Assert.Equal(1, LinkPersonToBuilding(idPerson, idBuilding))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM tblPeopleFileLink WHERE PersonID = " & idPerson & " AND DocumentID = " & idBuilding))
+
+        ' "Unlink Building" on the selected row of the tab.
+        Dim frm As New frmBasePerson
+        Dim intRows As Integer = -1
+        Drive(Sub() frm.PersonManage(frmMain.enmActionTypes.atUpdate, New CBLPeople().PersonGet(idPerson), frmBasePerson.BasePersonProcessingEnum.bpEdit, Nothing, Nothing),
+              Sub(f As Form)
+                  With DirectCast(f, frmBasePerson)
+                      .tabPerson.SelectedTab = .tpBuildings
+                      ClickTab(.tabPerson)
+                      .grdBuilding.Row = 0
+                      .grdBuilding.SelectedItems.Add(0)
+                      .btnUnLinkBuilding.PerformClick()
+                      intRows = .grdBuilding.RowCount
+                      .btnExit5.PerformClick()
+                  End With
+              End Sub)
+        Assert.Equal(0, intRows)
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM tblPeopleFileLink"))
     End Sub
 
     <Fact>
     Public Sub EveryTabOfThePersonAndBusinessFormsOpens()
         TestEnv.NewDatabase()
         Dim idPerson = AddPerson("Smith", "Mary")
-        Dim raiseClick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim frmP As New frmBasePerson
         Dim seen = Drive(Sub() frmP.PersonManage(frmMain.enmActionTypes.atUpdate, New CBLPeople().PersonGet(idPerson), frmBasePerson.BasePersonProcessingEnum.bpEdit, Nothing, Nothing),
                          Sub(f As Form)
                              With DirectCast(f, frmBasePerson)
                                  For Each tp As TabPage In .tabPerson.TabPages
                                      .tabPerson.SelectedTab = tp
-                                     raiseClick.Invoke(.tabPerson, {EventArgs.Empty})
+                                     ClickTab(.tabPerson)
                                  Next
                                  .tabPerson.SelectedTab = .tpVitals
                                  .btnCancel.PerformClick()
@@ -337,7 +359,7 @@ Public Class PeopleTests
                                 With DirectCast(f, frmBaseBusiness)
                                     For Each tp As TabPage In .tabBusiness.TabPages
                                         .tabBusiness.SelectedTab = tp
-                                        raiseClick.Invoke(.tabBusiness, {EventArgs.Empty})
+                                        ClickTab(.tabBusiness)
                                     Next
                                     .tabBusiness.SelectedTab = .tpInfo
                                     .btnCancel.PerformClick()
@@ -553,6 +575,7 @@ Public Class PeopleTests
               Sub(f As Form)
                   With DirectCast(f, frmBuildings)
                       .grdLink.Row = 0
+                      ' A double click on the occupant's row.
                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.grdLink, {EventArgs.Empty})
                       .btnExit.PerformClick()
                   End With

@@ -66,12 +66,14 @@ Friend Module TestEnv
     ''' </summary>
     Function AnswerDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.Cancel) As List(Of String)
         Dim closed As New List(Of String)
+        Dim forms As New List(Of Form)
         Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim tmr As New Timer With {.Interval = 200}
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                      If Not known.Contains(frm) AndAlso frm.Visible AndAlso frm.Modal Then
                                          closed.Add(frm.Text)
+                                         forms.Add(frm)
                                          frm.DialogResult = answer
                                          frm.Close()
                                      End If
@@ -83,6 +85,10 @@ Friend Module TestEnv
         Finally
             tmr.Stop()
             tmr.Dispose()
+            ' Mono ends the run badly when it finalizes dialogs nobody disposed.
+            For Each frm As Form In forms
+                If Not frm.IsDisposed Then frm.Dispose()
+            Next
         End Try
         Return closed
     End Function

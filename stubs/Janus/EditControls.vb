@@ -332,18 +332,27 @@ Namespace Global.Janus.Windows.EditControls
             Dim frm As Form = FindForm()
             Dim result As DialogResult = DialogResult
             Dim fld As Reflection.FieldInfo = GetType(Form).GetField("dialog_result", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If frm Is Nothing OrElse result = DialogResult.None OrElse Not frm.Modal OrElse fld Is Nothing Then
+            If frm Is Nothing OrElse Not frm.Modal OrElse fld Is Nothing Then
                 MyBase.OnClick(e)
                 Return
             End If
-            fld.SetValue(frm, result)
+            If result <> DialogResult.None Then fld.SetValue(frm, result)
+            ' One click closes the form at most once, as on Windows: when a handler sets the
+            ' DialogResult (Mono closes then) and then calls Close, a close refused once stays
+            ' refused for the rest of the click.
+            Dim refused As Boolean = False
+            Dim once As FormClosingEventHandler = Sub(s, ev)
+                                                      If refused Then ev.Cancel = True Else refused = ev.Cancel
+                                                  End Sub
+            AddHandler frm.FormClosing, once
             DialogResult = DialogResult.None
             Try
                 MyBase.OnClick(e)
             Finally
                 DialogResult = result
+                RemoveHandler frm.FormClosing, once
             End Try
-            If frm.Visible AndAlso frm.DialogResult <> DialogResult.None Then frm.DialogResult = frm.DialogResult
+            If result <> DialogResult.None AndAlso frm.Visible AndAlso frm.DialogResult <> DialogResult.None Then frm.DialogResult = frm.DialogResult
         End Sub
     End Class
 

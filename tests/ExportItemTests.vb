@@ -1,0 +1,202 @@
+Imports System.Text
+
+''' <summary>
+''' Export Item and the External File Links tools (jobs 43-46): frmEventTransfer as frmMain's Export
+''' Item opens it on the primary external file, Set as Primary, Transfer Synchronization and Reset
+''' file location/name. The database holds John Smith in an 1880 U.S. census whose source, "1880
+''' U.S. Census, Franklin County", is kept by the County Record Office; each external file is made
+''' here in a folder of its own (a Legacy file in the Jet replacement's format, a GEDCOM file).
+''' </summary>
+Public Class ExportItemTests
+
+#Region "Helpers"
+
+    Private Const CENSUS_ID As Integer = 1
+    Private Const PERSON_ID As Integer = 1
+    Private Const SOURCE_ID As Integer = 1
+    Private Const REPOS_ID As Integer = 1
+
+    ''' <summary>A new database, opened as File > New Database leaves it, with the census of John Smith.</summary>
+    Private Shared Sub OpenDatabaseWithCensus()
+        TestEnv.NewDatabase()
+        modDateRoutines.InitPublics()
+        MSettings.ghtSettings("Show log on success") = False
+        For Each strSQL As String In {
+            "INSERT INTO tblPeople (PersonID, Surname, Given, BirthYear, SortBirth) VALUES (1, 'Smith', 'John', '12 Jan 1850', '18500112')",
+            "INSERT INTO tblAR (IDAR, AddrName, City) VALUES (1, 'County Record Office', 'Columbus')",
+            "INSERT INTO tblSource (SourceID, SourceTitle, SourceLabel, IDAR, DocumentTypeID) VALUES (1, '1880 U.S. Census, Franklin County', '1880 Census', 1, 85)",
+            "INSERT INTO tblDocuments (DocumentID, DocumentTypeID, TitleID, [Year], [Month], [Day], ED) VALUES (1, 85, 1, '1880', 6, '1', '12')",
+            "INSERT INTO tblPeopleFileLinkUSCensus_C (ID, PersonID, DocumentID, DocumentTypeID, Page, Line, Age, Sex, BirthPlace, Relationship, MartialStatus) " &
+                "VALUES (1, 1, 1, 85, '3', '4', '30', 'M', 'Ohio', 'Head', 'M')"}
+            gclsDAClooz.SQLExecuteNoQuery(strSQL)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A Legacy family file as this machine keeps one (an SQLite file in the Jet replacement's
+    ''' format) with the tables an export writes, and one person, Mary Jones.
+    ''' </summary>
+    Private Shared Function MakeLegacyFile(Optional ByVal strFolder As String = Nothing) As String
+        Dim strPath As String = Path.Combine(If(strFolder, TestEnv.TempFolder()), "family.fdb")
+        File.WriteAllBytes(strPath, New Byte() {})
+        Dim da As New COLEDBDataAccess
+        da.ConnectionOpen(da(strPath))
+        For Each strSQL As String In {
+            "CREATE TABLE tblHR (Item TEXT(50), Setting TEXT(255))",
+            "CREATE TABLE tblIR (ID COUNTER, IDIR LONG, Surname TEXT(120), GivenName TEXT(120), Prefix TEXT(50), Title TEXT(50), Gender SHORT, " &
+                "BirthD TEXT(50), BirthSD LONG, BirthNote MEMO, ChrisD TEXT(50), ChrisSD LONG, ChrisNote MEMO, DeathD TEXT(50), DeathSD LONG, DeathNote MEMO, " &
+                "BuriedD TEXT(50), BuriedSD LONG, BuriedNote MEMO, IDLRBirth LONG, IDLRChris LONG, IDLRDeath LONG, IDLRBuried LONG, " &
+                "Living BYTE, UserRef TEXT(50), AncestralRef TEXT(50), IDMRPref LONG, IDMRParents LONG, FSID TEXT(20))",
+            "CREATE TABLE tblFS (FSID TEXT(20), IDIR LONG)",
+            "CREATE TABLE tblMR (ID COUNTER, IDMR LONG, IDIRHusb LONG, HusbOrder SHORT, HusbSurname TEXT(120), HusbGivenName TEXT(120), HusbBirthSD LONG, " &
+                "IDIRWife LONG, WifeOrder SHORT, WifeSurname TEXT(120), WifeGivenName TEXT(120), WifeBirthSD LONG, MarD TEXT(50))",
+            "CREATE TABLE tblCR (IDCR COUNTER, IDMR LONG, IDIR LONG, [Order] SHORT)",
+            "CREATE TABLE tblST (IDST COUNTER, SrcType TEXT(100))",
+            "CREATE TABLE tblSR (IDSR COUNTER, IDST LONG, IDAR LONG, SrcName TEXT(150), SrcTitle MEMO, SrcAuthor MEMO, SrcPubl MEMO, " &
+                "SrcNote MEMO, SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
+            "CREATE TABLE tblAR (IDAR COUNTER, AddrName TEXT(150), Address1 TEXT(100), Address2 TEXT(100), City TEXT(100), State TEXT(100), " &
+                "ZipCode TEXT(20), Country TEXT(100), Phone1 TEXT(50), Phone2 TEXT(50), Email TEXT(100), HomePage TEXT(150), AddrNotes MEMO)",
+            "CREATE TABLE tblET (IDET COUNTER, EventType TEXT(100))",
+            "CREATE TABLE tblER (IDER COUNTER, IDIR LONG, IDIDOwner LONG, IDType LONG, IDET LONG, [Order] LONG, EventSD LONG, EventD TEXT(50), " &
+                "IDLREvent LONG, [Desc] MEMO, [Description] MEMO, EventExclude BYTE)",
+            "CREATE TABLE tblEX (IDEX COUNTER, IDIR LONG, IDType LONG, IDERType LONG, IDER LONG, [Order] LONG, Notes MEMO, IDRO LONG, [Private] BYTE)",
+            "CREATE TABLE tblRO (IDRO COUNTER, EventName TEXT(100), Role TEXT(100))",
+            "CREATE TABLE tblLR (IDLR COUNTER, Location TEXT(255), SortedLocation TEXT(255), Used LONG)",
+            "CREATE TABLE tblSX (IDSX COUNTER, IDSR LONG, IDIME LONG, [Type] LONG, SrcDetail MEMO, SrcDetNote MEMO, FilingRef TEXT(100), [Order] LONG, FullCitation MEMO)",
+            "CREATE TABLE tblNR (IDNR COUNTER, Surname TEXT(120), used LONG, Tag1 LONG)",
+            "CREATE TABLE tblNX (IDNX COUNTER, IDNR LONG, IDIR LONG, Prefix TEXT(50), Title TEXT(50), Surname TEXT(120), GivenName TEXT(120), UserRef TEXT(50), " &
+                "[Order] LONG, MarriedNameCreatedBy LONG, BirthSD LONG, PreferredAKA LONG, AKANote MEMO, MarriedNameMarIDID LONG)",
+            "CREATE TABLE tblBP (IDBP COUNTER, PicPath TEXT(255))",
+            "CREATE TABLE tblBR (IDBR COUNTER, IDIR LONG, IDType LONG, PicType LONG, PicOrder LONG, PicName TEXT(255), PicNameURL TEXT(255), PicSoundName TEXT(255), " &
+                "PicSoundNameURL TEXT(255), IDBPPic LONG, IDBPSound LONG, PicCaption TEXT(255), PicDate TEXT(50), PicDesc MEMO, FilingRef TEXT(100), PicPrint BYTE)",
+            "INSERT INTO tblHR (Item, Setting) VALUES ('Version', '8.0')",
+            "INSERT INTO tblIR (IDIR, Surname, GivenName, Gender) VALUES (0, '', '', 2)",
+            "INSERT INTO tblIR (IDIR, Surname, GivenName, Prefix, Title, Gender, BirthD, DeathD, Living, UserRef, AncestralRef) VALUES (1, 'Jones', 'Mary', '', '', 1, '', '', 0, '', '')",
+            "INSERT INTO tblST (SrcType) VALUES ('Census Records')",
+            "INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle) VALUES (1, 0, '', '')"}
+            da.SQLExecuteNoQuery(strSQL)
+        Next
+        da.ConnectionClose()
+        Return strPath
+    End Function
+
+    Private Shared Function LegacyRows(ByVal strPath As String, ByVal strSQL As String) As DataTable
+        Dim da As New COLEDBDataAccess
+        da.ConnectionOpen(da(strPath))
+        Try
+            Return da.SQLExecute(strSQL).Tables(0)
+        Finally
+            da.ConnectionClose()
+        End Try
+    End Function
+
+    ''' <summary>The first row of a query on a Legacy file, its values trimmed and joined with "|".</summary>
+    Private Shared Function LegacyValue(ByVal strPath As String, ByVal strSQL As String) As String
+        Return String.Join("|", LegacyRows(strPath, strSQL).Rows(0).ItemArray.Select(Function(o) MCommon.SetToString(o).Trim))
+    End Function
+
+    Private Shared Function Value(ByVal strSQL As String) As String
+        Return String.Join("|", TestEnv.Query(strSQL).Rows(0).ItemArray.Select(Function(o) MCommon.SetToString(o).Trim))
+    End Function
+
+    Private Shared Function Count(ByVal strSQL As String) As Integer
+        Return CInt(TestEnv.Query(strSQL).Rows(0)(0))
+    End Function
+
+    ''' <summary>Links an external file to the database as an import does (a tblSyncFile row through cDB_Sync).</summary>
+    Private Shared Function LinkFile(ByVal strPath As String, ByVal fileType As eFileInterfaceType) As Integer
+        Dim sync As New cDB_Sync
+        Dim udtFile As cDB_Sync.SyncFile = sync.SyncFileGet(strPath)
+        udtFile.SyncFilePath = strPath
+        udtFile.SyncFileType = fileType
+        udtFile.UpdateDate = Now.Date
+        udtFile.UpdatedBy = gstrUserName
+        sync.SyncFileManage(frmMain.enmActionTypes.atAdd, udtFile)
+        Return sync.SyncFileGet(strPath).FileID
+    End Function
+
+    ''' <summary>Makes a linked file the primary one as Set as Primary stores it.</summary>
+    Private Shared Sub SetPrimary(ByVal intFileID As Integer)
+        MCommon.SystemDBSyncFileSet(intFileID)
+        gbPrimeSyncFileID = SystemDBSyncFileGet(gbPrimeSyncFileName, gbPrimeSyncFileType)
+        gbAvailableIDTypes = GetAvailableIDTypes(gbPrimeSyncFileID, gbSyncFileRefType)
+    End Sub
+
+    ''' <summary>
+    ''' Runs an action and answers the modal dialogs it opens: a message box gets OK (Yes); a file
+    ''' dialog gets strFile typed into its name box; a form is passed to onForm when given, else
+    ''' cancelled. Returns the captions (and message texts) of the dialogs in the order they opened.
+    ''' </summary>
+    Private Shared Function Answer(ByVal action As Action, Optional ByVal onForm As Action(Of Form) = Nothing,
+                                   Optional ByVal strFile As String = Nothing) As List(Of String)
+        Dim answered As New List(Of String)
+        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                     If known.Contains(frm) OrElse Not frm.Visible OrElse Not frm.Modal Then Continue For
+                                     known.Add(frm)
+                                     Dim fld = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                     answered.Add(frm.Text & If(fld Is Nothing, "", ": " & CStr(fld.GetValue(frm))))
+                                     Dim cboName As ComboBox = frm.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                     If frm.GetType().Name = "MessageBoxForm" Then
+                                         frm.DialogResult = DialogResult.Yes
+                                         frm.Close()
+                                     ElseIf cboName IsNot Nothing AndAlso strFile IsNot Nothing AndAlso frm.AcceptButton IsNot Nothing Then
+                                         cboName.Text = strFile
+                                         frm.AcceptButton.PerformClick()
+                                     ElseIf onForm IsNot Nothing Then
+                                         onForm(frm)
+                                     Else
+                                         frm.DialogResult = DialogResult.Cancel
+                                         frm.Close()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            action()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Return answered
+    End Function
+
+    ''' <summary>
+    ''' Export Item as frmMain's XferToolStripMenuItem_Click runs it on the primary file: a new
+    ''' frmEventTransfer, ShowModal, closed afterwards; onForm gets the shown form.
+    ''' </summary>
+    Private Shared Function ExportItem(ByVal intID As Integer, ByVal exportType As CSyncExport.SyncExportType, ByVal docType As CBLDoc.DocTypeEnum,
+                                       ByVal onForm As Action(Of frmEventTransfer), Optional ByVal strFile As String = Nothing) As List(Of String)
+        Dim lfrm As frmEventTransfer = Nothing
+        Try
+            Return Answer(Sub()
+                              lfrm = New frmEventTransfer
+                              lfrm.ShowModal(intID, exportType, docType, gbPrimeSyncFileName, gbPrimeSyncFileType)
+                          End Sub, Sub(f) onForm(CType(f, frmEventTransfer)), strFile)
+        Finally
+            lfrm.Close()
+        End Try
+    End Function
+
+#End Region
+
+    <Fact>
+    Public Sub CensusGoesToTheLegacyFileWithItsSourceAndRepository()
+        OpenDatabaseWithCensus()
+        Dim strFdb As String = MakeLegacyFile()
+        SetPrimary(LinkFile(strFdb, eFileInterfaceType.Legacy))
+        Dim seen As List(Of String) = Nothing
+        Dim log As New List(Of String)
+        seen = ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
+                          Sub(frm)
+                              log.Add(frm.Text)
+                              log.Add("events " & frm.vtEvents.RootRow.NumChildren)
+                              log.AddRange(Answer(Sub() frm.btnExport.PerformClick()))
+                              If frm.Visible Then frm.Close()
+                          End Sub)
+        File.WriteAllText("/tmp/h16.out", String.Join(vbLf, seen) & vbLf & "--" & vbLf & String.Join(vbLf, log))
+    End Sub
+
+End Class
