@@ -76,7 +76,7 @@ Partial Public Class frmEventTransfer
         End Select
     End Sub
 
-    Private Sub ExImageEditor_InitializeControl(ByVal sender As Object, ByVal e As Infralution.Controls.VirtualTree.CellEditorInitializeEventArgs) Handles ExImageEditor.InitializeControl
+    Private Sub ExImageEditor_InitializeControl(ByVal sender As Object, ByVal e As Infralution.Controls.VirtualTree.CellEditorInitializeEventArgs) Handles ExImageEditor.InitializeControl, ExTextEdit2.InitializeControl, ExEditor4.InitializeControl
         ' Editor controls are reused, so the handler is added only when the control is first
         ' created, and each click raises ExtEditClick once.
         If e.NewControl Then
@@ -85,7 +85,7 @@ Partial Public Class frmEventTransfer
         End If
     End Sub
 
-    Private Sub ChkbxEditor4_InitializeControl(ByVal sender As Object, ByVal e As Infralution.Controls.VirtualTree.CellEditorInitializeEventArgs) Handles ChkbxEditor4.InitializeControl
+    Private Sub ChkbxEditor4_InitializeControl(ByVal sender As Object, ByVal e As Infralution.Controls.VirtualTree.CellEditorInitializeEventArgs) Handles ChkbxEditor4.InitializeControl, ChkBoxEditor2.InitializeControl, ChkBoxEditor4.InitializeControl
         If (e.CellWidget Is Nothing) OrElse (e.CellWidget.Row Is Nothing) Then Exit Sub
 
         Dim aRecord As cEventTreeRecord = CType(e.CellWidget.Row.Item, cEventTreeRecord)

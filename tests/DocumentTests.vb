@@ -2,8 +2,9 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Drives the modal dialogs that an action opens: each dialog that appears is handed to the next
-''' step of the script; a dialog no step expects is closed with Cancel and noted. Steps run inside
-''' the dialog's own message loop, so a step may open further dialogs (the next steps).
+''' step of the script; a dialog no step expects is noted and closed (Yes for a message box,
+''' Cancel for a form). Steps run inside the dialog's own message loop, so a step may open
+''' further dialogs (the next steps).
 ''' </summary>
 Friend Class DocDrive
     Private ReadOnly mSteps As New Queue(Of Action(Of Form))
@@ -24,8 +25,10 @@ Friend Class DocDrive
                       End Sub)
     End Function
 
+    ''' <summary>Writes what the driver does to the file CLOOZ_TEST_TRACE names, when it names one.</summary>
     Public Shared Sub Log(ByVal s As String)
-        IO.File.AppendAllText("/tmp/h13trace.log", Now.ToString("HH:mm:ss.fff") & " " & s & vbLf)
+        Dim strTrace As String = Environment.GetEnvironmentVariable("CLOOZ_TEST_TRACE")
+        If Not String.IsNullOrEmpty(strTrace) Then IO.File.AppendAllText(strTrace, Now.ToString("HH:mm:ss.fff") & " " & s & vbLf)
     End Sub
 
     Public Shared Function Describe(ByVal f As Form) As String
@@ -54,7 +57,7 @@ Friend Class DocDrive
                                                      Continue For
                                                  End If
                                                  Dim stp As Action(Of Form) = mSteps.Dequeue()
-                                                 Log("step for " & Describe(frm) & vbLf & String.Join(vbLf, Environment.StackTrace.Split(CChar(vbLf)).Where(Function(l) l.Contains("Clooz.") OrElse l.Contains("Forms.Form")).Take(12)))
+                                                 Log("step for " & Describe(frm))
                                                  Dim inner As Timer = watch()
                                                  Try
                                                      stp(frm)
@@ -245,7 +248,6 @@ Friend Class DocDrive
         dgv.BeginEdit(True)
         dgv.EditingControl.Text = text
         dgv.EndEdit()
-        Log("typed " & text & " at " & position & " cur " & dgv.CurrentCellAddress.Y & " rows " & dgv.RowCount)
         If dgv.RowCount > 1 Then
             dgv.CurrentCell = dgv(vc.Index, If(position = 0, 1, 0))
         Else
@@ -536,7 +538,6 @@ Public Class DocumentTests
         For i As Integer = 0 To row.NumChildren - 1
             Dim child = row.ChildRowByIndex(i)
             Dim rec = CType(child.Item, cMediaTreeRecord)
-            DocDrive.Log("media row " & rec.LocType.ToString() & " " & rec.FName & " / " & rec.FilePath)
             If rec.LocType = cMediaTreeRecord.MTRecType.File AndAlso rec.FName = strName Then Return child
             Dim found = MediaRow(child, strName)
             If found IsNot Nothing Then Return found
@@ -577,7 +578,6 @@ Public Class DocumentTests
                            Application.DoEvents()
                            Threading.Thread.Sleep(20)
                        End While
-                       DocDrive.Log("searched " & CStr(DocDrive.Field(f, "_SearchFolder")) & " auto " & CStr(DocDrive.Field(f, "_bAutoCheck")))
                        Assert.Equal("0", DocDrive.GetText(f, "labelNotFoundTotal"))
                        CType(DocDrive.Ctl(f, "radioShowAll"), RadioButton).Checked = True
                        vt.SelectedRow = MediaRow(vt.RootRow, "grave.png")
@@ -824,14 +824,12 @@ Public Class DocumentTests
         edit.Then(Sub(f)
                       Dim grd = grid(f)
                       For Each name As String In New String() {"Smyth", "Blacksmith", "Farrier"}
-                          DocDrive.Log("grid rows " & grd.RowCount & " cols " & String.Join(",", grd.RootTable.Columns.Cast(Of Janus.Windows.GridEX.GridEXColumn)().Select(Function(c) c.Key)))
                           DocDrive.TypeInGrid(grd, grd.RowCount, "Occupation", name)
                       Next
                       DocDrive.TypeInGrid(grd, DocDrive.RowOf(grd, "Occupation", "Smyth"), "Occupation", "Smith")
                       DocDrive.Click(f, "btnExit")
                   End Sub)
         openList(edit)
-        DocDrive.Log("OCC " & String.Join(";", TestEnv.Query("SELECT * FROM tblOccupation").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray))))
         Dim smithId As Integer = CInt(occupation("Smith").Rows(0)(0))
         Dim farrierId As Integer = CInt(occupation("Farrier").Rows(0)(0))
         Assert.Equal(0, occupation("Smyth").Rows.Count)

@@ -53,7 +53,7 @@ Public Class ExportItemTests
             "CREATE TABLE tblCR (IDCR COUNTER, IDMR LONG, IDIR LONG, [Order] SHORT)",
             "CREATE TABLE tblST (IDST COUNTER, SrcType TEXT(100))",
             "CREATE TABLE tblSR (IDSR COUNTER, IDST LONG, IDAR LONG, SrcName TEXT(150), SrcTitle MEMO, SrcAuthor MEMO, SrcPubl MEMO, " &
-                "SrcNote MEMO, SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
+                "SrcNote MEMO, SrcText MEMO DEFAULT '', SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
             "CREATE TABLE tblAR (IDAR COUNTER, AddrName TEXT(150), Address1 TEXT(100), Address2 TEXT(100), City TEXT(100), State TEXT(100), " &
                 "ZipCode TEXT(20), Country TEXT(100), Phone1 TEXT(50), Phone2 TEXT(50), Email TEXT(100), HomePage TEXT(150), AddrNotes MEMO)",
             "CREATE TABLE tblET (IDET COUNTER, EventType TEXT(100))",
@@ -73,6 +73,8 @@ Public Class ExportItemTests
             "INSERT INTO tblIR (IDIR, Surname, GivenName, Gender) VALUES (0, '', '', 2)",
             "INSERT INTO tblIR (IDIR, Surname, GivenName, Prefix, Title, Gender, BirthD, DeathD, Living, UserRef, AncestralRef) VALUES (1, 'Jones', 'Mary', '', '', 1, '', '', 0, '', '')",
             "INSERT INTO tblST (SrcType) VALUES ('Census Records')",
+            "INSERT INTO tblET (EventType) VALUES ('Census')",
+            "INSERT INTO tblET (EventType) VALUES ('Alt. Birth')",
             "INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle) VALUES (1, 0, '', '')"}
             da.SQLExecuteNoQuery(strSQL)
         Next
@@ -140,7 +142,7 @@ Public Class ExportItemTests
                                      answered.Add(frm.Text & If(fld Is Nothing, "", ": " & CStr(fld.GetValue(frm))))
                                      Dim cboName As ComboBox = frm.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                                      If frm.GetType().Name = "MessageBoxForm" Then
-                                         frm.DialogResult = DialogResult.Yes
+                                         frm.DialogResult = DialogResult.No
                                          frm.Close()
                                      ElseIf cboName IsNot Nothing AndAlso strFile IsNot Nothing AndAlso frm.AcceptButton IsNot Nothing Then
                                          cboName.Text = strFile
@@ -180,7 +182,50 @@ Public Class ExportItemTests
         End Try
     End Function
 
+    Private Const GED_FAMILY As String =
+        "0 HEAD" & vbCrLf & "1 SOUR TESTER" & vbCrLf & "1 GEDC" & vbCrLf & "2 VERS 5.5" & vbCrLf & "2 FORM LINEAGE-LINKED" & vbCrLf & "1 CHAR UTF-8" & vbCrLf &
+        "0 @I1@ INDI" & vbCrLf & "1 NAME Mary /Jones/" & vbCrLf & "1 SEX F" & vbCrLf &
+        "0 @R1@ REPO" & vbCrLf & "1 NAME Town Library" & vbCrLf &
+        "0 TRLR" & vbCrLf
+
+    Private Shared Function MakeGedcomFile(Optional ByVal strSource As String = "TESTER") As String
+        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.ged")
+        File.WriteAllText(strPath, GED_FAMILY.Replace("1 SOUR TESTER", "1 SOUR " & strSource), New UTF8Encoding(False))
+        Return strPath
+    End Function
+
 #End Region
+
+    <Fact>
+    Public Sub FamilyMemberProbe()
+        TestEnv.Init()
+        Dim msg As String = "ok"
+        Try
+            Dim f As New frmFamilyMember
+            msg = "ok " & f.vtFamily.Parent.GetType().FullName
+        Catch ex As Exception
+            msg = ex.ToString()
+        End Try
+        File.WriteAllText("/tmp/h16.fm.out", msg)
+    End Sub
+
+    <Fact>
+    Public Sub CensusGoesToAGedcomFileWithItsSourceAndRepository()
+        OpenDatabaseWithCensus()
+        Dim strGed As String = MakeGedcomFile()
+        SetPrimary(LinkFile(strGed, eFileInterfaceType.GEDCOM))
+        Dim strOut As String = Path.Combine(TestEnv.TempFolder(), "out.ged")
+        Dim log As New List(Of String)
+        Dim seen = ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
+                          Sub(frm)
+                              log.Add(frm.Text)
+                              log.AddRange(Answer(Sub() frm.btnExport.PerformClick(), Nothing, strOut))
+                              If frm.Visible Then frm.Close()
+                          End Sub)
+        log.Add(If(File.Exists(strOut), File.ReadAllText(strOut), "no file"))
+        log.Add(File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, "Export.txt")))
+        File.WriteAllText("/tmp/h16.ged.out", String.Join(vbLf, seen) & vbLf & "--" & vbLf & String.Join(vbLf, log))
+    End Sub
 
     <Fact>
     Public Sub CensusGoesToTheLegacyFileWithItsSourceAndRepository()
@@ -189,6 +234,7 @@ Public Class ExportItemTests
         SetPrimary(LinkFile(strFdb, eFileInterfaceType.Legacy))
         Dim seen As List(Of String) = Nothing
         Dim log As New List(Of String)
+        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, ev) log.Add("FCE " & ev.Exception.GetType().Name & ": " & ev.Exception.Message)
         seen = ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
                           Sub(frm)
                               log.Add(frm.Text)
@@ -196,6 +242,12 @@ Public Class ExportItemTests
                               log.AddRange(Answer(Sub() frm.btnExport.PerformClick()))
                               If frm.Visible Then frm.Close()
                           End Sub)
+        For Each t In {"tblIR", "tblER", "tblEX", "tblET", "tblSR", "tblAR", "tblSX", "tblLR"}
+            Dim dt = LegacyRows(strFdb, "SELECT * FROM " & t)
+            log.Add(t & ": " & String.Join(" // ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) MCommon.SetToString(o))))))
+        Next
+        log.Add(File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, "Export.txt")))
+        log.Add("links: " & String.Join(" // ", TestEnv.Query("SELECT * FROM tblSyncRecLink").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) MCommon.SetToString(o))))))
         File.WriteAllText("/tmp/h16.out", String.Join(vbLf, seen) & vbLf & "--" & vbLf & String.Join(vbLf, log))
     End Sub
 

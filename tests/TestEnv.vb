@@ -40,6 +40,8 @@ Friend Module TestEnv
         File.Copy(Path.Combine(Application.StartupPath, "Clooz.dbm"), strPath)
         gstrCloozDBName = strPath
         OpenDatabase()
+        ' As File > New Database does: the date words come from the new database.
+        InitPublics()
         Return strPath
     End Function
 
