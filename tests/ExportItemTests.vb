@@ -125,12 +125,12 @@ Public Class ExportItemTests
     End Sub
 
     ''' <summary>
-    ''' Runs an action and answers the modal dialogs it opens: a message box gets OK (Yes); a file
+    ''' Runs an action and answers the modal dialogs it opens: a message box gets boxAnswer; a file
     ''' dialog gets strFile typed into its name box; a form is passed to onForm when given, else
     ''' cancelled. Returns the captions (and message texts) of the dialogs in the order they opened.
     ''' </summary>
     Private Shared Function Answer(ByVal action As Action, Optional ByVal onForm As Action(Of Form) = Nothing,
-                                   Optional ByVal strFile As String = Nothing) As List(Of String)
+                                   Optional ByVal strFile As String = Nothing, Optional ByVal boxAnswer As DialogResult = DialogResult.No) As List(Of String)
         Dim answered As New List(Of String)
         Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim tmr As New Timer With {.Interval = 100}
@@ -142,7 +142,7 @@ Public Class ExportItemTests
                                      answered.Add(frm.Text & If(fld Is Nothing, "", ": " & CStr(fld.GetValue(frm))))
                                      Dim cboName As ComboBox = frm.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                                      If frm.GetType().Name = "MessageBoxForm" Then
-                                         frm.DialogResult = DialogResult.No
+                                         frm.DialogResult = boxAnswer
                                          frm.Close()
                                      ElseIf cboName IsNot Nothing AndAlso strFile IsNot Nothing AndAlso frm.AcceptButton IsNot Nothing Then
                                          cboName.Text = strFile
@@ -188,67 +188,120 @@ Public Class ExportItemTests
         "0 @R1@ REPO" & vbCrLf & "1 NAME Town Library" & vbCrLf &
         "0 TRLR" & vbCrLf
 
-    Private Shared Function MakeGedcomFile(Optional ByVal strSource As String = "TESTER") As String
+    ''' <summary>A GEDCOM file of another program with Mary Jones and a repository.</summary>
+    Private Shared Function MakeGedcomFile() As String
         Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.ged")
-        File.WriteAllText(strPath, GED_FAMILY.Replace("1 SOUR TESTER", "1 SOUR " & strSource), New UTF8Encoding(False))
+        File.WriteAllText(strPath, GED_FAMILY, New UTF8Encoding(False))
         Return strPath
     End Function
 
+    ''' <summary>The lines of a GEDCOM record, from its level-0 line (starting with strStart) to the next one.</summary>
+    Private Shared Function GedRecord(ByVal strPath As String, ByVal strStart As String) As String()
+        Return File.ReadAllLines(strPath).SkipWhile(Function(l) Not l.StartsWith(strStart)).
+            TakeWhile(Function(l, i) i = 0 OrElse Not l.StartsWith("0 ")).ToArray()
+    End Function
+
+    ''' <summary>The frmMain of a user behind the licence gate, shown, on a new database made through File > New.</summary>
+    Private Shared Function OpenMainWindow() As frmMain
+        TestEnv.Init()
+        Dim frm As New frmMain
+        Answer(Sub() frm.Show())
+        Answer(Sub() frm.mnuFile_New.PerformClick(), Nothing, Path.Combine(TestEnv.TempFolder(), "main.cdb"))
+        modDateRoutines.InitPublics()
+        MSettings.ghtSettings("Show log on success") = False
+        Return frm
+    End Function
+
+    ''' <summary>Shows a view of frmMain's explorer bar and selects the row whose column holds the value.</summary>
+    Private Shared Sub ShowAndSelect(ByVal frm As frmMain, ByVal strGroup As String, ByVal strColumn As String, ByVal objValue As Object)
+        frm.expBar.Groups(strGroup).Expanded = True
+        Dim row As Janus.Windows.GridEX.GridEXRow = frm.grdMain.GetRows().First(Function(r) CStr(r.Cells(strColumn).Value).Trim = CStr(objValue))
+        frm.grdMain.MoveTo(row.Position)
+    End Sub
+
+    ''' <summary>Opens frmMain's grid context menu as a right click does, runs an action on it and closes it.</summary>
+    Private Shared Sub WithContextMenu(ByVal frm As frmMain, ByVal action As Action)
+        frm.grdMainContextMenu.Show(frm.grdMain, New Drawing.Point(5, 5))
+        Try
+            action()
+        Finally
+            frm.grdMainContextMenu.Close()
+        End Try
+    End Sub
+
 #End Region
 
-    <Fact>
-    Public Sub FamilyMemberProbe()
-        TestEnv.Init()
-        Dim msg As String = "ok"
-        Try
-            Dim f As New frmFamilyMember
-            msg = "ok " & f.vtFamily.Parent.GetType().FullName
-        Catch ex As Exception
-            msg = ex.ToString()
-        End Try
-        File.WriteAllText("/tmp/h16.fm.out", msg)
-    End Sub
+#Region "Jobs 43-46"
 
-    <Fact>
-    Public Sub CensusGoesToAGedcomFileWithItsSourceAndRepository()
+    <Theory>
+    <InlineData(eFileInterfaceType.Legacy)>
+    <InlineData(eFileInterfaceType.GEDCOM)>
+    Public Sub ExportItemWritesTheCensusWithItsSourceAndRepository(ByVal fileType As eFileInterfaceType)
         OpenDatabaseWithCensus()
-        Dim strGed As String = MakeGedcomFile()
-        SetPrimary(LinkFile(strGed, eFileInterfaceType.GEDCOM))
+        Dim strFdb As String = MakeLegacyFile(), strGed As String = MakeGedcomFile()
+        Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
+        Dim intGedcom As Integer = LinkFile(strGed, eFileInterfaceType.GEDCOM)
+        SetPrimary(If(fileType = eFileInterfaceType.Legacy, intLegacy, intGedcom))
         Dim strOut As String = Path.Combine(TestEnv.TempFolder(), "out.ged")
-        Dim log As New List(Of String)
-        Dim seen = ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
-                          Sub(frm)
-                              log.Add(frm.Text)
-                              log.AddRange(Answer(Sub() frm.btnExport.PerformClick(), Nothing, strOut))
-                              If frm.Visible Then frm.Close()
-                          End Sub)
-        log.Add(If(File.Exists(strOut), File.ReadAllText(strOut), "no file"))
-        log.Add(File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, "Export.txt")))
-        File.WriteAllText("/tmp/h16.ged.out", String.Join(vbLf, seen) & vbLf & "--" & vbLf & String.Join(vbLf, log))
+        Dim family As List(Of String) = Nothing, seen As List(Of String) = Nothing
+        ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
+                   Sub(frm)
+                       Assert.Equal("Document Export", frm.Text)
+                       family = Answer(Sub() frm.btnFamily.PerformClick())
+                       seen = Answer(Sub() frm.btnExport.PerformClick(), Nothing, strOut)
+                   End Sub)
+        Assert.Equal({"Select Family Members"}, family)
+        Assert.EndsWith("completed successfully.", seen.Last())
+        If fileType = eFileInterfaceType.Legacy Then
+            ' The census event of John's new record cites the new source, kept by the new repository.
+            Assert.Equal("Smith|Census|18800601|ED. 12, Page 3, Line 4|1880 U.S. Census, Franklin County|County Record Office",
+                         LegacyValue(strFdb, "SELECT tblIR.Surname, tblET.EventType, tblER.EventSD, tblSX.SrcDetail, tblSR.SrcTitle, tblAR.AddrName " &
+                                     "FROM ((((tblIR INNER JOIN tblER ON tblER.IDIDOwner = tblIR.ID) INNER JOIN tblET ON tblER.IDET = tblET.IDET) " &
+                                     "INNER JOIN tblSX ON tblSX.IDIME = tblER.IDER) INNER JOIN tblSR ON tblSX.IDSR = tblSR.IDSR) " &
+                                     "INNER JOIN tblAR ON tblSR.IDAR = tblAR.IDAR WHERE tblIR.GivenName = 'John' AND tblET.EventType = 'Census'"))
+            Assert.Equal(2, Count("SELECT COUNT(*) FROM tblSyncRecLink WHERE SyncFileID = " & intLegacy & " AND CloozID = 1 AND CloozRecType IN (1, 2)"))
+        Else
+            Assert.Equal({"0 @I2@ INDI", "1 NAME John /Smith/"}, GedRecord(strOut, "0 @I2@").Take(2))
+            Assert.Equal({"1 CENS", "2 DATE 1 Jun 1880", "2 SOUR @S1@", "3 PAGE ED. 12, Page 3, Line 4"}, GedRecord(strOut, "0 @I2@").SkipWhile(Function(l) l <> "1 CENS").Take(4))
+            Assert.Equal({"0 @S1@ SOUR", "1 TITL 1880 U.S. Census, Franklin County", "1 ABBR 1880 Census", "1 REPO @R2@"}, GedRecord(strOut, "0 @S1@"))
+            Assert.Equal({"0 @R2@ REPO", "1 NAME County Record Office", "1 ADDR", "2 CITY Columbus"}, GedRecord(strOut, "0 @R2@"))
+        End If
     End Sub
 
     <Fact>
-    Public Sub CensusGoesToTheLegacyFileWithItsSourceAndRepository()
-        OpenDatabaseWithCensus()
-        Dim strFdb As String = MakeLegacyFile()
-        SetPrimary(LinkFile(strFdb, eFileInterfaceType.Legacy))
-        Dim seen As List(Of String) = Nothing
-        Dim log As New List(Of String)
-        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, ev) log.Add("FCE " & ev.Exception.GetType().Name & ": " & ev.Exception.Message)
-        seen = ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
-                          Sub(frm)
-                              log.Add(frm.Text)
-                              log.Add("events " & frm.vtEvents.RootRow.NumChildren)
-                              log.AddRange(Answer(Sub() frm.btnExport.PerformClick()))
-                              If frm.Visible Then frm.Close()
-                          End Sub)
-        For Each t In {"tblIR", "tblER", "tblEX", "tblET", "tblSR", "tblAR", "tblSX", "tblLR"}
-            Dim dt = LegacyRows(strFdb, "SELECT * FROM " & t)
-            log.Add(t & ": " & String.Join(" // ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) MCommon.SetToString(o))))))
-        Next
-        log.Add(File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, "Export.txt")))
-        log.Add("links: " & String.Join(" // ", TestEnv.Query("SELECT * FROM tblSyncRecLink").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) MCommon.SetToString(o))))))
-        File.WriteAllText("/tmp/h16.out", String.Join(vbLf, seen) & vbLf & "--" & vbLf & String.Join(vbLf, log))
+    Public Sub SetAsPrimaryChoosesTheFileThatExportItemWritesTo()
+        Using frmMain As frmMain = OpenMainWindow()
+            Dim strFdb As String = MakeLegacyFile(), strGed As String = MakeGedcomFile()
+            gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given, BirthYear, SortBirth) VALUES (1, 'Smith', 'John', '12 Jan 1850', '18500112')")
+            Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
+            Dim intGedcom As Integer = LinkFile(strGed, eFileInterfaceType.GEDCOM)
+            Dim strOut As String = Path.Combine(TestEnv.TempFolder(), "out.ged")
+            Dim captions As New List(Of String)
+            For Each intFile As Integer In {intGedcom, intLegacy}
+                ShowAndSelect(frmMain, "keyFileLinks", "FileID", intFile)
+                WithContextMenu(frmMain, Sub() frmMain.SelectSyncFileToolStripMenuItem.PerformClick())
+                Assert.Equal(CStr(intFile), MCommon.SystemDBInfoGet("SyncFile"))
+                Assert.Equal("Primary External File: " & If(intFile = intLegacy, strFdb, strGed), frmMain.primaryfileToolStripStatusLabel.Text)
+                ' Export Item on John goes to the new primary file.
+                ShowAndSelect(frmMain, "keyPeople", "PersonID", PERSON_ID)
+                WithContextMenu(frmMain, Sub()
+                                             captions.Add(frmMain.XferToolStripMenuItem.Text)
+                                             captions.AddRange(Answer(Sub() frmMain.XferToolStripMenuItem.PerformClick(),
+                                                                      Sub(frm) Answer(Sub() CType(frm, frmEventTransfer).btnExport.PerformClick(), Nothing, strOut)))
+                                         End Sub)
+            Next
+            Assert.Equal({"Export Item to GEDCOM", "Person Export", "Export Item to Legacy", "Person Export"}, captions)
+            Assert.Equal({"0 @I2@ INDI", "1 NAME John /Smith/"}, GedRecord(strOut, "0 @I2@").Take(2))
+            Assert.Equal("Smith", LegacyValue(strFdb, "SELECT Surname FROM tblIR WHERE GivenName = 'John'"))
+            ' Cleared, no file is primary and Export Item is gone.
+            ShowAndSelect(frmMain, "keyFileLinks", "FileID", intLegacy)
+            WithContextMenu(frmMain, Sub() frmMain.SelectSyncFileToolStripMenuItem.PerformClick())
+            Assert.Equal("-1", MCommon.SystemDBInfoGet("SyncFile"))
+            ShowAndSelect(frmMain, "keyPeople", "PersonID", PERSON_ID)
+            WithContextMenu(frmMain, Sub() Assert.False(frmMain.XferToolStripMenuItem.Visible))
+        End Using
     End Sub
+
+#End Region
 
 End Class

@@ -110,6 +110,29 @@ Namespace Global.Janus.Windows.UI.Tab
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
+        ''' <summary>A control put straight on the tab (no page) shows on a page of its own: a TabControl takes pages only.</summary>
+        Protected Overrides Function CreateControlsInstance() As Control.ControlCollection
+            Return New UITabControls(Me)
+        End Function
+
+        Private Class UITabControls
+            Inherits TabControl.ControlCollection
+
+            Public Sub New(ByVal owner As UITab)
+                MyBase.New(owner)
+            End Sub
+
+            Public Overrides Sub Add(ByVal value As Control)
+                If value Is Nothing OrElse TypeOf value Is TabPage Then
+                    MyBase.Add(value)
+                    Return
+                End If
+                Dim page As New UITabPage
+                page.Controls.Add(value)
+                MyBase.Add(page)
+            End Sub
+        End Class
+
         Protected Overrides Sub OnSelecting(ByVal e As TabControlCancelEventArgs)
             MyBase.OnSelecting(e)
             Dim a As New TabCancelEventArgs(TryCast(e.TabPage, UITabPage))
