@@ -26,6 +26,8 @@ Partial Public Class cGEDCOMDataAccess
         ' people, then family records. Each later step uses XREFs or links made by an earlier one.
         ' Repository and source records are added to the document only at the end.
         mbExportError = False
+        ' New records are numbered after the file's highest XREFs, which reading the file gives.
+        If dsDataSet Is Nothing Then Me.FillDTMgrDataSet()
 
         Dim a_List As List(Of CBLPeople.Person)
         Dim strGiven As String

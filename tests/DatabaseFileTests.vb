@@ -140,6 +140,102 @@ Public Class DatabaseFileTests
         Return strPath
     End Function
 
+    ''' <summary>Runs an action with some settings set, and puts their old values back after.</summary>
+    Private Shared Sub WithSettings(ByVal settings As Dictionary(Of String, Object), ByVal action As Action)
+        TestEnv.Init()
+        Dim old As New Dictionary(Of String, Object)
+        For Each kv As KeyValuePair(Of String, Object) In settings
+            old(kv.Key) = ghtSettings(kv.Key)
+            ghtSettings(kv.Key) = kv.Value
+        Next
+        Try
+            action()
+        Finally
+            For Each kv As KeyValuePair(Of String, Object) In old
+                ghtSettings(kv.Key) = kv.Value
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Opens a database through File > Open Database, as the user picks it in the dialog.</summary>
+    Private Shared Sub OpenThroughMenu(ByVal frm As frmMain, ByVal strPath As String)
+        Dim seen As List(Of String) = Drive(Sub() frm.mnuFile_Open.PerformClick(), {strPath})
+        Assert.True(strPath = gstrCloozDBName, String.Join(" | ", seen))
+    End Sub
+
+    ''' <summary>A Legacy family file with the version row of its tblHR.</summary>
+    Private Shared Function MakeLegacyFile(ByVal strVersion As String) As String
+        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.fdb")
+        File.WriteAllBytes(strPath, New Byte() {})
+        Exec(strPath, "CREATE TABLE tblHR (Item TEXT(50), Setting TEXT(255))", "INSERT INTO tblHR (Item, Setting) VALUES ('Version', '" & strVersion & "')")
+        Return strPath
+    End Function
+
+    ''' <summary>
+    ''' Runs one step of frmDBUpgrade on a file that holds only the tables the step touches, as
+    ''' ExecuteUpgrade runs it (its cDBUpgrade on the open connection); returns the form for its flags.
+    ''' </summary>
+    Private Shared Function RunUpgradeStep(ByVal strStep As String, ByVal ParamArray astrSQL() As String) As frmDBUpgrade
+        TestEnv.Init()
+        TestEnv.CloseDatabase()
+        gstrCloozDBName = Path.Combine(TestEnv.TempFolder(), "step.cdb")
+        File.WriteAllBytes(gstrCloozDBName, New Byte() {})
+        Exec(gstrCloozDBName, astrSQL)
+        TestEnv.OpenDatabase()
+        Dim frm As New frmDBUpgrade
+        Dim clsUpgrade As New cDBUpgrade
+        clsUpgrade.Init(gclsDAClooz.Connection)
+        GetType(frmDBUpgrade).GetProperty("clsDBUpgrade", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, clsUpgrade)
+        GetType(frmDBUpgrade).GetMethod(strStep).Invoke(frm, Nothing)
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' A version 1.23 database: the tables the conversion reads (clsConversion's TablesArray), with
+    ''' the columns it reads of them, two people and two documents they are linked to.
+    ''' </summary>
+    Private Shared Function MakeVersion123() As String
+        TestEnv.Init()
+        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.mdb")
+        File.WriteAllBytes(strPath, New Byte() {})
+        Dim lst As New List(Of String)
+        For Each strTable As String In {"tblLocation:Location", "tblRepository:Repository", "tblTitle:Title", "tblCountry:Country",
+                                        "tblCities:City", "tblGiven:AlternateGiven", "tblPlace1:Place1", "tblPlace2:Place2", "tblPlace3:Place3",
+                                        "tblPlace4:Place4", "tblPlace5:Place5", "tblOccupation:Occupation", "tblReligion:Religion",
+                                        "tblState:State", "tblCounty:County", "tblTownship:Township", "tblStreet:Street"}
+            Dim astr() As String = strTable.Split(":"c)
+            lst.Add(String.Format("CREATE TABLE {0} ({1}ID LONG, [{2}] TEXT(255))", astr(0), If(astr(1) = "AlternateGiven", "Given", astr(1)), astr(1)))
+        Next
+        lst.Add("CREATE TABLE tblSurname (SurnameID LONG, [Alternate Surname] TEXT(255))")
+        lst.Add("CREATE TABLE tblEvent (EventID LONG, Event TEXT(255))")
+        lst.Add("CREATE TABLE PhotoFiles (PhotoFileID LONG, File TEXT(255))")
+        lst.Add("CREATE TABLE People (PersonID LONG, Surname TEXT(255), Given TEXT(255), BirthYear TEXT(255), DeathYear TEXT(255))")
+        lst.Add("CREATE TABLE Document (PersonalFileID TEXT(50), Census YESNO, Directory YESNO, Document YESNO, Valuation YESNO, EventID LONG, " &
+                "[Year] TEXT(50), [Day] TEXT(50), [Month] TEXT(50), Extra1 TEXT(255), Extra2 TEXT(255), Extra3 TEXT(255), Extra4 TEXT(255), " &
+                "Extra5 TEXT(255), Extra6 TEXT(255), Extra7 TEXT(255), Extra8 TEXT(255), Extra9 TEXT(255), Extra10 TEXT(255), Description MEMO, " &
+                "[Call#] TEXT(50), SD TEXT(50), ED TEXT(50), OS TEXT(50), FHL TEXT(50), Item TEXT(50), MPub TEXT(50), [Roll#] TEXT(50), " &
+                "YearPub TEXT(50), [#OnFormB] TEXT(50), Head YESNO, [All] YESNO, TitleID LONG, RepositoryID LONG, CityID LONG, CountryID LONG, " &
+                "CountyID LONG, StateID LONG, TownshipID LONG, Place1ID LONG, Place2ID LONG, Place3ID LONG, Place4ID LONG, Place5ID LONG)")
+        lst.Add("CREATE TABLE PeopleFileLink (PersonalFileID TEXT(50), PersonID LONG, SurnameID LONG, GivenID LONG, Page TEXT(50), Remarks MEMO, " &
+                "Sex TEXT(10), Age TEXT(10), [Day] TEXT(50), [Month] TEXT(50), [Year] TEXT(50), CityID LONG, TownShipID LONG, CountyID LONG, " &
+                "CountryID LONG, StreetID LONG, StateID LONG, [Street#] TEXT(50), [M/S/Wd] TEXT(10), Father TEXT(100), Mother TEXT(100), " &
+                "BirthPlace TEXT(100), FTongue TEXT(100), MTongue TEXT(100), PensionerName TEXT(100), [Veteran'sWidow] TEXT(100), " &
+                "Disability TEXT(100), OccupationID LONG, Place4ID LONG, Place5ID LONG, LocationID LONG, Company TEXT(100), Rank TEXT(50), " &
+                "[Read] TEXT(50), [Reg/Vess] TEXT(50), Extra11 TEXT(100), Extra12 TEXT(100), Extra13 TEXT(100), Extra14 TEXT(100), " &
+                "Extra15 TEXT(100), Extra16 TEXT(100), Extra17 TEXT(100), Extra18 TEXT(100), Extra20 TEXT(100))")
+        lst.Add("INSERT INTO tblEvent VALUES (1, 'Birth')")
+        lst.Add("INSERT INTO tblEvent VALUES (2, 'Marriage')")
+        lst.Add("INSERT INTO People VALUES (1, 'Lewis', 'Anne', '1851', NULL)")
+        lst.Add("INSERT INTO People VALUES (2, 'Phillips', 'John', '1849', NULL)")
+        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('B-1851', 0, 0, -1, 0, 1, '1851', 'Baptism of Anne')")
+        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('M-1875', 0, 0, -1, 0, 2, '1875', 'Marriage banns')")
+        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('B-1851', 1, '12')")
+        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('M-1875', 1, '3')")
+        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('M-1875', 2, '3')")
+        Exec(strPath, lst.ToArray())
+        Return strPath
+    End Function
+
     Private Shared Function NewMain() As frmMain
         TestEnv.Init()
         Return New frmMain
@@ -179,12 +275,6 @@ Public Class DatabaseFileTests
         Assert.Equal("1899", CStr(TestEnv.Query("SELECT CDPublYear FROM tblSource WHERE SourceID = 1").Rows(0)(0)))
         Assert.True(blnBackedUp)
         Assert.False(File.Exists(strBackup))
-    End Sub
-
-    ''' <summary>Opens a database through File > Open Database, as the user picks it in the dialog.</summary>
-    Private Shared Sub OpenThroughMenu(ByVal frm As frmMain, ByVal strPath As String)
-        Dim seen As List(Of String) = Drive(Sub() frm.mnuFile_Open.PerformClick(), {strPath})
-        Assert.True(strPath = gstrCloozDBName, String.Join(" | ", seen))
     End Sub
 
     <Fact>
@@ -236,12 +326,12 @@ Public Class DatabaseFileTests
         Dim strPath As String = MakeDatabase("family.cdb", People)
         Dim strArchiveDir As String = TestEnv.TempFolder(), strRestoreDir As String = TestEnv.TempFolder()
         Dim strRestored As String = Path.Combine(strRestoreDir, "family.cdb")
-        ghtSettings("Append date to archive filenames") = True
         Using frm As frmMain = NewMain()
             OpenThroughMenu(frm, strPath)
             ' the name the dialog offers is taken, in the archive folder
-            Dim seen = Drive(Sub() frm.mnuFile_Archive.PerformClick(), {Path.Combine(strArchiveDir, "{name}")})
-            ghtSettings("Append date to archive filenames") = False
+            Dim seen As List(Of String) = Nothing
+            WithSettings(New Dictionary(Of String, Object) From {{"Append date to archive filenames", True}},
+                         Sub() seen = Drive(Sub() frm.mnuFile_Archive.PerformClick(), {Path.Combine(strArchiveDir, "{name}")}))
             Dim strZip As String = Path.Combine(strArchiveDir, String.Format("family {0}-{1}-{2}.zip", Now.Year, Now.Month, Now.Day))
             Assert.True(File.Exists(strZip))
             Assert.Equal(ConnectionState.Open, gclsDAClooz.Connection.State)
@@ -288,14 +378,6 @@ Public Class DatabaseFileTests
         Assert.False(File.Exists(strBackup))
     End Sub
 
-    ''' <summary>A Legacy family file with the version row of its tblHR.</summary>
-    Private Shared Function MakeLegacyFile(ByVal strVersion As String) As String
-        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.fdb")
-        File.WriteAllBytes(strPath, New Byte() {})
-        Exec(strPath, "CREATE TABLE tblHR (Item TEXT(50), Setting TEXT(255))", "INSERT INTO tblHR (Item, Setting) VALUES ('Version', '" & strVersion & "')")
-        Return strPath
-    End Function
-
     <Fact>
     Public Sub OpenPre303DatabaseRefusesALegacyFileBeforeVersion6()
         Dim strLegacy As String = MakeLegacyFile("5.0")
@@ -326,18 +408,16 @@ Public Class DatabaseFileTests
         Dim lngBefore As Long
         Dim strPath As String = MakeDatabaseWithFreeSpace(lngBefore)
         Dim strZip As String = Path.Combine(TestEnv.TempFolder(), "family.zip")
-        ghtSettings("Archive Database on Exit") = True
-        ghtSettings("Compact Database on Exit") = True
-        ghtSettings("Append date to archive filenames") = False
+        Dim settings As New Dictionary(Of String, Object) From {
+            {"Archive Database on Exit", True}, {"Compact Database on Exit", True}, {"Append date to archive filenames", False}}
         Try
             Using frm As frmMain = NewMain()
                 OpenThroughMenu(frm, strPath)
+                ' what closing the main window runs (frmMain_FormClosing)
                 Dim close As Reflection.MethodInfo = GetType(frmMain).GetMethod("ApplicationClose", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Drive(Sub() close.Invoke(frm, New Object() {True}), {strZip})
+                WithSettings(settings, Sub() Drive(Sub() close.Invoke(frm, New Object() {True}), {strZip}))
             End Using
         Finally
-            ghtSettings("Archive Database on Exit") = False
-            ghtSettings("Compact Database on Exit") = False
             ' the program ends here with its data-access objects dropped; the next test starts afresh
             gclsDAClooz = New COLEDBDataAccess
             gclsDALegacy = New COLEDBDataAccess
@@ -346,25 +426,6 @@ Public Class DatabaseFileTests
         Assert.True(New FileInfo(strPath).Length < lngBefore)
         Assert.Equal(2, CInt(Scalar(strPath, "SELECT COUNT(*) FROM tblPeople")))
     End Sub
-
-    ''' <summary>
-    ''' Runs one step of frmDBUpgrade on a file that holds only the tables the step touches, as
-    ''' ExecuteUpgrade runs it (its cDBUpgrade on the open connection); returns the form for its flags.
-    ''' </summary>
-    Private Shared Function RunUpgradeStep(ByVal strStep As String, ByVal ParamArray astrSQL() As String) As frmDBUpgrade
-        TestEnv.Init()
-        TestEnv.CloseDatabase()
-        gstrCloozDBName = Path.Combine(TestEnv.TempFolder(), "step.cdb")
-        File.WriteAllBytes(gstrCloozDBName, New Byte() {})
-        Exec(gstrCloozDBName, astrSQL)
-        TestEnv.OpenDatabase()
-        Dim frm As New frmDBUpgrade
-        Dim clsUpgrade As New cDBUpgrade
-        clsUpgrade.Init(gclsDAClooz.Connection)
-        GetType(frmDBUpgrade).GetProperty("clsDBUpgrade", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, clsUpgrade)
-        GetType(frmDBUpgrade).GetMethod(strStep).Invoke(frm, Nothing)
-        Return frm
-    End Function
 
     <Fact>
     Public Sub Step317CopiesBusinessNamesIntoTheNewCompanyColumns()
@@ -404,52 +465,6 @@ Public Class DatabaseFileTests
         Assert.Equal("", CStr(dt.Rows(0)("SortMarriage")))
         Assert.True(IsDBNull(dt.Rows(1)("SortBirth")))
     End Sub
-
-    ''' <summary>
-    ''' A version 1.23 database: the tables the conversion reads (clsConversion's TablesArray), with
-    ''' the columns it reads of them, two people and two documents they are linked to.
-    ''' </summary>
-    Private Shared Function MakeVersion123() As String
-        TestEnv.Init()
-        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.mdb")
-        File.WriteAllBytes(strPath, New Byte() {})
-        Dim lst As New List(Of String)
-        For Each strTable As String In {"tblLocation:Location", "tblRepository:Repository", "tblTitle:Title", "tblCountry:Country",
-                                        "tblCities:City", "tblGiven:AlternateGiven", "tblPlace1:Place1", "tblPlace2:Place2", "tblPlace3:Place3",
-                                        "tblPlace4:Place4", "tblPlace5:Place5", "tblOccupation:Occupation", "tblReligion:Religion",
-                                        "tblState:State", "tblCounty:County", "tblTownship:Township", "tblStreet:Street"}
-            Dim astr() As String = strTable.Split(":"c)
-            lst.Add(String.Format("CREATE TABLE {0} ({1}ID LONG, [{2}] TEXT(255))", astr(0), If(astr(1) = "AlternateGiven", "Given", astr(1)), astr(1)))
-        Next
-        lst.Add("CREATE TABLE tblSurname (SurnameID LONG, [Alternate Surname] TEXT(255))")
-        lst.Add("CREATE TABLE tblEvent (EventID LONG, Event TEXT(255))")
-        lst.Add("CREATE TABLE PhotoFiles (PhotoFileID LONG, File TEXT(255))")
-        lst.Add("CREATE TABLE People (PersonID LONG, Surname TEXT(255), Given TEXT(255), BirthYear TEXT(255), DeathYear TEXT(255))")
-        lst.Add("CREATE TABLE Document (PersonalFileID TEXT(50), Census YESNO, Directory YESNO, Document YESNO, Valuation YESNO, EventID LONG, " &
-                "[Year] TEXT(50), [Day] TEXT(50), [Month] TEXT(50), Extra1 TEXT(255), Extra2 TEXT(255), Extra3 TEXT(255), Extra4 TEXT(255), " &
-                "Extra5 TEXT(255), Extra6 TEXT(255), Extra7 TEXT(255), Extra8 TEXT(255), Extra9 TEXT(255), Extra10 TEXT(255), Description MEMO, " &
-                "[Call#] TEXT(50), SD TEXT(50), ED TEXT(50), OS TEXT(50), FHL TEXT(50), Item TEXT(50), MPub TEXT(50), [Roll#] TEXT(50), " &
-                "YearPub TEXT(50), [#OnFormB] TEXT(50), Head YESNO, [All] YESNO, TitleID LONG, RepositoryID LONG, CityID LONG, CountryID LONG, " &
-                "CountyID LONG, StateID LONG, TownshipID LONG, Place1ID LONG, Place2ID LONG, Place3ID LONG, Place4ID LONG, Place5ID LONG)")
-        lst.Add("CREATE TABLE PeopleFileLink (PersonalFileID TEXT(50), PersonID LONG, SurnameID LONG, GivenID LONG, Page TEXT(50), Remarks MEMO, " &
-                "Sex TEXT(10), Age TEXT(10), [Day] TEXT(50), [Month] TEXT(50), [Year] TEXT(50), CityID LONG, TownShipID LONG, CountyID LONG, " &
-                "CountryID LONG, StreetID LONG, StateID LONG, [Street#] TEXT(50), [M/S/Wd] TEXT(10), Father TEXT(100), Mother TEXT(100), " &
-                "BirthPlace TEXT(100), FTongue TEXT(100), MTongue TEXT(100), PensionerName TEXT(100), [Veteran'sWidow] TEXT(100), " &
-                "Disability TEXT(100), OccupationID LONG, Place4ID LONG, Place5ID LONG, LocationID LONG, Company TEXT(100), Rank TEXT(50), " &
-                "[Read] TEXT(50), [Reg/Vess] TEXT(50), Extra11 TEXT(100), Extra12 TEXT(100), Extra13 TEXT(100), Extra14 TEXT(100), " &
-                "Extra15 TEXT(100), Extra16 TEXT(100), Extra17 TEXT(100), Extra18 TEXT(100), Extra20 TEXT(100))")
-        lst.Add("INSERT INTO tblEvent VALUES (1, 'Birth')")
-        lst.Add("INSERT INTO tblEvent VALUES (2, 'Marriage')")
-        lst.Add("INSERT INTO People VALUES (1, 'Lewis', 'Anne', '1851', NULL)")
-        lst.Add("INSERT INTO People VALUES (2, 'Phillips', 'John', '1849', NULL)")
-        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('B-1851', 0, 0, -1, 0, 1, '1851', 'Baptism of Anne')")
-        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('M-1875', 0, 0, -1, 0, 2, '1875', 'Marriage banns')")
-        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('B-1851', 1, '12')")
-        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('M-1875', 1, '3')")
-        lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('M-1875', 2, '3')")
-        Exec(strPath, lst.ToArray())
-        Return strPath
-    End Function
 
     <Fact>
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()

@@ -34,10 +34,11 @@ Public Class ExportItemTests
 
     ''' <summary>
     ''' A Legacy family file as this machine keeps one (an SQLite file in the Jet replacement's
-    ''' format) with the tables an export writes, and one person, Mary Jones.
+    ''' format) with the tables an export writes, and one person, Mary Jones; with blnSource also the
+    ''' census source (IDSR 2) in the County Record Office (IDAR 1).
     ''' </summary>
-    Private Shared Function MakeLegacyFile(Optional ByVal strFolder As String = Nothing) As String
-        Dim strPath As String = Path.Combine(If(strFolder, TestEnv.TempFolder()), "family.fdb")
+    Private Shared Function MakeLegacyFile(Optional ByVal blnSource As Boolean = False) As String
+        Dim strPath As String = Path.Combine(TestEnv.TempFolder(), "family.fdb")
         File.WriteAllBytes(strPath, New Byte() {})
         Dim da As New COLEDBDataAccess
         da.ConnectionOpen(da(strPath))
@@ -78,6 +79,10 @@ Public Class ExportItemTests
             "INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle) VALUES (1, 0, '', '')"}
             da.SQLExecuteNoQuery(strSQL)
         Next
+        If blnSource Then
+            da.SQLExecuteNoQuery("INSERT INTO tblAR (AddrName, City) VALUES ('County Record Office', 'Columbus')")
+            da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote) VALUES (1, 1, '1880 Census', '1880 U.S. Census, Franklin County', '', '', '')")
+        End If
         da.ConnectionClose()
         Return strPath
     End Function
@@ -247,6 +252,7 @@ Public Class ExportItemTests
         ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
                    Sub(frm)
                        Assert.Equal("Document Export", frm.Text)
+                       frm.UiTab1.SelectedTab = frm.FamiliesTabPage
                        family = Answer(Sub() frm.btnFamily.PerformClick())
                        seen = Answer(Sub() frm.btnExport.PerformClick(), Nothing, strOut)
                    End Sub)
@@ -280,7 +286,7 @@ Public Class ExportItemTests
             For Each intFile As Integer In {intGedcom, intLegacy}
                 ShowAndSelect(frmMain, "keyFileLinks", "FileID", intFile)
                 WithContextMenu(frmMain, Sub() frmMain.SelectSyncFileToolStripMenuItem.PerformClick())
-                Assert.Equal(CStr(intFile), MCommon.SystemDBInfoGet("SyncFile"))
+                Assert.Equal(CStr(intFile), MCommon.SystemDBInfoGet("SyncFileID"))
                 Assert.Equal("Primary External File: " & If(intFile = intLegacy, strFdb, strGed), frmMain.primaryfileToolStripStatusLabel.Text)
                 ' Export Item on John goes to the new primary file.
                 ShowAndSelect(frmMain, "keyPeople", "PersonID", PERSON_ID)
@@ -296,10 +302,52 @@ Public Class ExportItemTests
             ' Cleared, no file is primary and Export Item is gone.
             ShowAndSelect(frmMain, "keyFileLinks", "FileID", intLegacy)
             WithContextMenu(frmMain, Sub() frmMain.SelectSyncFileToolStripMenuItem.PerformClick())
-            Assert.Equal("-1", MCommon.SystemDBInfoGet("SyncFile"))
+            Assert.Equal("-1", MCommon.SystemDBInfoGet("SyncFileID"))
             ShowAndSelect(frmMain, "keyPeople", "PersonID", PERSON_ID)
             WithContextMenu(frmMain, Sub() Assert.False(frmMain.XferToolStripMenuItem.Visible))
         End Using
+    End Sub
+
+    <Theory>
+    <InlineData("existing", 2, 1, 2)>
+    <InlineData("new", 3, 2, 3)>
+    <InlineData("none", 2, 1, 0)>
+    Public Sub ExportUsesTheExistingOrANewSourceAndRepositoryOrNone(ByVal strChoice As String, ByVal intSources As Integer, ByVal intRepositories As Integer, ByVal intCitedIDSR As Integer)
+        OpenDatabaseWithCensus()
+        Dim strFdb As String = MakeLegacyFile(True)
+        Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
+        SetPrimary(intLegacy)
+        ' The census source was exported before as IDSR 2.
+        Dim link As New cDB_Sync.SyncLink With {.SyncFileID = intLegacy, .CloozID = SOURCE_ID, .CloozRecType = cDB_Sync.eSyncRecType.Source,
+                                               .SyncID = "2", .SyncUniqueID = "2", .SyncID2 = "", .SyncID3 = "", .SyncID4 = "", .UpdateDate = Now.Date, .UpdatedBy = ""}
+        Call New cDB_Sync().SyncLinkManage(frmMain.enmActionTypes.atAdd, link)
+        Dim offered As String = Nothing, rows As String = Nothing
+        ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
+                   Sub(frm)
+                       offered = String.Join("|", frm.radioUseExternalSrc.Checked, frm.lblExternalSrc.Text, frm.radioUseExternalRepos.Checked, frm.lblExternalRepos.Text)
+                       Select Case strChoice
+                           Case "new"
+                               frm.radioNewExternalSrc.Checked = True
+                               frm.radioNewExternalRepos.Checked = True
+                           Case "none"
+                               frm.cbIncludeSource.Checked = False
+                               frm.cbIncludeRepos.Checked = False
+                       End Select
+                       ' The source and repository pages check their fields when a new one is made.
+                       rows = String.Join("|", CType(frm.vtSource.RootRow.ChildItems(1), cEventTreeRecord).Checked,
+                                          CType(frm.vtRepos.RootRow.ChildItems(0), cEventTreeRecord).Checked)
+                       Answer(Sub() frm.btnExport.PerformClick())
+                   End Sub)
+        Assert.Equal("True|1880 U.S. Census, Franklin County|True|County Record Office", offered)
+        Assert.Equal(If(strChoice = "new", "True|True", "False|False"), rows)
+        Assert.Equal(intSources, CInt(LegacyValue(strFdb, "SELECT COUNT(*) FROM tblSR WHERE SrcTitle = '1880 U.S. Census, Franklin County'")) + 1)
+        Assert.Equal(intRepositories, CInt(LegacyValue(strFdb, "SELECT COUNT(*) FROM tblAR WHERE AddrName = 'County Record Office'")))
+        If intCitedIDSR = 0 Then
+            Assert.Equal(0, LegacyRows(strFdb, "SELECT * FROM tblSX").Rows.Count)
+        Else
+            ' Both events cite the chosen source, kept by the chosen repository.
+            Assert.Equal(intCitedIDSR & "|" & intRepositories, LegacyValue(strFdb, "SELECT MIN(tblSX.IDSR), MAX(tblSR.IDAR) FROM tblSX INNER JOIN tblSR ON tblSX.IDSR = tblSR.IDSR"))
+        End If
     End Sub
 
 #End Region
