@@ -21,6 +21,11 @@ Public Class ExportItemTests
         TestEnv.NewDatabase()
         modDateRoutines.InitPublics()
         MSettings.ghtSettings("Show log on success") = False
+        AddCensus()
+    End Sub
+
+    ''' <summary>John Smith in the 1880 census, its source and repository, in the open database.</summary>
+    Private Shared Sub AddCensus()
         For Each strSQL As String In {
             "INSERT INTO tblPeople (PersonID, Surname, Given, BirthYear, SortBirth) VALUES (1, 'Smith', 'John', '12 Jan 1850', '18500112')",
             "INSERT INTO tblAR (IDAR, AddrName, City) VALUES (1, 'County Record Office', 'Columbus')",
@@ -121,6 +126,13 @@ Public Class ExportItemTests
         sync.SyncFileManage(frmMain.enmActionTypes.atAdd, udtFile)
         Return sync.SyncFileGet(strPath).FileID
     End Function
+
+    ''' <summary>A record of the database linked to one of a linked file, as an import or export links it.</summary>
+    Private Shared Sub Link(ByVal intFileID As Integer, ByVal recType As cDB_Sync.eSyncRecType, ByVal intCloozID As Integer, ByVal strSyncID As String, ByVal strUniqueID As String)
+        Dim udtLink As New cDB_Sync.SyncLink With {.SyncFileID = intFileID, .CloozID = intCloozID, .CloozRecType = recType, .SyncID = strSyncID,
+                                                   .SyncUniqueID = strUniqueID, .SyncID2 = "", .SyncID3 = "", .SyncID4 = "", .UpdateDate = Now.Date, .UpdatedBy = gstrUserName}
+        Call New cDB_Sync().SyncLinkManage(frmMain.enmActionTypes.atAdd, udtLink)
+    End Sub
 
     ''' <summary>Makes a linked file the primary one as Set as Primary stores it.</summary>
     Private Shared Sub SetPrimary(ByVal intFileID As Integer)
@@ -308,6 +320,73 @@ Public Class ExportItemTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TransferSynchronizationLinksTheRecordsToACopyOfTheFile()
+        Using frmMain As frmMain = OpenMainWindow()
+            AddCensus()
+            gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given) VALUES (2, 'Jones', 'Mary')")
+            Dim strFdb As String = MakeLegacyFile(True)
+            Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
+            ' Mary is RIN 1 of the Legacy file (its record 2), the census source its IDSR 2.
+            Link(intLegacy, cDB_Sync.eSyncRecType.Person, 2, "1", "2")
+            Link(intLegacy, cDB_Sync.eSyncRecType.Source, SOURCE_ID, "2", "2")
+            Dim strCopy As String = Path.Combine(TestEnv.TempFolder(), "family copy.fdb")
+            File.Copy(strFdb, strCopy)
+            ShowAndSelect(frmMain, "keyFileLinks", "FileID", intLegacy)
+            Dim seen As List(Of String) = Nothing
+            WithContextMenu(frmMain, Sub()
+                                         Assert.True(frmMain.xferSyncMenuItem.Enabled)
+                                         seen = Answer(Sub() frmMain.xferSyncMenuItem.PerformClick(),
+                                                       Sub(frm)
+                                                           If TypeOf frm Is frmSyncTransfer Then
+                                                               Dim sync As frmSyncTransfer = CType(frm, frmSyncTransfer)
+                                                               Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
+                                                               sync.btnGo.PerformClick()
+                                                           Else
+                                                               CType(frm, frmDataTransferMgr).btnClose.PerformClick()
+                                                           End If
+                                                       End Sub)
+                                     End Sub)
+            File.WriteAllText("/tmp/h16.sync.out", String.Join(vbLf, seen))
+            Assert.Equal({"Synchronization Transfer Tool", "Data Transfer Manager"}, seen)
+            Dim intCopy As Integer = New cDB_Sync().SyncFileGet(strCopy).FileID
+            Assert.Equal("2|1|2|1", Value("SELECT CloozID, CloozRecType, SyncUniqueID, SyncID FROM tblSyncRecLink WHERE SyncFileID = " & intCopy & " AND CloozRecType = 1"))
+            Assert.Equal("1|2|2", Value("SELECT CloozID, CloozRecType, SyncID FROM tblSyncRecLink WHERE SyncFileID = " & intCopy & " AND CloozRecType = 2"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResetFileLocationKeepsTheLinksOnTheMovedFile()
+        Using frmMain As frmMain = OpenMainWindow()
+            AddCensus()
+            Dim strFdb As String = MakeLegacyFile()
+            Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
+            Link(intLegacy, cDB_Sync.eSyncRecType.Source, SOURCE_ID, "1", "1")
+            SetPrimary(intLegacy)
+            Dim strMoved As String = Path.Combine(TestEnv.TempFolder(), "moved.fdb")
+            File.Move(strFdb, strMoved)
+            ShowAndSelect(frmMain, "keyFileLinks", "FileID", intLegacy)
+            Dim seen As List(Of String) = Nothing
+            WithContextMenu(frmMain, Sub() seen = Answer(Sub() frmMain.ResetFileSyncMenuItem.PerformClick(),
+                                                         Sub(frm)
+                                                             Dim reset As ResetSyncFileForm = CType(frm, ResetSyncFileForm)
+                                                             Assert.Equal(strFdb, reset.FilePathTextBox.Text)
+                                                             reset.FilePathTextBox.Text = strMoved
+                                                             reset.OK_Button.PerformClick()
+                                                         End Sub))
+            Assert.Equal({"Reset File Location/Name"}, seen)
+            Assert.Equal(strMoved & "|1", Value("SELECT SyncFilePath, COUNT(*) FROM tblSyncFile WHERE FileID = " & intLegacy))
+            Assert.Equal(strMoved, gbPrimeSyncFileName)
+            Assert.Equal(strMoved, CStr(frmMain.grdMain.GetRow().Cells("SyncFilePath").Value).Trim)
+            ' Export Item now writes to the moved file, under the same links.
+            ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
+                       Sub(frm) Answer(Sub() frm.btnExport.PerformClick()))
+            Assert.Equal("Smith", LegacyValue(strMoved, "SELECT Surname FROM tblIR WHERE GivenName = 'John'"))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM tblSyncFile"))
+            Assert.Equal(3, Count("SELECT COUNT(*) FROM tblSyncRecLink WHERE SyncFileID = " & intLegacy))
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("existing", 2, 1, 2)>
     <InlineData("new", 3, 2, 3)>
@@ -318,9 +397,7 @@ Public Class ExportItemTests
         Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
         SetPrimary(intLegacy)
         ' The census source was exported before as IDSR 2.
-        Dim link As New cDB_Sync.SyncLink With {.SyncFileID = intLegacy, .CloozID = SOURCE_ID, .CloozRecType = cDB_Sync.eSyncRecType.Source,
-                                               .SyncID = "2", .SyncUniqueID = "2", .SyncID2 = "", .SyncID3 = "", .SyncID4 = "", .UpdateDate = Now.Date, .UpdatedBy = ""}
-        Call New cDB_Sync().SyncLinkManage(frmMain.enmActionTypes.atAdd, link)
+        Link(intLegacy, cDB_Sync.eSyncRecType.Source, SOURCE_ID, "2", "2")
         Dim offered As String = Nothing, rows As String = Nothing
         ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
                    Sub(frm)

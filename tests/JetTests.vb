@@ -32,6 +32,14 @@ Public Class JetTests
         Next
     End Sub
 
+    ''' <summary>A parameter as the callers make one (the program's OleDbParameter).</summary>
+    Private Shared Function Param(ByVal strName As String, ByVal value As Object) As Object
+        Dim p = gclsDAClooz.mcomCommand.CreateParameter()
+        p.ParameterName = strName
+        p.Value = value
+        Return p
+    End Function
+
     ''' <summary>A table as text: cells joined by ",", rows by "|", Null as "null".</summary>
     Private Shared Function Text(ByVal dt As DataTable) As String
         Return String.Join("|", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Select(Function(o) If(IsDBNull(o), "null", CStr(o))))))
@@ -88,13 +96,13 @@ Public Class JetTests
             "SELECT tblSyncRecLink.* FROM tblSyncRecLink WHERE ((((tblSyncRecLink.SyncFileID)=[@SyncFileID]) AND (tblSyncRecLink.CloozRecType = [@CloozRecType])) AND ((tblSyncRecLink.CloozID)=[@CloozID]))")
 
         ' names the query does not use: only the order binds
-        Dim prms As New ArrayList From {New OleDb.OleDbParameter("@c", 1), New OleDb.OleDbParameter("@b", 2), New OleDb.OleDbParameter("@a", 3)}
+        Dim prms As New ArrayList From {Param("@c", 1), Param("@b", 2), Param("@a", 3)}
         Dim ds As DataSet = gclsDAClooz.SPExecute("qrySyncRecLinkGetByCloozID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery, prms)
         Assert.Equal("1,2,3", Text(ds.Tables(0).DefaultView.ToTable(False, "SyncFileID", "CloozRecType", "CloozID")))
 
         ' a query with a parameter left out is refused, as Jet refused it
-        Dim ex = Assert.Throws(Of OleDb.OleDbException)(Sub() gclsDAClooz.SPExecute("qrySyncRecLinkGetByCloozID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery,
-                                                                                     New ArrayList From {New OleDb.OleDbParameter("@a", 1)}))
+        Dim ex = Assert.ThrowsAny(Of Common.DbException)(Sub() gclsDAClooz.SPExecute("qrySyncRecLinkGetByCloozID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery,
+                                                                                     New ArrayList From {Param("@a", 1)}))
         Assert.Contains("No value given", ex.Message)
     End Sub
 
@@ -103,7 +111,8 @@ Public Class JetTests
         TestEnv.NewDatabase()
         Dim datUpdate As New Date(2020, 2, 29, 13, 45, 10)
         Dim abytThumb As Byte() = {0, 1, 2, 255}
-        Dim cmd As New OleDb.OleDbCommand("INSERT INTO tblDocuments (DocumentID, DocumentTypeID, Head, [All], Thumbnail, UpdateDate, [Year]) VALUES (?, ?, ?, ?, ?, ?, ?)", gclsDAClooz.Connection)
+        Dim cmd = gclsDAClooz.Connection.CreateCommand()
+        cmd.CommandText = "INSERT INTO tblDocuments (DocumentID, DocumentTypeID, Head, [All], Thumbnail, UpdateDate, [Year]) VALUES (?, ?, ?, ?, ?, ?, ?)"
         For Each v As Object In {7, 6, True, False, abytThumb, datUpdate, DBNull.Value}
             cmd.Parameters.AddWithValue("@p", v)
         Next
@@ -111,7 +120,7 @@ Public Class JetTests
 
         ' as CBLDoc.DocumentGet reads the document
         Dim row As DataRow = CType(gclsDAClooz.SPExecute("qryDocumentsGetByID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery,
-                                                         New ArrayList From {New OleDb.OleDbParameter("@DocumentID", 7)}), DataSet).Tables(0).Rows(0)
+                                                         New ArrayList From {Param("@DocumentID", 7)}), DataSet).Tables(0).Rows(0)
         Assert.IsType(Of Integer)(row("DocumentID"))
         Assert.IsType(Of Integer)(row("DocumentTypeID"))
         Assert.Equal(True, row("Head"))
@@ -133,10 +142,10 @@ Public Class JetTests
         p.PersonID = 1 : p.Surname = "Lewis" : p.AlternatePersonID = "A1" : p.UpdateDate = GetDefDate()
         clsPeople.PersonAdd(p)
         ' the same ID, then another ID with the same Alternate ID (frmBasePerson's "choose another Alternate ID")
-        Dim ex = Assert.Throws(Of OleDb.OleDbException)(Sub() clsPeople.PersonAdd(p))
+        Dim ex = Assert.ThrowsAny(Of Common.DbException)(Sub() clsPeople.PersonAdd(p))
         Assert.Equal(-2147467259, ex.ErrorCode)
         p.PersonID = 2
-        ex = Assert.Throws(Of OleDb.OleDbException)(Sub() clsPeople.PersonAdd(p))
+        ex = Assert.ThrowsAny(Of Common.DbException)(Sub() clsPeople.PersonAdd(p))
         Assert.Equal(-2147467259, ex.ErrorCode)
         ' SQLExecuteNoQuery rolls back and returns 0 on that code
         Assert.Equal(0, gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname) VALUES (1, 'Again')"))
@@ -151,7 +160,7 @@ Public Class JetTests
         ' a Jet connection string with a backslash path, as the code builds it
         clsDA.ConnectionOpen(clsDA(strPath.Replace("/", "\")))
         Assert.Equal(1, clsDA.SQLExecuteNoQuery("INSERT INTO tblCities (CityID, City) VALUES (1, 'Toronto')"))
-        Dim rdr As OleDb.OleDbDataReader = CType(clsDA.SPExecute("qryCitiesGetAll", COLEDBDataAccess.CommandExecuteEnum.enmExecuteReader), OleDb.OleDbDataReader)
+        Dim rdr As Common.DbDataReader = clsDA.SPExecute("qryCitiesGetAll", COLEDBDataAccess.CommandExecuteEnum.enmExecuteReader)
         Assert.True(rdr.Read())
         rdr.Close()
         clsDA.ConnectionClose()

@@ -1,0 +1,168 @@
+''' <summary>
+''' The rules of the common routines (MCommon) the jobs rest on, through the program's callers where
+''' they have them: the business classes that name their parameters with FieldNameToParamName and
+''' read rows back with SetToString and GetDefDate, the settings in tblSystem, the log files.
+''' </summary>
+Public Class CommonTests
+
+    <Theory>
+    <InlineData("ID", "@ID")>
+    <InlineData("Business/Organization Name", "@Business/Organization Name")>
+    <InlineData("@DocTypeIDStart", "@DocTypeIDStart")>
+    Public Sub FieldNameToParamNamePutsOneAtSignBeforeTheColumn(ByVal strField As String, ByVal strExpected As String)
+        ' CBLCensus.PeopleLinkDetailGet passes "@DocTypeIDStart" through it as well
+        Assert.Equal(strExpected, FieldNameToParamName(strField))
+    End Sub
+
+    ''' <summary>The entry a census of this type keeps for one person, read as its form reads it.</summary>
+    Private Shared Function CensusGet(ByVal docType As CBLDoc.DocTypeEnum, ByVal id As Integer) As ValueType
+        Dim cbl As New CBLCensus
+        Select Case docType
+            Case CBLDoc.DocTypeEnum.dtDirectory : Return cbl.CensusSubstGet(docType, id)
+            Case CBLDoc.DocTypeEnum.dtUK1881Census : Return cbl.UKCensusGet(docType, id)
+            Case CBLDoc.DocTypeEnum.dtFR1851Census : Return cbl.FRCensusGet(docType, id)
+            Case CBLDoc.DocTypeEnum.dtGR1819Census : Return cbl.FORCensusGet(docType, id, 0)
+            Case CBLDoc.DocTypeEnum.dtCAN1901Census : Return CType(cbl.CANCensusGet(docType, id), ValueType)
+            Case Else : Return CType(cbl.USCensusGet(docType, id, 0), ValueType)
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A census entry saved through CBLCensus.CensusUpdate, whose fill routine names each parameter
+    ''' FieldNameToParamName(field) and sends it by position to the type's update query, reads back
+    ''' with every field it sent in that field: a parameter out of place in the routine or the
+    ''' query lands in another column.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtDirectory)>
+    <InlineData(CBLDoc.DocTypeEnum.dtUK1881Census)>
+    <InlineData(CBLDoc.DocTypeEnum.dtFR1851Census)>
+    <InlineData(CBLDoc.DocTypeEnum.dtGR1819Census)>
+    <InlineData(CBLDoc.DocTypeEnum.dtCAN1901Census)>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1880Census)>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1850AgCensus)>
+    Public Sub CensusEntrySavedByItsFillRoutineReadsBackFieldByField(ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given) VALUES (1, 'Lewis', 'Anne')")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblDocuments (DocumentID, DocumentTypeID) VALUES (1, " & CInt(docType) & ")")
+        Dim cbl As New CBLCensus
+        Dim id As Integer
+        cbl.CensusLink(docType, "1", "1", "People", id)
+
+        Dim details As ValueType = CensusGet(docType, id)
+        ' the link's keys stay; CountryType of the other-country censuses is set by their forms, not read back
+        Dim keys() As String = {"ID", "PersonID", "DocumentID", "DocumentTypeID", "CountryType"}
+        Dim fields = details.GetType().GetFields().Where(Function(f) Not keys.Contains(f.Name)).ToList()
+        For i As Integer = 0 To fields.Count - 1
+            Dim t As Type = fields(i).FieldType
+            Dim v As Object = If(t Is GetType(String), CObj(CStr(100 + i)), If(t Is GetType(Date), CObj(New Date(1901, 1, 1).AddDays(i)),
+                              If(t Is GetType(Boolean), CObj(True), Convert.ChangeType(100 + i Mod 100, t))))
+            fields(i).SetValue(details, v)
+        Next
+        cbl.CensusUpdate(docType, details)
+        ' the fields sent under their own name (a few go under another column's name, e.g. Age as @Ages)
+        Dim sent As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For i As Integer = 0 To gclsDAClooz.mcomCommand.Parameters.Count - 1
+            sent(gclsDAClooz.mcomCommand.Parameters(i).ParameterName) = gclsDAClooz.mcomCommand.Parameters(i).Value
+        Next
+
+        Dim back As ValueType = CensusGet(docType, id)
+        Dim wrong = fields.Where(Function(f) sent.ContainsKey(FieldNameToParamName(f.Name)) AndAlso Equals(sent(FieldNameToParamName(f.Name)), f.GetValue(details)) _
+                                             AndAlso Not Equals(f.GetValue(details), f.GetValue(back))) _
+                          .Select(Function(f) String.Format("{0}: {1} read back as {2}", f.Name, f.GetValue(details), f.GetValue(back))).ToList()
+        Assert.True(sent.Count > 20, "parameters sent: " & sent.Count)
+        Assert.True(wrong.Count = 0, String.Join(vbLf, wrong))
+    End Sub
+
+    <Fact>
+    Public Sub NullTextsReadAsEmptyAndANullDateAsTheDefaultDate()
+        TestEnv.NewDatabase()
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname) VALUES (1, 'Lewis')")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblBusiness (BusinessID, [Business/Organization Name]) VALUES (1, 'Mill')")
+        Dim person As CBLPeople.Person = New CBLPeople().PersonGet(1)
+        Assert.Equal("Lewis", person.Surname)
+        Assert.Equal("", person.Given)
+        Assert.Equal("", person.Remarks)
+        Assert.Equal(New Date(1900, 1, 1), person.UpdateDate)
+        Dim business As CBLBusiness.Business = New CBLBusiness().BusinessGet(1)
+        Assert.Equal("Mill", business.BusinessName)
+        Assert.Equal("", business.OwnerName)
+        Assert.Equal(GetDefDate(), business.UpdateDate)
+        ' a stored date comes back as it was stored
+        gclsDAClooz.SQLExecuteNoQuery("UPDATE tblPeople SET UpdateDate = '2020-02-29 00:00:00'")
+        Assert.Equal(New Date(2020, 2, 29), New CBLPeople().PersonGet(1).UpdateDate)
+    End Sub
+
+    <Theory>
+    <InlineData("7", 5, "    7")>
+    <InlineData("12345", 5, "12345")>
+    <InlineData("123456", 5, "123456")>
+    <InlineData("3", 7, "      3")>
+    <InlineData("", 5, "")>
+    <InlineData(Nothing, 5, "")>
+    Public Sub PaddedStrPadsLeftToTheWidth(ByVal strText As String, ByVal intWidth As Integer, ByVal strExpected As String)
+        Assert.Equal(strExpected, PaddedStr(strText, intWidth))
+    End Sub
+
+    <Fact>
+    Public Sub PaddedPagesSortAsNumbers()
+        ' the census forms store page and line padded to 5, and the grids sort them as text
+        Dim pages = {"12", "7", "100", "9"}.Select(Function(s) PaddedStr(s, 5)).OrderBy(Function(s) s, StringComparer.Ordinal)
+        Assert.Equal({"7", "9", "12", "100"}, pages.Select(Function(s) s.Trim()))
+    End Sub
+
+    <Theory>
+    <InlineData("O""Neil", "O""""Neil")>
+    <InlineData("""Jack"" Smith", """""Jack"""" Smith")>
+    <InlineData("Smith", "Smith")>
+    <InlineData(Nothing, Nothing)>
+    Public Sub QuoteDoublerDoublesEachDoubleQuote(ByVal strText As String, ByVal strExpected As String)
+        Assert.Equal(strExpected, QuoteDoubler(strText))
+    End Sub
+
+    <Fact>
+    Public Sub NameWithAQuoteInDoubleQuotedSqlIsStoredAsTyped()
+        ' as the Legacy export builds its INSERTs: the value between double quotes, doubled
+        TestEnv.NewDatabase()
+        Dim strName As String = "John ""Jack"" O'Neil"
+        Assert.Equal(1, gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given) VALUES (1, ""Smith"", """ & QuoteDoubler(strName) & """)"))
+        Assert.Equal(strName, New CBLPeople().PersonGet(1).Given)
+    End Sub
+
+    <Fact>
+    Public Sub SystemSettingsRoundTripThroughTheDatabaseFile()
+        Dim strPath As String = TestEnv.NewDatabase()
+        SystemDBInfoSet("3.48", "1/2/2020")
+        SystemDBAltIDTypeSet(eIDType.RIN)
+        SystemDBExtSrcIDTypeSet(3)
+        SystemDBInfoSetValue("FileRootDirectory", "c:\files")
+        ' closed and opened again, as File > Open does
+        TestEnv.CloseDatabase()
+        TestEnv.OpenDatabase()
+        Dim strVersion As String = Nothing, strDate As String = Nothing
+        SystemDBInfoGet(strVersion, strDate)
+        Assert.Equal("3.48", strVersion)
+        Assert.Equal("1/2/2020", strDate)
+        Assert.Equal(eIDType.RIN, SystemDBAltIDTypeGet())
+        Assert.Equal(3, SystemDBExtSrcIDTypeGet())
+        Assert.Equal("c:\files", SystemDBInfoGet("FileRootDirectory"))
+        ' a value set twice is stored once
+        Assert.Equal(1, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblSystem WHERE [Parameter] = 'FileRootDirectory'").Rows(0)(0)))
+        Assert.Null(SystemDBInfoGet("NoSuchParameter"))
+        ' no primary sync file: none, and its ID is -1
+        Dim strFile As String = Nothing, fileType As eFileInterfaceType
+        Assert.Equal(-1, SystemDBSyncFileGet(strFile, fileType))
+        Assert.Equal("None", strFile)
+    End Sub
+
+    <Fact>
+    Public Sub OutputToLogAppendsInformationWarningsAndErrorsToTheLogFile()
+        TestEnv.Init()
+        Dim strLog As String = "CommonTests" & Guid.NewGuid().ToString("N") & ".txt"
+        OutputToLog("Started.", "", eTypeLogMessage.Information, strLog)
+        OutputToLog("Date too long.", "", eTypeLogMessage.Warning, strLog)
+        OutputToLog("Error adding person 3.", "duplicate key", eTypeLogMessage.Error, strLog)
+        Assert.Equal("Started." & vbCrLf & vbTab & "Date too long." & vbCrLf & "Error adding person 3." & vbCrLf & vbTab & "duplicate key" & vbCrLf,
+                     File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, strLog)))
+    End Sub
+End Class
