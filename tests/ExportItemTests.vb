@@ -340,10 +340,17 @@ Public Class ExportItemTests
                                                        Sub(frm)
                                                            If TypeOf frm Is frmSyncTransfer Then
                                                                Dim sync As frmSyncTransfer = CType(frm, frmSyncTransfer)
-                                                               Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
+                                                               Dim inner = Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
+                                                               File.WriteAllText("/tmp/h16.fn.out", String.Join("|", inner) & " => [" & sync.Filename & "] " & sync.btnGo.Text & vbLf)
                                                                sync.btnGo.PerformClick()
                                                            Else
-                                                               CType(frm, frmDataTransferMgr).btnClose.PerformClick()
+                                                               ' Closed once shown, its grids filled (the links are made as the rows load).
+                                                               Dim mgr As frmDataTransferMgr = CType(frm, frmDataTransferMgr)
+                                                               Dim started As DateTime = Now
+                                                               While mgr.lblAction.Visible AndAlso (Now - started).TotalSeconds < 10
+                                                                   Application.DoEvents()
+                                                               End While
+                                                               mgr.btnClose.PerformClick()
                                                            End If
                                                        End Sub)
                                      End Sub)
