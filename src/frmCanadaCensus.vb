@@ -1264,12 +1264,12 @@ Public Class frmCanadaCensus
 #Region "Public UpdateVitals"
 
     ''' <summary>
-    ''' Passes the links of the current grid mode only, so vitals are checked against people or
-    ''' businesses, whichever grid is shown.
+    ''' Checks the vitals of the linked people; mdsLink holds the businesses while the business
+    ''' grid is shown, so the people links are read for it.
     ''' </summary>
     Private Sub UpdateVitals()
         Dim clsVit As New CSyncExport(mintDocumentID, CSyncExport.SyncExportType.Document, menmCANCensusType, Nothing, False, True, 0)
-        clsVit.CheckVitalUpdates(mdsLink, mudtCensus)
+        clsVit.CheckVitalUpdates(mclsCensus.CensusLinkDataGet(menmCANCensusType, mintDocumentID, "People"), mudtCensus)
         clsVit = Nothing
     End Sub
 

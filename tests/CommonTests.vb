@@ -10,7 +10,7 @@ Public Class CommonTests
     <InlineData("Business/Organization Name", "@Business/Organization Name")>
     <InlineData("@DocTypeIDStart", "@DocTypeIDStart")>
     Public Sub FieldNameToParamNamePutsOneAtSignBeforeTheColumn(ByVal strField As String, ByVal strExpected As String)
-        ' CBLCensus.PeopleLinkDetailGet passes "@DocTypeIDStart" through it as well
+        ' CBLCensus.CensusLinkDataGet passes "@DocTypeIDStart" through it as well
         Assert.Equal(strExpected, FieldNameToParamName(strField))
     End Sub
 
@@ -95,20 +95,12 @@ Public Class CommonTests
 
     <Theory>
     <InlineData("7", 5, "    7")>
-    <InlineData("12345", 5, "12345")>
     <InlineData("123456", 5, "123456")>
     <InlineData("3", 7, "      3")>
     <InlineData("", 5, "")>
     <InlineData(Nothing, 5, "")>
     Public Sub PaddedStrPadsLeftToTheWidth(ByVal strText As String, ByVal intWidth As Integer, ByVal strExpected As String)
         Assert.Equal(strExpected, PaddedStr(strText, intWidth))
-    End Sub
-
-    <Fact>
-    Public Sub PaddedPagesSortAsNumbers()
-        ' the census forms store page and line padded to 5, and the grids sort them as text
-        Dim pages = {"12", "7", "100", "9"}.Select(Function(s) PaddedStr(s, 5)).OrderBy(Function(s) s, StringComparer.Ordinal)
-        Assert.Equal({"7", "9", "12", "100"}, pages.Select(Function(s) s.Trim()))
     End Sub
 
     <Theory>

@@ -1,9 +1,10 @@
 ''' <summary>
-''' The template database (src/Database/Clooz.sql, built into Clooz.dbm): a new database made from it
-''' as File > New Database makes one, and its saved queries, each run once as its callers run it. data/queries.tsv lists, one query a line: its name; how the callers run it
-''' (Q a DataSet, N NonQuery, S Scalar, T as a table in other SQL); the parameters they pass in
-''' order ("-" none, so the command keeps what it holds; "#n" n values; else Name:type with type i,
-''' s, d or b); and the columns they read.
+''' The template database (src/Database/Clooz.sql, built into Clooz.dbm): a new database made from
+''' it as File > New Database makes one, and its saved queries, each run once as its callers run it.
+''' data/queries.tsv lists, one query a line: its name; how the callers run it (Q a DataSet, N
+''' NonQuery, S Scalar, T as a table in other SQL); the parameters they pass in order ("-" none, so
+''' the command keeps what it holds; "#n" n values; else Name:type with type i, s, d or b); and the
+''' columns they read.
 ''' </summary>
 Public Class TemplateTests
 
@@ -138,6 +139,7 @@ Public Class TemplateTests
         Dim failures As New List(Of String)
         Dim n As Integer = 0
         For Each strLine As String In File.ReadAllLines(Path.Combine(Application.StartupPath, "data", "queries.tsv"))
+            If strLine.StartsWith("#") Then Continue For
             Dim f() As String = strLine.Split(ControlChars.Tab)
             n += 1
             Try
