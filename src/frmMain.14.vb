@@ -244,6 +244,22 @@ Partial Public Class frmMain
                             objDetail.Text = child
                             objDetail.ShowModal(New frmUSCensus, childID, -1)
 
+                        ' The all-census documents keep their lines in the 1840 and 1900 tables and
+                        ' open them as frm0000All does, with the year left to the user.
+                        Case CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold
+
+                            Dim objDetail As New frm1840Detail
+                            objDetail.Text = child
+                            objDetail.txtYear.Enabled = True
+                            objDetail.ShowModal(New frm0000All, childID, -1)
+
+                        Case CBLDoc.DocTypeEnum.dtAllCensusesEveryMember
+
+                            Dim objDetail As New frm1900Detail
+                            objDetail.Text = child
+                            objDetail.txtYear.Enabled = True
+                            objDetail.ShowModal(New frm0000All, childID, -1)
+
                         Case CBLDoc.DocTypeEnum.dtUS1900Census
 
                             Dim objDetail As New frm1900Detail

@@ -316,6 +316,7 @@ Public Class CensusTests
         Assert.True(reopen.Problems.Count = 0, String.Join(vbLf, reopen.Problems))
         Assert.True(found.Count = 0, String.Join(vbLf, found))
     End Sub
+
     ''' <summary>
     ''' Job 18: in the census view's composite tree, "Edit Document Details for Person" on a person
     ''' linked under a census document opens that census's detail form on the person's line.
@@ -323,6 +324,7 @@ Public Class CensusTests
     <Theory>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1850Census, "keyUSCensuses", "frm1850Detail")>
     <InlineData(CBLDoc.DocTypeEnum.dtFR1872Census, "keyFRCensuses", "frm1872FranceDetail")>
+    <InlineData(CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold, "keyAllCensuses", "frm1840Detail")>
     Public Sub DetailLineOpensFromTheCompositeTree(ByVal docType As CBLDoc.DocTypeEnum, ByVal strGroup As String, ByVal strDetail As String)
         TestEnv.NewDatabase()
         Dim clsDoc As New CBLDoc
@@ -331,21 +333,24 @@ Public Class CensusTests
         doc.ID = clsDoc.MaxDocIDGet() + 1
         doc.DocumentTypeID = docType
         doc.PersonalFileID = "PF-7"
-        doc.Year = docType.ToString().Substring(4, 4)
+        doc.Year = "1850"
         doc.UpdateDate = Now.Date
         doc.UpdatedBy = gstrUserName
         clsDoc.DocumentManage(frmMain.enmActionTypes.atAdd, doc)
         Dim intPerson As Integer = AddPerson("Alpha", "Ann")
         Dim clsCensus As New CBLCensus
         Dim intLine As Integer
-        clsCensus.CensusLink(docType, CStr(doc.ID), CStr(intPerson), "People", intLine)
-        Dim detail As ValueType = CType(DetailGet(docType, intLine), ValueType)
+        ' a head-of-household line lives in the 1840 table, as frm0000All links it
+        Dim linkType As CBLDoc.DocTypeEnum = If(docType = CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold, CBLDoc.DocTypeEnum.dtUS1840Census, docType)
+        clsCensus.CensusLink(linkType, CStr(doc.ID), CStr(intPerson), "People", intLine)
+        Dim detail As ValueType = CType(DetailGet(linkType, intLine), ValueType)
         detail.GetType().GetField("Page").SetValue(detail, "17")
         detail.GetType().GetField("Remarks").SetValue(detail, "seen in the tree")
         detail.GetType().GetField("UpdatedBy").SetValue(detail, gstrUserName)
-        clsCensus.CensusUpdate(docType, detail)
+        clsCensus.CensusUpdate(linkType, detail)
 
         ' the user whose name and database the program remembers from the last session
+        Dim kept As Hashtable = CType(MSettings.ghtSettings.Clone(), Hashtable)
         MSettings.ghtSettings("Use previous User Name") = "True"
         MSettings.ghtSettings("User Name") = "Tester"
         MSettings.ghtSettings("Use previous DB") = "True"
@@ -359,20 +364,25 @@ Public Class CensusTests
                                    opened.Add(ShownValue(Find(d, "txtRemarks")))
                                    ClickButton(d, "Cancel")
                                End Sub)
-        user.Play(Sub()
-                      frm = New frmMain
-                      frm.Show()
-                      frm.expBar.Groups.Cast(Of Janus.Windows.ExplorerBar.ExplorerBarGroup)().First(Function(g) g.Key = strGroup).Expanded = True
-                      frm.ShowCompositeMenuItem.PerformClick()
-                      Dim tree = CType(GetType(frmMain).GetField("_vtMain", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Infralution.Controls.VirtualTree.VirtualTree)
-                      Dim docRow = tree.RootRow.ChildRowByIndex(0)
-                      docRow.Expand()
-                      tree.SelectedRow = docRow.ChildRowByIndex(0)
-                      GetType(ToolStripDropDown).GetMethod("OnOpening", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.grdMainContextMenu, {New System.ComponentModel.CancelEventArgs()})
-                      Assert.True(frm.EditDetailsToolStripMenuItem.Available AndAlso frm.EditDetailsToolStripMenuItem.Enabled)
-                      frm.EditDetailsToolStripMenuItem.PerformClick()
-                  End Sub)
-        User.Shown.Add(frm)
+        Try
+            user.Play(Sub()
+                          frm = New frmMain
+                          frm.Show()
+                          frm.expBar.Groups.Cast(Of Janus.Windows.ExplorerBar.ExplorerBarGroup)().First(Function(g) g.Key = strGroup).Expanded = True
+                          frm.ShowCompositeMenuItem.PerformClick()
+                          Dim tree = CType(GetType(frmMain).GetField("_vtMain", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Infralution.Controls.VirtualTree.VirtualTree)
+                          Dim docRow = tree.RootRow.ChildRowByIndex(0)
+                          docRow.Expand()
+                          tree.SelectedRow = docRow.ChildRowByIndex(0)
+                          GetType(ToolStripDropDown).GetMethod("OnOpening", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.grdMainContextMenu, {New System.ComponentModel.CancelEventArgs()})
+                          Assert.True(frm.EditDetailsToolStripMenuItem.Available AndAlso frm.EditDetailsToolStripMenuItem.Enabled)
+                          frm.EditDetailsToolStripMenuItem.PerformClick()
+                      End Sub)
+        Finally
+            User.Shown.Add(frm)
+            MSettings.ghtSettings = kept
+            MSettings.SettingsSave(kept)
+        End Try
         Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
         Assert.Equal({"17", "seen in the tree"}, opened)
     End Sub
