@@ -34,6 +34,7 @@ Public Class CensusTests
         ' The dialogs shown, disposed after the test.
         Public Shared ReadOnly Shown As New List(Of Form)
         Public ReadOnly Problems As New List(Of String)
+        Private mLimit As Double = 60
         ''' <summary>Message boxes holding the key are answered so whenever they open.</summary>
         Public ReadOnly Answers As New Dictionary(Of String, DialogResult)
 
@@ -69,11 +70,22 @@ Public Class CensusTests
         End Sub
 
         Private Sub Tick(ByVal sw As Diagnostics.Stopwatch)
-            If sw.Elapsed.TotalSeconds > 60 Then
-                Problems.Add("timeout")
+            ' Closing a form may open a dialog (a save or discard question), so forms are closed
+            ' from the message loop too, never inside Tick.
+            If sw.Elapsed.TotalSeconds > mLimit Then
+                ' Past the time limit every open dialog is dismissed, once a second.
+                If Not Problems.Contains("timeout") Then Problems.Add("timeout")
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-                    If f.Modal Then f.DialogResult = If(f.GetType().Name.Contains("MessageBox"), DialogResult.Yes, DialogResult.Cancel) : f.Close()
+                    If f.Modal AndAlso f.Visible Then
+                        Dim frm As Form = f
+                        frm.BeginInvoke(New Action(Sub()
+                                                       frm.DialogResult = If(frm.GetType().Name.Contains("MessageBox"), DialogResult.Yes, DialogResult.Cancel)
+                                                       If frm.Visible Then frm.Close()
+                                                   End Sub))
+                    End If
                 Next
+                sw.Restart()
+                mLimit = 1
                 Return
             End If
             Dim top As Form = Nothing
@@ -87,14 +99,16 @@ Public Class CensusTests
             Dim strText As String = If(blnMsg, MessageText(top), top.Text)
             If blnMsg Then
                 For Each kv In Answers
-                    If strText.Contains(kv.Key) Then top.DialogResult = kv.Value : top.Close() : Return
+                    If strText.Contains(kv.Key) Then top.DialogResult = kv.Value : Return
                 Next
             End If
             Dim stp = If(mSteps.Count > 0, mSteps.Peek(), Nothing)
             If stp Is Nothing OrElse Not If(stp.Item1.StartsWith("msg:"), blnMsg AndAlso strText.Contains(stp.Item1.Substring(4)), stp.Item1 = top.GetType().Name) Then
                 Problems.Add("unexpected " & top.GetType().Name & " """ & strText & """")
-                top.DialogResult = DialogResult.Cancel
-                top.Close()
+                top.BeginInvoke(New Action(Sub()
+                                               top.DialogResult = DialogResult.Cancel
+                                               If top.Visible Then top.Close()
+                                           End Sub))
                 Return
             End If
             mSteps.Dequeue()

@@ -177,9 +177,6 @@ Public Class MainWindowTests
 #End Region
 
 #Region "Start and exit"
-
-
-
     <Fact>
     Public Sub StartAsksUserNameAndActionThenShowsMenusExplorerBarAndPeople()
         Dim strDb As String = NewDatabaseWithRecords()
@@ -301,7 +298,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CompositeViewShowsChildrenAndKeepsFilterAndSelectionWithTheGrid()
         Dim frm = OpenMain(NewDatabaseWithRecords())
-        frm.ShowCompositeMenuItem.PerformClick()
+        frm.GridToolStrip.DisplayModeButton.PerformClick()
+        Assert.Equal("Show Grid", frm.GridToolStrip.DisplayModeButton.Text)
         Assert.True(Tree(frm).Visible)
         Assert.False(frm.grdMain.Visible)
         Assert.Equal("1:1 1:2", TreeRows(frm))
