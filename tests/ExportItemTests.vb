@@ -340,14 +340,14 @@ Public Class ExportItemTests
                                                        Sub(frm)
                                                            If TypeOf frm Is frmSyncTransfer Then
                                                                Dim sync As frmSyncTransfer = CType(frm, frmSyncTransfer)
-                                                               Dim inner = Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
-                                                               File.WriteAllText("/tmp/h16.fn.out", String.Join("|", inner) & " => [" & sync.Filename & "] " & sync.btnGo.Text & vbLf)
+                                                               Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
                                                                sync.btnGo.PerformClick()
                                                            Else
-                                                               ' Closed once shown, its grids filled (the links are made as the rows load).
+                                                               ' Closed once loaded and shown (the links are made as its rows load).
                                                                Dim mgr As frmDataTransferMgr = CType(frm, frmDataTransferMgr)
+                                                               Dim firstTime = GetType(frmDataTransferMgr).GetField("FirstTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                                                Dim started As DateTime = Now
-                                                               While mgr.lblAction.Visible AndAlso (Now - started).TotalSeconds < 10
+                                                               While (mgr.gridPeople.RowCount = 0 OrElse CBool(firstTime.GetValue(mgr))) AndAlso (Now - started).TotalSeconds < 10
                                                                    Application.DoEvents()
                                                                End While
                                                                mgr.btnClose.PerformClick()
