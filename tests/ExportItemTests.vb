@@ -345,9 +345,10 @@ Public Class ExportItemTests
                                                            Else
                                                                ' Closed once loaded and shown (the links are made as its rows load).
                                                                Dim mgr As frmDataTransferMgr = CType(frm, frmDataTransferMgr)
-                                                               Dim firstTime = GetType(frmDataTransferMgr).GetField("FirstTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                               Dim blnLoaded As Boolean = False
+                                                               AddHandler mgr.DataLoadDone, Sub() blnLoaded = True
                                                                Dim started As DateTime = Now
-                                                               While (mgr.gridPeople.RowCount = 0 OrElse CBool(firstTime.GetValue(mgr))) AndAlso (Now - started).TotalSeconds < 10
+                                                               While Not blnLoaded AndAlso (Now - started).TotalSeconds < 10
                                                                    Application.DoEvents()
                                                                End While
                                                                mgr.btnClose.PerformClick()
