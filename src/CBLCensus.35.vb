@@ -17,7 +17,8 @@ Partial Public Class CBLCensus
 
     ''' <summary>
     ''' Reads one US census entry by ID with the get-by-id query of the census's table, as
-    ''' CensusUnLink pairs them, and returns it as Object: a USCensusDetails_E for the 1880/1885
+    ''' CensusUnLink pairs them (the all-census types keep their lines in the 1840 and 1900 tables,
+    ''' as frm0000All links them), and returns it as Object: a USCensusDetails_E for the 1880/1885
     ''' agricultural and first manufacturing schedules, a USCensusDetails_F for the second
     ''' manufacturing schedules, else a USCensusDetails. Each field takes the column of its name (or
     ''' of its alias above); a null or absent column leaves 0/False, "" or GetDefDate. The table
@@ -28,7 +29,7 @@ Partial Public Class CBLCensus
         ' Held as ValueType, not Object: VB copies a boxed structure read from an Object, and SetValue would fill the copy.
         Dim details As ValueType = New USCensusDetails
         Select Case CensusType
-            Case CBLDoc.DocTypeEnum.dtUS1830Census, CBLDoc.DocTypeEnum.dtUS1840Census
+            Case CBLDoc.DocTypeEnum.dtUS1830Census, CBLDoc.DocTypeEnum.dtUS1840Census, CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold
                 strSQL = PFL_US_CENSUS_GET_BY_ID_A
             Case CBLDoc.DocTypeEnum.dtUS1850ManCensus, CBLDoc.DocTypeEnum.dtUS1850MortCensus, CBLDoc.DocTypeEnum.dtUS1860AgCensus, _
                 CBLDoc.DocTypeEnum.dtUS1870AgCensus, CBLDoc.DocTypeEnum.dtUS1870Census, CBLDoc.DocTypeEnum.dtUS1870ManCensus, _
@@ -38,7 +39,7 @@ Partial Public Class CBLCensus
             Case CBLDoc.DocTypeEnum.dtUS1880Census, CBLDoc.DocTypeEnum.dtUS1880MortCensus, CBLDoc.DocTypeEnum.dtUS1890Census, _
                 CBLDoc.DocTypeEnum.dtUS1900Census, CBLDoc.DocTypeEnum.dtUS1910Census, CBLDoc.DocTypeEnum.dtUS1920Census, _
                 CBLDoc.DocTypeEnum.dtUS1930Census, CBLDoc.DocTypeEnum.dtUS1885Census, CBLDoc.DocTypeEnum.dtUS1885MortCensus, _
-                CBLDoc.DocTypeEnum.dtUS1940Census
+                CBLDoc.DocTypeEnum.dtUS1940Census, CBLDoc.DocTypeEnum.dtAllCensusesEveryMember
                 strSQL = PFL_US_CENSUS_GET_BY_ID_C
             Case CBLDoc.DocTypeEnum.dtUS1880DDDCensus
                 strSQL = PFL_US_CENSUS_GET_BY_ID_D

@@ -100,7 +100,7 @@ Public Class frmConversion
             EndConvertingFlag = False
             btnRun.Enabled = False
             con.Start()
-            Me.Hide()
+            Me.Close()
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name _
              & "." & ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
@@ -162,8 +162,8 @@ Public Class frmConversion
 
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        ' Hidden rather than closed, so callers can still read the result flags.
-        Me.Hide()
+        ' A closed dialog is not disposed, so callers can still read the result flags.
+        Me.Close()
     End Sub
 
     Private Sub frmConversion_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing

@@ -131,7 +131,7 @@ Public Class frmRepository
     End If
 
     Me.mblnIsClosedOK = False
-    Me.Hide()
+    Me.Close()
   End Sub
 
   Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -321,7 +321,7 @@ Public Class frmRepository
       Me.viewDigitalFiles.ClearList()
       Me.mblnValueChange = False
       Me.mblnIsClosedOK = False
-      Me.Hide()
+      Me.Close()
     Catch ex As Exception
       MsgBox("Project Name: CLOOZ." & vbCrLf & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _

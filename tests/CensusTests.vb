@@ -9,11 +9,17 @@ Imports System.Text.RegularExpressions
 Public Class CensusTests
     Implements IDisposable
 
+    ' The user and the view the tests change, given back after each test.
+    Private ReadOnly mstrUserName As String = gstrUserName
+    Private ReadOnly menmViewType As CBLCommon.enmViewTypes = genmViewType
+
     ''' <summary>
     ''' The forms the program leaves undisposed are finalized after each test, while the display is
     ''' open: at the end of the run Mono's finalizer of an owned form fails.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        gstrUserName = mstrUserName
+        genmViewType = menmViewType
         For Each f In User.Shown.AsEnumerable().Reverse()
             If Not f.IsDisposed Then f.Dispose()
         Next
@@ -259,6 +265,8 @@ Public Class CensusTests
     <InlineData("frm0000All", CBLDoc.DocTypeEnum.dtAllCensusesEveryMember, "frm1900Detail")>
     Public Sub CensusDocumentThroughItsForms(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String)
         TestEnv.NewDatabase()
+        ' the session's user: a line saved under a name counts as filled and its vitals are checked
+        gstrUserName = "Tester"
         Dim intLinked As Integer = AddPerson("Alpha", "Ann")
         Dim newHeader = Function() CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form)
         ' the Canadian year box shows the type's year and takes no typing

@@ -470,12 +470,15 @@ Public Class DatabaseFileTests
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()
         Dim strOld As String = MakeVersion123()
         Dim strNew As String = Path.ChangeExtension(strOld, ".cdb")
-        Using frm As frmMain = NewMain()
+        Using frm As frmMain = NewMain(), shown As New Form
+            ' A window on screen, which the conversion's dialog must leave usable.
+            shown.Show()
             ' convert: yes; view the log: no
             Dim seen = Drive(Sub() frm.mnuFile_Open.PerformClick(), {strOld}, {DialogResult.Yes, DialogResult.No})
             Assert.Contains(seen, Function(x) x.Contains("successsfully completed"))
             Assert.Equal(strNew, gstrCloozDBName)
             Assert.Equal(2, frm.grdMain.RowCount)
+            Assert.True(DocDrive.WindowEnabled(shown))
         End Using
         Assert.Equal("Anne Lewis,John Phillips", String.Join(",", TestEnv.Query("SELECT Given & ' ' & Surname FROM tblPeople ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal(2, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments").Rows(0)(0)))

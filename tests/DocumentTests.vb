@@ -145,6 +145,13 @@ Friend Class DocDrive
         CType(Field(dlg, "openSaveButton"), Button).PerformClick()
     End Sub
 
+    ''' <summary>Whether Mono's window of the form takes input (a modal dialog disables the others while it runs).</summary>
+    Public Shared Function WindowEnabled(ByVal f As Form) As Boolean
+        Dim t As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
+        Dim hwnd As Object = t.GetMethod("ObjectFromHandle", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {f.Handle})
+        Return CBool(t.GetProperty("Enabled", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(hwnd))
+    End Function
+
     Public Shared Sub Click(ByVal f As Control, ByVal name As String)
         Dim other As New Dictionary(Of String, String) From {{"btnExit", "UiButton2"}, {"btnCancel", "UiButton1"}}
         If f.Controls.Find(name, True).Length = 0 AndAlso other.ContainsKey(name) Then name = other(name)
@@ -744,6 +751,30 @@ Public Class DocumentTests
         reopenSource.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atUpdate, CBLDoc.DocTypeEnum.dtSourcesBook, CStr(sourceId), -1, True))
         Assert.Equal("County Library", shown)
         Assert.Equal(2, TestEnv.Query("SELECT COUNT(*) FROM tblAR").Rows(0)(0))
+    End Sub
+
+    ''' <summary>
+    ''' Cancel and Delete in the repository editor end its dialog so that the window under it can be
+    ''' used again: on Mono a dialog that only hides itself leaves the other windows disabled.
+    ''' </summary>
+    <Theory>
+    <InlineData("btnCancel")>
+    <InlineData("btnDelete")>
+    Public Sub RepositoryCancelOrDeleteLeavesTheWindowUnderItUsable(ByVal button As String)
+        TestEnv.NewDatabase()
+        Dim r As New CBLDoc.Repository
+        Dim cbl As New CBLDoc
+        cbl.RepositoryClear(r)
+        r.AddrName = "County archive"
+        cbl.ReposManage(frmMain.enmActionTypes.atAdd, r)
+        Dim repoId As Integer = CInt(TestEnv.Query("SELECT IDAR FROM tblAR").Rows(0)(0))
+        Using owner As New Form
+            owner.Show()
+            Dim drive As New DocDrive
+            drive.Then(Sub(f) DocDrive.Click(f, button))
+            drive.RunAll(Sub() Call New frmRepository().ShowModal(frmMain.enmActionTypes.atUpdate, repoId, True))
+            Assert.True(DocDrive.WindowEnabled(owner))
+        End Using
     End Sub
 
     ''' <summary>

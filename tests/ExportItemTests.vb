@@ -343,15 +343,9 @@ Public Class ExportItemTests
                                                                Answer(Sub() sync.btnGo.PerformClick(), Nothing, strCopy)
                                                                sync.btnGo.PerformClick()
                                                            Else
-                                                               ' Closed once loaded and shown (the links are made as its rows load).
+                                                               ' Seen while it loads; closed once loaded and shown (the links are made as its rows load).
                                                                Dim mgr As frmDataTransferMgr = CType(frm, frmDataTransferMgr)
-                                                               Dim blnLoaded As Boolean = False
-                                                               AddHandler mgr.DataLoadDone, Sub() blnLoaded = True
-                                                               Dim started As DateTime = Now
-                                                               While Not blnLoaded AndAlso (Now - started).TotalSeconds < 10
-                                                                   Application.DoEvents()
-                                                               End While
-                                                               mgr.btnClose.PerformClick()
+                                                               AddHandler mgr.DataLoadDone, Sub() mgr.BeginInvoke(New Action(Sub() mgr.btnClose.PerformClick()))
                                                            End If
                                                        End Sub)
                                      End Sub)

@@ -342,6 +342,27 @@ Public Class TransferTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The people grid shows the link icon of each person linked to the file, also after it is sorted:
+    ''' each load of a row starts with its unbound cells empty, and gridPeople_LoadingRow fills them.
+    ''' </summary>
+    <Fact>
+    Public Sub LinkIconsStayWhenThePeopleGridIsSorted()
+        OpenNewDatabase()
+        Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.GEDCOM, WriteFile("family.ged", GED_FAMILY))
+        Import(mgr, False)
+        mgr.radioPeople.Checked = True
+        Dim links = Function() mgr.gridPeople.GetRows().Select(Function(r) r.Cells("Link").ImageIndex).ToArray
+        Assert.Equal({4, 4, 4}, links())
+        With mgr.gridPeople.RootTable
+            .SortKeys.Clear()
+            .SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey(.Columns("Given Names"), Janus.Windows.GridEX.SortOrder.Descending))
+        End With
+        Assert.Equal("William,Mary,John", String.Join(",", mgr.gridPeople.GetRows().Select(Function(r) CStr(r.Cells("Given Names").Value).Trim)))
+        Assert.Equal({4, 4, 4}, links())
+        mgr.Close()
+    End Sub
+
     <Fact>
     Public Sub LegacyFileImportsOnceAndTakesAnExportedPersonAndSource()
         OpenNewDatabase()

@@ -1334,7 +1334,8 @@ Namespace Global.Janus.Windows.GridEX
                 If target >= 0 Then SetCurrent(target, True)
                 For i As Integer = 0 To mItems.Count - 1
                     Dim st As RowState = State(mItems(i))
-                    If Not st.Loaded Then st.Loaded = True : RaiseEvent LoadingRow(Me, New RowLoadEventArgs(New GridEXRow(Me, mItems(i), i)))
+                    ' each load starts with the unbound cells empty, as Janus loads a row afresh
+                    If Not st.Loaded Then st.Loaded = True : st.Values.Clear() : RaiseEvent LoadingRow(Me, New RowLoadEventArgs(New GridEXRow(Me, mItems(i), i)))
                 Next
             Finally
                 mBusy -= 1
