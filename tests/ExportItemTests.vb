@@ -14,7 +14,6 @@ Public Class ExportItemTests
     Private Const CENSUS_ID As Integer = 1
     Private Const PERSON_ID As Integer = 1
     Private Const SOURCE_ID As Integer = 1
-    Private Const REPOS_ID As Integer = 1
 
     ''' <summary>A new database, opened as File > New Database leaves it, with the census of John Smith.</summary>
     Private Shared Sub OpenDatabaseWithCensus()
@@ -86,7 +85,7 @@ Public Class ExportItemTests
         Next
         If blnSource Then
             da.SQLExecuteNoQuery("INSERT INTO tblAR (AddrName, City) VALUES ('County Record Office', 'Columbus')")
-            da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote) VALUES (1, 1, '1880 Census', '1880 U.S. Census, Franklin County', '', '', '')")
+            da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote, SrcCallNum, FilingRef) VALUES (1, 1, '1880 Census', '1880 U.S. Census, Franklin County', '', '', '', '', '')")
         End If
         da.ConnectionClose()
         Return strPath
@@ -193,7 +192,10 @@ Public Class ExportItemTests
             Return Answer(Sub()
                               lfrm = New frmEventTransfer
                               lfrm.ShowModal(intID, exportType, docType, gbPrimeSyncFileName, gbPrimeSyncFileType)
-                          End Sub, Sub(f) onForm(CType(f, frmEventTransfer)), strFile)
+                          End Sub, Sub(f)
+                                       onForm(CType(f, frmEventTransfer))
+                                       If f.Visible Then f.Close()
+                                   End Sub, strFile)
         Finally
             lfrm.Close()
         End Try
@@ -244,6 +246,12 @@ Public Class ExportItemTests
         Finally
             frm.grdMainContextMenu.Close()
         End Try
+    End Sub
+
+    ''' <summary>A value typed into a cell of one of frmEventTransfer's pages, as the tree hands an edit to the form.</summary>
+    Private Shared Sub EditCell(ByVal tree As CloozVirtualTree, ByVal intRow As Integer, ByVal strColumn As String, ByVal strValue As String)
+        GetType(Infralution.Controls.VirtualTree.VirtualTree).GetMethod("CommitValue", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(tree, New Object() {tree.RootRow.ChildRowByIndex(intRow), tree.Columns(strColumn), strValue})
     End Sub
 
 #End Region
@@ -345,11 +353,10 @@ Public Class ExportItemTests
                                                            Else
                                                                ' Seen while it loads; closed once loaded and shown (the links are made as its rows load).
                                                                Dim mgr As frmDataTransferMgr = CType(frm, frmDataTransferMgr)
-                                                               AddHandler mgr.DataLoadDone, Sub() mgr.BeginInvoke(New Action(Sub() mgr.btnClose.PerformClick()))
+                                                               AddHandler mgr.DataLoadDone, Sub() mgr.BeginInvoke(New Action(Sub() If mgr.Visible Then mgr.btnClose.PerformClick()))
                                                            End If
                                                        End Sub)
                                      End Sub)
-            File.WriteAllText("/tmp/h16.sync.out", String.Join(vbLf, seen))
             Assert.Equal({"Synchronization Transfer Tool", "Data Transfer Manager"}, seen)
             Dim intCopy As Integer = New cDB_Sync().SyncFileGet(strCopy).FileID
             Assert.Equal("2|1|2|1", Value("SELECT CloozID, CloozRecType, SyncUniqueID, SyncID FROM tblSyncRecLink WHERE SyncFileID = " & intCopy & " AND CloozRecType = 1"))
@@ -361,9 +368,9 @@ Public Class ExportItemTests
     Public Sub ResetFileLocationKeepsTheLinksOnTheMovedFile()
         Using frmMain As frmMain = OpenMainWindow()
             AddCensus()
-            Dim strFdb As String = MakeLegacyFile()
+            Dim strFdb As String = MakeLegacyFile(True)
             Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
-            Link(intLegacy, cDB_Sync.eSyncRecType.Source, SOURCE_ID, "1", "1")
+            Link(intLegacy, cDB_Sync.eSyncRecType.Source, SOURCE_ID, "2", "2")
             SetPrimary(intLegacy)
             Dim strMoved As String = Path.Combine(TestEnv.TempFolder(), "moved.fdb")
             File.Move(strFdb, strMoved)
@@ -380,20 +387,26 @@ Public Class ExportItemTests
             Assert.Equal(strMoved & "|1", Value("SELECT SyncFilePath, COUNT(*) FROM tblSyncFile WHERE FileID = " & intLegacy))
             Assert.Equal(strMoved, gbPrimeSyncFileName)
             Assert.Equal(strMoved, CStr(frmMain.grdMain.GetRow().Cells("SyncFilePath").Value).Trim)
-            ' Export Item now writes to the moved file, under the same links.
+            ' Export Item now opens the moved file, where the linked source is found and used again.
+            Dim offered As String = Nothing
             ExportItem(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census,
-                       Sub(frm) Answer(Sub() frm.btnExport.PerformClick()))
+                       Sub(frm)
+                           offered = frm.lblExternalSrc.Text
+                           Answer(Sub() frm.btnExport.PerformClick())
+                       End Sub)
+            Assert.Equal("1880 U.S. Census, Franklin County", offered)
+            Assert.Equal("2|1", LegacyValue(strMoved, "SELECT MIN(IDSR), COUNT(*) FROM tblSR WHERE IDSR IN (SELECT IDSR FROM tblSX)"))
             Assert.Equal("Smith", LegacyValue(strMoved, "SELECT Surname FROM tblIR WHERE GivenName = 'John'"))
             Assert.Equal(1, Count("SELECT COUNT(*) FROM tblSyncFile"))
-            Assert.Equal(3, Count("SELECT COUNT(*) FROM tblSyncRecLink WHERE SyncFileID = " & intLegacy))
+            Assert.Equal(2, Count("SELECT COUNT(*) FROM tblSyncRecLink WHERE SyncFileID = " & intLegacy))
         End Using
     End Sub
 
     <Theory>
-    <InlineData("existing", 2, 1, 2)>
-    <InlineData("new", 3, 2, 3)>
-    <InlineData("none", 2, 1, 0)>
-    Public Sub ExportUsesTheExistingOrANewSourceAndRepositoryOrNone(ByVal strChoice As String, ByVal intSources As Integer, ByVal intRepositories As Integer, ByVal intCitedIDSR As Integer)
+    <InlineData("existing", 2, 1, "2|1|1880 U.S. Census, Franklin County")>
+    <InlineData("new", 3, 2, "3|2|1880 U.S. Census, Franklin County, Ohio")>
+    <InlineData("none", 2, 1, "")>
+    Public Sub ExportUsesTheExistingOrANewSourceAndRepositoryOrNone(ByVal strChoice As String, ByVal intSources As Integer, ByVal intRepositories As Integer, ByVal strCited As String)
         OpenDatabaseWithCensus()
         Dim strFdb As String = MakeLegacyFile(True)
         Dim intLegacy As Integer = LinkFile(strFdb, eFileInterfaceType.Legacy)
@@ -408,6 +421,7 @@ Public Class ExportItemTests
                            Case "new"
                                frm.radioNewExternalSrc.Checked = True
                                frm.radioNewExternalRepos.Checked = True
+                               EditCell(frm.vtSource, 1, "colSrc2", "1880 U.S. Census, Franklin County, Ohio")
                            Case "none"
                                frm.cbIncludeSource.Checked = False
                                frm.cbIncludeRepos.Checked = False
@@ -419,14 +433,35 @@ Public Class ExportItemTests
                    End Sub)
         Assert.Equal("True|1880 U.S. Census, Franklin County|True|County Record Office", offered)
         Assert.Equal(If(strChoice = "new", "True|True", "False|False"), rows)
-        Assert.Equal(intSources, CInt(LegacyValue(strFdb, "SELECT COUNT(*) FROM tblSR WHERE SrcTitle = '1880 U.S. Census, Franklin County'")) + 1)
-        Assert.Equal(intRepositories, CInt(LegacyValue(strFdb, "SELECT COUNT(*) FROM tblAR WHERE AddrName = 'County Record Office'")))
-        If intCitedIDSR = 0 Then
-            Assert.Equal(0, LegacyRows(strFdb, "SELECT * FROM tblSX").Rows.Count)
-        Else
-            ' Both events cite the chosen source, kept by the chosen repository.
-            Assert.Equal(intCitedIDSR & "|" & intRepositories, LegacyValue(strFdb, "SELECT MIN(tblSX.IDSR), MAX(tblSR.IDAR) FROM tblSX INNER JOIN tblSR ON tblSX.IDSR = tblSR.IDSR"))
+        Assert.Equal(intSources, LegacyRows(strFdb, "SELECT * FROM tblSR").Rows.Count)
+        Assert.Equal(intRepositories, LegacyRows(strFdb, "SELECT * FROM tblAR").Rows.Count)
+        ' Both events cite the chosen source, kept by the chosen repository.
+        Assert.Equal(If(strCited = "", 0, 2), LegacyRows(strFdb, "SELECT * FROM tblSX").Rows.Count)
+        If strCited <> "" Then
+            Assert.Equal(strCited, LegacyValue(strFdb, "SELECT DISTINCT tblSR.IDSR, tblSR.IDAR, tblSR.SrcTitle FROM tblSX INNER JOIN tblSR ON tblSX.IDSR = tblSR.IDSR"))
         End If
+    End Sub
+
+    <Fact>
+    Public Sub ExportItemWritesAnImageWithTheCaptionTypedOnItsPage()
+        OpenDatabaseWithCensus()
+        Dim strPicture As String = Path.Combine(TestEnv.TempFolder(), "john.jpg")
+        File.WriteAllBytes(strPicture, New Byte() {1, 2, 3})
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPhotoFiles (PhotoFileID, PhotoFile, DocumentTypeID, MonthID, SubjectID, EventID, [Day], [Year], [File]) " &
+                                      "VALUES (1, 'P12', 127, 5, 0, 0, '3', '1890', '" & strPicture & "')")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeoplePhotoLink (ID, PhotoFileID, PersonID, DocumentTypeID) VALUES (1, 1, 1, 127)")
+        Dim strFdb As String = MakeLegacyFile()
+        SetPrimary(LinkFile(strFdb, eFileInterfaceType.Legacy))
+        Dim rows As String = Nothing
+        ExportItem(1, CSyncExport.SyncExportType.Image, CBLDoc.DocTypeEnum.dtPhoto,
+                   Sub(frm)
+                       rows = String.Join("|", frm.vtImage.RootRow.ChildItems.Cast(Of cEventTreeRecord)().Skip(1).Select(Function(r) r.Column1 & r.Column2.Trim))
+                       EditCell(frm.vtImage, 3, "Column2", "John at the mill")
+                       Answer(Sub() frm.btnExport.PerformClick())
+                   End Sub)
+        Assert.Equal("Date:3 May 1890|Event:|Caption:|Description:|Filing Ref:Clooz pers. file #: P12", rows)
+        Assert.Equal("john.jpg|John at the mill|3 May 1890|Clooz pers. file #: P12|Smith",
+                     LegacyValue(strFdb, "SELECT tblBR.PicName, tblBR.PicCaption, tblBR.PicDate, tblBR.FilingRef, tblIR.Surname FROM tblBR INNER JOIN tblIR ON tblBR.IDIR = tblIR.IDIR"))
     End Sub
 
 #End Region
