@@ -136,6 +136,14 @@ Partial Public Class cLegacyDataAccess
     End Function
 
     ''' <summary>
+    ''' A text as the exporters hand it, with double quotes doubled for SQL text (QuoteDoubler), as
+    ''' it is stored: with single double quotes.
+    ''' </summary>
+    Private Function SqlText(ByVal value As String) As String
+        Return If(value, "").Replace("""""", """")
+    End Function
+
+    ''' <summary>
     ''' Legacy's Gender: 0 male, 1 female, 2 unknown.
     ''' </summary>
     Private Function LegacyGender(ByVal sex As String) As Integer
@@ -184,18 +192,18 @@ Partial Public Class cLegacyDataAccess
             "IDLRBirth, IDLRChris, IDLRDeath, IDLRBuried, Living, UserRef, AncestralRef, IDMRPref, IDMRParents) " & _
             "VALUES(?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, ?, ?, ?, 0, 0)", conMain)
         cmd.Parameters.AddWithValue("@IDIR", idir)
-        cmd.Parameters.AddWithValue("@Surname", If(udtPerson.Surname, ""))
-        cmd.Parameters.AddWithValue("@GivenName", If(udtPerson.Given, ""))
-        cmd.Parameters.AddWithValue("@Prefix", If(udtPerson.Prefix, ""))
-        cmd.Parameters.AddWithValue("@Title", If(udtPerson.Suffix, ""))
+        cmd.Parameters.AddWithValue("@Surname", SqlText(udtPerson.Surname))
+        cmd.Parameters.AddWithValue("@GivenName", SqlText(udtPerson.Given))
+        cmd.Parameters.AddWithValue("@Prefix", SqlText(udtPerson.Prefix))
+        cmd.Parameters.AddWithValue("@Title", SqlText(udtPerson.Suffix))
         cmd.Parameters.AddWithValue("@Gender", LegacyGender(udtPerson.Sex))
         cmd.Parameters.AddWithValue("@BirthD", birthD)
         cmd.Parameters.AddWithValue("@BirthSD", birthSD)
         cmd.Parameters.AddWithValue("@DeathD", deathD)
         cmd.Parameters.AddWithValue("@DeathSD", deathSD)
         cmd.Parameters.AddWithValue("@Living", IIf(deathD = "", 0, 1))
-        cmd.Parameters.AddWithValue("@UserRef", If(udtPerson.RefNo, ""))
-        cmd.Parameters.AddWithValue("@AncestralRef", If(udtPerson.AFN, ""))
+        cmd.Parameters.AddWithValue("@UserRef", SqlText(udtPerson.RefNo))
+        cmd.Parameters.AddWithValue("@AncestralRef", SqlText(udtPerson.AFN))
         cmd.ExecuteNonQuery()
 
         udtPerson.UniqueID = LegacyIdentityGet().ToString
@@ -210,13 +218,13 @@ Partial Public Class cLegacyDataAccess
     ''' </summary>
     Private Sub UpdatePersonInLegacy(ByRef udtPerson As CBLPeople.Person)
         Dim cmd As New OleDbCommand("UPDATE tblIR SET Surname = ?, GivenName = ?, Prefix = ?, Title = ?, Gender = ?, UserRef = ?, AncestralRef = ? WHERE ID = ?", conMain)
-        cmd.Parameters.AddWithValue("@Surname", If(udtPerson.Surname, ""))
-        cmd.Parameters.AddWithValue("@GivenName", If(udtPerson.Given, ""))
-        cmd.Parameters.AddWithValue("@Prefix", If(udtPerson.Prefix, ""))
-        cmd.Parameters.AddWithValue("@Title", If(udtPerson.Suffix, ""))
+        cmd.Parameters.AddWithValue("@Surname", SqlText(udtPerson.Surname))
+        cmd.Parameters.AddWithValue("@GivenName", SqlText(udtPerson.Given))
+        cmd.Parameters.AddWithValue("@Prefix", SqlText(udtPerson.Prefix))
+        cmd.Parameters.AddWithValue("@Title", SqlText(udtPerson.Suffix))
         cmd.Parameters.AddWithValue("@Gender", LegacyGender(udtPerson.Sex))
-        cmd.Parameters.AddWithValue("@UserRef", If(udtPerson.RefNo, ""))
-        cmd.Parameters.AddWithValue("@AncestralRef", If(udtPerson.AFN, ""))
+        cmd.Parameters.AddWithValue("@UserRef", SqlText(udtPerson.RefNo))
+        cmd.Parameters.AddWithValue("@AncestralRef", SqlText(udtPerson.AFN))
         cmd.Parameters.AddWithValue("@ID", CInt(udtPerson.UniqueID))
         cmd.ExecuteNonQuery()
 
@@ -339,29 +347,29 @@ Partial Public Class cLegacyDataAccess
     ''' SrcCallNum, FilingRef, IDST, then SrcRollNum and SrcMPub for files of version 6 or lower.
     ''' </summary>
     Private Function LegacySourceColumns(ByVal cmd As OleDbCommand, ByVal udtSource As CBLDoc.Source) As String
-        cmd.Parameters.AddWithValue("@SrcName", If(udtSource.SourceLabel, ""))
-        cmd.Parameters.AddWithValue("@SrcTitle", If(udtSource.SourceTitle, ""))
+        cmd.Parameters.AddWithValue("@SrcName", SqlText(udtSource.SourceLabel))
+        cmd.Parameters.AddWithValue("@SrcTitle", SqlText(udtSource.SourceTitle))
         cmd.Parameters.AddWithValue("@SrcAuthor", If(udtSource.LegacySrcAuthor, ""))
         cmd.Parameters.AddWithValue("@SrcPubl", If(udtSource.LegacySrcPubl, ""))
-        cmd.Parameters.AddWithValue("@SrcNote", If(udtSource.SrcNote, ""))
-        cmd.Parameters.AddWithValue("@SrcCallNum", If(udtSource.SrcCallNum, ""))
-        cmd.Parameters.AddWithValue("@FilingRef", If(udtSource.FilingRef, ""))
+        cmd.Parameters.AddWithValue("@SrcNote", SqlText(udtSource.SrcNote))
+        cmd.Parameters.AddWithValue("@SrcCallNum", SqlText(udtSource.SrcCallNum))
+        cmd.Parameters.AddWithValue("@FilingRef", SqlText(udtSource.FilingRef))
         cmd.Parameters.AddWithValue("@IDST", GetSourceTypeIndex(If(udtSource.LegacySrcType, ""), udtSource.SourceTitle))
         If mDBMajorVersion > 6 Then Return "SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote, SrcCallNum, FilingRef, IDST"
-        cmd.Parameters.AddWithValue("@SrcRollNum", If(udtSource.SrcRollNum, ""))
-        cmd.Parameters.AddWithValue("@SrcMPub", If(udtSource.SrcMPub, ""))
+        cmd.Parameters.AddWithValue("@SrcRollNum", SqlText(udtSource.SrcRollNum))
+        cmd.Parameters.AddWithValue("@SrcMPub", SqlText(udtSource.SrcMPub))
         Return "SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote, SrcCallNum, FilingRef, IDST, SrcRollNum, SrcMPub"
     End Function
 
     ''' <summary>
-    ''' Adds the source to tblSR under the Legacy repository in udtSource.IDAR and gives back its
-    ''' new IDSR in LegacyID and LegacyIDSR.
+    ''' Adds the source to tblSR under the Legacy repository in udtSource.IDAR, with an empty source
+    ''' text as GetSourceByIDSR reads it, and gives back its new IDSR in LegacyID and LegacyIDSR.
     ''' </summary>
     Private Sub AddSourceToLegacy(ByRef udtSource As CBLDoc.Source)
         Dim cmd As New OleDbCommand("", conMain)
         Dim columns As String = LegacySourceColumns(cmd, udtSource)
         cmd.Parameters.AddWithValue("@IDAR", udtSource.IDAR)
-        cmd.CommandText = String.Format("INSERT INTO tblSR({0}, IDAR) VALUES({1})", columns, String.Join(", ", Enumerable.Repeat("?", cmd.Parameters.Count)))
+        cmd.CommandText = String.Format("INSERT INTO tblSR({0}, IDAR, SrcText) VALUES({1}, '')", columns, String.Join(", ", Enumerable.Repeat("?", cmd.Parameters.Count)))
         cmd.ExecuteNonQuery()
         udtSource.LegacyID = LegacyIdentityGet()
         udtSource.LegacyIDSR = udtSource.LegacyID

@@ -58,7 +58,7 @@ Public Class ExportItemTests
             "CREATE TABLE tblCR (IDCR COUNTER, IDMR LONG, IDIR LONG, [Order] SHORT)",
             "CREATE TABLE tblST (IDST COUNTER, SrcType TEXT(100))",
             "CREATE TABLE tblSR (IDSR COUNTER, IDST LONG, IDAR LONG, SrcName TEXT(150), SrcTitle MEMO, SrcAuthor MEMO, SrcPubl MEMO, " &
-                "SrcNote MEMO, SrcText MEMO DEFAULT '', SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
+                "SrcNote MEMO, SrcText MEMO, SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
             "CREATE TABLE tblAR (IDAR COUNTER, AddrName TEXT(150), Address1 TEXT(100), Address2 TEXT(100), City TEXT(100), State TEXT(100), " &
                 "ZipCode TEXT(20), Country TEXT(100), Phone1 TEXT(50), Phone2 TEXT(50), Email TEXT(100), HomePage TEXT(150), AddrNotes MEMO)",
             "CREATE TABLE tblET (IDET COUNTER, EventType TEXT(100))",
@@ -85,7 +85,7 @@ Public Class ExportItemTests
         Next
         If blnSource Then
             da.SQLExecuteNoQuery("INSERT INTO tblAR (AddrName, City) VALUES ('County Record Office', 'Columbus')")
-            da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote, SrcCallNum, FilingRef) VALUES (1, 1, '1880 Census', '1880 U.S. Census, Franklin County', '', '', '', '', '')")
+            da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName, SrcTitle, SrcAuthor, SrcPubl, SrcNote, SrcText, SrcCallNum, FilingRef) VALUES (1, 1, '1880 Census', '1880 U.S. Census, Franklin County', '', '', '', '', '', '')")
         End If
         da.ConnectionClose()
         Return strPath

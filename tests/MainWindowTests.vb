@@ -203,6 +203,9 @@ Public Class MainWindowTests
                                                         CType(f, frmSelectOpenAction).btnOk.PerformClick()
                                                     End If
                                                 End Sub)
+        ' the name is remembered again for the tests that follow
+        MSettings.ghtSettings("Use previous User Name") = "True"
+        MSettings.SettingsSave(MSettings.ghtSettings)
         Assert.Equal({"Please enter user name", "Please select action"}, dialogs)
         Assert.True(frm.Visible AndAlso frm.Enabled)
         Assert.Same(frm.mnuMain, frm.Menu)

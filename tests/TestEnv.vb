@@ -19,6 +19,12 @@ Friend Module TestEnv
         MSettings.SetupAppData()
         MSettings.User_App_Data_Path = TempFolder()
         MSettings.ghtSettings = MSettings.SettingsGet()
+        ' a user whose name the program remembers: frmMain_Load asks for none, and it is set
+        ' before any record is written
+        MSettings.ghtSettings("Use previous User Name") = "True"
+        MSettings.ghtSettings("User Name") = "Tester"
+        MSettings.SettingsSave(MSettings.ghtSettings)
+        gstrUserName = "Tester"
         mblnSetUp = True
     End Sub
 

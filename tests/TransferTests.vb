@@ -163,7 +163,7 @@ Public Class TransferTests
             "CREATE TABLE tblCR (IDCR COUNTER, IDMR LONG, IDIR LONG, [Order] SHORT)",
             "CREATE TABLE tblST (IDST COUNTER, SrcType TEXT(100))",
             "CREATE TABLE tblSR (IDSR COUNTER, IDST LONG, IDAR LONG, SrcName TEXT(150), SrcTitle MEMO, SrcAuthor MEMO, SrcPubl MEMO, " &
-                "SrcNote MEMO, SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
+                "SrcNote MEMO, SrcText MEMO, SrcCallNum TEXT(100), SrcRollNum TEXT(100), SrcMPub TEXT(100), FilingRef TEXT(100))",
             "CREATE TABLE tblAR (IDAR COUNTER, AddrName TEXT(150), Address1 TEXT(100), Address2 TEXT(100), City TEXT(100), State TEXT(100), " &
                 "ZipCode TEXT(20), Country TEXT(100), Phone1 TEXT(50), Phone2 TEXT(50), Email TEXT(100), HomePage TEXT(150), AddrNotes MEMO)",
             "CREATE TABLE tblBR (IDBR COUNTER, PicType LONG, PicName TEXT(255), PicNameURL TEXT(255), PicSoundName TEXT(255), " &
@@ -391,12 +391,13 @@ Public Class TransferTests
                      Value("SELECT tblSource.SourceTitle, tblAR.AddrName FROM tblSource INNER JOIN tblAR ON tblSource.IDAR = tblAR.IDAR"))
         mgr.Close()
 
-        ' A person and a source of this database go out to the Legacy file, the source with its repository.
-        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given, BirthYear, SortBirth) VALUES (10, 'Brown', 'Ann', '1 Feb 1880', '18800201')")
+        ' A person and a source of this database go out to the Legacy file, the source with its repository,
+        ' their quotes as they are.
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname, Given, BirthYear, SortBirth) VALUES (10, 'Brown', 'Ann ""Nan""', '1 Feb 1880', '18800201')")
         gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblAR (IDAR, AddrName, City) VALUES (5, 'Town Library', 'Leeds')")
-        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblSource (SourceID, SourceTitle, SourceLabel, IDAR, DocumentTypeID) VALUES (7, 'Leeds Directory 1880', 'Directory', 5, 97)")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblSource (SourceID, SourceTitle, SourceLabel, IDAR, DocumentTypeID) VALUES (7, 'Leeds ""Blue Book"" 1880', 'Directory', 5, 97)")
         mgr = OpenManager(eFileInterfaceType.Legacy, strFdb)
-        Mark(mgr.gridPeople, "Given Names", "Ann")
+        Mark(mgr.gridPeople, "Given Names", "Ann ""Nan""")
         Assert.Equal("Output to the Legacy database", Answer(Sub() mgr.btnToOther.PerformClick())(0))
         mgr.radioSources.Checked = True
         Mark(mgr.gridSources, "SourceID", "7")
@@ -407,8 +408,8 @@ Public Class TransferTests
 
         Dim sd As Integer, strShown As String = ""
         Assert.Equal(New cLegacyDataAccess().GetStoredDate("1 Feb 1880", sd, strShown),
-                     CStr(LegacyRows(strFdb, "SELECT BirthD FROM tblIR WHERE GivenName = 'Ann' AND Surname = 'Brown'").Rows(0)(0)))
-        Assert.Equal("Leeds Directory 1880|Town Library",
+                     CStr(LegacyRows(strFdb, "SELECT BirthD FROM tblIR WHERE GivenName = 'Ann ""Nan""' AND Surname = 'Brown'").Rows(0)(0)))
+        Assert.Equal("Leeds ""Blue Book"" 1880|Town Library",
                      String.Join("|", LegacyRows(strFdb, "SELECT tblSR.SrcTitle, tblAR.AddrName FROM tblSR INNER JOIN tblAR ON tblSR.IDAR = tblAR.IDAR WHERE tblSR.SrcName = 'Directory'").Rows(0).ItemArray))
         Assert.Equal(2, Count("SELECT COUNT(*) FROM tblSyncRecLink WHERE CloozID IN (7, 10)"))
     End Sub
