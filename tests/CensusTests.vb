@@ -473,6 +473,7 @@ Public Class CensusTests
     <InlineData(CBLDoc.DocTypeEnum.dtUS1850Census, "USCensusDetailParametersFill")>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1940Census, "USCensusDetailParametersFill_C")>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1840Census, "USCensusDetailParametersFill_A")>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1870MortCensus, "USCensusDetailParametersFill_B")>
     <InlineData(CBLDoc.DocTypeEnum.dtUK1881Census, "UKCensusDetailParametersFill")>
     <InlineData(CBLDoc.DocTypeEnum.dtCAN1921Census, "CANCensusDetailParametersFill_3")>
     <InlineData(CBLDoc.DocTypeEnum.dtGR1819Census, "FORCensusDetailParametersFill")>
