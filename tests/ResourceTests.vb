@@ -35,6 +35,8 @@ Public Class ResourceTests
     <Fact>
     Public Sub EveryFormAndControlFindsItsResources()
         TestEnv.NewDatabase()
+        ' the expiry date as the licence gate sets it before any form can show it
+        gblnExpirationDate = ""
         Dim missing As New List(Of String)
         For Each t As Type In GetType(frmMain).Assembly.GetTypes()
             If t.IsAbstract OrElse Not (GetType(Form).IsAssignableFrom(t) OrElse GetType(UserControl).IsAssignableFrom(t)) Then Continue For
@@ -64,6 +66,8 @@ Public Class ResourceTests
                                           If ctl IsNot Nothing AndAlso Not ctl.IsDisposed Then ctl.Dispose()
                                       End Try
                                   End Sub)
+            ' a new run for the forms that follow, when the main window's exit dropped the connections
+            If gclsDAClooz Is Nothing Then TestEnv.NewDatabase()
             While err IsNot Nothing
                 If TypeOf err Is MissingManifestResourceException Then missing.Add(t.Name & ": " & err.Message)
                 err = err.InnerException
