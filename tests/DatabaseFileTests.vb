@@ -238,9 +238,7 @@ Public Class DatabaseFileTests
 
     Private Shared Function NewMain() As frmMain
         TestEnv.Init()
-        ' as a new run starts: with the connections that the exit of an earlier window dropped
-        If gclsDAClooz Is Nothing Then gclsDAClooz = New COLEDBDataAccess
-        If gclsDALegacy Is Nothing Then gclsDALegacy = New COLEDBDataAccess
+        TestEnv.FreshRun()
         Return New frmMain
     End Function
 

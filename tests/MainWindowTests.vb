@@ -74,7 +74,7 @@ Public Class MainWindowTests
     ''' </summary>
     Private Function OpenMain(ByVal strDb As String) As frmMain
         TestEnv.CloseDatabase()
-        FreshRun()
+        TestEnv.FreshRun()
         MSettings.ghtSettings = MSettings.SettingsGet()
         MSettings.ghtSettings("User Name") = "Tester"
         MSettings.ghtSettings("Use previous User Name") = "True"
@@ -89,17 +89,7 @@ Public Class MainWindowTests
     Private Sub CloseMain(ByVal frm As frmMain)
         Assert.Empty(Respond(Sub() frm.Close()))
         Assert.True(frm.IsDisposed)
-        FreshRun()
-    End Sub
-
-    ''' <summary>
-    ''' The state a new run of the program starts with, which the exit of the last one dropped:
-    ''' fresh connections, and layouts saved on exit.
-    ''' </summary>
-    Private Sub FreshRun()
-        If gclsDAClooz Is Nothing Then gclsDAClooz = New COLEDBDataAccess
-        If gclsDALegacy Is Nothing Then gclsDALegacy = New COLEDBDataAccess
-        gbSaveLayoutonExit = True
+        TestEnv.FreshRun()
     End Sub
 
     ''' <summary>
@@ -455,7 +445,7 @@ Public Class MainWindowTests
         Assert.Contains("SortKey Column=""Given""", MCommon.DecodeXMLString(CStr(MSettings.ghtSettings("Grid People"))))
         Assert.Empty(Respond(Sub() frm.menuitemResetGrid.PerformClick()))
         Assert.True(frm.IsDisposed)
-        FreshRun()
+        TestEnv.FreshRun()
         Assert.Equal("", SettingsLayout("Grid People"))
     End Sub
 

@@ -28,6 +28,16 @@ Friend Module TestEnv
         mblnSetUp = True
     End Sub
 
+    ''' <summary>
+    ''' The state a new run of the program starts with, which the exit of the last one dropped:
+    ''' fresh connections, and layouts saved on exit.
+    ''' </summary>
+    Sub FreshRun()
+        If gclsDAClooz Is Nothing Then gclsDAClooz = New COLEDBDataAccess
+        If gclsDALegacy Is Nothing Then gclsDALegacy = New COLEDBDataAccess
+        gbSaveLayoutonExit = True
+    End Sub
+
     ''' <summary>A folder of its own for one test, removed by nothing: it lies under the temp folder.</summary>
     Function TempFolder() As String
         Dim strPath As String = Path.Combine(Path.GetTempPath(), "clooz-tests", Guid.NewGuid().ToString("N"))
