@@ -308,7 +308,7 @@ Namespace Global.Janus.Windows.ExplorerBar
                         l = k
                     End If
                     l.Text = it.Text : l.Tag = it : l.AutoSize = False
-                    l.Bounds = New Rectangle(14 + 12 * it.Indent, y, Math.Max(10, w - 12 - 12 * it.Indent), 18)
+                    l.Bounds = New Rectangle(14 + it.Indent, y, Math.Max(10, w - 12 - it.Indent), 18)
                     l.Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
                     Controls.Add(l)
                     y += 19

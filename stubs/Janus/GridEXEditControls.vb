@@ -117,6 +117,13 @@ Namespace Global.Janus.Windows.GridEX.EditControls
         Public Property AutoScrollMinSize As Size
         Public Property TextAlignment As TextAlignment = Janus.Windows.GridEX.TextAlignment.Near
 
+        ''' <summary>The form the combo sits on.</summary>
+        Public ReadOnly Property ParentForm As Form
+            Get
+                Return FindForm()
+            End Get
+        End Property
+
         Public Property DesignTimeLayout As GridEXLayout
             Get
                 Return DropDownList.DesignTimeLayout
