@@ -43,6 +43,7 @@ Public Class frmReportView
     Private mdsReport As New DataSet
     Private mintPrintTable As Integer
     Private mintPrintRow As Integer
+    Private mintPrintColumn As Integer
     Private mblnPrintTitle As Boolean
 
 #Region "Reports"
@@ -750,12 +751,13 @@ Public Class frmReportView
     Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.BeginPrint
         mintPrintTable = 0
         mintPrintRow = 0
+        mintPrintColumn = 0
         mblnPrintTitle = True
     End Sub
 
     ''' <summary>
     ''' Prints the title and every table: its name, its column names and its rows, the columns
-    ''' sharing the page width (those that do not fit are left out).
+    ''' sharing the page width (those that do not fit follow in further bands, the rows again).
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim g As Graphics = e.Graphics
@@ -786,8 +788,8 @@ Public Class frmReportView
             End If
             g.DrawString(dt.TableName, fntBold, Brushes.Black, rcPage.Left, y)
             y += sngLine
-            For c As Integer = 0 To Math.Min(intColumns, dt.Columns.Count) - 1
-                g.DrawString(dt.Columns(c).ColumnName, fntBold, Brushes.Black, New RectangleF(rcPage.Left + c * sngWidth, y, sngWidth - 4, sngLine), sf)
+            For c As Integer = mintPrintColumn To Math.Min(mintPrintColumn + intColumns, dt.Columns.Count) - 1
+                g.DrawString(dt.Columns(c).ColumnName, fntBold, Brushes.Black, New RectangleF(rcPage.Left + (c - mintPrintColumn) * sngWidth, y, sngWidth - 4, sngLine), sf)
             Next
             y += sngLine
             While mintPrintRow < dt.Rows.Count
@@ -795,16 +797,20 @@ Public Class frmReportView
                     e.HasMorePages = True
                     Return
                 End If
-                For c As Integer = 0 To Math.Min(intColumns, dt.Columns.Count) - 1
+                For c As Integer = mintPrintColumn To Math.Min(mintPrintColumn + intColumns, dt.Columns.Count) - 1
                     Dim objValue As Object = dt.Rows(mintPrintRow)(c)
-                    g.DrawString(IIf(IsDBNull(objValue), "", CStr(objValue)), fntText, Brushes.Black, New RectangleF(rcPage.Left + c * sngWidth, y, sngWidth - 4, sngLine), sf)
+                    g.DrawString(IIf(IsDBNull(objValue), "", CStr(objValue)), fntText, Brushes.Black, New RectangleF(rcPage.Left + (c - mintPrintColumn) * sngWidth, y, sngWidth - 4, sngLine), sf)
                 Next
                 y += sngLine
                 mintPrintRow += 1
             End While
             y += sngLine
-            mintPrintTable += 1
             mintPrintRow = 0
+            mintPrintColumn += intColumns
+            If mintPrintColumn >= dt.Columns.Count Then
+                mintPrintTable += 1
+                mintPrintColumn = 0
+            End If
         End While
         e.HasMorePages = False
     End Sub

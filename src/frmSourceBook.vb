@@ -485,6 +485,7 @@ Public Class frmSourceBook
                     Dim udtSource As New Source
                     udtSource = FormDataGet()
                     DataManage(menmActionType, udtSource)
+                    mudtSource = udtSource
                     mblnValueChange = False
                 End If
             End If

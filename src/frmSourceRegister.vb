@@ -439,6 +439,7 @@ Public Class frmSourceRegister
                 audtSource = Nothing
                 audtSource = FormDataGet()
                 DataManage(menmActionType, audtSource)
+                Me.mudtSource = audtSource
                 mblnValueChange = False
             End If
 

@@ -322,6 +322,7 @@ Public Class frmSourceWeb
                 Dim udtSource As New CBLDoc.Source
                 udtSource = FormDataGet()
                 DataManage(menmActionType, udtSource)
+                mudtSource = udtSource
                 mblnValueChange = False
             End If
             Me.Cursor = Cursors.WaitCursor

@@ -193,6 +193,39 @@ Public Class ReportTests
         Assert.Equal({"Acme Mill"}, Column(Viewer(Sub() Call New frmReportView().ShowCensusReport(mintGeneric, CBLDoc.DocTypeEnum.dtGenericDocument, "Documents\Generic\Business", frmReportView.ReportTypeEnum.Person))("Businesses"), "Business/Organization Name"))
     End Sub
 
+    ''' <summary>
+    ''' The printed pages carry every column: blanking the person's Surname or Given Name (past the
+    ''' columns that fit across a page) changes what is drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintedDocumentReportShowsThePersonsName()
+        Using view As New frmReportView
+            Dim people As DataTable = Viewer(Sub() view.ShowCensusReport(mintBirth, CBLDoc.DocTypeEnum.dtBirthRecord, "", frmReportView.ReportTypeEnum.Person))("People")
+            Assert.Equal({"Smith", "John"}, {CStr(people.Rows(0)("Surname")), CStr(people.Rows(0)("Given Name"))})
+            Dim printed = Function()
+                              Dim pages As New List(Of String)
+                              Dim e As Drawing.Printing.PrintPageEventArgs
+                              DocDrive.HandlerWith(view, "PrintDocument1_BeginPrint", New Drawing.Printing.PrintEventArgs())
+                              Do
+                                  Using bmp As New Drawing.Bitmap(1100, 850), g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp), ms As New MemoryStream
+                                      e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(100, 100, 900, 650), New Drawing.Rectangle(0, 0, 1100, 850), Nothing)
+                                      DocDrive.HandlerWith(view, "PrintDocument1_PrintPage", e)
+                                      bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                                      pages.Add(Convert.ToBase64String(ms.ToArray()))
+                                  End Using
+                              Loop While e.HasMorePages
+                              Return String.Join("|", pages)
+                          End Function
+            Dim strPages As String = printed()
+            For Each strColumn As String In {"Surname", "Given Name"}
+                Dim objValue As Object = people.Rows(0)(strColumn)
+                people.Rows(0)(strColumn) = ""
+                Assert.NotEqual(strPages, printed())
+                people.Rows(0)(strColumn) = objValue
+            Next
+        End Using
+    End Sub
+
     ''' <summary>An image without an event must not break the list of events to choose from.</summary>
     <Fact>
     Public Sub ImageReportsShowTheSelectedEventAndTheImagePeople()
@@ -209,6 +242,28 @@ Public Class ReportTests
         Dim tables = Viewer(Sub() Call New frmReportView().ShowSourceReport("Sources\Book", mintSource))
         Assert.Contains("Family Bible", Column(tables("Source"), "Value"))
         Assert.Equal({"C-1880"}, Column(tables("Documents"), "PersonalFileID"))
+    End Sub
+
+    ''' <summary>Report in a new source's form saves it first and reports on the ID the save gave it.</summary>
+    <Theory>
+    <InlineData("frmSourceBook", CBLDoc.DocTypeEnum.dtSourcesBook)>
+    <InlineData("frmSourceWeb", CBLDoc.DocTypeEnum.dtSourcesWebsite)>
+    <InlineData("frmSourceRegister", CBLDoc.DocTypeEnum.dtSourcesRegister)>
+    Public Sub ReportOfANewSourceShowsTheSourceTyped(ByVal formName As String, ByVal docType As CBLDoc.DocTypeEnum)
+        Dim shown As String = Nothing
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtSourceTitle", "Parish Register")
+                       DocDrive.Click(f, "btnReport")
+                       DocDrive.Click(f, "btnCancel")
+                   End Sub) _
+             .Then(Sub(f)
+                       shown = CType(f, frmReportView).lblSubTitle.Text
+                       f.Close()
+                   End Sub)
+        Dim frm As Object = Activator.CreateInstance(GetType(CBLDoc).Assembly.GetType("Clooz." & formName))
+        drive.RunAll(Sub() frm.ShowModal(frmMain.enmActionTypes.atAdd, docType))
+        Assert.Equal("Parish Register", shown)
     End Sub
 
     ''' <summary>The research view reads qryResearchGetAll as a table, without a parameter.</summary>
