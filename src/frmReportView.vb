@@ -799,7 +799,7 @@ Public Class frmReportView
                 End If
                 For c As Integer = mintPrintColumn To Math.Min(mintPrintColumn + intColumns, dt.Columns.Count) - 1
                     Dim objValue As Object = dt.Rows(mintPrintRow)(c)
-                    g.DrawString(IIf(IsDBNull(objValue), "", CStr(objValue)), fntText, Brushes.Black, New RectangleF(rcPage.Left + (c - mintPrintColumn) * sngWidth, y, sngWidth - 4, sngLine), sf)
+                    g.DrawString(If(IsDBNull(objValue), "", CStr(objValue)), fntText, Brushes.Black, New RectangleF(rcPage.Left + (c - mintPrintColumn) * sngWidth, y, sngWidth - 4, sngLine), sf)
                 Next
                 y += sngLine
                 mintPrintRow += 1

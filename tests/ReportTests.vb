@@ -195,7 +195,7 @@ Public Class ReportTests
 
     ''' <summary>
     ''' The printed pages carry every column: blanking the person's Surname or Given Name (past the
-    ''' columns that fit across a page) changes what is drawn.
+    ''' columns that fit across a page; an empty cell is DBNull) changes what is drawn.
     ''' </summary>
     <Fact>
     Public Sub PrintedDocumentReportShowsThePersonsName()
@@ -219,7 +219,7 @@ Public Class ReportTests
             Dim strPages As String = printed()
             For Each strColumn As String In {"Surname", "Given Name"}
                 Dim objValue As Object = people.Rows(0)(strColumn)
-                people.Rows(0)(strColumn) = ""
+                people.Rows(0)(strColumn) = DBNull.Value
                 Assert.NotEqual(strPages, printed())
                 people.Rows(0)(strColumn) = objValue
             Next
