@@ -1,5 +1,6 @@
 ' Stand-in for C1.Win.C1DynamicHelp (ComponentOne's help panel on frmMain). Own code written from the callers:
-' ShowExternalHelp opens the help file named in HelpSource with the system's opener, or says that it is missing.
+' ShowExternalHelp hands the help file named in HelpSource to the system's opener as MCommon.DisplayImage does,
+' or says that it is missing.
 Imports System.Windows.Forms
 
 Namespace Global.C1.Win.C1DynamicHelp
@@ -29,7 +30,7 @@ Namespace Global.C1.Win.C1DynamicHelp
                 Return
             End If
             Try
-                System.Diagnostics.Process.Start(file)
+                Global.Clooz.MCommon.DisplayImage(file)
             Catch ex As Exception
                 MessageBox.Show("The help file " & file & " could not be opened: " & ex.Message, "Help", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try

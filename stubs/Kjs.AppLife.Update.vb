@@ -1,7 +1,12 @@
 ' Stand-in for Kjs.AppLife.Update.Controller (the AppLife Update client: UpdateController, UpdateDisplay). The
-' update service can't be had: a check tries only the update location in the environment variable
-' CLOOZ_UPDATE_LOCATION (which points runs and tests at this machine), never the host the code sets, and then
-' reports through CheckForUpdateCompleted that no update could be checked. Own code written from the callers in src/.
+' update service can't be had: a check reads only the update location in the environment variable
+' CLOOZ_UPDATE_LOCATION (which points runs and tests at this machine), never the host the code sets. The location
+' offers its versions in a plain text file, versions.txt: one version a line (e.g. 3.5.2.0); blank lines and lines
+' starting with # are skipped. The location names that file itself, or a folder that holds it (a folder of this
+' machine, or an address ending in /, e.g. http://127.0.0.1:8080/updates/). The highest version above the host
+' (entry) assembly's, or Clooz.exe's where there is no entry assembly, is reported; downloading and applying it is
+' the update service's, which is not here. An unset or unreadable location, or a line that is no version, ends the
+' check in an error. Own code written from the callers in src/.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -58,28 +63,52 @@ Namespace Global.Kjs.AppLife.Update.Controller
             container.Add(Me)
         End Sub
 
-        ''' <summary>
-        ''' Checks for an update: tries the location set in the environment, if any, and reports that no
-        ''' update could be checked.
-        ''' </summary>
+        ''' <summary>The newer version the last check found, or Nothing.</summary>
+        Friend NewVersion As Version
+
+        ''' <summary>Checks for an update as the panel does, then tells the user what it found.</summary>
         Public Sub UpdateInteractive()
+            If Not CheckForUpdate() Then Return
+            MessageBox.Show(If(NewVersion Is Nothing, "No update is available.", ReadyText()), "Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Sub
+
+        Friend Function ReadyText() As String
+            Return "Version " & NewVersion.ToString() & " is available. It can't be downloaded or applied here: this build has no update service."
+        End Function
+
+        ''' <summary>
+        ''' Reads the versions the location offers and keeps the highest one above the host (entry) assembly's
+        ''' version; reports through CheckForUpdateCompleted and returns whether the list could be read.
+        ''' </summary>
+        Friend Function CheckForUpdate() As Boolean
             Dim location = Environment.GetEnvironmentVariable("CLOOZ_UPDATE_LOCATION")
             Dim failure As Exception = Nothing
+            NewVersion = Nothing
             If String.IsNullOrEmpty(location) Then
-                location = UpdateLocation
+                failure = New InvalidOperationException("No update could be checked at " & UpdateLocation & ": CLOOZ_UPDATE_LOCATION names no location on this machine.")
             Else
                 Try
-                    Dim request = Net.WebRequest.Create(location)
+                    Dim address As New Uri(location)
+                    If location.EndsWith("/") OrElse (address.IsFile AndAlso IO.Directory.Exists(address.LocalPath)) Then address = New Uri(address.AbsoluteUri.TrimEnd("/"c) & "/versions.txt")
+                    Dim request = Net.WebRequest.Create(address)
                     request.Timeout = 5000
                     If TypeOf request Is Net.HttpWebRequest AndAlso BypassProxyOnLocal Then request.Proxy = Nothing
-                    request.GetResponse().Close()
+                    Dim text As String
+                    Using response = request.GetResponse(), reader As New IO.StreamReader(response.GetResponseStream())
+                        text = reader.ReadToEnd()
+                    End Using
+                    Dim host = If(Reflection.Assembly.GetEntryAssembly(), GetType(UpdateController).Assembly).GetName().Version
+                    For Each line In text.Split({ControlChars.Cr, ControlChars.Lf}).Select(Function(l) l.Trim()).Where(Function(l) l <> "" AndAlso Not l.StartsWith("#"))
+                        Dim offered = Version.Parse(line)
+                        If offered > host AndAlso (NewVersion Is Nothing OrElse offered > NewVersion) Then NewVersion = offered
+                    Next
                 Catch ex As Exception
-                    failure = ex
+                    failure = New InvalidOperationException("No update could be checked at " & location & ".", ex)
                 End Try
             End If
-            RaiseEvent CheckForUpdateCompleted(Me, New CheckForUpdateCompletedEventArgs(
-                New InvalidOperationException("No update could be checked at " & location & ": this build has no update service client.", failure)))
-        End Sub
+            RaiseEvent CheckForUpdateCompleted(Me, New CheckForUpdateCompletedEventArgs(failure))
+            Return failure Is Nothing
+        End Function
     End Class
 
     ''' <summary>The small update status panel; it shows the state of its controller's last check.</summary>
@@ -91,7 +120,7 @@ Namespace Global.Kjs.AppLife.Update.Controller
         Private WithEvents _hideTimer As New Timer
         Private _started As Boolean
         Private _status As String = "No update check has run."
-        ' Raised when an update is ready to apply, which never happens with this stand-in.
+        ' Raised when the controller's check finds a newer version.
         Public Event UpdateReady As EventHandler
 
         Public Property ApplicationName As String
@@ -121,13 +150,23 @@ Namespace Global.Kjs.AppLife.Update.Controller
             MyBase.OnVisibleChanged(e)
             If AutoStart AndAlso Visible AndAlso Not _started AndAlso _controller IsNot Nothing Then
                 _started = True
-                BeginInvoke(New MethodInvoker(AddressOf _controller.UpdateInteractive))
+                BeginInvoke(New MethodInvoker(Sub() _controller.CheckForUpdate()))
             End If
         End Sub
 
-        ''' <summary>Keeps the result; a visible panel hides AutoHideDelaySeconds later (0 keeps it).</summary>
+        ''' <summary>
+        ''' Keeps the result and raises UpdateReady for a newer version; a visible panel hides
+        ''' AutoHideDelaySeconds later (0 keeps it).
+        ''' </summary>
         Private Sub Controller_CheckForUpdateCompleted(ByVal sender As Object, ByVal e As CheckForUpdateCompletedEventArgs) Handles _controller.CheckForUpdateCompleted
-            _status = If(e.Error Is Nothing, If(NoUpdateCustomText, "No update is available."), e.Error.Message)
+            If e.Error IsNot Nothing Then
+                _status = e.Error.Message
+            ElseIf _controller.NewVersion Is Nothing Then
+                _status = If(NoUpdateCustomText, "No update is available.")
+            Else
+                _status = If(ReadyToApplyCustomText, _controller.ReadyText())
+                RaiseEvent UpdateReady(Me, EventArgs.Empty)
+            End If
             If Visible AndAlso AutoHideDelaySeconds > 0 Then
                 _hideTimer.Interval = AutoHideDelaySeconds * 1000
                 _hideTimer.Start()

@@ -240,7 +240,8 @@ Public Class HelpMenuTests
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub HelpAndF1EndInTheHelpMessage(ByVal blnF1 As Boolean)
+    Public Sub HelpAndF1HandTheHelpFileToTheOpener(ByVal blnF1 As Boolean)
+        WatchOpener()
         Using frm As New frmMain
             Dim onKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim notes = Drive(Sub()
@@ -250,8 +251,9 @@ Public Class HelpMenuTests
                                       frm.mnuHelp_Help.PerformClick()
                                   End If
                               End Sub)
-            Assert.Equal({"Help: The help file " & Path.Combine(Application.StartupPath, "Clooz3.chm") & " is missing."}, notes)
+            Assert.Empty(notes)
         End Using
+        Assert.Equal({Path.Combine(Application.StartupPath, "Clooz3.chm")}, Handed(1))
     End Sub
 
     <Fact>
