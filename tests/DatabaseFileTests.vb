@@ -227,7 +227,9 @@ Public Class DatabaseFileTests
         lst.Add("INSERT INTO tblEvent VALUES (2, 'Marriage')")
         lst.Add("INSERT INTO People VALUES (1, 'Lewis', 'Anne', '1851', NULL)")
         lst.Add("INSERT INTO People VALUES (2, 'Phillips', 'John', '1849', NULL)")
-        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('B-1851', 0, 0, -1, 0, 1, '1851', 'Baptism of Anne')")
+        lst.Add("INSERT INTO tblCountry VALUES (3, 'United Kingdom')")
+        lst.Add("INSERT INTO tblCountry VALUES (20, 'Wales')")
+        lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description, CountryID) VALUES ('B-1851', 0, 0, -1, 0, 1, '1851', 'Baptism of Anne', 20)")
         lst.Add("INSERT INTO Document (PersonalFileID, Census, Directory, Document, Valuation, EventID, [Year], Description) VALUES ('M-1875', 0, 0, -1, 0, 2, '1875', 'Marriage banns')")
         lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('B-1851', 1, '12')")
         lst.Add("INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('M-1875', 1, '3')")
@@ -480,7 +482,11 @@ Public Class DatabaseFileTests
             Assert.Equal(strNew, gstrCloozDBName)
             Assert.Equal(2, frm.grdMain.RowCount)
             Assert.True(DocDrive.WindowEnabled(shown))
+            ' The old file's countries, with their IDs, are what the documents point at.
+            frm.mnuClooz_Documents.PerformClick()
+            Assert.Equal("Wales", frm.grdMain.GetRows().First(Function(r) CStr(r.Cells("PersonalFileID").Value) = "B-1851").Cells("Country").Value & "")
         End Using
+        Assert.Equal("United Kingdom,Wales", String.Join(",", TestEnv.Query("SELECT Country FROM tblCountry WHERE CountryID IN (3, 20) ORDER BY CountryID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal("Anne Lewis,John Phillips", String.Join(",", TestEnv.Query("SELECT Given & ' ' & Surname FROM tblPeople ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal(2, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments").Rows(0)(0)))
         Assert.Equal(CInt(CBLDoc.DocTypeEnum.dtBirthRecord), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblDocuments WHERE PersonalFileID = 'B-1851'").Rows(0)(0)))

@@ -182,8 +182,8 @@ Namespace Conversion
         End Function
 
         ''' <summary>
-        ''' Existing country rows in the database are not removed here. The adapter is built from
-        ''' the query text and the new connection.
+        ''' The template's country rows are removed first, as for the other lists. The adapter is
+        ''' built from the query text and the new connection.
         ''' </summary>
         Private Function tblCountry(ByVal st As stTablesArray, ByVal oOldCloozConnect As System.Data.OleDb.OleDbConnection, ByVal oNewCloozConnect As System.Data.OleDb.OleDbConnection) As String
             Dim i As Integer
@@ -212,8 +212,8 @@ Namespace Conversion
             dbCommandbuilderLS = New System.Data.OleDb.OleDbCommandBuilder(daLS)
             daLS.Fill(dsLS, st.OutputTableName)
 
-            ' This drops the loaded rows from memory only. Nothing in the database table is
-            ' deleted.
+            ' The rows are deleted from the database table and dropped from memory.
+            ClearNewCloozTable(oNewCloozConnect, st.OutputTableName)
             dsLS.Tables(st.OutputTableName).Rows.Clear()
 
             ' Leaves an empty table with no pending changes before the copy starts.
@@ -232,9 +232,9 @@ Namespace Conversion
                 dsLS.Tables(st.OutputTableName).Rows.Add(myRowLS)
                 RaiseEvent EndRowConvertion(i)
             Next
-            dsLS.AcceptChanges()
 
             daLS.Update(dsLS, st.OutputTableName)
+            dsLS.AcceptChanges()
             Return i
         End Function
 
