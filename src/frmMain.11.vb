@@ -619,6 +619,10 @@ Partial Public Class frmMain
                 gbTreeDataView = Nothing
             End If
 
+            ' A record added from the explorer while another list shows: that list's layout is
+            ' saved and the new list's own is loaded, as expanding its group does, so that the grid
+            ' does not keep the old list's columns.
+            If genmViewType <> mPrevGridType Then SaveLayout(mPrevGridType) : LoadLayout(genmViewType)
             CreateView(genmViewType)
 
             ' sfSortBefore serves only as a marker that a sort key existed. The key is rebuilt

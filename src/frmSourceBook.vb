@@ -486,6 +486,7 @@ Public Class frmSourceBook
                     udtSource = FormDataGet()
                     DataManage(menmActionType, udtSource)
                     mudtSource = udtSource
+                    CurrentActionType = frmMain.enmActionTypes.atUpdate
                     mblnValueChange = False
                 End If
             End If

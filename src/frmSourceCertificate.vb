@@ -381,6 +381,7 @@ Public Class frmSourceCertificate
                 Me.DataManage(Me.menmActionType, oSource)
                 ' This keeps the ID assigned by an add, so the report below uses it.
                 Me.mudtSource = oSource
+                Me.CurrentActionType = frmMain.enmActionTypes.atUpdate
                 Me.mblnValueChange = False
             End If
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor

@@ -450,6 +450,7 @@ Public Class frmSourceJournal
 
                 DataManage(menmActionType, udtDoc)
                 mudtSource = udtDoc
+                Me.CurrentActionType = frmMain.enmActionTypes.atUpdate
 
                 mblnValueChange = False
             End If

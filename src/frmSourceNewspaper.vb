@@ -489,6 +489,7 @@ Public Class frmSourceNewspaper
                 DataManage(menmActionType, iSource)
                 ' Keeps the saved copy, so the report uses the SourceID assigned on add.
                 mudtSource = iSource
+                CurrentActionType = frmMain.enmActionTypes.atUpdate
                 mblnValueChange = False
             End If
             Me.Cursor = Cursors.WaitCursor

@@ -440,6 +440,7 @@ Public Class frmSourceRegister
                 audtSource = FormDataGet()
                 DataManage(menmActionType, audtSource)
                 Me.mudtSource = audtSource
+                Me.CurrentActionType = frmMain.enmActionTypes.atUpdate
                 mblnValueChange = False
             End If
 

@@ -323,6 +323,7 @@ Public Class frmSourceWeb
                 udtSource = FormDataGet()
                 DataManage(menmActionType, udtSource)
                 mudtSource = udtSource
+                CurrentActionType = frmMain.enmActionTypes.atUpdate
                 mblnValueChange = False
             End If
             Me.Cursor = Cursors.WaitCursor

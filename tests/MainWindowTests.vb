@@ -504,6 +504,30 @@ Public Class MainWindowTests
         Assert.Equal("1", GridColumn(frm, strKey))
         CloseMain(frm)
     End Sub
+
+    ''' <summary>
+    ''' A record added from the explorer while the Sources list shows in its saved layout: no error
+    ''' box, and the new record's list shows with the new record current.
+    ''' </summary>
+    <Theory>
+    <InlineData("keyDocuments", "Birth Record", "txtPersonalFileID", CBLCommon.enmViewTypes.vtDocuments)>
+    <InlineData("keyResearch", "Add Research Log", "txtSD", CBLCommon.enmViewTypes.vtResearch)>
+    Public Sub RecordAddedFromTheExplorerShowsItsList(ByVal strGroup As String, ByVal strItem As String, ByVal strField As String, ByVal enmView As CBLCommon.enmViewTypes)
+        Dim frm = OpenMain(NewDatabaseWithRecords(True))
+        ' the second time Sources shows in the layout saved when it was left
+        MenuItemOf(frm, "mnuClooz_Sources").PerformClick()
+        MenuItemOf(frm, "mnuClooz_Sources").PerformClick()
+        Dim item = frm.expBar.Groups(strGroup).Items.Cast(Of Janus.Windows.ExplorerBar.ExplorerBarItem)().First(Function(i) i.Text = strItem)
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, strField, "B-0201")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub)
+        drive.RunAll(Sub() DocDrive.HandlerWith(frm, "expBar_ItemClick", New Janus.Windows.ExplorerBar.ItemEventArgs(item)))
+        Assert.Equal(enmView, genmViewType)
+        Assert.Equal(gintLastAddedRecordId, CInt(frm.grdMain.GetRow().Cells("DocumentID").Value))
+        CloseMain(frm)
+    End Sub
 #End Region
 
 #Region "Options and recent files"

@@ -266,6 +266,30 @@ Public Class ReportTests
         Assert.Equal("Parish Register", shown)
     End Sub
 
+    ''' <summary>Once its Report has saved a new source, the form's OK saves that source again, adding none.</summary>
+    <Theory>
+    <InlineData("frmSourceBook", CBLDoc.DocTypeEnum.dtSourcesBook)>
+    <InlineData("frmSourceWeb", CBLDoc.DocTypeEnum.dtSourcesWebsite)>
+    <InlineData("frmSourceRegister", CBLDoc.DocTypeEnum.dtSourcesRegister)>
+    <InlineData("frmSourceJournal", CBLDoc.DocTypeEnum.dtSourcesJournal)>
+    <InlineData("frmSourceNewspaper", CBLDoc.DocTypeEnum.dtSourcesNewspaper)>
+    <InlineData("frmSourceCertificate", CBLDoc.DocTypeEnum.dtSourcesCertificate)>
+    Public Sub NewSourceReportedThenSavedIsOneSource(ByVal formName As String, ByVal docType As CBLDoc.DocTypeEnum)
+        Dim intID As Integer = -1
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtSourceTitle", "History of Kerry")
+                       DocDrive.Click(f, "btnReport")
+                       DocDrive.SetText(f, "txtSourceTitle", "History of Kerry, 2nd ed.")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f) f.Close())
+        Dim frm As Object = Activator.CreateInstance(GetType(CBLDoc).Assembly.GetType("Clooz." & formName))
+        drive.RunAll(Sub() frm.ShowModal(frmMain.enmActionTypes.atAdd, docType, "", intID))
+        Dim dt As DataTable = TestEnv.Query("SELECT SourceID, SourceTitle FROM tblSource WHERE SourceID <> " & mintSource)
+        Assert.Equal({intID & " History of Kerry, 2nd ed."}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & CStr(r(1))))
+    End Sub
+
     ''' <summary>The research view reads qryResearchGetAll as a table, without a parameter.</summary>
     <Fact>
     Public Sub ResearchLogReportFromTheTreeListsItsPeople()
