@@ -310,6 +310,14 @@ Public Class PeopleTests
     End Sub
 
     <Fact>
+    Public Sub AddBuildingWithoutAStreetKeepsNone()
+        TestEnv.NewDatabase()
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblStreet (StreetID, Street) VALUES (2, 'Elm Street')")
+        Dim id = AddBuilding("B-1")
+        Assert.Equal(0, New CBLDoc().DocumentGet(CBLDoc.DocTypeEnum.dtBuilding, id).StreetID)
+    End Sub
+
+    <Fact>
     Public Sub LinkPersonToBuildingFromThePersonForm()
         TestEnv.NewDatabase()
         Dim idPerson = AddPerson("Smith", "Mary")

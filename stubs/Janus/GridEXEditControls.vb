@@ -107,6 +107,8 @@ Namespace Global.Janus.Windows.GridEX.EditControls
 
         Public Event ValueChanged As EventHandler
 
+        Private mBinding As Boolean
+
         Public Sub New()
             ComboStyle = Janus.Windows.EditControls.ComboStyle.Combo
         End Sub
@@ -139,10 +141,31 @@ Namespace Global.Janus.Windows.GridEX.EditControls
                 Return MyBase.DataSource
             End Get
             Set(ByVal value As Object)
+                mBinding = True
                 MyBase.DataSource = value
+                mBinding = False
                 DropDownList.SetDataBinding(value, "")
             End Set
         End Property
+
+        ''' <summary>
+        ''' The combo shows no row until a value is set or picked: the row at its list's position, which
+        ''' the base combo takes when it is bound or its DisplayMember is set, is not taken.
+        ''' </summary>
+        Public Overrides Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(ByVal value As Integer)
+                If Not mBinding Then MyBase.SelectedIndex = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnDisplayMemberChanged(ByVal e As EventArgs)
+            mBinding = True
+            MyBase.OnDisplayMemberChanged(e)
+            mBinding = False
+        End Sub
 
         ''' <summary>The ValueMember field of the chosen row.</summary>
         Public Property Value As Object
