@@ -32,6 +32,13 @@ Namespace Global.Janus.Windows.GridEX.EditControls
         Public Property AutoScrollMinSize As Size
         Public Property VisualStyle As VisualStyle = Janus.Windows.GridEX.VisualStyle.Standard
 
+        ''' <summary>The form the box sits on.</summary>
+        Public ReadOnly Property ParentForm As Form
+            Get
+                Return FindForm()
+            End Get
+        End Property
+
         Public Property TextAlignment As TextAlignment
             Get
                 Return mAlign
