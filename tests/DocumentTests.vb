@@ -611,7 +611,8 @@ Public Class DocumentTests
     ''' <summary>
     ''' Job 34: a source of each type, as the explorer's Sources group opens it (the register form
     ''' serves documents, images and registers): OK with the title empty is refused with the
-    ''' form's message; with every field typed in it is saved, and opened again it shows them.
+    ''' form's message; with every field typed in it is saved, and opened again it shows them;
+    ''' changed there and saved, it keeps its source type.
     ''' </summary>
     <Theory>
     <InlineData("frmSourceBook", CBLDoc.DocTypeEnum.dtSourcesBook)>
@@ -651,13 +652,33 @@ Public Class DocumentTests
         Dim reopen As New DocDrive
         reopen.Then(Sub(f)
                         again = DocDrive.ReadAll(f, values.Keys)
-                        DocDrive.Click(f, "btnCancel")
+                        DocDrive.SetText(f, "txtSourceTitle", "Changed")
+                        DocDrive.Click(f, "btnExit")
                     End Sub)
         reopen.RunAll(Sub()
                           Dim frm As Object = Activator.CreateInstance(formType)
                           frm.ShowModal(frmMain.enmActionTypes.atUpdate, docType, CStr(sourceId), -1, True)
                       End Sub)
         DocDrive.SameValues(values, again)
+        Assert.Equal(CInt(docType), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblSource WHERE SourceID = " & sourceId).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Job 34: a new book with only a new author typed is saved with no publisher.</summary>
+    <Fact>
+    Public Sub NewBookWithANewAuthorHasNoPublisher()
+        TestEnv.NewDatabase()
+        Dim sourceId As Integer = -1
+        Dim add As New DocDrive
+        add.Then(Sub(f)
+                     DocDrive.SetText(f, "txtSourceTitle", "Hibernian Chronicle")
+                     DocDrive.Ctl(f, "cboAuthor").Focus()
+                     DocDrive.SetText(f, "cboAuthor", "Mary Agnes Hickson")
+                     DocDrive.Ctl(f, "txtSourceTitle").Focus()
+                     DocDrive.Click(f, "btnExit")
+                 End Sub)
+        add.RunAll(Sub() Call New frmSourceBook().ShowModal(frmMain.enmActionTypes.atAdd, CBLDoc.DocTypeEnum.dtSourcesBook, "", sourceId, True))
+        Dim row As DataRow = TestEnv.Query("SELECT * FROM tblSource WHERE SourceID = " & sourceId).Rows(0)
+        Assert.Equal({1, 0, 0}, {CInt(row("ArticleAuthorID")), CInt(row("PublisherID")), CInt(row("CDPublisherID"))})
     End Sub
 
     ''' <summary>

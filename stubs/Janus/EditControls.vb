@@ -214,6 +214,7 @@ Namespace Global.Janus.Windows.EditControls
         Private Shared Function SameValue(ByVal a As Object, ByVal b As Object) As Boolean
             If a Is Nothing OrElse TypeOf a Is DBNull Then Return False
             If a.Equals(b) Then Return True
+            If TypeOf b Is [Enum] Then b = Convert.ToInt64(b) ' an enum value is found by its number
             Return Convert.ToString(a) = Convert.ToString(b)
         End Function
 
@@ -280,6 +281,13 @@ Namespace Global.Janus.Windows.EditControls
             MyBase.OnSelectedIndexChanged(e)
             If SelectedIndex >= 0 AndAlso mText.Text <> MyBase.Text Then OnTextChanged(EventArgs.Empty)
         End Sub
+
+        ''' <summary>The choice is the combo's own: rows coming into the bound list, or its current row moving, choose nothing.</summary>
+        Protected Overrides ReadOnly Property AllowSelection As Boolean
+            Get
+                Return False
+            End Get
+        End Property
 
         ''' <summary>Keeps the chosen item when rows are added to the bound list (several combos may share one table).</summary>
         Protected Overrides Sub SetItemsCore(ByVal value As IList)
