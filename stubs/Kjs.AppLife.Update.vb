@@ -119,12 +119,23 @@ Namespace Global.Kjs.AppLife.Update.Controller
         Private WithEvents _controller As UpdateController
         Private WithEvents _hideTimer As New Timer
         Private _started As Boolean
+        Private _checked As Boolean
+        Private _autoHideDelaySeconds As Integer
         Private _status As String = "No update check has run."
         ' Raised when the controller's check finds a newer version.
         Public Event UpdateReady As EventHandler
 
         Public Property ApplicationName As String
+        ''' <summary>Set on a panel whose check has ended, the delay starts its hide (0 keeps it).</summary>
         Public Property AutoHideDelaySeconds As Integer
+            Get
+                Return _autoHideDelaySeconds
+            End Get
+            Set(ByVal value As Integer)
+                _autoHideDelaySeconds = value
+                If _checked Then StartHide()
+            End Set
+        End Property
         Public Property AutoStart As Boolean
         Public Property DisplayMode As ControllerDisplayMode
         Public Property NoUpdateCustomText As String
@@ -167,6 +178,11 @@ Namespace Global.Kjs.AppLife.Update.Controller
                 _status = If(ReadyToApplyCustomText, _controller.ReadyText())
                 RaiseEvent UpdateReady(Me, EventArgs.Empty)
             End If
+            _checked = True
+            StartHide()
+        End Sub
+
+        Private Sub StartHide()
             If Visible AndAlso AutoHideDelaySeconds > 0 Then
                 _hideTimer.Interval = AutoHideDelaySeconds * 1000
                 _hideTimer.Start()
