@@ -913,7 +913,30 @@ Namespace Global.Janus.Windows.GridEX
             Public Values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         End Class
 
-        Private WithEvents mView As New DataGridView
+        ''' <summary>
+        ''' Mono's DataGridView selects the clicked row alone whatever the button; a right click on
+        ''' a selected row keeps the selection for the context menu.
+        ''' </summary>
+        Private Class RowView
+            Inherits DataGridView
+            Private mKeep As Boolean
+
+            Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+                Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+                mKeep = e.Button = MouseButtons.Right AndAlso hit.RowIndex >= 0 AndAlso Rows(hit.RowIndex).Selected
+                Try
+                    MyBase.OnMouseDown(e)
+                Finally
+                    mKeep = False
+                End Try
+            End Sub
+
+            Protected Overrides Sub SetSelectedRowCore(ByVal rowIndex As Integer, ByVal selected As Boolean)
+                If selected OrElse Not mKeep Then MyBase.SetSelectedRowCore(rowIndex, selected)
+            End Sub
+        End Class
+
+        Private WithEvents mView As New RowView
         Private mRoot As GridEXTable
         Private mSource As Object, mMember As String = ""
         Private WithEvents mBindingList As IBindingList
