@@ -141,11 +141,8 @@ Public Class JetTests
         clsPeople.PersonClear(p)
         p.PersonID = 1 : p.Surname = "Lewis" : p.AlternatePersonID = "A1" : p.UpdateDate = GetDefDate()
         clsPeople.PersonAdd(p)
-        ' the same ID, then another ID with the same Alternate ID (frmBasePerson's "choose another Alternate ID")
+        ' the same ID again
         Dim ex = Assert.ThrowsAny(Of Common.DbException)(Sub() clsPeople.PersonAdd(p))
-        Assert.Equal(-2147467259, ex.ErrorCode)
-        p.PersonID = 2
-        ex = Assert.ThrowsAny(Of Common.DbException)(Sub() clsPeople.PersonAdd(p))
         Assert.Equal(-2147467259, ex.ErrorCode)
         ' SQLExecuteNoQuery rolls back and returns 0 on that code
         Assert.Equal(0, gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname) VALUES (1, 'Again')"))

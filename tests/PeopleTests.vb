@@ -245,18 +245,36 @@ Public Class PeopleTests
 
     <Fact>
     Public Sub SetAltIDOfTheSelectedPeople()
-        TestEnv.NewDatabase()
-        Dim id = AddPerson("Smith", "Mary")
-        ' As "Edit Alt ID(s)": the dialog, then UpdatePersonAltID for each selected person.
-        Dim frm As New frmAltIDEdit
-        Drive(Sub() frm.ShowDialog(),
-              Sub(f As Form)
-                  DirectCast(f, frmAltIDEdit).altIDEditBox.Text = "A-17"
-                  DirectCast(f, frmAltIDEdit).btnOK.PerformClick()
-              End Sub)
-        Assert.Equal(DialogResult.OK, frm.DialogResult)
-        Call New CBLPeople().UpdatePersonAltID(CStr(id), frm.AlternateID)
-        Assert.Equal("A-17", PersonRow(id)("AlternatePersonID"))
+        Dim strDb As String = TestEnv.NewDatabase()
+        Dim ids = {AddPerson("Smith", "Mary"), AddPerson("Jones", "Peter"), AddPerson("Brown", "Anna")}
+        Dim kept As Hashtable = CType(MSettings.ghtSettings.Clone(), Hashtable)
+        MSettings.ghtSettings("Use previous DB") = "True"
+        MSettings.ghtSettings("Previous DB Path1") = strDb
+        MSettings.SettingsSave(MSettings.ghtSettings)
+        TestEnv.CloseDatabase()
+        Dim frm As New frmMain
+        Try
+            Assert.Empty(Drive(Sub() frm.Show()))
+            ' the People view, its first and third rows selected, "Edit Alt ID(s)", one ID, OK
+            frm.grdMain.SelectedItems.Clear()
+            frm.grdMain.SelectedItems.Add(0)
+            frm.grdMain.SelectedItems.Add(2)
+            Dim selected = frm.grdMain.SelectedItems.Cast(Of Janus.Windows.GridEX.GridEXSelectedItem).Select(Function(i) CInt(i.GetRow().Cells("PersonID").Value)).ToList()
+            Assert.Equal(2, selected.Count)
+            Assert.Equal({"Alternate ID"}, Drive(Sub() frm.altEditToolstripMenuItem.PerformClick(),
+                                                      Sub(f As Form)
+                                                          DirectCast(f, frmAltIDEdit).altIDEditBox.Text = "FAM-777"
+                                                          DirectCast(f, frmAltIDEdit).btnOK.PerformClick()
+                                                      End Sub))
+            For Each id In ids
+                Assert.Equal(If(selected.Contains(id), "FAM-777", ""), PersonRow(id)("AlternatePersonID").ToString())
+            Next
+        Finally
+            Drive(Sub() frm.Close())
+            TestEnv.FreshRun()
+            MSettings.ghtSettings = kept
+            MSettings.SettingsSave(kept)
+        End Try
     End Sub
 
     <Fact>
