@@ -72,7 +72,7 @@ Public Class MainWindowTests
     ''' Starts the main window as a new run of the program would after the licence gate, with the
     ''' user name and the previous database reused, and checks that it opened no dialog.
     ''' </summary>
-    Private Function OpenMain(ByVal strDb As String) As frmMain
+    Friend Shared Function OpenMain(ByVal strDb As String) As frmMain
         TestEnv.CloseDatabase()
         TestEnv.FreshRun()
         MSettings.ghtSettings = MSettings.SettingsGet()
@@ -86,7 +86,7 @@ Public Class MainWindowTests
         Return frm
     End Function
 
-    Private Sub CloseMain(ByVal frm As frmMain)
+    Friend Shared Sub CloseMain(ByVal frm As frmMain)
         Assert.Empty(Respond(Sub() frm.Close()))
         Assert.True(frm.IsDisposed)
         TestEnv.FreshRun()
@@ -96,7 +96,7 @@ Public Class MainWindowTests
     ''' Runs an action and hands each modal form it opens to the handler; a form the handler leaves
     ''' open is closed with Cancel. Returns the captions (and message box texts) of the forms.
     ''' </summary>
-    Private Function Respond(ByVal action As Action, Optional ByVal handler As Action(Of Form) = Nothing) As List(Of String)
+    Private Shared Function Respond(ByVal action As Action, Optional ByVal handler As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim tmr As New Timer With {.Interval = 100}

@@ -248,13 +248,8 @@ Public Class PeopleTests
         Dim strDb As String = TestEnv.NewDatabase()
         Dim ids = {AddPerson("Smith", "Mary"), AddPerson("Jones", "Peter"), AddPerson("Brown", "Anna")}
         Dim kept As Hashtable = CType(MSettings.ghtSettings.Clone(), Hashtable)
-        MSettings.ghtSettings("Use previous DB") = "True"
-        MSettings.ghtSettings("Previous DB Path1") = strDb
-        MSettings.SettingsSave(MSettings.ghtSettings)
-        TestEnv.CloseDatabase()
-        Dim frm As New frmMain
+        Dim frm = MainWindowTests.OpenMain(strDb)
         Try
-            Assert.Empty(Drive(Sub() frm.Show()))
             ' the People view, its first and third rows selected, "Edit Alt ID(s)", one ID, OK
             frm.grdMain.SelectedItems.Clear()
             frm.grdMain.SelectedItems.Add(0)
@@ -270,8 +265,7 @@ Public Class PeopleTests
                 Assert.Equal(If(selected.Contains(id), "FAM-777", ""), PersonRow(id)("AlternatePersonID").ToString())
             Next
         Finally
-            Drive(Sub() frm.Close())
-            TestEnv.FreshRun()
+            MainWindowTests.CloseMain(frm)
             MSettings.ghtSettings = kept
             MSettings.SettingsSave(kept)
         End Try
