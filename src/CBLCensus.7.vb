@@ -114,10 +114,9 @@ Partial Public Class CBLCensus
                 PersonInfo.Orchard = IIf(IsDBNull(.Item(PFL_FOR_CENSUS_ORCHARD)), "", .Item(PFL_FOR_CENSUS_ORCHARD))
                 PersonInfo.Citizenship = IIf(IsDBNull(.Item(PFL_FOR_CENSUS_CITIZENSHIP)), "", .Item(PFL_FOR_CENSUS_CITIZENSHIP))
 
-                ' Read and Write are copied with no null default. These columns must therefore
-                ' always hold a value for the assignment to succeed.
-                PersonInfo.Read = .Item("Read")
-                PersonInfo.Write = .Item("Write")
+                ' Read and Write fall back to the default value of the property's type when null.
+                PersonInfo.Read = IIf(IsDBNull(.Item("Read")), Nothing, .Item("Read"))
+                PersonInfo.Write = IIf(IsDBNull(.Item("Write")), Nothing, .Item("Write"))
                 PersonInfo.MaidenNameID = IIf(IsDBNull(.Item(PFL_FOR_CENSUS_MAIDEN_NAME_ID)), 0, .Item(PFL_FOR_CENSUS_MAIDEN_NAME_ID))
                 PersonInfo.ParishID = IIf(IsDBNull(.Item("ParishID")), 0, .Item("ParishID"))
                 ' NationalityID is read separately from Nationality above. Both default to 0 when
