@@ -333,9 +333,7 @@ Public Class CBLDictionary
         If gclsDAClooz.ConnectionStateGet = ConnectionState.Open Then
             Try
                 Dim sLiteral As String = """" & NewValue(0).Trim.Replace("""", """""") & """"
-                If NewValue(0).IndexOf(""""c) > -1 And NewValue(0).IndexOf(sApos) < 0 Then
-                    NewValue(0) = NewValue(0).Replace("""", """""")
-                End If
+                NewValue = CType(NewValue.Clone(), String())
                 NewValue(0) = NewValue(0).Trim
 
                 Select Case DictionaryMode
