@@ -118,6 +118,8 @@ Partial Public Class CBLDoc
                 oDoc.Thumbnail = IIf(IsDBNull(.Item("Thumbnail")), Nothing, .Item("Thumbnail"))
 
                 oDoc.SearchObjective = SetToString(.Item(DOCUMENT_COL_SEARCH_OBJECTIVE))
+                oDoc.TimePeriod = SetToString(.Item(DOCUMENT_COL_TIME_PERIOD))
+                oDoc.Results = SetToString(.Item(DOCUMENT_COL_RESULTS))
                 oDoc.ShipName = SetToString(.Item("ShipName"))
                 oDoc.DepPort = SetToString(.Item("DepPort"))
                 oDoc.ArPort = SetToString(.Item("ArPort"))
