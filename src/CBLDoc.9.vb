@@ -420,15 +420,16 @@ Partial Public Class CBLDoc
     ''' number returns 0 without running the query.
     ''' </summary>
     Friend Function GetPFNCount(ByVal pfn As String) As Int32
-        Dim cmd = gclsDAClooz.Connection.CreateCommand
-        If String.IsNullOrEmpty(pfn) Then Return 0
-        ' The ? placeholder is positional. The "@PersonalFileID" name given below is not used for
-        ' binding.
-        cmd.CommandText = "SELECT COUNT(*) FROM tblDocuments WHERE PersonalFileID = ?"
-        cmd.Parameters.AddWithValue("@PersonalFileID", pfn)
-        Dim r As Integer = cmd.ExecuteScalar
-        If IsDBNull(r) Then r = 0
-        Return r
+        Using cmd = gclsDAClooz.Connection.CreateCommand
+            If String.IsNullOrEmpty(pfn) Then Return 0
+            ' The ? placeholder is positional. The "@PersonalFileID" name given below is not used for
+            ' binding.
+            cmd.CommandText = "SELECT COUNT(*) FROM tblDocuments WHERE PersonalFileID = ?"
+            cmd.Parameters.AddWithValue("@PersonalFileID", pfn)
+            Dim r As Integer = cmd.ExecuteScalar
+            If IsDBNull(r) Then r = 0
+            Return r
+        End Using
     End Function
     ''' <summary>
     ''' Counts other documents using pfn while editing a record whose stored number was OrigPfn. If
