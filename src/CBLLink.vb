@@ -118,7 +118,7 @@ Public Class CBLLink
     ''' <summary>
     ''' Creates one link row and returns the value from the stored procedure, or 0. LinkFromID and
     ''' LinkToID swap roles with the direction of LinkType. DocumentTypeID is sent only for
-    ''' business-to-document links.
+    ''' business-to-document and photo links.
     ''' </summary>
     Public Function Link(ByVal LinkType As LinkTypeEnum, _
         ByVal LinkFromID As String, _
@@ -177,6 +177,46 @@ Public Class CBLLink
                 prm = New OleDbParameter(FieldNameToParamName("DocumentID"), LinkFromID)
                 prmarr.Add(prm)
                 sp = PFL_INSERT
+            Case LinkTypeEnum.ltBusinessToPhotoFile
+                prm = New OleDbParameter(FieldNameToParamName(LINK_COL_ID), MaxIDGet(BUSINESS_PHOTO_LINK_TABLE_NAME, LINK_COL_ID) + 1)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("BusinessID"), LinkFromID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PhotoFileID"), LinkToID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("DocumentTypeID"), DocumentTypeID)
+                prmarr.Add(prm)
+                sp = BUSINESS_PHOTO_LINK_INSERT
+            Case LinkTypeEnum.ltPhotoFileToBusiness
+                prm = New OleDbParameter(FieldNameToParamName(LINK_COL_ID), MaxIDGet(BUSINESS_PHOTO_LINK_TABLE_NAME, LINK_COL_ID) + 1)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("BusinessID"), LinkToID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PhotoFileID"), LinkFromID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("DocumentTypeID"), DocumentTypeID)
+                prmarr.Add(prm)
+                sp = BUSINESS_PHOTO_LINK_INSERT
+            Case LinkTypeEnum.ltPeopleToPhotoFile
+                prm = New OleDbParameter(FieldNameToParamName(LINK_COL_ID), MaxIDGet(PEOPLE_PHOTO_LINK_TABLE_NAME, LINK_COL_ID) + 1)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PersonID"), LinkFromID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PhotoFileID"), LinkToID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("DocumentTypeID"), DocumentTypeID)
+                prmarr.Add(prm)
+                sp = PEOPLE_PHOTO_LINK_INSERT
+            Case LinkTypeEnum.ltPhotoFileToPeople
+                prm = New OleDbParameter(FieldNameToParamName(LINK_COL_ID), MaxIDGet(PEOPLE_PHOTO_LINK_TABLE_NAME, LINK_COL_ID) + 1)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PersonID"), LinkToID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("PhotoFileID"), LinkFromID)
+                prmarr.Add(prm)
+                prm = New OleDbParameter(FieldNameToParamName("DocumentTypeID"), DocumentTypeID)
+                prmarr.Add(prm)
+                sp = PEOPLE_PHOTO_LINK_INSERT
             Case LinkTypeEnum.ltPersonToDocument
                 table = "tblPeopleFileLinkDoc"
             Case LinkTypeEnum.ltPersonToCensusSubst
