@@ -608,6 +608,7 @@ Public Class CBLPeople
 
         ' Define a DataReader object that will read based on the SQL string.
         rdr = cmd.ExecuteReader()
+        Try
 
         ' instantiate the class references
         cloozCensus = New CBLCensus
@@ -843,8 +844,11 @@ Public Class CBLPeople
             End Select
         Loop
 
-        ' Cleanup
-        rdr.Close()
+        Finally
+            ' Cleanup
+            rdr.Close()
+            cmd.Dispose()
+        End Try
     End Sub
 
 
@@ -1017,8 +1021,9 @@ Public Class CBLPeople
             'Looks good
             ' Original person(s) can now be deleted
             For Each pingID In iPersonIDs
-                ' Every ID above -1 in the array is deleted, and only after the review form closes
-                ' with OK.
+                ' Every ID above -1 before the -1 end marker is deleted, and only after the review
+                ' form closes with OK.
+                If pingID = -1 Then Exit For
                 If pingID > -1 Then
                     PersonDelete(CStr(pingID))
                 End If
