@@ -182,14 +182,9 @@ Public Class COLEDBDataAccess
                 trans.Rollback()
             Catch
             End Try
-            ' For this error code the failure is not raised, and the method returns 0. Every other
-            ' OleDbException is rethrown after the rollback.
-            If exError.ErrorCode = -2147467259 Then
-                'On a simple program, if this happens, user will look at the possibility of a bug.
-                'Re-throwing the error (exError) causes this. We just return, and failure in updating will occur gracefully.
-            Else
-                Throw exError
-            End If
+            ' Every OleDbException is rethrown after the rollback, so the caller can tell that the
+            ' update failed.
+            Throw exError
         End Try
         Return ReturnValue
     End Function
