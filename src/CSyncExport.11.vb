@@ -202,6 +202,7 @@ Partial Public Class CSyncExport
                     _evtLocTypes = New ArrayList 'Event location types
                     _docLocation = elocations
             End Select
+            docevent.EventLocList.Clear()
             docevent.EventLocTypes.Clear()
             For Each s As String In _evtLocList
                 docevent.EventLocList.Add(s)
@@ -315,7 +316,7 @@ Partial Public Class CSyncExport
             evtperson.Role = RoleName
             evtperson.RelationalRole = False
             evtperson.Page = cImageDetail.Page
-            If cImageDetail.Remarks.Length > 0 Then evtperson.Remarks = cImageDetail.Remarks
+            If Not String.IsNullOrEmpty(cImageDetail.Remarks) Then evtperson.Remarks = cImageDetail.Remarks
             ' With no page, the source detail is included only when a source is set (SourceID >
             ' 0).
             If String.IsNullOrEmpty(pageRange) Then
@@ -329,7 +330,7 @@ Partial Public Class CSyncExport
 
             ' Every participant is marked as primary.
             evtperson.Primary = True
-            If Not String.IsNullOrEmpty(Me.Document.Description) Then
+            If Not String.IsNullOrEmpty(_image.Description) Then
                 evtperson.SrcDetail.SourceDetailComment = _image.Description
             Else
                 evtperson.SrcDetail.IncSrcComment = False
@@ -525,6 +526,8 @@ Partial Public Class CSyncExport
         ' _familylist must not be Nothing here, because this loop has no null check.
         For Each family In _familylist
             If family.MRIN <= 0 Then
+                bHusb = False
+                bWife = False
                 For Each familymember In family
                     If familymember.RIN = iHusb And familymember.FamilyPsn = "Parent" Then bHusb = True
                     If familymember.RIN = iWife And familymember.FamilyPsn = "Parent" Then bWife = True
