@@ -416,9 +416,8 @@ Partial Public Class CSyncExport
                 t = Type.GetType("Clooz.CBLCensus+USCensusDetails_F")
                 bRval = ProcessCensus(t, documentSource)
 
-            ' dtDirBusPopulation and dtDirBusFarm have a sort order in LoadSortedView but no
-            ' branch here. For those types nothing is processed and the date steps below run over
-            ' whatever _events already holds.
+            ' Directories and census substitutes, including business directories, share one
+            ' layout.
             Case CBLDoc.DocTypeEnum.dtDirectory, _
                 CBLDoc.DocTypeEnum.dtIrishValuation, _
                 CBLDoc.DocTypeEnum.dtTaxRecord, _
@@ -427,7 +426,9 @@ Partial Public Class CSyncExport
                 CBLDoc.DocTypeEnum.dtDirReligious, _
                 CBLDoc.DocTypeEnum.dtDirSchool, _
                 CBLDoc.DocTypeEnum.dtDirPopulation, _
-                CBLDoc.DocTypeEnum.dtDirFarm
+                CBLDoc.DocTypeEnum.dtDirFarm, _
+                CBLDoc.DocTypeEnum.dtDirBusPopulation, _
+                CBLDoc.DocTypeEnum.dtDirBusFarm
 
                 t = Type.GetType("Clooz.CBLCensus+CensusSubstDetails")
                 bRval = ProcessCensusSubst(t)
