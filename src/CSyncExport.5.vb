@@ -339,6 +339,8 @@ Partial Public Class CSyncExport
             sb.Append(String.Format("Page {0}", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
                 sb.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+            Else
+                sb.Append(", ")
             End If
         ElseIf commonDetails.Line.Length > 0 Then
             sb.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
@@ -432,6 +434,8 @@ Partial Public Class CSyncExport
             sb.Append(String.Format("Page {0}", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
                 sb.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+            Else
+                sb.Append(", ")
             End If
         ElseIf commonDetails.Line.Length > 0 Then
             sb.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
@@ -460,9 +464,9 @@ Partial Public Class CSyncExport
         commonDetails.Month = CANDetails.MonthID
         commonDetails.Year = CANDetails.Year
         commonDetails.StreetID = 0
-        ' DwellingNo is set to "0" here and is not changed before it is tested for the "dwelling"
+        ' DwellingNo is set to "" here and is not changed before it is tested for the "dwelling"
         ' text.
-        commonDetails.DwellingNo = "0"
+        commonDetails.DwellingNo = ""
         commonDetails.SurnameID = CANDetails.SurnameID
         commonDetails.GivenID = CANDetails.GivenID
         commonDetails.Age = ""
@@ -524,18 +528,20 @@ Partial Public Class CSyncExport
             sb.Append(String.Format("Page {0}", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
                 sb.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+            Else
+                sb.Append(", ")
             End If
         ElseIf commonDetails.Line.Length > 0 Then
             sb.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
         End If
-        ' The schedule 1 reference uses RefPage and RefLineNo, but it is written only when this
-        ' record's own Page and Line are present.
-        If commonDetails.Page.Length > 0 Then
-            ' The reference text follows the record's own page and line with no separator in
-            ' between, so those parts run together as written.
+        ' The schedule 1 reference uses RefPage and RefLineNo, and it is written only when
+        ' RefPage is present.
+        If Not String.IsNullOrEmpty(CANDetails.RefPage) AndAlso CANDetails.RefPage.Trim.Length > 0 Then
             sb.Append(String.Format("Reference to schedule 1, Page {0}", CANDetails.RefPage.Trim))
-            If commonDetails.Line.Length > 0 Then
+            If Not String.IsNullOrEmpty(CANDetails.RefLineNo) AndAlso CANDetails.RefLineNo.Trim.Length > 0 Then
                 sb.Append(String.Format(", Line {0}, ", CANDetails.RefLineNo.Trim))
+            Else
+                sb.Append(", ")
             End If
         End If
         If Not String.IsNullOrEmpty(commonDetails.DwellingNo) Then
