@@ -221,9 +221,9 @@ Partial Public Class CSyncExport
         ' below cannot fail on a null.
         commonDetails.FamilyNo = IIf(String.IsNullOrEmpty(commonDetails.FamilyNo), "", commonDetails.FamilyNo).ToString.Trim
         If commonDetails.Page.Length > 0 Then
-            sourceDetails.Append(String.Format("Page {0}", commonDetails.Page.Trim))
+            sourceDetails.Append(String.Format("Page {0}, ", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
-                sourceDetails.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+                sourceDetails.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
             End If
         Else
             If commonDetails.Line.Length > 0 Then
@@ -430,9 +430,9 @@ Partial Public Class CSyncExport
         ' so the Length checks below cannot throw.
         commonDetails.FamilyNo = IIf(String.IsNullOrEmpty(commonDetails.FamilyNo), "", commonDetails.FamilyNo).ToString.Trim
         If commonDetails.Page.Length > 0 Then
-            sourceDetails.Append(String.Format("Page {0}", commonDetails.Page.Trim))
+            sourceDetails.Append(String.Format("Page {0}, ", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
-                sourceDetails.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+                sourceDetails.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
             End If
         Else
             If commonDetails.Line.Length > 0 Then
