@@ -205,6 +205,8 @@ Partial Public Class CSyncExport
             sb.Append(String.Format("Page {0}", commonDetails.Page.Trim))
             If commonDetails.Line.Length > 0 Then
                 sb.Append(String.Format(", Line {0}, ", commonDetails.Line.Trim))
+            Else
+                sb.Append(", ")
             End If
         ElseIf commonDetails.Line.Length > 0 Then
             sb.Append(String.Format("Line {0}, ", commonDetails.Line.Trim))
@@ -378,6 +380,8 @@ Partial Public Class CSyncExport
                             bInclude = False
                     End Select
                     If bInclude = True And oFamily IsNot Nothing Then
+                        iLinkID = 0
+                        sBMD = Nothing
                         For Each oPerson2 As CBLPeople.Person In People
                             If oPerson.CloozPersonID = oPerson2.PersonID Then
                                 ' LinkedID must be empty or an integer string, or Integer.Parse
@@ -435,6 +439,8 @@ Partial Public Class CSyncExport
                         bInclude = False
                 End Select
                 If bInclude = True Then
+                    iLinkID = 0
+                    sBMD = Nothing
                     For Each person As CBLPeople.Person In People
                         If oPerson.CloozPersonID = person.PersonID Then
                             iLinkID = Integer.Parse(IIf(String.IsNullOrEmpty(person.LinkedID), "0", person.LinkedID))
