@@ -87,7 +87,7 @@ Partial Public Class CSyncExport
                 ageunits = sAg.Split(New String() {"/"}, StringSplitOptions.None)
                 iNumerator = 0
                 iDenominator = 1
-                If Integer.TryParse(ageunits(0), iNumerator) AndAlso Integer.TryParse(ageunits(1), iDenominator) Then
+                If Integer.TryParse(ageunits(0), iNumerator) AndAlso Integer.TryParse(ageunits(1), iDenominator) AndAlso iDenominator <> 0 Then
                     ' Converts a fraction of a year to whole months: 4/12 gives 4 and 1/2 gives 6.
                     iAgeMonths = (iNumerator * 12) \ iDenominator
                 End If
@@ -122,6 +122,7 @@ Partial Public Class CSyncExport
                     End If
                     iAgeUnits = 0
                 End If
+                If needsunit Then iAgeUnits = 0
                 needsunit = False
             ElseIf Integer.TryParse(sAg, iAgeUnits) Then
                 If needsunit Then
