@@ -318,6 +318,7 @@ Partial Public Class CSyncExport
             'Get the date for the events associated with THESE details
             docDate = GetLinkDate(docMonth, docDay, docYear, docInt)
             'resetting the DocumentEvent (individual census) date fields for consistency in external events
+            docMonthName = If(docMonth > 0, _months(docMonth), "")
             cEvent.EventMonth = docMonthName
             If Not String.IsNullOrEmpty(docDate) Then cEvent.EventDate = docDate
 
@@ -407,7 +408,7 @@ Partial Public Class CSyncExport
                     CBLDoc.DocTypeEnum.dtUS1870MortCensus, CBLDoc.DocTypeEnum.dtUS1860MortCensus, CBLDoc.DocTypeEnum.dtCAN1871MortCensus
                     ' Mortality censuses pass the cause of death on to the Death event through
                     ' CensusNo.
-                    If Not String.IsNullOrEmpty(cellCensus.CauseOfDeath) Then CensusNo = cellCensus.CauseOfDeath
+                    CensusNo = If(String.IsNullOrEmpty(cellCensus.CauseOfDeath), "", cellCensus.CauseOfDeath)
             End Select
 
             AddMedia(cEvent.Media, _docfilesDS, cEvent.EventDate, Document.PersonalFileID, Document.Description)
@@ -443,8 +444,9 @@ Partial Public Class CSyncExport
                 ' A mortality census asks about deaths in the year before the census, so the death
                 ' is dated in the census year minus one whatever the month. For example,
                 ' DeathMonth 9 with docYear "1880" gives _months(9) & " 1879".
-                docDate = _months(cellCensus.DeathMonth) & " " & (CDbl(docYear) - 1).ToString()
-                CreateExternalEvent(cPerson, docDate, docDay, docMonthName, docYear, street, town, zipCode,
+                Dim deathDate As String = _months(cellCensus.DeathMonth)
+                If Not String.IsNullOrEmpty(docYear) Then deathDate &= " " & (CDbl(docYear) - 1).ToString()
+                CreateExternalEvent(cPerson, deathDate, docDay, docMonthName, docYear, street, town, zipCode,
                     cellCensus.DeathLocList, cellCensus.DeathLocTypes, docLoc, "", cellCensus.GivenID, cellCensus.SurnameID, cellCensus.Remarks,
                     cellCensus.SourceDetail, filingRef, CloozEventType.Death, docType, CensusNo, "Principal")
 
