@@ -666,6 +666,7 @@ Partial Public Class CSyncExport
                 End Select
 
                 de.EventLocTypes.Clear()
+                de.EventLocList.Clear()
 
                 Dim item As String
 
@@ -761,7 +762,11 @@ Partial Public Class CSyncExport
                                 ' positive number. A blank day or month falls back to 1. For
                                 ' example, year "1880" with month 0 and day "" gives 1 Jan 1880,
                                 ' which the residence block then treats as year-only.
-                                dtEvDate = New DateTime(nyrSeek, nMonthseek, ndaySeek)
+                                If ndaySeek <= DateTime.DaysInMonth(nyrSeek, nMonthseek) Then
+                                    dtEvDate = New DateTime(nyrSeek, nMonthseek, ndaySeek)
+                                Else
+                                    dtEvDate = New DateTime
+                                End If
                             End If
                         End If
                         sDocLinkDate = GetLinkDate(nEvMonth, sEvDay, sVeventYear, nYear)
