@@ -70,7 +70,7 @@ Public Class cFamilyLists
     ' Notifies the parent window of a removed member.
     Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
         Dim member As cFamily = CType(value, cFamily)
-        member.Parent = Me
+        member.Parent = Nothing
         OnListChanged(New ListChangedEventArgs (ListChangedType.ItemDeleted, index))
     End Sub
 
@@ -83,7 +83,7 @@ Public Class cFamilyLists
         ' The outgoing family is detached before the incoming one is attached.
         oldMember.Parent = Nothing
         newMember.Parent = Me
-        OnListChanged(New ListChangedEventArgs (ListChangedType.ItemAdded, index))
+        OnListChanged(New ListChangedEventArgs (ListChangedType.ItemChanged, index))
     End Sub
 
     ' Forwards change notifications of a family as a list change.
@@ -344,7 +344,7 @@ Public Class cFamily
     ' Notifies the parent window of a removed member.
     Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
         Dim member As cFamilyMember = CType(value, cFamilyMember)
-        member.Parent = Me
+        member.Parent = Nothing
         OnListChanged(New ListChangedEventArgs (ListChangedType.ItemDeleted, index))
     End Sub
 
@@ -355,7 +355,7 @@ Public Class cFamily
         Dim newMember As cFamilyMember = CType(newValue, cFamilyMember)
         oldMember.Parent = Nothing
         newMember.Parent = Me
-        OnListChanged(New ListChangedEventArgs (ListChangedType.ItemAdded, index))
+        OnListChanged(New ListChangedEventArgs (ListChangedType.ItemChanged, index))
     End Sub
 
     ' Forwards list-change notifications to the parent list.
@@ -531,6 +531,7 @@ Public Class cFamilyMember
             ' Drops the snapshot so the next BeginEdit starts fresh.
             Me.backupdata = New FamilyMemberData()
             inTxn = False
+            OnFamilyMemberChanged()
         End If
     End Sub
 
