@@ -228,9 +228,9 @@ Partial Public Class clsConversion
 
                     Dw = OldRowPFL("Dwelling#")
                     Fam = OldRowPFL("Family#")
-                    ' IIf evaluates both branches, so the old row must still have a Color column
-                    ' even when mblnPFLColor is False. Only the stored value becomes DBNull.
-                    Color = IIf(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
+                    ' The Color column is read only when mblnPFLColor is True. Otherwise the
+                    ' stored value becomes DBNull.
+                    Color = If(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
                     Sex = OldRowPFL("Sex")
                     Age = OldRowPFL("Age")
                     Birthplace = OldRowPFL("BirthPlace")
@@ -278,7 +278,7 @@ Partial Public Class clsConversion
 
                     Dw = OldRowPFL("Dwelling#")
                     Fam = OldRowPFL("Family#")
-                    Color = IIf(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
+                    Color = If(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
                     Sex = OldRowPFL("Sex")
                     Age = OldRowPFL("Age")
                     Birthplace = OldRowPFL("BirthPlace")
