@@ -26,9 +26,9 @@ Partial Public Class clsConversion
         oDA.SelectCommand = New OleDb.OleDbCommand(selectTable1Text, oOldCloozConnect)
         oDA.Fill(appDS, "PeopleFileLink")
 
-        ' The relation also enforces keys when added: it throws if Document repeats a
-        ' PersonalFileID or a PeopleFileLink row has no matching Document.
-        rl = New DataRelation("rlDocument", appDS.Tables("Document").Columns("PersonalFileID"), appDS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        ' The relation adds no key constraints, so Add does not throw on a repeated Document
+        ' PersonalFileID, and a PeopleFileLink row with no matching Document is passed over.
+        rl = New DataRelation("rlDocument", appDS.Tables("Document").Columns("PersonalFileID"), appDS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         appDS.Relations.Add(rl)
         FillCountriesList()
 
