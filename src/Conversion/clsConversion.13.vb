@@ -29,10 +29,9 @@ Partial Public Class clsConversion
         OldDA.Fill(OldDS, "Document")
         OldDA.SelectCommand = New OleDbCommand(OldCmdTextPFL, oOldCloozConnect)
         OldDA.Fill(OldDS, "PeopleFileLink")
-        ' Adding this relation also adds a unique constraint on Document.PersonalFileID and a
-        ' foreign key on PeopleFileLink. The Add call throws if the old data has duplicate
-        ' documents or links to missing documents.
-        oRel = New DataRelation("rlDocument", OldDS.Tables("Document").Columns("PersonalFileID"), OldDS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        ' The relation adds no key constraints, so Add does not throw on a repeated Document
+        ' PersonalFileID, and a PeopleFileLink row with no matching Document is passed over.
+        oRel = New DataRelation("rlDocument", OldDS.Tables("Document").Columns("PersonalFileID"), OldDS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         OldDS.Relations.Add(oRel)
 
         FillCountriesList()
@@ -110,7 +109,7 @@ Partial Public Class clsConversion
                     Fam = OldRowPFL("Family#")
                     ' Color is read only when mblnPFLColor is set. Otherwise the column is never
                     ' touched and Null is written.
-                    Color = IIf(mblnPFLColor, OldRowPFL("Color"), System.DBNull.Value)
+                    Color = If(mblnPFLColor, OldRowPFL("Color"), CObj(System.DBNull.Value))
                     Sex = OldRowPFL("Sex")
                     Age = OldRowPFL("Age")
                     Bmonth = OldRowPFL("Bmonth")
@@ -261,7 +260,7 @@ Partial Public Class clsConversion
         OldDA.Fill(OldDS, "Document")
         OldDA.SelectCommand = New OleDbCommand(OldCmdTextPFL, oOldCloozConnect)
         OldDA.Fill(OldDS, "PeopleFileLink")
-        oRel = New DataRelation("rlDocument", OldDS.Tables("Document").Columns("PersonalFileID"), OldDS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        oRel = New DataRelation("rlDocument", OldDS.Tables("Document").Columns("PersonalFileID"), OldDS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         OldDS.Relations.Add(oRel)
 
         FillCountriesList()
