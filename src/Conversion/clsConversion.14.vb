@@ -114,6 +114,7 @@ Partial Public Class clsConversion
 
 
         If GetYearByExtra1(OldRowD.Item("Extra1")) = "" Then
+            olecomPFL.Dispose()
             Return False
         End If
 
@@ -148,7 +149,7 @@ Partial Public Class clsConversion
                 lobjRelationship = OldRowPFL.Item("Relationship")
                 ' Color is written only when mblnPFLColor is set; otherwise DBNull goes to the
                 ' Color column.
-                lobjColor = IIf(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
+                lobjColor = If(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
                 lobjSexID = OldRowPFL.Item("Sex")
                 lobjAge = OldRowPFL.Item("Age")
                 lobjBDay = OldRowPFL.Item("Bmonth")
@@ -254,7 +255,7 @@ Partial Public Class clsConversion
                 lobjO_RID = OldRowPFL.Item("O/R")
                 lobjMFID = OldRowPFL.Item("M/F")
                 lobjFHID = OldRowPFL.Item("F/H")
-                lobjColor = IIf(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
+                lobjColor = If(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
                 lobjFarm = OldRowPFL.Item("Farm#")
 
                 lobjSexID = OldRowPFL.Item("Sex")
@@ -315,7 +316,7 @@ Partial Public Class clsConversion
                 lobjO_RID = OldRowPFL.Item("O/R")
                 lobjMFID = OldRowPFL.Item("M/F")
                 lobjFHID = OldRowPFL.Item("F/H")
-                lobjColor = IIf(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
+                lobjColor = If(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
                 lobjFarm = OldRowPFL.Item("Farm#")
 
                 lobjSexID = OldRowPFL.Item("Sex")
@@ -381,7 +382,7 @@ Partial Public Class clsConversion
                 lobjRelationshipO = OldRowPFL.Item("Relationship")
                 lobjO_RID = OldRowPFL.Item("O/R")
                 lobjMFID = OldRowPFL.Item("M/F")
-                lobjColor = IIf(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
+                lobjColor = If(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
                 lobjFarm = OldRowPFL.Item("Farm#")
                 lobjSexID = OldRowPFL.Item("Sex")
                 lobjAge = OldRowPFL.Item("Age")
@@ -438,7 +439,7 @@ Partial Public Class clsConversion
                 lobjStreet = OldRowPFL.Item("Street#")
                 lobjRelationshipO = OldRowPFL.Item("Relationship")
                 lobjO_RID = OldRowPFL.Item("O/R")
-                lobjColor = IIf(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
+                lobjColor = If(mblnPFLColor, OldRowPFL.Item("Color"), DBNull.Value)
                 lobjFarm = OldRowPFL.Item("Farm#")
 
                 lobjSexID = OldRowPFL.Item("Sex")
@@ -495,6 +496,7 @@ Partial Public Class clsConversion
 
 
             Case Else
+                olecomPFL.Dispose()
                 Return False
 
         End Select
@@ -692,6 +694,8 @@ Partial Public Class clsConversion
             ' and stack trace are not kept.
             Throw New Exception("  [PFL:  PersonalFileID=" & OldRowPFL.Item("PersonalFileID") & "]  " & e.Message & "")
 
+        Finally
+            olecomPFL.Dispose()
         End Try
         Return True
 
