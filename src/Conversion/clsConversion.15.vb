@@ -237,7 +237,7 @@ Namespace Conversion
             ElseIf CBool(Row("Document")) Then
                 Return CBLDoc.DocTypeEnum.dtGenericDocument
             ElseIf CBool(Row("Valuation")) Then
-                Dim NativeName As String = GetEventName(dsEvent, CInt(Row("EventID")))
+                Dim NativeName As String = If(IsDBNull(Row("EventID")), "", GetEventName(dsEvent, CInt(Row("EventID"))))
                 If NativeName = "Valuation" Then
                     Return CBLDoc.DocTypeEnum.dtIrishValuation
                 Else
