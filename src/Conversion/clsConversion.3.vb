@@ -52,8 +52,7 @@ Partial Public Class clsConversion
             commID = New OleDbCommand("SELECT @@IDENTITY", oNewCloozConnect)
 
             ''' Create datareader
-            Dim drAge As OleDbDataReader
-            drAge = OldCloozSelectCommand.ExecuteReader()
+            Using drAge As OleDbDataReader = OldCloozSelectCommand.ExecuteReader()
 
             ''' Declare variables
             Dim bfi As Boolean = True
@@ -101,8 +100,10 @@ Partial Public Class clsConversion
                     transAR.Item(0) = LastID
                 End If
 
+                RowCount += 1
                 RaiseEvent EndRowConvertion(RowCount)
             End While
+            End Using
 
             ''' Run updates of tables in new Clooz database
             NewCloozAdapter.Update(OutputDataSet, st.OutputTableName)
