@@ -98,12 +98,12 @@ Partial Public Class clsConversion
                         sImageFile = IIf(UBound(vTmp) = 0, """" & vTmp(0) & """", """" & vTmp(1) & """")
                     End If
 
-                    If sImageFile.EndsWith("bmp""") Or _
-                        sImageFile.EndsWith("jpg""") Or _
-                        sImageFile.EndsWith("jpeg""") Or _
-                        sImageFile.EndsWith("gif""") Or _
-                        sImageFile.EndsWith("tif""") Or _
-                        sImageFile.EndsWith("tiff""") Then
+                    If sImageFile.ToLower.EndsWith("bmp""") Or _
+                        sImageFile.ToLower.EndsWith("jpg""") Or _
+                        sImageFile.ToLower.EndsWith("jpeg""") Or _
+                        sImageFile.ToLower.EndsWith("gif""") Or _
+                        sImageFile.ToLower.EndsWith("tif""") Or _
+                        sImageFile.ToLower.EndsWith("tiff""") Then
                         sFileType = """Picture"""
                     ElseIf sImageFile.ToLower.StartsWith("""www") Or _
                             sImageFile.ToLower.StartsWith("""http") Then
@@ -117,10 +117,10 @@ Partial Public Class clsConversion
             End If ' If bCensus And bExt3ID Then
 
             Dim theThumbnail As Byte() = Nothing
-            If bThumbnail And sFileType = "Picture" Then
-                If System.IO.File.Exists(sImageFile) Then
+            If bThumbnail And sFileType = """Picture""" Then
+                If System.IO.File.Exists(sImageFile.Trim(""""c)) Then
                     Try
-                        theThumbnail = cDBImage.CreateThumbnailBytes(sImageFile, 100)
+                        theThumbnail = cDBImage.CreateThumbnailBytes(sImageFile.Trim(""""c), 100)
                     Catch ex As Exception
                         RaiseEvent ImageFileError(oRow, iDocumentsRowNumber, "Image file '" & sImageFile & "' is inaccessible or wrong format. Can not create thumbnail.")
                         WriteToLog("Image file '" & sImageFile & "' is inaccessible or wrong format. Can not create thumbnail.", , eTypeLogMessage.Warning)
@@ -131,13 +131,13 @@ Partial Public Class clsConversion
                 End If
             End If
 
-            Dim oDoc_CallNum As Object
-            Dim oDoc_Historic_Name As Object
+            Dim oDoc_CallNum As Object = DBNull.Value
+            Dim oDoc_Historic_Name As Object = DBNull.Value
             Dim sSD, sED As Object
             Dim iStateID As Object
-            Dim iCounty As Integer
-            Dim iTownship As Integer
-            Dim iVillage As Integer
+            Dim iCounty As Integer = 0
+            Dim iTownship As Integer = 0
+            Dim iVillage As Integer = 0
 
             Select Case oType
                 Case CBLDoc.DocTypeEnum.dtUK1841Census, CBLDoc.DocTypeEnum.dtUK1851Census, CBLDoc.DocTypeEnum.dtUK1861Census, _
@@ -303,6 +303,7 @@ Partial Public Class clsConversion
                 oCMD.ExecuteNonQuery()
                 If Not (theThumbnail Is Nothing) Then
                     oCMD.CommandText = "UPDATE tblDocuments SET Thumbnail=[@Thumbnail] Where DocumentID=" & CStr(iDocumentsRowNumber)
+                    oCMD.Parameters.Clear()
                     oCMD.Parameters.Add(New OleDb.OleDbParameter("Thumbnail", theThumbnail))
                     oCMD.ExecuteNonQuery()
                 End If
