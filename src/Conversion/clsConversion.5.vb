@@ -164,7 +164,7 @@ Partial Public Class clsConversion
                         Else
                             objPhotoPath = arrLinkFieldText(1)
                         End If
-                        If objPhotoPath.EndsWith("bmp") Or objPhotoPath.EndsWith("jpg") Or objPhotoPath.EndsWith("gif") Or objPhotoPath.EndsWith("tif") Then
+                        If objPhotoPath.ToLower.EndsWith("bmp") Or objPhotoPath.ToLower.EndsWith("jpg") Or objPhotoPath.ToLower.EndsWith("gif") Or objPhotoPath.ToLower.EndsWith("tif") Then
                             ''bmp, jpg, gif, tiff, tif
                             objPhotoPath = If(UBound(arrLinkFieldText) = 0, arrLinkFieldText(0), arrLinkFieldText(1))
                             objPhotoFileType = "Picture"
@@ -508,7 +508,7 @@ Partial Public Class clsConversion
                     rlPhotoActor.UpdatedBy = ""
                 End If
                 cPhotoObj.Link(CBLDoc.DocTypeEnum.dtPhoto, cImageStruct.PhotoFileID, rlPhotoActor.PersonID)
-                cPhotoObj.ImageDetailUpdate(CBLDoc.DocTypeEnum.dtMap, rlPhotoActor)
+                cPhotoObj.ImageDetailUpdate(CBLDoc.DocTypeEnum.dtPhoto, rlPhotoActor)
             Next
 
             RaiseEvent EndRowConvertion(index)
@@ -542,7 +542,7 @@ Partial Public Class clsConversion
 
         'table data relations
         'Between peoplefilelink and document
-        rlPFL = New DataRelation("rlDocument", dst.Tables("Document").Columns("PersonalFileID"), dst.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        rlPFL = New DataRelation("rlDocument", dst.Tables("Document").Columns("PersonalFileID"), dst.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         dst.Relations.Add(rlPFL)
 
         mblnPFLReference = IsFieldExists(dst.Tables("PeopleFileLink"), "Reference")
