@@ -116,7 +116,7 @@ Partial Public Class clsConversion
                     result = oCommand.ExecuteScalar
                     Dim sStreetText As String
                     sStreetText = ""
-                    If IsDBNull(result) Then
+                    If result Is Nothing OrElse IsDBNull(result) Then
                         sStreetText = ""
                     Else
                         sStreetText = result
@@ -236,9 +236,9 @@ Partial Public Class clsConversion
             .Fill(DS, "PeopleFileLink")
         End With
 
-        ' By default this relation adds constraints. Document.PersonalFileID must be unique, and
-        ' every link's PersonalFileID must exist in Document, or Add throws.
-        Rel = New DataRelation("rlDocument", DS.Tables("Document").Columns("PersonalFileID"), DS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        ' The relation adds no key constraints, so Add does not throw on a repeated Document
+        ' PersonalFileID, and a PeopleFileLink row with no matching Document is passed over.
+        Rel = New DataRelation("rlDocument", DS.Tables("Document").Columns("PersonalFileID"), DS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         DS.Relations.Add(Rel)
         FillCountriesList()
         ' The target is emptied first, so a rerun replaces rows instead of duplicating IDs that
