@@ -218,6 +218,7 @@ Public Class DigitalFilesView
             mPicBox.ClientSize = New Size( _
                 CInt(bmpImage.Width / decDivisor), _
                 CInt(bmpImage.Height / decDivisor))
+            If mPicBox.Image IsNot Nothing Then mPicBox.Image.Dispose()
             mPicBox.Image = bmpImage
 
         Catch ex As Exception
@@ -276,6 +277,7 @@ Public Class DigitalFilesView
                 photoID = CInt(rData("PhotoFileID"))
                 Exit While
             End While
+            rData.Close()
             If photoID < 0 Then
                 ' A new ID is the current maximum plus one.
                 imageItem.PhotoFileID = objImage.MaxDocIDGet + 1
@@ -378,7 +380,8 @@ Public Class DigitalFilesView
             gName = New PhotoLink
             gName.File = CStr(rowReader("File"))
             gName.FileType = CStr(rowReader("FileType"))
-            gName.Description = CStr(rowReader("Description"))
+            gName.Description = CStr(IIf(IsDBNull(rowReader("Description")), "", _
+                rowReader("Description")))
             photolinks.Add(gName)
         End While
 
@@ -555,6 +558,7 @@ Public Class DigitalFilesView
         ' if this was the preferred photo then clear it
         If strFile = prefPath Then
             prefPath = String.Empty
+            If mPicBox.Image IsNot Nothing Then mPicBox.Image.Dispose()
             mPicBox.Image = Nothing
         End If
 
@@ -646,6 +650,11 @@ Public Class DigitalFilesView
             End Try
         Next
 
+        dsDataSet.Tables("tblPhotos").Clear()
+        daPhotos.Fill(dsDataSet.Tables("tblPhotos"))
+        Me.grdDigitalFiles.SetDataBinding(dsDataSet, "tblPhotos")
+        UpdateCount()
+
         If blnError Then
             MessageBox.Show("Error on writing file paths to database: " & vbCrLf & strError, _
                 "Digital Files Error", MessageBoxButtons.OK, _
@@ -680,6 +689,7 @@ Public Class DigitalFilesView
             If strPath = prefPath Then
                 ' reset to none since user clicked again
                 prefPath = ""
+                If mPicBox.Image IsNot Nothing Then mPicBox.Image.Dispose()
                 mPicBox.Image = Nothing
                 Exit Sub
             End If
@@ -845,7 +855,7 @@ Public Class DigitalFilesView
             ' ctrl key = copy
             If (e.KeyState And CtrlMask) = CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf aeffect = DragDropEffects.Copy Or aeffect = DragDropEffects.All Then
+            ElseIf (aeffect And DragDropEffects.Copy) = DragDropEffects.Copy Then
                 e.Effect = DragDropEffects.Copy
             ElseIf aeffect = DragDropEffects.Link Then
                 e.Effect = DragDropEffects.Link
