@@ -66,7 +66,9 @@ Partial Public Class frmEventTransfer
                         End Select
                         ' The edited media record and event are written back to the export.
                         _cSyncExport.ImageRec = ExpMedia
-                        _cSyncExport.Events(0) = ExpEvent
+                        If (_cSyncExport.Events.Count > 0) Then
+                            _cSyncExport.Events(0) = ExpEvent
+                        End If
                     End If
                 Else
                     MessageBox.Show("Unexpected edit type", "Data Edit Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -576,6 +578,7 @@ Partial Public Class frmEventTransfer
             Next
         End If
         fAltID.Close()
+        fAltID.Dispose()
 
     End Sub
 
