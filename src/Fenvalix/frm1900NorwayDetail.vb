@@ -177,8 +177,12 @@ Public Class frm1900NorwayDetail
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
         Try
-            ' The row is written here, before the Closing handler runs its name check. A close
-            ' cancelled there still leaves this update saved.
+            ' The row is not written when a required name is missing. The Closing handler then
+            ' reports it and keeps the dialog open.
+            If (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then
+                mblnValueChange = False
+                Return
+            End If
             mudtFORCensusDetail = FormDataGet()
             Dim clsCensusCrud As New CBLCensus
             Dim lngID As Integer
