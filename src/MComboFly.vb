@@ -80,8 +80,12 @@ Module MComboFly
 
                 ' The separator goes in first and Undo second, both at index 0. That order leaves
                 ' Undo on top with the separator below it.
-                cmsCombo.Items.Insert(0, tsmiSeparator)
-                cmsCombo.Items.Insert(0, tsmiUndo)
+                If cmsCombo.Items.ContainsKey("tsmiUndo") Then
+                    tsmiUndo = CType(cmsCombo.Items.Item("tsmiUndo"), ToolStripMenuItem)
+                Else
+                    cmsCombo.Items.Insert(0, tsmiSeparator)
+                    cmsCombo.Items.Insert(0, tsmiUndo)
+                End If
 
                 If bAdd Then
                     AddHandler tsmiUndo.Click, AddressOf Undo_Handler
@@ -164,6 +168,7 @@ Module MComboFly
         ' attached or removed.
         If (iControlCollection IsNot Nothing) And (iControlCollection.Count > 0) Then
             If bAdd Then
+                RemoveHandler iControlCollection.Item(0).FindForm.KeyUp, AddressOf MCommon.Form_KeyUp
                 AddHandler iControlCollection.Item(0).FindForm.KeyUp, AddressOf MCommon.Form_KeyUp
             Else
                 RemoveHandler iControlCollection.Item(0).FindForm.KeyUp, AddressOf MCommon.Form_KeyUp
@@ -660,8 +665,8 @@ Module MComboFly
             If cbm.NotInList = False And mblnComboInsertUpdate = False Then
                 mintStreetID = CInt(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetID"))
                 mstrStreet = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("Street"))
-                mstrStreetNo = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo"))
-                mstrFormerStreetName = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName"))
+                mstrStreetNo = Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo"))
+                mstrFormerStreetName = Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName"))
 
                 txtStreetNo.Text = mstrStreetNo
                 If txtStreetNo.Enabled = False Then
@@ -717,7 +722,7 @@ Module MComboFly
 
                 mstrStreet = cbm.Text
                 mstrStreetNo = txtStreetNo.Text
-                mstrFormerStreetName = txtFormerStreetName.Text
+                mstrFormerStreetName = If(txtFormerStreetName IsNot Nothing, txtFormerStreetName.Text, "")
 
                 ' The new street's ID is the largest existing StreetID plus one. Example: existing
                 ' IDs 1 to 7 give 8.
@@ -783,23 +788,22 @@ Module MComboFly
             If CType(sender, Object).name = "txtStreetNo" And mblnNewStreet = True Then
                 cbm.Focus()
             Else
-                ' This compares a String with the grid's Object value by late binding. The number
-                ' and the former name are checked and written separately, so editing both causes
-                ' two updates.
-                If txt1.Text <> CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo") Then
+                ' The number and the former name are checked and written separately, so editing
+                ' both causes two updates.
+                If txt1.Text <> Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo")) Then
                     mintStreetID = CInt(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetID"))
                     mstrStreet = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("Street"))
                     mstrStreetNo = txt1.Text
-                    mstrFormerStreetName = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName"))
+                    mstrFormerStreetName = Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName"))
                     StreetManage(StreetModeEnum.smUpdate, mstrStreetNo, mstrStreet, mstrFormerStreetName, mintStreetID)
                 End If
 
                 ' The former-name box is optional on a form.
                 If txt IsNot Nothing Then
-                    If txt.Text <> CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName") Then
+                    If txt.Text <> Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("FormerStreetName")) Then
                         mintStreetID = CInt(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetID"))
                         mstrStreet = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("Street"))
-                        mstrStreetNo = CStr(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo"))
+                        mstrStreetNo = Convert.ToString(CType(cbm.DropDownList, Janus.Windows.GridEX.GridEX).GetValue("StreetNo"))
                         mstrFormerStreetName = txt.Text
                         StreetManage(StreetModeEnum.smUpdate, mstrStreetNo, mstrStreet, mstrFormerStreetName, mintStreetID)
                     End If
@@ -840,6 +844,7 @@ Module MComboFly
         ' The flag stays True for the whole write, and the street handlers skip their work while
         ' it is set.
         mblnComboInsertUpdate = True
+        Try
         Select Case StreetMode
             Case StreetModeEnum.smAdd '<--Add info to table
                 items(0) = StreetNo
@@ -880,7 +885,9 @@ Module MComboFly
                 cboStreetID = CInt(StreetID)
 
         End Select
-        mblnComboInsertUpdate = False
+        Finally
+            mblnComboInsertUpdate = False
+        End Try
         Return cboStreetID
     End Function
 #Region "COntext Menu Handlers"
