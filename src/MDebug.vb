@@ -20,6 +20,7 @@ Module MDebug
                 col = Microsoft.VisualBasic.Left(col, ColWidth)
                 s += col.PadRight(ColWidth)
             Next
+            System.Diagnostics.Debug.WriteLine(s)
             s = ""
             For Each DataRow In DataTable.Rows
                 For Each DataColumn In DataTable.Columns
@@ -46,6 +47,7 @@ Module MDebug
                     d = Microsoft.VisualBasic.Left(d, ColWidth)
                     c += d.PadRight(ColWidth)
                 Next
+                System.Diagnostics.Debug.WriteLine(c)
                 c = ""
             Next
         Next
