@@ -401,7 +401,7 @@ Module MDelete
             phototype = rw.Item("FileType")
 
             If phototype = "Website" Then
-                phid = 1
+                phid = -1
             Else
                 ' A null PhotoFileID becomes -1, which RemovePhotoid takes as link-only: it drops
                 ' the link and never looks at a photo file.
