@@ -216,18 +216,23 @@ Public Module MGEDCommon
                             _FoundVers = False
                         Else  'End of record but nothing found in Head so err on the side of caution
                             If _foundIndi Then                                      'stop record is Individual 
+                                gReader.Close()
                                 Return ReturnValue
                             End If
                             If _foundFam Then
+                                gReader.Close()
                                 Return ReturnValue
                             End If
                             If _foundSourRec Then
+                                gReader.Close()
                                 Return ReturnValue
                             End If
                             If _foundRepo Then
+                                gReader.Close()
                                 Return ReturnValue
                             End If
                             If _FoundPlac Then
+                                gReader.Close()
                                 Return ReturnValue
                             End If
                         End If
