@@ -245,9 +245,9 @@ Module MSettings
         If Settings.ContainsKey(CONFIG_IMP_GUID) Then
             dr(CONFIG_COL_VALUE) = Settings.Item(CONFIG_IMP_GUID)
         Else
-            ' The new GUID is written to the file only. Settings is not updated, so the key stays
-            ' absent in memory and each save before the next SettingsGet writes a different GUID.
-            dr(CONFIG_COL_VALUE) = Guid.NewGuid
+            ' The new GUID is also stored in Settings, so later saves write the same GUID.
+            Settings.Item(CONFIG_IMP_GUID) = Guid.NewGuid.ToString
+            dr(CONFIG_COL_VALUE) = Settings.Item(CONFIG_IMP_GUID)
         End If
         dtAllSettings.Rows.Add(dr)
 
@@ -868,8 +868,8 @@ Module MSettings
         If ghtSettings.ContainsKey(CONFIG_VERSION) Then
             ' Only a stored version below CURRENT_CONFIG_VERSION resets the layouts. An equal or
             ' higher value exits and keeps them. Values read from the file are strings and the
-            ' constant is a string, so the comparison is between strings.
-            If ghtSettings.Item(CONFIG_VERSION) < CURRENT_CONFIG_VERSION Then
+            ' constant is a string, so both are converted to numbers before they are compared.
+            If Val(ghtSettings.Item(CONFIG_VERSION)) < Val(CURRENT_CONFIG_VERSION) Then
                 ' The new version has to be in the table before ResetGridConfig runs, because the
                 ' reset saves the table. The saved file then carries the new version, and the next
                 ' start skips the reset.
