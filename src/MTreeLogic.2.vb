@@ -345,9 +345,9 @@ Partial Module MTreeLogic
             cTR.Column3 = CType(IIf(IsDBNull(dvRow.Item("ED")), "", dvRow.Item("ED")), String)
 
             sSearchText = CType(IIf(IsDBNull(dvRow.Item("Description")), "", dvRow.Item("Description")), String)
-            ' Text of 254 characters or more is cut to its first 252; a text of exactly 253
+            ' Text of 254 characters or more is cut to its first 253; a text of exactly 253
             ' characters is kept whole.
-            If sSearchText.Length > 253 Then sSearchText = sSearchText.Substring(0, 252)
+            If sSearchText.Length > 253 Then sSearchText = sSearchText.Substring(0, 253)
             cTR.Column4 = sSearchText
         Next
     End Sub
