@@ -41,7 +41,7 @@ Partial Friend Module MTreeLogic
         alParams.Add(prDocID)
         prSyncFileID = New OleDb.OleDbParameter("FileID", intSyncFileID)
         alParams.Add(prSyncFileID)
-        prSyncType = New OleDb.OleDbParameter("@CloozRecType", cDB_Sync.eSyncRecType.Person)
+        prSyncType = New OleDb.OleDbParameter("@CloozRecType", cDB_Sync.eSyncRecType.Source)
         alParams.Add(prSyncType)
 
         ' Table 0 of the result is assumed to exist; everything below reads from it.
