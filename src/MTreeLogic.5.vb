@@ -123,7 +123,6 @@ Partial Module MTreeLogic
 							Dim Temp As String
 							Temp = IIf(IsDBNull(DataFromDataView("Event")), "", DataFromDataView("Event"))
 							newText.Append(Temp)
-							newText.Append(" ")
 							Dim Temp2 As String
 							Temp2 = IIf(IsDBNull(DataFromDataView("Subject")), "", DataFromDataView("Subject"))
 							If Not String.IsNullOrEmpty(Temp2) Then
