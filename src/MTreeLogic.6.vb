@@ -260,7 +260,7 @@ Partial Module MTreeLogic
         ' input param could be the DocTypeID - but would require a database call (inefficiency)
         ' Returns only the Document Type eg "1841 UK Census" - no detailing the schedules
 
-        Dim iType As CBLDoc.DocTypeEnum = CInt(dvrow.Item("DocumentTypeID"))
+        Dim iType As CBLDoc.DocTypeEnum = CInt(IIf(IsDBNull(dvrow.Item("DocumentTypeID")), 0, dvrow.Item("DocumentTypeID")))
         ' DT is read separately below with a DBNull guard. That is the value used for every lookup
         ' and case.
         Dim DT As CBLDoc.DocTypeEnum
