@@ -113,7 +113,7 @@ Partial Module MTreeLogic
                     Case "colMain1" : sSortStr.Append("PersonID")
                     Case "colMain2" : sSortStr.Append("Surname" & sSortdir & ", Given" & sSortdir & ", SortBirth" & sSortdir & ", SortDeath")
                     Case "colMain3" : sSortStr.Append("AltSurnames")
-                    Case "colMain4" : sSortStr.Append("SortBirth, SortMarriage, SortDeath")
+                    Case "colMain4" : sSortStr.Append("SortBirth" & sSortdir & ", SortMarriage" & sSortdir & ", SortDeath")
                     Case "colAlternatePersonID" : sSortStr.Append("AlternatePersonID")
                     Case "colSyncID" : sSortStr.Append("SyncID")
                     Case "colSyncID2" : sSortStr.Append("SyncID2")
@@ -267,13 +267,13 @@ Partial Module MTreeLogic
                     End If
                     Select Case crit(i)
                         Case CriteriaType.cEqual
-                            critstr(i) = String.Format("'{0}'", critstr(i).Trim)
+                            critstr(i) = String.Format("'{0}'", critstr(i).Trim.Replace("'", "''"))
                         Case CriteriaType.cContains
                             ' For example, Contains Smith becomes '*Smith*' and BeginsWith Smith
                             ' becomes 'Smith*'. Both are compared with LIKE.
-                            critstr(i) = String.Format("'*{0}*'", critstr(i).Trim)
+                            critstr(i) = String.Format("'*{0}*'", critstr(i).Trim.Replace("'", "''"))
                         Case CriteriaType.cBeginsWith
-                            critstr(i) = String.Format("'{0}*'", critstr(i).Trim)
+                            critstr(i) = String.Format("'{0}*'", critstr(i).Trim.Replace("'", "''"))
                     End Select
             End Select
         Next
