@@ -91,7 +91,7 @@ Public Class PhotoLinkCollection
     Default Public Property Item(ByVal index As Integer) As PhotoLink
         Get
             If List IsNot Nothing Then
-                If List.Count >= index - 1 Then
+                If index >= 0 AndAlso index < List.Count Then
                     Return CType(List(index), PhotoLink)
                 End If
             End If
