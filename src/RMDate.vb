@@ -69,6 +69,7 @@ Public Class RMDate
 			FormatedDate = dateStrBuilder()
 		Else
 			dateParser(datestr)
+			dateEncoder()
 			FormatedDate = dateStrBuilder()
 		End If
 
@@ -433,6 +434,10 @@ Public Class RMDate
 			Return False
 		End If
 
+		If start > iend Then
+			Return False
+		End If
+
 		If TestForNumber(words(start), ddd) = True Then ' starts with number 
 			If iend >= start + 1 Then ' at least two words remain
 				result = TestForMonth(words(start + 1))
@@ -441,8 +446,8 @@ Public Class RMDate
 					If TestForNumber(words(start + 1), result) = True Then ' test for (24 12 1532)
 						If iend = start + 2 Then
 							If TestForNumber(words(iend), yyyy) = True Then
-								day = result
-								month = ddd
+								day = ddd
+								month = result
 								year = yyyy
 								Return True
 							Else
@@ -535,9 +540,9 @@ Public Class RMDate
 		' Separators are padded with spaces so they split into words of their own. The loop
 		' below then collapses doubled spaces, so splitting makes no empty words from them.
 		datestring = datestring.Replace("-", " - ")
-		datestring = datestring.Replace("and", " and ")
-		datestring = datestring.Replace("to", " to ")
-		datestring = datestring.Replace("or", " or ")
+		datestring = System.Text.RegularExpressions.Regex.Replace(datestring, "(?<![a-z])and(?![a-z])", " and ")
+		datestring = System.Text.RegularExpressions.Regex.Replace(datestring, "(?<![a-z])to(?![a-z])", " to ")
+		datestring = System.Text.RegularExpressions.Regex.Replace(datestring, "(?<![a-z])or(?![a-z])", " or ")
 		datestring = datestring.Replace(",", " ")
 		While datestring.Contains("  ")
 			datestring = datestring.Replace("  ", " ")
@@ -550,9 +555,12 @@ Public Class RMDate
 		Words = ParseStr(datestring)
 
 		Dim seppos As Integer = TestForSeparator(Words)
+		' A leading "to" is the modifier, not a separator.
+		If seppos = 0 Then seppos = -1
 		Dim startpos As Integer = 0
 		If Not seppos = -1 Then
 			_separator = Words(seppos)
+			_intervalseparator = " " & _separator & " "
 		End If
 
 		_modifier1 = TestForModifier(Words(0))
@@ -570,7 +578,7 @@ Public Class RMDate
 		' Both modifiers are tested on the same first word. If either matches, the date itself
 		' starts at the second word.
 		_modifier2 = TestForModifier2(Words(0))
-		If String.IsNullOrEmpty(_modifier1) And String.IsNullOrEmpty(_modifier2) Then
+		If String.IsNullOrEmpty(TestForModifier(Words(0))) And String.IsNullOrEmpty(_modifier2) Then
 			startpos = 0
 		Else
 			startpos += 1
@@ -606,9 +614,8 @@ Public Class RMDate
 			Return
 		End If
 
-		' When there is no separator, seppos is -1, so this branch still runs. The whole word
-		' list is then extracted again into the second-date fields.
-		If seppos < Words.Length Then
+		' When there is no separator, seppos is -1, so there is no second date to extract.
+		If seppos >= 0 And seppos < Words.Length Then
 			startpos2 = seppos + 1
 			iend = Words.Length - 1
 		Else
