@@ -42,7 +42,7 @@ Public Class cAQDataAccess
 
         Target = CStr(4)
         IncGedcom551 = False
-        MyBase.ExportPerson(udtPerson, update)
+        ExportPerson = MyBase.ExportPerson(udtPerson, update)
 
     End Function
 End Class
