@@ -371,6 +371,7 @@ Partial Public Class cCloozDataAccess
                         fr.MaidenNameID = CInt(SetID(transGiven, fr.MaidenNameID, "Name (maiden)"))
                         fr.ParishID = CInt(SetID(transParish, fr.ParishID, "Parish"))
                         fr.NationalityID = CInt(SetID(transNationality, fr.NationalityID, "Nationality"))
+                        fr.RelationID = CInt(SetID(transRelation, CInt(IIf(IsDBNull(fr.RelationID), 0, fr.RelationID)), "Relationship"))
 
                         'Save record updates
                         '------------------------------------------------------
