@@ -131,7 +131,7 @@ Partial Public Class cCloozDataAccess
 
                 Dim cmd As OleDb.OleDbCommand = conMain.CreateCommand()
                 cmd.CommandText = String.Format("SELECT * FROM tblAR WHERE IDAR={0}", src.IDAR)
-                Dim objrdr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+                Using objrdr As OleDb.OleDbDataReader = cmd.ExecuteReader()
 
                 src.tRepository = ""
                 ' If several tblAR rows match, the last AddrName read is kept. If none match,
@@ -139,7 +139,7 @@ Partial Public Class cCloozDataAccess
                 While objrdr.Read()
                     src.tRepository = objrdr("AddrName")
                 End While
-                objrdr.Close()
+                End Using
 
                 src.tPublisher = ""
 
