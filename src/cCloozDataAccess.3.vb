@@ -102,8 +102,6 @@ Partial Public Class cCloozDataAccess
                 ' and a value that cannot convert throws into the Catch below.
                 lngID = IIf(IsDBNull(rdr.Item("CityID")), 0, rdr.Item("CityID"))
                 strList = IIf(IsDBNull(rdr.Item("City")), "", rdr.Item("City"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         ' A blank or whitespace-only name maps the old ID to 0 instead of adding
@@ -191,8 +189,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("CountryID")), 0, rdr.Item("CountryID"))
                 strList = IIf(IsDBNull(rdr.Item("Country")), "", rdr.Item("Country"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transCountry.Add(lngID, 0)
@@ -256,8 +252,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("CountyID")), 0, rdr.Item("CountyID"))
                 strList = IIf(IsDBNull(rdr.Item("County")), "", rdr.Item("County"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transCounty.Add(lngID, 0)
@@ -313,8 +307,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("DistrictID")), 0, rdr.Item("DistrictID"))
                 strList = IIf(IsDBNull(rdr.Item("District")), "", rdr.Item("District"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transDistrict.Add(lngID, 0)
@@ -370,8 +362,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("EstablishmentID")), 0, rdr.Item("EstablishmentID"))
                 strList = IIf(IsDBNull(rdr.Item("Establishment")), "", rdr.Item("Establishment"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transEstab.Add(lngID, 0)
@@ -428,8 +418,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("FarmID")), 0, rdr.Item("FarmID"))
                 strList = IIf(IsDBNull(rdr.Item("Farm")), "", rdr.Item("Farm"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transFarm.Add(lngID, 0)
@@ -486,8 +474,6 @@ Partial Public Class cCloozDataAccess
                 ' Given names are read from the AlternateGiven column, and matching uses that same
                 ' column in the target.
                 strList = IIf(IsDBNull(rdr.Item("AlternateGiven")), "", rdr.Item("AlternateGiven"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transGiven.Add(lngID, 0)
@@ -545,8 +531,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("NameID")), 0, rdr.Item("NameID"))
                 strList = IIf(IsDBNull(rdr.Item("Name")), "", rdr.Item("Name"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transName.Add(lngID, 0)
@@ -603,8 +587,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("NationalityID")), 0, rdr.Item("NationalityID"))
                 strList = IIf(IsDBNull(rdr.Item("Nationality")), "", rdr.Item("Nationality"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transNationality.Add(lngID, 0)
@@ -661,8 +643,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("OccupationID")), 0, rdr.Item("OccupationID"))
                 strList = IIf(IsDBNull(rdr.Item("Occupation")), "", rdr.Item("Occupation"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transOccupation.Add(lngID, 0)
@@ -722,8 +702,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("ParishID")), 0, rdr.Item("ParishID"))
                 strList = IIf(IsDBNull(rdr.Item("Parish")), "", rdr.Item("Parish"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transParish.Add(lngID, 0)
@@ -779,8 +757,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("PlaceID")), 0, rdr.Item("PlaceID"))
                 strList = IIf(IsDBNull(rdr.Item("Place")), "", rdr.Item("Place"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transPlace.Add(lngID, 0)
@@ -836,8 +812,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("ReligionID")), 0, rdr.Item("ReligionID"))
                 strList = IIf(IsDBNull(rdr.Item("Religion")), "", rdr.Item("Religion"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transReligion.Add(lngID, 0)
@@ -893,8 +867,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("RelationID")), 0, rdr.Item("RelationID"))
                 strList = IIf(IsDBNull(rdr.Item("Relation")), "", rdr.Item("Relation"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transRelation.Add(lngID, 0)
@@ -953,8 +925,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("RoleID")), 0, rdr.Item("RoleID"))
                 strList = IIf(IsDBNull(rdr.Item("Role")), "", rdr.Item("Role"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transRole.Add(lngID, 0)
@@ -1010,8 +980,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("StateID")), 0, rdr.Item("StateID"))
                 strList = IIf(IsDBNull(rdr.Item("State")), "", rdr.Item("State"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transState.Add(lngID, 0)
@@ -1068,8 +1036,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("StreetID")), 0, rdr.Item("StreetID"))
                 strList = IIf(IsDBNull(rdr.Item("Street")), "", rdr.Item("Street"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 ' Street number and former street name are read before the ID test, so a null in
                 ' either becomes "". Matching below uses only the Street column, so two source
                 ' streets with the same name but different numbers match the same target row.
@@ -1132,8 +1098,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("SubjectID")), 0, rdr.Item("SubjectID"))
                 strList = IIf(IsDBNull(rdr.Item("Subject")), "", rdr.Item("Subject"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transSubject.Add(lngID, 0)
@@ -1189,8 +1153,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("SurnameID")), 0, rdr.Item("SurnameID"))
                 strList = IIf(IsDBNull(rdr.Item("Surname")), "", rdr.Item("Surname"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transSurname.Add(lngID, 0)
@@ -1247,8 +1209,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("TownshipID")), 0, rdr.Item("TownshipID"))
                 strList = IIf(IsDBNull(rdr.Item("Township")), "", rdr.Item("Township"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transTownship.Add(lngID, 0)
@@ -1304,8 +1264,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("VillageID")), 0, rdr.Item("VillageID"))
                 strList = IIf(IsDBNull(rdr.Item("Village")), "", rdr.Item("Village"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transVillage.Add(lngID, 0)
@@ -1362,8 +1320,6 @@ Partial Public Class cCloozDataAccess
                 ' Item types use a key column named ID, in the source and in MaxIDGet below.
                 lngID = IIf(IsDBNull(rdr.Item("ID")), 0, rdr.Item("ID"))
                 strList = IIf(IsDBNull(rdr.Item("ItemType")), "", rdr.Item("ItemType"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     If String.IsNullOrEmpty(strList.Trim) Then
                         transItemType.Add(lngID, 0)
@@ -1399,7 +1355,7 @@ Partial Public Class cCloozDataAccess
         WriteToLog(String.Format("ItemType list transfer completed. Records Processed: {0}, including {1} matches and {2} additions", lngRecords, lngRecordsMatched, lngRecordsAdded), "", MCommon.eTypeLogMessage.Information)
 
         ' Fire progress event
-        RaiseEvent PeopleRowConverted(11)
+        RaiseEvent PeopleRowConverted(20)
 
 
         ' Media Types
@@ -1420,8 +1376,6 @@ Partial Public Class cCloozDataAccess
                 ' Media types also use a key column named ID.
                 lngID = IIf(IsDBNull(rdr.Item("ID")), 0, rdr.Item("ID"))
                 strList = IIf(IsDBNull(rdr.Item("MediaType")), "", rdr.Item("MediaType"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     ' Here only a truly empty string maps to 0. A name made only of spaces goes on
                     ' to matching and can be added, unlike the lists above, which trim before
@@ -1460,7 +1414,7 @@ Partial Public Class cCloozDataAccess
         WriteToLog(String.Format("MediaType list transfer completed. Records Processed: {0}, including {1} matches and {2} additions", lngRecords, lngRecordsMatched, lngRecordsAdded), "", MCommon.eTypeLogMessage.Information)
 
         ' Fire progress event
-        RaiseEvent PeopleRowConverted(11)
+        RaiseEvent PeopleRowConverted(20)
 
         ' Building Types
         cmd.CommandText = "SELECT * FROM tblType"
@@ -1480,8 +1434,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("TypeID")), 0, rdr.Item("TypeID"))
                 strList = IIf(IsDBNull(rdr.Item("Type")), "", rdr.Item("Type"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     ' As with media types, only an empty string counts as blank. A whitespace-only
                     ' type is matched or added.
@@ -1519,7 +1471,7 @@ Partial Public Class cCloozDataAccess
         WriteToLog(String.Format("Building Type list transfer completed. Records Processed: {0}, including {1} matches and {2} additions", lngRecords, lngRecordsMatched, lngRecordsAdded), "", MCommon.eTypeLogMessage.Information)
 
         ' Fire progress event
-        RaiseEvent PeopleRowConverted(11)
+        RaiseEvent PeopleRowConverted(20)
 
         ' Events
         cmd.CommandText = "SELECT * FROM tblET"
@@ -1539,8 +1491,6 @@ Partial Public Class cCloozDataAccess
                 lngRecords = lngRecords + 1
                 lngID = IIf(IsDBNull(rdr.Item("IDET")), 0, rdr.Item("IDET"))
                 strList = IIf(IsDBNull(rdr.Item("EventType")), "", rdr.Item("EventType"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     ' Only an empty event type maps to 0. Whitespace-only text is treated as a
                     ' real entry.
@@ -1603,8 +1553,6 @@ Partial Public Class cCloozDataAccess
             Try
                 lngID = IIf(IsDBNull(rdr.Item("IDLR")), 0, rdr.Item("IDLR"))
                 strList = IIf(IsDBNull(rdr.Item("Location")), "", rdr.Item("Location"))
-                ' Check for double quotes
-                If strList.IndexOf(Chr(34)) > -1 Then strList = strList.Replace("""", """""")
                 If lngID > 0 Then
                     ' Only an empty location maps to 0. Whitespace-only text goes on to matching.
                     If String.IsNullOrEmpty(strList) Then
