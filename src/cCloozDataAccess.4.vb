@@ -85,7 +85,6 @@ Partial Public Class cCloozDataAccess
         transPeople.Add(-1, -1)
         Do While rst.Read
             Try
-                iMax += 1
                 id = rst("PersonID")
                 ' The next ID is read again for every row, because each PersonAdd raises the table
                 ' maximum. For example, a maximum of 250 gives 251. If the add fails, the next row
