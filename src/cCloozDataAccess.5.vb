@@ -110,8 +110,8 @@ Partial Public Class cCloozDataAccess
                     .FilingRef = CStr(IIf(IsDBNull(rdr("FilingRef")), "", rdr("FilingRef")))
                     .SrcCallNum = CStr(IIf(IsDBNull(rdr("SrcCallNum")), "", rdr("SrcCallNum")))
                     .SrcCallNum = CStr(IIf(IsDBNull(rdr("SrcCallNum")), "", rdr("SrcCallNum")))
-                    .MediaTypeID = SetID(transRepos, IIf(IsDBNull(rdr("MediaTypeID")), 0, rdr("MediaTypeID")), "Repositories")
-                    .ItemTypeID = SetID(transRepos, IIf(IsDBNull(rdr("ItemTypeID")), 0, rdr("ItemTypeID")), "Repositories")
+                    .MediaTypeID = SetID(transMediaType, IIf(IsDBNull(rdr("MediaTypeID")), 0, rdr("MediaTypeID")), "MediaType")
+                    .ItemTypeID = SetID(transItemType, IIf(IsDBNull(rdr("ItemTypeID")), 0, rdr("ItemTypeID")), "ItemType")
 
                     ' A missing editor becomes the current user. UpdateDate is then set to
                     ' today even if the row had its own date.
