@@ -25,6 +25,7 @@ Partial Public Class cCloozDataAccess
         'get all records
         cmdTest.CommandText = "SELECT * FROM tblBusiness"
         drnTest = cmdTest.ExecuteReader
+        Try
 
         'first insert fake null record:
         transBusiness.Add(0, 0)
@@ -78,7 +79,10 @@ Partial Public Class cCloozDataAccess
             End Try
         End While
 
-        drnTest.Close()
+        Finally
+            drnTest.Close()
+            cmdTest.Dispose()
+        End Try
         WriteToLog(String.Format("Business transfer completed. Records added: {0}", lngTable), "", MCommon.eTypeLogMessage.Information)
         ' This reports the table's row count, not the records added.
         RaiseEvent PeopleEnd(lngMax)
