@@ -115,10 +115,9 @@ Partial Public Class cCloozDataAccess
                         backBiz.CountyID = SetID(transCounty, 0 & drLinks("CountyID"), "County")
                         backBiz.CountryID = SetID(transCountry, 0 & drLinks("CountryID"), "Country")
                         backBiz.Street = "" & drLinks("Street#")
-                        ' A direct lookup: a StreetID missing from transStreet throws, the outer
-                        ' Catch logs the row as an error, and no business detail is written even
-                        ' though the link already exists.
-                        backBiz.StreetID = transStreet.Item(0 & drLinks("StreetID"))
+                        ' A null or unmapped StreetID is resolved through SetID, as in the
+                        ' building branch.
+                        backBiz.StreetID = SetID(transStreet, 0 & drLinks("StreetID"), "Street")
                         backBiz.Year = "" & drLinks("Year")
                         backBiz.MonthID = 0 & drLinks("MonthID")
                         backBiz.Day = "" & drLinks("Day")
@@ -142,11 +141,12 @@ Partial Public Class cCloozDataAccess
                         backBiz.TaxOther2 = "" & drLinks("TaxOther2")
                         backBiz.TaxOther3 = "" & drLinks("TaxOther3")
                         backBiz.TaxTotal = "" & drLinks("TaxTotal")
+                        backBiz.UpdateDate = IIf(IsDBNull(drLinks("UpdateDate")), MCommon.GetDefDate(), drLinks("UpdateDate"))
                         backBiz.UpdatedBy = "" & drLinks("UpdatedBy")
-                        ' As with StreetID, an unmapped SurnameID or GivenID throws and sends the
-                        ' whole row to the outer Catch.
-                        backBiz.SurnameID = transSurname.Item(0 & drLinks("SurnameID"))
-                        backBiz.GivenID = transGiven.Item(0 & drLinks("GivenID"))
+                        ' As with StreetID, a null or unmapped SurnameID or GivenID is resolved
+                        ' through SetID.
+                        backBiz.SurnameID = SetID(transSurname, 0 & drLinks("SurnameID"), "Surname")
+                        backBiz.GivenID = SetID(transGiven, 0 & drLinks("GivenID"), "Given")
                         backBiz.LineNo = "" & drLinks("LineNo")
                         backBiz.AptSuite = "" & drLinks("AptSuite")
                         backBiz.O_R = "" & drLinks("O_R")
