@@ -183,7 +183,7 @@ Partial Public Class cCloozDataAccess
             Return False
         End If
 
-        strFilePath = filepath
+        If conMain.State = ConnectionState.Closed Then strFilePath = filepath
         mAllowSharedEvents = False
 
         ' Open always marks the file as Clooz and turns shared events off, even when the
@@ -248,6 +248,7 @@ Partial Public Class cCloozDataAccess
                     Return False
                 End If
             Catch ex As Exception
+                conMain.Close()
                 Throw ex
             End Try
             Return True
