@@ -36,6 +36,7 @@ Public Class cDBImage
             myThumb = myImage.GetThumbnailImage(Width, Height, New Image.GetThumbnailImageAbort(AddressOf ThumbNailAbort), Nothing)
 
         Catch ex As Exception
+            If myImage IsNot Nothing Then myImage.Dispose()
             ' On any failure the user sees a message and the caller gets Nothing.
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
@@ -73,7 +74,9 @@ Public Class cDBImage
         Try
 
             ' Copying into a new Bitmap keeps the image usable without the source stream.
-            myImage = New Bitmap(Bitmap.FromStream(New MemoryStream(BitmapBytes)))
+            Using srcImage As Image = Bitmap.FromStream(New MemoryStream(BitmapBytes))
+                myImage = New Bitmap(srcImage)
+            End Using
             Width = myImage.Width
             Realtion = myImage.Height / myImage.Width
             Width = Height / Realtion
@@ -81,6 +84,7 @@ Public Class cDBImage
             myThumb = myImage.GetThumbnailImage(Width, Height, New Image.GetThumbnailImageAbort(AddressOf ThumbNailAbort), Nothing)
 
         Catch ex As Exception
+            If myImage IsNot Nothing Then myImage.Dispose()
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                                            ex.TargetSite.Name & vbCrLf & _
