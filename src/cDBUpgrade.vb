@@ -61,8 +61,8 @@ Public Class cDBUpgrade
 
     ''' <summary>
     ''' This creates a table with one column, named after the enum value. A ColumnSize of -1 leaves
-    ''' out the size, so TEXT with size 50 gives "TEXT(50)". Unlike AddColumn, AUTONUMBER is passed
-    ''' through unchanged.
+    ''' out the size, so TEXT with size 50 gives "TEXT(50)". Like AddColumn, it rewrites AUTONUMBER
+    ''' as AUTOINCREMENT.
     ''' </summary>
     Public Sub AddTable(ByVal TableName As String, ByVal ColumnName As String, ByVal ColumnType As ColumnType, Optional ByVal ColumnSize As Integer = -1, Optional ByVal ColumnNullable As Boolean = True)
         Dim ColumnDefine As String
@@ -79,6 +79,7 @@ Public Class cDBUpgrade
         Else
             Nullable = "NOT NULL"
         End If
+        ColumnDefine = ColumnDefine.Replace("AUTONUMBER", "AUTOINCREMENT")
         SQLStmt = "CREATE TABLE [" & TableName & "]([" & ColumnName & "] " & ColumnDefine & " " & Nullable & ");"
         cmd = mconUpgrade.CreateCommand
         cmd.CommandText = SQLStmt
@@ -146,7 +147,7 @@ Public Class cDBUpgrade
         Else
             ColumnDefine = ColumnType.ToString
         End If
-        ' Only this helper rewrites AUTONUMBER as AUTOINCREMENT in the column definition.
+        ' This helper, like AddTable, rewrites AUTONUMBER as AUTOINCREMENT in the column definition.
         ColumnDefine = ColumnDefine.Replace("AUTONUMBER", "AUTOINCREMENT")
         If ColumnNullable Then
             Nullable = "NULL"
@@ -285,7 +286,7 @@ Public Class cDBUpgrade
                                     "tblPeopleFileLinkUSCensus_F"}
         Dim strTable As String
         Dim cmd, cmdParam As OleDb.OleDbCommand
-        Dim datordr As OleDb.OleDbDataReader
+        Dim datordr As OleDb.OleDbDataReader = Nothing
         Dim intProgress As Integer
         Dim ds As New DataSet
         Dim dapter As OleDb.OleDbDataAdapter
@@ -350,6 +351,7 @@ Public Class cDBUpgrade
             Next
         Catch ex As Exception
             WriteToLog("Error building persona name lists (for other surname field)", ex.Message, eTypeLogMessage.Error, emode)
+            If datordr IsNot Nothing AndAlso Not datordr.IsClosed Then datordr.Close()
             RaiseEvent EndInitialization()
             Return False
         End Try
@@ -891,6 +893,7 @@ Public Class cDBUpgrade
         Dim imgstruct As CBLImage.ImageStruct
         Dim img As New CBLImage
         Dim pid As Integer = -1
+        Dim odr As OleDb.OleDbDataReader = Nothing
         If String.IsNullOrEmpty(Path) Then
             Exit Sub
         End If
@@ -902,7 +905,7 @@ Public Class cDBUpgrade
             If Path.Contains("""") Then Path = Path.Replace("""", "")
             Dim cmd As OleDb.OleDbCommand = MCommon.gclsDAClooz.Connection.CreateCommand
             cmd.CommandText = "SELECT PhotoFileID FROM tblPhotoFiles WHERE File= """ & Path & """"
-            Dim odr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            odr = cmd.ExecuteReader
             ' Only the first matching PhotoFile is used. A file already in tblPhotoFiles gets only
             ' a new link, not a second PhotoFile row.
             While odr.Read
@@ -935,6 +938,7 @@ Public Class cDBUpgrade
                         ftype = "Document"
                     End If
                 End If
+                imgstruct.FileType = ftype
 
                 'Is the file a picture? If so create a thumbnail. If not go no further
                 If ftype = "Picture" Or ftype = "Document" Then
@@ -970,6 +974,7 @@ Public Class cDBUpgrade
                     svctyp = "Source"
             End Select
             WriteToLog(String.Format("Error moving attached file: {0}  ({1} ID: {2})", Path, svctyp, refId), ex.Message, eTypeLogMessage.Error, eTypeOperation.Upgrade)
+            If odr IsNot Nothing AndAlso Not odr.IsClosed Then odr.Close()
 
         End Try
 
