@@ -98,8 +98,8 @@ Public Class cDB_Sync
                     rtnfile.FileID = IIf(IsDBNull(.Item("FileID")), 0, .Item("FileID"))
                     rtnfile.SyncFilePath = IIf(IsDBNull(.Item("SyncFilePath")), "", .Item("SyncFilePath"))
                     rtnfile.SyncFileType = IIf(IsDBNull(.Item("SyncFileType")), 0, .Item("SyncFileType"))
-                    ' Keeps the stored time of day. The by-path overload drops it, so the same row
-                    ' can give different UpdateDate values depending on which overload read it.
+                    ' Keeps the stored time of day. The by-path overload keeps it too, so the same
+                    ' row gives the same UpdateDate whichever overload read it.
                     rtnfile.UpdateDate = IIf(IsDBNull(.Item("UpdateDate")), GetDefDate, .Item("UpdateDate"))
                     rtnfile.UpdatedBy = IIf(IsDBNull(.Item("UpdatedBy")), "", .Item("UpdatedBy"))
                 End With
@@ -133,9 +133,9 @@ Public Class cDB_Sync
                     rtnfile.FileID = IIf(IsDBNull(.Item("FileID")), 0, .Item("FileID"))
                     rtnfile.SyncFilePath = IIf(IsDBNull(.Item("SyncFilePath")), "", .Item("SyncFilePath"))
                     rtnfile.SyncFileType = IIf(IsDBNull(.Item("SyncFileType")), 0, .Item("SyncFileType"))
-                    ' Only the date part is kept, so a stored value with a time, such as 14:30 on
-                    ' some day, comes back as midnight of that day.
-                    rtnfile.UpdateDate = CDate(IIf(IsDBNull(.Item("UpdateDate")), GetDefDate, .Item("UpdateDate"))).Date
+                    ' The stored time of day is kept, so a stored value such as 14:30 on some day
+                    ' comes back as 14:30 on that day.
+                    rtnfile.UpdateDate = CDate(IIf(IsDBNull(.Item("UpdateDate")), GetDefDate, .Item("UpdateDate")))
                     rtnfile.UpdatedBy = IIf(IsDBNull(.Item("UpdatedBy")), "", .Item("UpdatedBy"))
                 End With
                 Return rtnfile
