@@ -263,6 +263,9 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
 
         Dim fsGEDCOM As New System.IO.FileStream(FilePath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 4096, IO.FileOptions.SequentialScan)
         Dim srGEDCOM As New System.IO.StreamReader(fsGEDCOM)
+        Dim fsCloozGEDCOM As System.IO.FileStream = Nothing
+        Dim swCloozGEDCOM As System.IO.StreamWriter = Nothing
+        Try
 
         'Check that The record's XREF is less than or equal to current Max
         'So We can Determine if this is a new record or Modified record
@@ -381,9 +384,9 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
         ' FileMode.Create overwrites a file from an earlier run in the same minute.
         Dim newCloozFilePath As String = FilePath.Substring(0, FilePath.Length - 4) & "-Clooz" & System.DateTime.Now.ToString("yyyy-MMdd-HHmm") & ".ged"
 
-        Dim fsCloozGEDCOM As New System.IO.FileStream(newCloozFilePath, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.Write)
+        fsCloozGEDCOM = New System.IO.FileStream(newCloozFilePath, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.Write)
 
-        Dim swCloozGEDCOM As New System.IO.StreamWriter(fsCloozGEDCOM, writeencoding)
+        swCloozGEDCOM = New System.IO.StreamWriter(fsCloozGEDCOM, writeencoding)
         ' Untouched text goes first; merged and new records follow in export order.
         swCloozGEDCOM.Write(OriginalIndiGedLine.ToString)
         bWriteName = False
@@ -647,13 +650,13 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
                     Next I
 
                     ''Write Out Residual Elements - > Spouses
-                    If XREF1OK Then
+                    If XREF1OK Or String.IsNullOrEmpty(XREF_1) Then
                     Else
                         ' A spouse with no line in the original is appended with its own tag.
                         swCloozGEDCOM.WriteLine("1 " & family.SpouseTag_1 & " @I" & XREF_1 & "@")
                     End If
 
-                    If XREF2OK Then
+                    If XREF2OK Or String.IsNullOrEmpty(XREF_2) Then
                     Else
                         swCloozGEDCOM.WriteLine("1 " & family.SpouseTag_2 & " @I" & XREF_2 & "@")
 
@@ -749,6 +752,14 @@ Public Class cFHDataAccess : Inherits cGEDCOMDataAccess
             bSuccess = True
 
         End If
+
+        Catch
+            srGEDCOM.Close()
+            fsGEDCOM.Close()
+            If swCloozGEDCOM IsNot Nothing Then swCloozGEDCOM.Close()
+            If fsCloozGEDCOM IsNot Nothing Then fsCloozGEDCOM.Close()
+            Throw
+        End Try
 
         Return bSuccess
 
