@@ -43,7 +43,6 @@ Public Class cFTMDataAccess : Inherits cGEDCOMDataAccess
                 GEDFile.AddIndiRecord(anIndi)
                 If mbDocumentExportInProgress Then MCommon.OutputToLog(String.Format("  Added dummy person for spouse #1, XREF={0}", sIndiXREF), String.Empty, MCommon.eTypeLogMessage.Information, logfilename)
                 FAMRecords.Item(i).SpouseID_1 = sIndiXREF
-                If mbDocumentExportInProgress Then MCommon.OutputToLog(String.Format("  Added dummy person for spouse #1, XREF={0}", sIndiXREF), String.Empty, MCommon.eTypeLogMessage.Information, logfilename)
             End If
 
         Next
