@@ -451,7 +451,7 @@ Partial Public Class cGEDCOMDataAccess
                     motherSex = "M"
                 End If
                 frmParents.Dispose()
-            ElseIf fatherSex = "?" Then
+            ElseIf fatherSex = "?" And Not mother Is Nothing Then
                 Dim frmMale As New frmHusbWife
                 frmMale.ShowModal(SyncExport, family, father.CloozID, mother.CloozID)
                 If frmMale.IsFather(father.CloozID) Then
