@@ -678,6 +678,7 @@ Partial Public Class cGEDCOMDataAccess
             ' Any error while reading or linking is shown to the user and reported as False. Rows
             ' added before the error remain in the tables.
             MessageBox.Show(ex.Message, "GEDCOM Reader Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If gedcomReader IsNot Nothing Then gedcomReader.Close()
             Return False
         End Try
 
