@@ -277,7 +277,7 @@ Partial Public Class cGEDCOMDataAccess
             If Not dsDataSet Is Nothing Then
                 If dsDataSet.Tables.Count > 3 Then
                     foundRows = dsDataSet.Tables("tblRepos").Select(filter, sort)
-                    If foundRows IsNot Nothing Then
+                    If foundRows.Length > 0 Then
                         LooseSourceRow = foundRows(0)
                         repository.IDAR = CType(LooseSourceRow("IDAR"), Integer)
                         repository.AddrName = CType(LooseSourceRow("AddrName"), String)
@@ -490,7 +490,7 @@ Partial Public Class cGEDCOMDataAccess
                 End If
             Catch ex As Exception
                 ' A failure on one row is logged and the loop goes on with the next row.
-                WriteToLog(String.Format("Error importing person from GEDCOM- record {0} (IDNV: {1}).", utPerson.UniqueID, utPerson.LinkedID), ex.Message, MCommon.eTypeLogMessage.Error)
+                WriteToLog(String.Format("Error importing person from GEDCOM- record {0} (IDNV: {1}).", sourceRow("UniqueID").ToString, sourceRow("LinkedID").ToString), ex.Message, MCommon.eTypeLogMessage.Error)
             End Try
             ' count advances for every checked row, including rows that failed or were declined,
             ' so PeopleRowConverted stays in step with the total passed to PeopleStart.
