@@ -41,6 +41,7 @@ Partial Public Class cGEDCOMDataAccess
         Dim SourceRec As DataRow
         Dim NewInt As Integer
         Dim RowsProcessed As Integer = 0
+        Dim RowsImported As Integer = 0
         Dim DlgOption As DialogResult
         Dim CancelProcess As Boolean
         Dim ApplyToAll As Boolean
@@ -123,7 +124,7 @@ Partial Public Class cGEDCOMDataAccess
 
                     ' A Source Title of He said "yes" is stored as He said ""yes"", with each
                     ' embedded double quote doubled.
-                    .BulkCapture = CStr(SourceRec("BulkCapture"))
+                    .BulkCapture = SourceRec("BulkCapture") & ""
                     If .BulkCapture IsNot Nothing AndAlso .BulkCapture.IndexOf(Chr(34)) > -1 Then
                         .BulkCapture = .BulkCapture.Replace(Chr(34), Chr(34) & Chr(34))
                     End If
@@ -158,6 +159,7 @@ Partial Public Class cGEDCOMDataAccess
                     CloozDoc.SourceManage(frmMain.enmActionTypes.atAdd, NewClooz)
                     LinkInfo.CloozID = NewClooz.SourceID
                     cSync.SyncLinkManage(frmMain.enmActionTypes.atAdd, LinkInfo)
+                    RowsImported += 1
                 Else
                     '   Updating the record
                     '   text in the master record continues to take precedence.
@@ -165,9 +167,6 @@ Partial Public Class cGEDCOMDataAccess
                     '   is blank with data from the operating system
 
                     OldClooz = CType(CloozDoc.SourceGet(dtSourcesDocument, LinkInfo.CloozID), CBLDoc.Source)
-                    With OldClooz
-                        .LegacyID = IIf(IsDBNull(SourceRec("SourceID")), "", SourceRec("SourceID"))
-                    End With
                     'with Legacy, all we have is a Source Title
                     '   Also with Legacy, things can be good and messy
                     '   and the situation where there may be the same source id twice should
@@ -198,6 +197,9 @@ Partial Public Class cGEDCOMDataAccess
                             .Dispose()
                         End With
                     End If
+                    With OldClooz
+                        .LegacyID = IIf(IsDBNull(SourceRec("SourceID")), "", SourceRec("SourceID"))
+                    End With
                     ' The incoming value wins wherever it is not blank, and blanks are filled from
                     ' the stored record. For example, a new title "Census 1850" with an empty
                     ' label keeps "Census 1850" and takes the label already stored. Location
@@ -226,25 +228,26 @@ Partial Public Class cGEDCOMDataAccess
                         '   since it will update the timestamp
                         CloozDoc.SourceManage(frmMain.enmActionTypes.atUpdate, NewClooz)
                         cSync.SyncLinkManage(frmMain.enmActionTypes.atUpdate, LinkInfo)
+                        RowsImported += 1
 
                     End If
                 End If
             Catch ex As Exception
                 ' A failing row is logged and skipped, and the loop goes on with the next row.
-                WriteToLog(String.Format("Error importing source record {0} from GEDCOM.", NewClooz.LegacyID), ex.Message, eTypeLogMessage.Error)
+                WriteToLog(String.Format("Error importing source record {0} from GEDCOM.", SourceRec("SourceID")), ex.Message, eTypeLogMessage.Error)
             End Try
-            ' Every row is counted, including ones that failed, so the progress and the total
-            ' logged below reach the number of checked rows.
+            ' Every row is counted, including ones that failed, so the progress reaches the
+            ' number of checked rows.
             RowsProcessed += 1
             RaiseEvent SourcesRowConverted(RowsProcessed)
 
         Next
 
         ' Zero and more than one take the plural wording.
-        If RowsProcessed > 1 Or RowsProcessed = 0 Then
-            Me.WriteToLog(String.Format("Records for {0} sources were imported.", RowsProcessed), "", eTypeLogMessage.Information)
+        If RowsImported > 1 Or RowsImported = 0 Then
+            Me.WriteToLog(String.Format("Records for {0} sources were imported.", RowsImported), "", eTypeLogMessage.Information)
         Else
-            Me.WriteToLog(String.Format("Record for {0} source was imported.", RowsProcessed), "", eTypeLogMessage.Information)
+            Me.WriteToLog(String.Format("Record for {0} source was imported.", RowsImported), "", eTypeLogMessage.Information)
         End If
 
 
@@ -300,6 +303,7 @@ Partial Public Class cGEDCOMDataAccess
 
         For Each ExportRow In checkedRows
             ListRow = CType(ExportRow.DataRow.Row, DataRow)
+            Person = New CBLPeople.Person
 
             Try
                 With Person
