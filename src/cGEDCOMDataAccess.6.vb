@@ -69,7 +69,7 @@ Partial Public Class cGEDCOMDataAccess
                     End If
 
                     If Not String.IsNullOrEmpty(.EditionNumber) Then
-                        strTitle = String.Format("Edition {0}", .EditionNumber)
+                        strTitle = String.Format("{0}Edition {1}", strTitle, .EditionNumber)
                     End If
                     If Not String.IsNullOrEmpty(.NumberOfVolumes) Then
                         If strTitle.Length > 0 Then
@@ -85,7 +85,7 @@ Partial Public Class cGEDCOMDataAccess
                         ' and volume text a second time.
                         strTitle = ""
                     Else
-                        .SourceTitle = strTitle
+                        .SourceTitle = .SourceTitle & strTitle
                     End If
 
                 Case CBLDoc.DocTypeEnum.dtSourcesCertificate
