@@ -28,12 +28,13 @@ Partial Public Class cGEDCOMDataAccess
         Dim sSync As New cDB_Sync
         GetSyncFileID(sSync)
 
+        Dim dtr As System.Data.OleDb.OleDbDataReader = Nothing
+
+        Dim oleComm As OleDb.OleDbCommand = Nothing
+
         Try
             udtComplexPerson = New CBLPeople.Person
 
-            Dim dtr As System.Data.OleDb.OleDbDataReader
-
-            Dim oleComm As OleDb.OleDbCommand
             oleComm = MCommon.gclsDAClooz.Connection.CreateCommand
             ' Only links still pending (SyncID '-1') in the current sync file are read; the record
             ' type is passed as the literal 1.
@@ -113,6 +114,9 @@ Partial Public Class cGEDCOMDataAccess
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
             "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
 
+        Finally
+            If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then dtr.Close()
+            If oleComm IsNot Nothing Then oleComm.Dispose()
         End Try
 
 
