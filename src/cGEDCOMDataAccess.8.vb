@@ -171,8 +171,8 @@ Partial Public Class cGEDCOMDataAccess
                 If Not String.IsNullOrEmpty(SyncExport.Image.File) Then
                     Continue For
                 End If
-                Dim objSpouse1 As EventPerson
-                Dim objSpouse2 As EventPerson
+                Dim objSpouse1 As EventPerson = Nothing
+                Dim objSpouse2 As EventPerson = Nothing
 
                 ' 3/19/2014 determine which are actually marriage events
                 ' - find the groom and bride - if not identified try primary male/female
@@ -278,29 +278,29 @@ Partial Public Class cGEDCOMDataAccess
                     End If
 
                     ' now export alternate names for husband and wife
-                    If objSpouse1.IncAltName Then
+                    If objSpouse1 IsNot Nothing AndAlso objSpouse1.IncAltName Then
                         ' an AltName was specified for export
-                        dictNewName.Add(objSpouse1.CloozPersonID, True)
+                        dictNewName(objSpouse1.CloozPersonID) = True
                         ' These dictionaries are keyed by person ID and read later in the person
-                        ' loop, so they must be filled before it runs. Dictionary.Add throws on a
-                        ' repeated key.
-                        dictAcrossGiven.Add(objSpouse1.CloozPersonID, objSpouse1.ActualGiven)
-                        dictAcrossSurname.Add(objSpouse1.CloozPersonID, objSpouse1.ActualSurname)
-                        dictAcrossPrefix.Add(objSpouse1.CloozPersonID, objSpouse1.ActualPrefix)
-                        dictAcrossSuffix.Add(objSpouse1.CloozPersonID, objSpouse1.ActualSuffix)
+                        ' loop, so they must be filled before it runs. A repeated key keeps the
+                        ' last value.
+                        dictAcrossGiven(objSpouse1.CloozPersonID) = objSpouse1.ActualGiven
+                        dictAcrossSurname(objSpouse1.CloozPersonID) = objSpouse1.ActualSurname
+                        dictAcrossPrefix(objSpouse1.CloozPersonID) = objSpouse1.ActualPrefix
+                        dictAcrossSuffix(objSpouse1.CloozPersonID) = objSpouse1.ActualSuffix
                         If objSpouse1.IncAKANote Then
-                            dictAKANote.Add(objSpouse1.CloozPersonID, objSpouse1.AKANote)
+                            dictAKANote(objSpouse1.CloozPersonID) = objSpouse1.AKANote
                         End If
                     End If
-                    If objSpouse2.IncAltName Then
+                    If objSpouse2 IsNot Nothing AndAlso objSpouse2.IncAltName Then
                         ' an AltName was specified for export
-                        dictNewName.Add(objSpouse2.CloozPersonID, True)
-                        dictAcrossGiven.Add(objSpouse2.CloozPersonID, objSpouse2.ActualGiven)
-                        dictAcrossSurname.Add(objSpouse2.CloozPersonID, objSpouse2.ActualSurname)
-                        dictAcrossPrefix.Add(objSpouse2.CloozPersonID, objSpouse2.ActualPrefix)
-                        dictAcrossSuffix.Add(objSpouse2.CloozPersonID, objSpouse2.ActualSuffix)
+                        dictNewName(objSpouse2.CloozPersonID) = True
+                        dictAcrossGiven(objSpouse2.CloozPersonID) = objSpouse2.ActualGiven
+                        dictAcrossSurname(objSpouse2.CloozPersonID) = objSpouse2.ActualSurname
+                        dictAcrossPrefix(objSpouse2.CloozPersonID) = objSpouse2.ActualPrefix
+                        dictAcrossSuffix(objSpouse2.CloozPersonID) = objSpouse2.ActualSuffix
                         If objSpouse2.IncAKANote Then
-                            dictAKANote.Add(objSpouse2.CloozPersonID, objSpouse2.AKANote)
+                            dictAKANote(objSpouse2.CloozPersonID) = objSpouse2.AKANote
                         End If
                     End If
 
@@ -758,6 +758,8 @@ Partial Public Class cGEDCOMDataAccess
                 idirString = idirString.Replace("P", "")
                 If Not String.IsNullOrEmpty(idirString) Then
                     HusbRows = tblPeople.Select("LinkedID = " & idirString)
+                    strSurname = ""
+                    strGiven = ""
                     ' If several people share the LinkedID, the last row's names are used.
                     For Each SearchResultsRow In HusbRows
                         strSurname = SearchResultsRow("Surname").ToString
@@ -776,6 +778,8 @@ Partial Public Class cGEDCOMDataAccess
                 idirString = idirString.Replace("P", "")
                 If Not String.IsNullOrEmpty(idirString) Then
                     WifeRows = tblPeople.Select("LinkedID = " & idirString)
+                    strSurname = ""
+                    strGiven = ""
                     For Each SearchResultsRow In WifeRows
                         strSurname = SearchResultsRow("Surname").ToString
                         strGiven = SearchResultsRow("Given").ToString
