@@ -779,6 +779,7 @@ Partial Public Class cGEDCOMDataAccess
             strtmp = ind.XREF.Replace("P", "")
             tblPeople("LinkedID") = Long.Parse(strtmp)
         Else
+            strtmp = ind.XREF
             tblPeople("LinkedID") = Long.Parse(ind.XREF)
         End If
 
