@@ -436,12 +436,14 @@ Public Class cGedcomFamRecord
         End If
         ' SpouseAge_1 and SpouseAge_2 must not be Nothing, because Length throws on Nothing. Pass
         ' an empty string for no age. These lines are written straight after the events, so at
-        ' levels +2 and +3 they fall under the last event line printed.
-        If Me.SpouseAge_1.Length > 0 Then
+        ' levels +2 and +3 they fall under the last event line printed. With no events there is
+        ' no line to hold them, so they are left out.
+        Dim hasEvents As Boolean = Not Events Is Nothing AndAlso Events.Count > 0
+        If hasEvents AndAlso Me.SpouseAge_1.Length > 0 Then
             sb.AppendLine(_level + 2 & " " & Me.SpouseTag_1)
             sb.AppendLine(_level + 3 & " AGE " & Me.SpouseAge_1)
         End If
-        If Me.SpouseAge_2.Length > 0 Then
+        If hasEvents AndAlso Me.SpouseAge_2.Length > 0 Then
             sb.AppendLine(_level + 2 & " " & Me.SpouseTag_2)
             sb.AppendLine(_level + 3 & " AGE " & Me.SpouseAge_2)
         End If
