@@ -22,6 +22,9 @@ Public Class cIEHistory
     Public Declare Auto Function DeleteUrlCacheGroup Lib "wininet.dll" _
                 (ByVal GroupId As Long, ByVal dwFlags As Integer, ByVal lpReserved As IntPtr) As Boolean
 
+    Private Declare Auto Function FindCloseUrlCache Lib "wininet.dll" _
+                (ByVal hEnumHandle As IntPtr) As Boolean
+
 
     Public Declare Auto Function FindFirstUrlCacheEntry Lib "wininet.dll" Alias "FindFirstUrlCacheEntryA" _
                 (<MarshalAs(UnmanagedType.LPStr)> ByVal lpszUrlSearchPattern As String, ByVal lpFirstCacheEntryInfo As IntPtr, _
@@ -83,11 +86,13 @@ Public Class cIEHistory
         ' this before calling FindNextUrlCacheEntry 
         '-----------------------------------------------------------
         hCacheDir = FindFirstUrlCacheGroup(0, 0, IntPtr.Zero, 0, GroupId, IntPtr.Zero)
-        If Not hCacheDir.Equals(IntPtr.Zero) And Marshal.GetLastWin32Error.Equals(259) Then Return vbNullString
+        Dim GroupError As Integer = Marshal.GetLastWin32Error
+        If Not hCacheDir.Equals(IntPtr.Zero) Then FindCloseUrlCache(hCacheDir)
+        If Not hCacheDir.Equals(IntPtr.Zero) And GroupError.Equals(259) Then Return vbNullString
 
         hCacheDir = FindFirstUrlCacheEntry("" & 1, IntPtr.Zero, ReturnBufferSize)
 
-        If Not hCacheDir.Equals(IntPtr.Zero) And Marshal.GetLastWin32Error.Equals(259) Then Return vbNullString
+        If hCacheDir.Equals(IntPtr.Zero) And Marshal.GetLastWin32Error.Equals(259) Then Return vbNullString
 
 
         ' The first call passes no buffer and gets back the byte count the first entry needs.
@@ -161,9 +166,10 @@ Public Class cIEHistory
             End If
 
         Loop
-        ' Frees the buffer from AllocHGlobal or ReAllocHGlobal; the enumeration handle is not
-        ' released here.
+        ' Frees the buffer from AllocHGlobal or ReAllocHGlobal and releases the enumeration
+        ' handle.
         Marshal.FreeHGlobal(TheEntry)
+        If Not hCacheDir.Equals(IntPtr.Zero) Then FindCloseUrlCache(hCacheDir)
 
         Dim dv As DataView = ds.Tables("URL History").DefaultView
         ' Newest access comes first, and only the first row (i = 0) is kept.
@@ -213,12 +219,15 @@ Public Class cIEHistory
     Public Shared Function GetDefaultBrowserPath() As String
         Dim browser As String
         Dim reg As RegistryKey = Registry.ClassesRoot.OpenSubKey("htmlfile\shell\open\command", False)
+        If reg Is Nothing Then Return ""
 
         ' Get The Default Value
         Dim Value As String = reg.GetValue(Nothing, Nothing)
+        reg.Close()
         ' Takes the text between the first pair of double quotes, e.g. "C:\b.exe" "%1" gives
-        ' C:\b.exe. A command with no quote has no second part and throws.
-        browser = Value.Split(Chr(34))(1)
+        ' C:\b.exe. A command with no quote has no second part and gives an empty path.
+        Dim parts() As String = Value.Split(Chr(34))
+        If parts.Length > 1 Then browser = parts(1)
         If browser Is Nothing Then
             browser = ""
         End If
