@@ -566,7 +566,7 @@ Partial Public Class cLegacyDataAccess
 		' matching part keep "^" and are dropped below. With LocSortBy 3,2,1,0 and "Springfield,
 		' Greene, Missouri, USA", the result is "USA, Missouri, Greene, Springfield".
 		arrLoc = loc.Split(","c)
-		For i = 0 To arrLoc.Length - 1
+		For i = 0 To 8
 			If LocSortBy(i) < arrLoc.Length Then
 				arrSort(i) = arrLoc(LocSortBy(i)).Trim
 			End If
