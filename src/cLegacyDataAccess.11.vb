@@ -159,12 +159,12 @@ Partial Public Class cLegacyDataAccess
                     End If
                 End If
             Next
+            OutputToLog(String.Format("Individual image {0} exported.", SyncExport.ImageRec.FileName), "", eTypeLogMessage.Information, logfilename)
         Catch ex As Exception
             ' An exception stops the images for the remaining people and does not set
             ' mbExportError.
             OutputToLog(String.Format("Export of individual image {0} failed.", SyncExport.ImageRec.FileName), ex.Message, eTypeLogMessage.Error, logfilename)
         End Try
-        OutputToLog(String.Format("Individual image {0} exported.", SyncExport.ImageRec.FileName), "", eTypeLogMessage.Information, logfilename)
 
     End Sub
 
@@ -191,6 +191,7 @@ Partial Public Class cLegacyDataAccess
         Dim sharedperson As EventPerson
         Dim idai As Integer 'ID to alt name record
         Dim iidertype As Integer
+        Dim bMarrExported As Boolean = False
 
         If Not SyncExport.Events(eIndex).Include Then
             Exit Sub
@@ -324,9 +325,12 @@ Partial Public Class cLegacyDataAccess
 
                     ElseIf iderType = 20 Then
                         'export marriage
-                        personeventMarr = SyncExport.Events(eIndex)
-                        ExportMarriage(SyncExport, personeventMarr, IDET, iderType, idsr)
-                        SaveMediaLinks(evt, iderType, ider, idir)
+                        If Not bMarrExported Then
+                            personeventMarr = SyncExport.Events(eIndex)
+                            ExportMarriage(SyncExport, personeventMarr, IDET, iderType, idsr)
+                            SaveMediaLinks(evt, iderType, ider, idir)
+                            bMarrExported = True
+                        End If
                     ElseIf iderType = IDERTYPE_MARR_WITNESS Then
                         'MarrWitness
                         'Marriage witness feature not ready yet -waiting for new WB version.
