@@ -37,6 +37,7 @@ Partial Public Class cLegacyDataAccess
 
         iOleReader = objOleCmd.ExecuteReader
         iRCnt = 0
+        Try
 
         Do While iOleReader.Read
             strHusb = ""
@@ -90,7 +91,9 @@ Partial Public Class cLegacyDataAccess
         ' changes afterward.
         objPeopleTable.AcceptChanges()
 
-        iOleReader.Close()
+        Finally
+            iOleReader.Close()
+        End Try
 
     End Sub
 
@@ -293,6 +296,7 @@ Partial Public Class cLegacyDataAccess
         oleCmd.Parameters.AddWithValue("@IDIRWife", CInt(person.LinkedID))
 
         oleReader = oleCmd.ExecuteReader
+        Try
         Do While oleReader.Read
             strHusb = ""
             strSex = oleReader("IDIRHusb").ToString
@@ -334,7 +338,9 @@ Partial Public Class cLegacyDataAccess
                 End If
             End If
         Loop
-        oleReader.Close()
+        Finally
+            oleReader.Close()
+        End Try
         person.MarriageYear = person.MarriageYear.Trim
 
         'do the dates format
@@ -507,7 +513,7 @@ Partial Public Class cLegacyDataAccess
                 person.Prefix = IIf(IsDBNull(iOleReader("Prefix")), "", iOleReader("Prefix"))
                 person.Suffix = IIf(IsDBNull(iOleReader("Suffix")), "", iOleReader("Suffix"))
                 ' A null or 0 Living value means living; any other value means not living.
-                Living = IIf(IsDBNull(iOleReader("Living")), 0, CByte(iOleReader("Living")))
+                Living = If(IsDBNull(iOleReader("Living")), 0, CByte(iOleReader("Living")))
                 If Living = 0 Then
                     person.IsLiving = True
                 Else
