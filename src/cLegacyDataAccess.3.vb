@@ -122,11 +122,11 @@ Partial Public Class cLegacyDataAccess
                     ' logged for each cut.
                     If Person.MarriageYear.Length > 255 Then
                         Person.MarriageYear = Person.MarriageYear.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
                     If Person.MarriedNames.Length > 255 Then
                         Person.MarriedNames = Person.MarriedNames.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
                     PeopleBL.PersonAdd(Person)
                     ' The sync link is written only when the PersonID parses as an integer,
@@ -135,7 +135,7 @@ Partial Public Class cLegacyDataAccess
                         SyncLinkM.CloozID = localPersonID
                         cSync.SyncLinkManage(frmMain.enmActionTypes.atAdd, SyncLinkM)
                     Else
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), "Invalid PersonID.", eTypeLogMessage.Error)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), "Invalid PersonID.", eTypeLogMessage.Error)
                     End If
                 Else
                     Dim Person2 As CBLPeople.Person
@@ -188,11 +188,11 @@ Partial Public Class cLegacyDataAccess
                         If Person.DeathYear = String.Empty Then Person.DeathYear = Person2.DeathYear
                         If Person.MarriageYear.Length > 255 Then
                             Person.MarriageYear = Person.MarriageYear.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
                         If Person.MarriedNames.Length > 255 Then
                             Person.MarriedNames = Person.MarriedNames.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
                         PeopleBL.PersonUpdate(Person)
                         cSync.SyncLinkManage(frmMain.enmActionTypes.atUpdate, SyncLinkM)
@@ -204,7 +204,7 @@ Partial Public Class cLegacyDataAccess
             Catch ex As Exception
                 ' A failing row is logged, and the loop goes on with the next row. Progress is
                 ' still reported for it.
-                WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", Person.UniqueID, Person.LinkedID), ex.Message, eTypeLogMessage.Error)
+                WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", d("UniqueID"), d("LinkedID")), ex.Message, eTypeLogMessage.Error)
             End Try
             rowsProcessed = rowsProcessed + 1
             RaiseEvent PeopleRowConverted(rowsProcessed)
@@ -389,22 +389,26 @@ Partial Public Class cLegacyDataAccess
         ' Only the first row is read, and the reader is closed before returning. With no row, s
         ' comes back with default field values.
         dtr = cmd.ExecuteReader()
+        Try
         While (dtr.Read())
-            s.LegacySrcTitle = dtr.Item("SourceTitle")
-            s.LegacySrcPubl = dtr.Item("SrcPubl")
-            s.LegacySrcAuthor = dtr.Item("Source Author")
-            s.LegacySrcNote = dtr.Item("SrcNote")
-            s.LegacySrcName = dtr.Item("Source Name")
-            s.LegacySrcMPub = dtr.Item("SrcMPub")
-            s.LegacySrcText = dtr.Item("SrcText")
-            s.LegacySrcRollNum = dtr.Item("SrcRollNum")
-            s.LegacySrcCallNum = dtr.Item("SrcCallNum")
-            s.LegacyFilingRef = dtr.Item("FilingRef")
+            s.LegacySrcTitle = IIf(IsDBNull(dtr.Item("SourceTitle")), "", dtr.Item("SourceTitle"))
+            s.LegacySrcPubl = IIf(IsDBNull(dtr.Item("SrcPubl")), "", dtr.Item("SrcPubl"))
+            s.LegacySrcAuthor = IIf(IsDBNull(dtr.Item("Source Author")), "", dtr.Item("Source Author"))
+            s.LegacySrcNote = IIf(IsDBNull(dtr.Item("SrcNote")), "", dtr.Item("SrcNote"))
+            s.LegacySrcName = IIf(IsDBNull(dtr.Item("Source Name")), "", dtr.Item("Source Name"))
+            s.LegacySrcMPub = IIf(IsDBNull(dtr.Item("SrcMPub")), "", dtr.Item("SrcMPub"))
+            s.LegacySrcText = IIf(IsDBNull(dtr.Item("SrcText")), "", dtr.Item("SrcText"))
+            s.LegacySrcRollNum = IIf(IsDBNull(dtr.Item("SrcRollNum")), "", dtr.Item("SrcRollNum"))
+            s.LegacySrcCallNum = IIf(IsDBNull(dtr.Item("SrcCallNum")), "", dtr.Item("SrcCallNum"))
+            s.LegacyFilingRef = IIf(IsDBNull(dtr.Item("FilingRef")), "", dtr.Item("FilingRef"))
 
             dtr.Close()
             Return s
         End While
-        dtr.Close()
+        Finally
+            dtr.Close()
+            cmd.Dispose()
+        End Try
 
         Return s
 
