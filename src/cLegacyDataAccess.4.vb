@@ -96,7 +96,7 @@ Partial Public Class cLegacyDataAccess
 
             '-----------------------------------------
 
-            If String.IsNullOrEmpty(dr("SourceTitle")) And String.IsNullOrEmpty(dr("SourceLabel")) And dr("LegacyID") <= 1 Then
+            If String.IsNullOrEmpty(dr("SourceTitle") & "") And String.IsNullOrEmpty(dr("SourceLabel") & "") And dr("LegacyID") <= 1 Then
                 Continue For
             End If
 
@@ -243,8 +243,8 @@ Partial Public Class cLegacyDataAccess
                         ' zero fall back to the stored values, and Location is always kept from
                         ' the stored source.
                         udtSource.SourceID = udtSync.CloozID
-                        If udtSource.SourceTitle = String.Empty Then udtSource.SourceTitle = udtOrigSource.SourceTitle
-                        If udtSource.SourceLabel = String.Empty Then udtSource.SourceLabel = udtOrigSource.SourceLabel
+                        If udtSource.SourceTitle.Trim() = String.Empty Then udtSource.SourceTitle = udtOrigSource.SourceTitle
+                        If udtSource.SourceLabel.Trim() = String.Empty Then udtSource.SourceLabel = udtOrigSource.SourceLabel
                         If udtSource.AuthorID = 0 Then udtSource.AuthorID = udtOrigSource.AuthorID
                         udtSource.LegacyID = CInt(IIf(IsDBNull(dr("LegacyID")), 0, dr("LegacyID")))
                         If udtSource.DocumentTypeID = CBLDoc.DocTypeEnum.dtDocument Then udtSource.DocumentTypeID = udtOrigSource.DocumentTypeID
