@@ -404,7 +404,7 @@ Partial Public Class cLegacyDataAccess
                 mbExportError = True
                 MCommon.OutputToLog(String.Format("Adding digital file path.  SQL String: {0}", sSql), ex.Message, MCommon.eTypeLogMessage.Error, logfilename)
             Else
-                WriteToLog(String.Format("SQL String: {0}", sSql), "(Used to add file path to Legacy.)", MCommon.eTypeLogMessage.Error)
+                WriteToLog(String.Format("SQL String: {0}  (Used to add file path to Legacy.)", sSql), ex.Message, MCommon.eTypeLogMessage.Error)
             End If
 
             ' A failed insert returns 0, which differs from the -1 that GetPathID uses for "not
