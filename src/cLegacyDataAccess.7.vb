@@ -185,6 +185,7 @@ Partial Public Class cLegacyDataAccess
                 Else
                     WriteToLog(String.Format("SQL String: {0}", strSQLString), "(Used to add file to Legacy.)", eTypeLogMessage.Error)
                 End If
+                Return False
 
             End Try
             Return True
@@ -325,6 +326,7 @@ Partial Public Class cLegacyDataAccess
                         mbExportError = True
                         OutputToLog(String.Format("Error exporting source record {0} (LegacyID: {1}).", udtSource.SourceID, udtSource.LegacyID), ex.Message, eTypeLogMessage.Error, logfilename)
                     End If
+                    If AnchorSourceID = 0 Then Return AnchorSourceID
                 End Try
             End If
         End If
