@@ -13,6 +13,7 @@ Partial Public Class cLegacyDataAccess
 
         ' The 30-character limit matches AddSourceType, so a name added there can be found again
         ' here.
+        sType = sType.Trim()
         If sType.Length > 30 Then
             sType = sType.Substring(0, 30)
         End If
