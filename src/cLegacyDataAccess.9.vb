@@ -302,6 +302,7 @@ Partial Public Class cLegacyDataAccess
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Dim found As Boolean = False
 
+        Try
         While (reader.Read())
             ' Names are quote-doubled because AddMRRec places them inside double-quoted SQL
             ' literals.
@@ -321,7 +322,9 @@ Partial Public Class cLegacyDataAccess
             End Select
 
         End While
+        Finally
         reader.Close()
+        End Try
 
     End Sub
 
@@ -685,6 +688,7 @@ Partial Public Class cLegacyDataAccess
                 OutputToLog(String.Format("New marriage record (family) established ({0}), Husb: {1}  Wife: {2}.", MRrecID, idirHusb, idirWife), "", eTypeLogMessage.Information, logfilename)
 
                 'Export media...
+                If Not docevent Is Nothing Then
                 docevent.EventTypeID = 20
                 If docevent.IncMedia Then
                     For Each media As MediaRec In docevent.Media
@@ -730,6 +734,7 @@ Partial Public Class cLegacyDataAccess
                     End If
 
                 Next
+                End If
             Catch ex As Exception
                 mbExportError = True
                 OutputToLog(String.Format("Error adding marriage record.  SQL String: {0}", SQLString), ex.Message, eTypeLogMessage.Error, logfilename)
@@ -742,6 +747,7 @@ Partial Public Class cLegacyDataAccess
             docevent.EventTypeName = "Alt. Marriage"
             MRRecID_Alt = AddAltMarriage(MRrecID, docevent, id)
             docevent.EventTypeID = IDERTYPE_MARR_WITNESS
+            If MRRecID_Alt > 0 Then
             If docevent.IncMedia Then
                 For Each media As MediaRec In docevent.Media
                     If media.Include Then
@@ -782,6 +788,7 @@ Partial Public Class cLegacyDataAccess
                 End If
 
             Next
+            End If
         End If
 
         ' Returns the IDMR, whether new or existing. id holds the new tblMR identity only when a
