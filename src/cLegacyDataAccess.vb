@@ -222,11 +222,17 @@ Partial Public Class cLegacyDataAccess
             Dim cmdHR_Options As OleDbCommand = conMain.CreateCommand
             cmdHR_Options.CommandText = "SELECT * FROM tblHR"
             Dim rsVers As OleDbDataReader = cmdHR_Options.ExecuteReader
-            While rsVers.Read
-                ' Each Item becomes a key; a repeated Item makes Add throw, and a null Item or
-                ' Setting makes CStr throw. Open does not catch either.
-                mLegacyHROptions.Add(CStr(rsVers.Item("Item")), CStr(rsVers.Item("Setting")))
-            End While
+            Try
+                While rsVers.Read
+                    ' Each Item becomes a key; a repeated Item makes Add throw, and a null Item or
+                    ' Setting makes CStr throw. Open closes the reader and connection, then rethrows.
+                    mLegacyHROptions.Add(CStr(rsVers.Item("Item")), CStr(rsVers.Item("Setting")))
+                End While
+            Catch
+                rsVers.Close()
+                conMain.Close()
+                Throw
+            End Try
             rsVers.Close()
 
             If mLegacyHROptions.ContainsKey("Version") Then
@@ -292,20 +298,23 @@ Partial Public Class cLegacyDataAccess
                     If Not String.IsNullOrEmpty(LegacyOptsFile) Then
                         If System.IO.File.Exists(LegacyOptsFile) Then
                             Dim reader As New System.IO.StreamReader(LegacyOptsFile)
-                            Dim data As String
+                            Try
+                                Dim data As String
 
-                            ' Only the 211th line is kept. If the file has fewer lines, data is
-                            ' Nothing, Trim throws, and the Catch sets baptism off.
-                            For j As Integer = 1 To 211
-                                data = reader.ReadLine()
-                            Next
-                            ' the 211th line determines whether BAPTISM is enabled
-                            If data.Trim.StartsWith("1") Then
-                                mbLegacyUseBaptism = True
-                            Else
-                                mbLegacyUseBaptism = False
-                            End If
-                            reader.Close()
+                                ' Only the 211th line is kept. If the file has fewer lines, data is
+                                ' Nothing, Trim throws, and the Catch sets baptism off.
+                                For j As Integer = 1 To 211
+                                    data = reader.ReadLine()
+                                Next
+                                ' the 211th line determines whether BAPTISM is enabled
+                                If data.Trim.StartsWith("1") Then
+                                    mbLegacyUseBaptism = True
+                                Else
+                                    mbLegacyUseBaptism = False
+                                End If
+                            Finally
+                                reader.Close()
+                            End Try
                         Else
                             mbLegacyUseBaptism = False
                         End If
@@ -449,10 +458,14 @@ Partial Public Class cLegacyDataAccess
         Dim retval As String
         Dim cmdVersGet As OleDbCommand = Me.Connection.CreateCommand
         cmdVersGet.CommandText = "SELECT tblHR.Setting FROM tblHR WHERE tblHR.Item = 'Version'"
-        retval = CStr(cmdVersGet.ExecuteScalar)
-        If IsDBNull(DBVersion) Then
-            retval = ""
+        Dim oVers As Object = cmdVersGet.ExecuteScalar
+        If oVers Is Nothing OrElse IsDBNull(oVers) Then
+            mDBVersion = ""
+            mDBMajorVersion = 0
+            mDBMinorVersion = ""
+            Return DBVersion
         End If
+        retval = CStr(oVers)
         ' Goes through the DBVersion setter, so the major and minor parts are refreshed along with
         ' the full string.
         DBVersion = retval
@@ -658,6 +671,7 @@ Partial Public Class cLegacyDataAccess
             ' in FilingRef, in any case.
             cmd1.CommandText = "SELECT * FROM tblBR WHERE ((PicType>0) AND (IDBPPic>1) AND (InStr(LCase([FilingRef]),'clooz')>0));"
             Dim reader1 As OleDbDataReader = cmd1.ExecuteReader
+            Try
             While reader1.Read()
                 Dim idbr As Integer = CInt(reader1.Item("IDBR"))
                 Dim sPicName As String = CStr(IIf(IsDBNull(reader1.Item("PicName")), "", reader1.Item("PicName")))
@@ -739,7 +753,9 @@ Partial Public Class cLegacyDataAccess
                     End Try
                 End If
             End While
-            reader1.Close()
+            Finally
+                reader1.Close()
+            End Try
         Catch ex As OleDb.OleDbException
             Throw (ex)
         Catch exc As Exception
