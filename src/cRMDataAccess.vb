@@ -191,6 +191,8 @@ Public Class cRMDataAccess
                 Exit Do
             End If
         Loop
+        mydatareader.Close()
+        mycom.Dispose()
         Return ID
     End Function
 
@@ -294,6 +296,7 @@ Public Class cRMDataAccess
             End If
             strRMDate = String.Empty
         End While
+        mydatareader.Close()
 
         ' Marks the written values as the rows' original state, so every row reads as Unchanged
         ' afterwards.
@@ -337,6 +340,7 @@ Public Class cRMDataAccess
             markdate = rmdt.FormatedDate
             eventtype = CInt(mydatareader("EventType"))
 
+            datapartex = ""
             ID = Convert.ToInt32(mydatareader("FatherID"))
             dr = dt.Select("LinkedID = " & ID.ToString)
             For Each dtr In dr
@@ -374,6 +378,7 @@ Public Class cRMDataAccess
                 End If
             Next
         End While
+        mydatareader.Close()
 
         dt.AcceptChanges()
 
@@ -417,6 +422,7 @@ Public Class cRMDataAccess
                 drPerson("FSID") = transStr
             Next
         End While
+        mydatareader.Close()
         dt.AcceptChanges()
 
     End Sub
@@ -467,6 +473,7 @@ Public Class cRMDataAccess
                 drPerson("Prefix") = prefix
             Next
         Loop
+        mydatareader.Close()
         dtp.AcceptChanges()
     End Sub
 
@@ -841,7 +848,7 @@ Public Class cRMDataAccess
     ''' </summary>
     Private Function GetStringFromBlob(ByRef blob As SQLiteBlob) As String
 
-        Dim blobData() As Byte = New Byte(CInt(blob.Length)) {}
+        Dim blobData() As Byte = New Byte(CInt(blob.Length) - 1) {}
         blob.Seek(0, SeekOrigin.Begin)
         blob.Read(blobData, 0, blobData.Length)
         blob.Close()
@@ -880,6 +887,7 @@ Public Class cRMDataAccess
                     rep.Email = QuoteDoubler(IIf(IsDBNull(reader("Email")), "", (reader("Email"))))
                     rep.HomePage = QuoteDoubler(IIf(IsDBNull(reader("URL")), "", (reader("URL"))))
                     rep.AddrNotes = QuoteDoubler(IIf(IsDBNull(reader("Note")), "", (reader("Note"))))
+                    reader.Close()
                     Return rep
                 End While
             Else
@@ -897,11 +905,13 @@ Public Class cRMDataAccess
                     rep.HomePage = QuoteDoubler(IIf(IsDBNull(reader("URL")), "", (reader("URL"))))
                     memo = reader.GetSQLiteBlob(reader.GetOrdinal("Note"))
                     rep.AddrNotes = QuoteDoubler(GetStringFromBlob(memo))
+                    reader.Close()
                     Return rep
                 End While
             End If
 
             'reader returned no rows - so just return empty repository
+            reader.Close()
             Return rep
 
         Catch ex As Exception
@@ -1010,7 +1020,7 @@ Public Class cRMDataAccess
 
         If DataSet Is Nothing OrElse DataSet.Tables.Count = 0 Then Return newperson
 
-        drs = DataSet.Tables(0).Select(String.Format("RefNo = '{0}'", LinkedID2))
+        drs = DataSet.Tables(0).Select(String.Format("RefNo = '{0}'", MCommon.ApposDoubler(LinkedID2)))
 
 
         If drs.Length > 0 Then
@@ -1042,7 +1052,7 @@ Public Class cRMDataAccess
 
         If DataSet Is Nothing OrElse DataSet.Tables.Count = 0 Then Return newperson
 
-        drs = DataSet.Tables(0).Select(String.Format("AFN = '{0}'", LinkedID3))
+        drs = DataSet.Tables(0).Select(String.Format("AFN = '{0}'", MCommon.ApposDoubler(LinkedID3)))
 
 
         If drs.Length > 0 Then
@@ -1074,7 +1084,7 @@ Public Class cRMDataAccess
 
         If DataSet Is Nothing OrElse DataSet.Tables.Count = 0 Then Return newperson
 
-        drs = DataSet.Tables(0).Select(String.Format("FSID = '{0}'", LinkedID4))
+        drs = DataSet.Tables(0).Select(String.Format("FSID = '{0}'", MCommon.ApposDoubler(LinkedID4)))
 
 
         If drs.Length > 0 Then
@@ -1435,8 +1445,8 @@ Public Class cRMDataAccess
                 i.SourceTitle = CStr(IIf(IsDBNull(dr("SourceTitle")), "", dr("SourceTitle")))
                 i.BulkCapture = CStr(IIf(IsDBNull(dr("BulkCapture")), "", dr("BulkCapture")))
                 FillSourceInfo(i)
-                i.SourceTitle = CStr(IIf(IsDBNull(dr("SourceTitle")), "", dr("SourceTitle")))
-                i.BulkCapture = CStr(IIf(IsDBNull(dr("BulkCapture")), "", dr("BulkCapture")))
+                If String.IsNullOrEmpty(i.SourceTitle) Then i.SourceTitle = CStr(IIf(IsDBNull(dr("SourceTitle")), "", dr("SourceTitle")))
+                If String.IsNullOrEmpty(i.BulkCapture) Then i.BulkCapture = CStr(IIf(IsDBNull(dr("BulkCapture")), "", dr("BulkCapture")))
                 If Not i.BulkCapture Is Nothing AndAlso _
                     i.BulkCapture.IndexOf(Chr(34)) > -1 Then
                     i.BulkCapture = i.BulkCapture.Replace(Chr(34), Chr(34) & Chr(34))
@@ -1910,7 +1920,7 @@ Public Class cRMDataAccess
         If SyncFileID = -1 Then
             Dim fd As cDB_Sync.SyncFile = dbsync.SyncFileGet(Me.FilePath)
             If fd.FileID = -1 Then
-                fd.SyncFileType = eFileInterfaceType.Legacy
+                fd.SyncFileType = eFileInterfaceType.RootsMagic
                 fd.SyncFilePath = Me.FilePath
                 fd.UpdateDate = Now.Date
                 fd.UpdatedBy = MCommon.gstrUserName
@@ -1991,7 +2001,7 @@ Public Class cRMDataAccess
                 person.Suffix = ""
 
                 person.Include = True
-                If person.LinkedID > 0 And String.IsNullOrEmpty(person.PersonID) Then
+                If person.LinkedID > 0 And (String.IsNullOrEmpty(person.PersonID) Or person.PersonID = "-1") Then
                     SyncLookup = dbsync.SyncLinkGetBySyncID(SyncFileID, person.LinkedID, cDB_Sync.eSyncRecType.Person)
                     person.PersonID = CStr(IIf(SyncLookup.CloozID = 0, "-1", SyncLookup.CloozID.ToString))
                 ElseIf String.IsNullOrEmpty(person.PersonID) Then
@@ -2183,8 +2193,8 @@ Public Class cRMDataAccess
     Private Function getMRdetails(ByVal mrin As Integer, ByRef idirHusb As Integer, ByRef snameHusb As String, ByRef gnameHusb As String, ByRef idirWife As Integer, ByRef snameWife As String, ByRef gnameWife As String) As Boolean
         Dim found As Boolean
         Dim strSQL As String = String.Format("SELECT FAM.FatherID AS IDIRHusb, NH.Surname AS HusbSurname, NH.Given AS HusbGivenName, FAM.MotherID AS IDIRWife, NW.Surname AS WifeSurname, NW.Given AS WifeGivenName " & _
-            "FROM FamilyTable FAM INNER JOIN NameTable NH ON FAM.FatherID = NH.OwnerID INNER JOIN NameTable NW ON FAM.MotherID = NW.OwnerID " & _
-            "WHERE NH.IsPrimary = 1 AND NW.IsPrimary = 1 AND FAM.FamilyID = {0}", mrin)
+            "FROM FamilyTable FAM LEFT JOIN NameTable NH ON FAM.FatherID = NH.OwnerID AND NH.IsPrimary = 1 LEFT JOIN NameTable NW ON FAM.MotherID = NW.OwnerID AND NW.IsPrimary = 1 " & _
+            "WHERE FAM.FamilyID = {0}", mrin)
         Dim reader As SQLiteDataReader
         Dim mycom As New SQLiteCommand(strSQL, conMain)
         reader = mycom.ExecuteReader
@@ -2192,8 +2202,8 @@ Public Class cRMDataAccess
         While reader.Read
             idirHusb = CInt(reader("IDIRHusb"))
             If idirHusb > 0 Then
-                snameHusb = CStr(reader("HusbSurname"))
-                gnameHusb = CStr(reader("HusbGivenName"))
+                snameHusb = reader("HusbSurname").ToString
+                gnameHusb = reader("HusbGivenName").ToString
                 found = True
             Else
                 snameHusb = "Unknown"
@@ -2201,8 +2211,8 @@ Public Class cRMDataAccess
             End If
             idirWife = CInt(reader("IDIRWife"))
             If idirWife > 0 Then
-                snameWife = CStr(reader("WifeSurname"))
-                gnameWife = CStr(reader("WifeGivenName"))
+                snameWife = reader("WifeSurname").ToString
+                gnameWife = reader("WifeGivenName").ToString
                 found = True
             Else
                 snameWife = "Unknown"
@@ -2555,19 +2565,19 @@ Public Class cRMDataAccess
     Public Overrides Function ExportPerson(ByRef udtPerson As CBLPeople.Person, Optional ByVal update As Boolean = True) As Integer
         MGEDCommon.Target = CStr(3)
         IncGedcom551 = True
-        MyBase.ExportPerson(udtPerson, update)
+        Return MyBase.ExportPerson(udtPerson, update)
     End Function
 
     Public Overrides Function ExportSource(ByRef SyncExport As CSyncExport) As Integer
         MGEDCommon.Target = CStr(3)
         IncGedcom551 = True
-        MyBase.ExportSource(SyncExport)
+        Return MyBase.ExportSource(SyncExport)
     End Function
 
     Public Overrides Function ExportRepository(ByRef SyncExport As CSyncExport) As Integer
         MGEDCommon.Target = CStr(3)
         IncGedcom551 = True
-        MyBase.ExportRepository(SyncExport)
+        Return MyBase.ExportRepository(SyncExport)
     End Function
 
     Public Overrides Function WriteGEDCOM(ByRef GEDFile As cGEDFile) As Boolean
