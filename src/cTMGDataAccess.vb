@@ -462,18 +462,18 @@ GbEventsExit_:
                             Dim drCurRepos As DataRow = DataSet.Tables(2).NewRow()
                             'repositories/author info
                             Dim repos_data() As String = sbTitle.ToString.Split("|"c)
-                            Dim iPlace As Integer
+                            Dim iPlace As Integer = 0
 
                             ' Field 7 is the repository id, and a repository row is added only
                             ' once per id.
                             If repos_data(7) <> "" Then iPlace = Integer.Parse(repos_data(7))
 
                             Dim rdr() As DataRow = DataSet.Tables(2).Select("ReposID = " & iPlace.ToString)
+                            drCur("ReposID") = iPlace
 
                             If rdr.Length = 0 Then
                                 drCurRepos.BeginEdit()
-                                drCurRepos("ReposID") = Integer.Parse(repos_data(7))
-                                drCur("ReposID") = Integer.Parse(repos_data(7))
+                                drCurRepos("ReposID") = iPlace
                                 drCurRepos("Name") = repos_data(1)
                                 drCurRepos("Remark") = repos_data(3)
                                 drCurRepos("NameShort") = repos_data(0)
@@ -896,7 +896,7 @@ GbIndivExit_:
         If sTemp.StartsWith(TMG_BC) Then
             bIsBC = True
             If len_ > TMG_BC.Length Then
-                sTemp = TMGDateStr.Substring(TMG_BC.Length, len_ - (TMG_BC.Length))
+                sTemp = sTemp.Substring(TMG_BC.Length, len_ - (TMG_BC.Length))
                 len_ = sTemp.Length()
             Else
                 DisplayTMGDate = ""
@@ -1160,6 +1160,7 @@ GbIndivExit_:
                         retPerson.BirthYear = DisplayTMGDate(.Item("BirthYear"))
                         retPerson.MarriageYear = DisplayTMGDates(.Item("MarriageYear"))
                         retPerson.DeathYear = DisplayTMGDate(.Item("DeathYear"))
+                        retPerson.MarriedNames = CType(IIf(IsDBNull(.Item("MarriedNames")), "", .Item("MarriedNames")), String)
                         retPerson.AFN = ""
                         retPerson.RefNo = ""
                         retPerson.FSID = ""
@@ -1506,7 +1507,7 @@ exitfalse:
         intIDAR = -1
         If DataSet IsNot Nothing Then
             If DataSet.Tables.Count > 0 Then
-                rows = DataSet.Tables("tblSource").Select(String.Format("(SourceTitle = '{0}') and (SourceLabel = '{1}')", title, label))
+                rows = DataSet.Tables("tblSource").Select(String.Format("(SourceTitle = '{0}') and (SourceLabel = '{1}')", MCommon.ApposDoubler(title), MCommon.ApposDoubler(label)))
                 If rows.Length() > 1 Then
 
                     If bSourceMatchWarningDone = False Then
@@ -1692,11 +1693,6 @@ exitfalse:
                     srcRec.SourceTitle = srcRec.SourceLabel
                 End If
 
-                If Not srcRec.BulkCapture Is Nothing Then
-                    If srcRec.BulkCapture.IndexOf(""""c) > -1 Then
-                        srcRec.BulkCapture = srcRec.BulkCapture.Replace("""", """""")
-                    End If
-                End If
                 srcRec.IDAR = CType(If(IsDBNull(rRow("ReposID")), 0, rRow("ReposID")), Integer)
                 ' The repository is matched in Clooz by name only. A new one takes the
                 ' identity value read right after the add.
