@@ -45,8 +45,8 @@ Public Class cTransfer
 		RaiseEvent PeopleStart(dsLeg.Tables(0).Rows.Count)
         objPerson = New CBLPeople
 		For Each dr In dsLeg.Tables(0).Rows
-			Given = CStr(dr("GivenName"))
-			Surname = CStr(dr("Surname"))
+			Given = dr("GivenName").ToString()
+			Surname = dr("Surname").ToString()
             IDIR = CInt(dr("IDIR"))
 			'Ignore the record if the name and the ID are blank.
             If String.IsNullOrEmpty(Given) And String.IsNullOrEmpty(Surname) And IDIR = 0 Then
@@ -63,8 +63,8 @@ Public Class cTransfer
                 recPerson.Suffix = ""
                 recPerson.MarriedNames = ""
                 recPerson.AltSurnames = ""
-                recPerson.BirthYear = ConvertLegacyDate(CStr(dr("BirthD")))
-                recPerson.DeathYear = ConvertLegacyDate(CStr(dr("DeathD")))
+                recPerson.BirthYear = ConvertLegacyDate(dr("BirthD").ToString())
+                recPerson.DeathYear = ConvertLegacyDate(dr("DeathD").ToString())
                 recPerson.MarriageYear = Me.ConvertLegacyDate(Me.GetMarriageDate(CInt(dr("IDIR"))))
                 objPerson.PersonAdd(recPerson)
 				' The row index is 1-based, so the first converted person reports 1.
