@@ -10,6 +10,7 @@ Public Class cUNZIPFile
     Public Sub UnZip(ByVal filename As String, ByVal targetdir As String, ByVal overwrite As Boolean, Optional ByVal password As String = "")
 
         Dim zipinput As New ZipInputStream(File.OpenRead(filename))
+        Try
         zipinput.Password = password
         Dim fileentry As ICSharpCode.SharpZipLib.Zip.ZipEntry = zipinput.GetNextEntry()
 
@@ -39,6 +40,7 @@ Public Class cUNZIPFile
                     writer = New FileStream(targetPath, FileMode.CreateNew)
                 End If
 
+                Try
                 While True
                     ' Read returns 0 at the end of the current entry.
                     size = zipinput.Read(data, 0, data.Length)
@@ -49,7 +51,9 @@ Public Class cUNZIPFile
                     End If
                 End While
                 writer.Flush()
+                Finally
                 writer.Close()
+                End Try
 
                 fileentry = zipinput.GetNextEntry
             Else
@@ -58,7 +62,9 @@ Public Class cUNZIPFile
             End If
         End While
 
+        Finally
         zipinput.Close()
+        End Try
     End Sub
 
     Private Function GetEntryPath(ByVal targetdir As String, ByVal entryName As String) As String
