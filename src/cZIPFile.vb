@@ -67,11 +67,14 @@ Public Class cZIPFile
 
         ' Set the Filenames to Zip
         mstrFileName1 = strFileToZip1
+        mblnIsCompleted = False
+        mclsException = Nothing
 
         ' Create our Zip Stream (the Zip file to process)
         mstrmZipFile = File.Create(strZippedFile)
 
         mstrmZipStream = New ZipOutputStream(mstrmZipFile)
+        mstrmZipStream.SetLevel(nCompressionLevel)
 
         ' Set the current File to Zip
         mstrFileName = mstrFileName1
@@ -116,7 +119,9 @@ Public Class cZIPFile
 
         ' Release our stream object so that it is not hogging
         ' up system memory
+        Dim objError As Exception = mclsException
         Me.Dispose()
+        mclsException = objError
 
     End Sub
 #End Region
@@ -141,11 +146,14 @@ Public Class cZIPFile
         ' Set the Filenames to Zip
         mstrFileName1 = strFileToZip1
         mstrFileName2 = strFileToZip2
+        mblnIsCompleted = False
+        mclsException = Nothing
 
         ' Create our Zip Stream (the Zip file to process)
         mstrmZipFile = File.Create(strZippedFile)
 
         mstrmZipStream = New ZipOutputStream(mstrmZipFile)
+        mstrmZipStream.SetLevel(nCompressionLevel)
 
         ' Set the current File to Zip
         mstrFileName = mstrFileName1
@@ -184,6 +192,7 @@ Public Class cZIPFile
         mstrFileName = mstrFileName2
 
         ' Open the Second File to Zip
+        mstrmStreamToZip.Close()
         mstrmStreamToZip = New FileStream(strFileToZip2, FileMode.Open, FileAccess.Read)
 
         ' Create and Start the Compressor thread
@@ -212,7 +221,9 @@ Public Class cZIPFile
 
         ' Release our stream object so that it is not hogging
         ' up system memory
+        Dim objError As Exception = mclsException
         Me.Dispose()
+        mclsException = objError
 
     End Sub
 #End Region
@@ -287,6 +298,10 @@ Public Class cZIPFile
 
                 ' Catch ANY errors during the process
 
+                If Not strmReader Is Nothing Then
+                    strmReader.Close()
+                End If
+
                 mclsException = objException
 
             End Try
@@ -320,11 +335,15 @@ Public Class cZIPFile
 
         ' Destroy and cleanup the Stream object we use
         ' to Zip files to
-		mstrmStreamToZip.Close()
+		If Not mstrmStreamToZip Is Nothing Then
+			mstrmStreamToZip.Close()
+		End If
 		mstrmStreamToZip = Nothing
 
         ' Destroy and cleanup the ZipFile Stream to Compress the file to
-		mstrmZipFile.Close()
+		If Not mstrmZipFile Is Nothing Then
+			mstrmZipFile.Close()
+		End If
 		mstrmZipFile = Nothing
 
         ' Destroy the Zipping Thread
@@ -364,8 +383,8 @@ Public Class cZIPFile
 
 #Region "Check for Completion"
 	''' <summary>
-	''' Stays True once a worker thread has ended. Only ZipFile2 sets it back to False, between its
-	''' two files.
+	''' Stays True once a worker thread has ended. ZipFile and ZipFile2 set it back to False before
+	''' starting, and ZipFile2 also between its two files.
 	''' </summary>
 	Public Function IsCompleted() As Boolean
 		Return mblnIsCompleted
