@@ -90,6 +90,7 @@ Partial Public Class cGEDCOMDataAccess
                 gnameHusb = ""
             Else
                 idirHusb = wrow("IDIRHusb").Replace("I", "")
+                snameHusb = ""
                 IDIR = wrow("IDIRHusb").ToString.Replace("I", "")
                 IDIR = IDIR.Replace("P", "")
                 rowsPerson = ptab.Select("LinkedID = " & IDIR)
@@ -105,6 +106,7 @@ Partial Public Class cGEDCOMDataAccess
                 gnameWife = ""
             Else
                 idirWife = wrow("IDIRWife").Replace("I", "")
+                snameWife = ""
                 IDIR = wrow("IDIRWife").ToString.Replace("I", "")
                 IDIR = IDIR.Replace("P", "")
                 rowsPerson = ptab.Select("LinkedID = " & IDIR)
