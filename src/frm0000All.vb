@@ -872,6 +872,7 @@ Public Class frm0000All
         Try
             ' Pending edits are saved first so the report reads current data.
             If mblnValueChange Then
+                menmActionType = frmMain.enmActionTypes.atUpdate
                 DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet())
             End If
             ' Cleared after the save because FormDataGet always sets the flag to True.
@@ -977,7 +978,7 @@ Public Class frm0000All
             LinkGrid()
             Dim r As GridEXRow
             For Each r In grdLink.GetRows()
-                If r.Cells("PersonID").Value = intNewDetailId Then
+                If r.Cells("ID").Value = intNewDetailId Then
                     grdLink.SelectedItems.Clear()
                     grdLink.SelectedItems.Add(r.Position)
                     grdLink.Row = r.Position
