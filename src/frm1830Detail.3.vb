@@ -17,7 +17,7 @@ Partial Public Class frm1830Detail
 		Try
 			mudtUSCensusDetail = FormDataGet()
 			Dim clsCensus As New CBLCensus
-			clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1830Census, mudtUSCensusDetail)
+			If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1830Census, mudtUSCensusDetail)
 			' Cleared after the save and before DialogResult closes the form, so the Closing
 			' handler does not ask to save again.
 			mblnValueChange = False
@@ -25,6 +25,7 @@ Partial Public Class frm1830Detail
 		Catch exc As Exception
 			' Shows the error text, then closes the form.
 			MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+			DialogResult = Windows.Forms.DialogResult.Cancel
 			Me.Close()
 		End Try
 	End Sub
@@ -217,7 +218,7 @@ Partial Public Class frm1830Detail
 				If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
 					mudtUSCensusDetail = FormDataGet()
 					Dim clsCensus As New CBLCensus
-					clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1830Census, mudtUSCensusDetail)
+					If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1830Census, mudtUSCensusDetail)
 					DialogResult = Windows.Forms.DialogResult.OK
 				End If
 			End If
@@ -236,9 +237,10 @@ Partial Public Class frm1830Detail
 				AddHandlerToComboEditBox(Me, False)
 			End If
 		Catch exc As Exception
-			' Any error in the prompt, save or name check lands here without setting e.Cancel, so
-			' the close goes ahead unless it was already cancelled.
+			' Any error in the prompt, save or name check lands here and cancels the close, so
+			' the form stays open with the unsaved entry.
 			MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+			e.Cancel = True
 		End Try
 	End Sub
 End Class
