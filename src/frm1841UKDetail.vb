@@ -180,11 +180,12 @@ Public Class frm1841UKDetail
             mudtUKCensusDetail = FormDataGet()
             Dim ucenCensus As New CBLCensus
             Dim lngID As Integer
-            lngID = ucenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1841Census, mudtUKCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = ucenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1841Census, mudtUKCensusDetail)
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbNewLine & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
 
@@ -199,7 +200,7 @@ Public Class frm1841UKDetail
                         mudtUKCensusDetail = FormDataGet()
                         Dim ucenCensus As New CBLCensus
                         Dim lngID As Integer
-                        lngID = ucenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1841Census, mudtUKCensusDetail)
+                        If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = ucenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1841Census, mudtUKCensusDetail)
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                 End Select
             End If
@@ -218,6 +219,7 @@ Public Class frm1841UKDetail
             End If
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbNewLine & "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 #End Region
