@@ -112,7 +112,8 @@ Partial Public Class frm1850AgDetail
         Me.Close()
     End Sub
     ''' <summary>
-    ''' The order matters: the optional save runs first, then the name rule, and handlers are
+    ''' The order matters: the optional save runs first (skipped when the name rule would reject
+    ''' the record), then the name rule, and handlers are
     ''' unhooked only if the close still goes ahead.
     ''' </summary>
     Private Sub frm1850Detail_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
@@ -123,10 +124,10 @@ Partial Public Class frm1850AgDetail
 
                     'collect data from the form
                     mudtUSCensusDetail = FormDataGet()
-                    ' The record is written as the 1850 US census document type whatever this
-                    ' form's caption says.
-                    Dim clsCensus As New CBLCensus
-                    clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then
+                        Dim clsCensus As New CBLCensus
+                        clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850AgCensus, mudtUSCensusDetail)
+                    End If
 
                     ' Setting OK here is what brings the name rule below into force for a close
                     ' that began some other way.
@@ -149,9 +150,10 @@ Partial Public Class frm1850AgDetail
             End If
 
         Catch ex As Exception
-            ' An exception is only reported; e.Cancel is left as it was, so a failure before the
-            ' name rule lets the form close without saving.
+            ' An exception is reported and the close is cancelled, so unsaved edits stay in the
+            ' form.
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
