@@ -158,9 +158,11 @@ Partial Public Class frm1850MortDetail
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
             'Get the updated data to store.
-            mudtUSCensusDetail = FormDataGet()
-            Dim clsCensus As New CBLCensus
-            Dim intRetval As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850MortCensus, mudtUSCensusDetail)
+            If Not (mbRequireName = True And NameMissing()) Then
+                mudtUSCensusDetail = FormDataGet()
+                Dim clsCensus As New CBLCensus
+                Dim intRetval As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850MortCensus, mudtUSCensusDetail)
+            End If
             ' The flag is cleared before DialogResult closes the form, so the Closing handler does
             ' not ask to save again. A failed save closes the form after its message.
             mblnValueChange = False
@@ -170,6 +172,7 @@ Partial Public Class frm1850MortDetail
                 "Source: " & eException.TargetSite.ReflectedType.Name & _
                 "." & eException.TargetSite.Name & ControlChars.CrLf & _
                 "Description: " & eException.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -208,6 +211,10 @@ Partial Public Class frm1850MortDetail
         Return mudtUSCensusDetail
     End Function
 
+    Private Function NameMissing() As Boolean
+        Return cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty
+    End Function
+
     Public Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Clearing the flag skips the save prompt, so Cancel discards edits.
         mblnValueChange = False 'reset the value change flag.
@@ -225,9 +232,11 @@ Partial Public Class frm1850MortDetail
                 If MsgBox("You have got unsaved data in the form." & ControlChars.CrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     'Yes we would like to save the data.
                     'Get the updated data to store.
-                    mudtUSCensusDetail = FormDataGet()
-                    Dim clsCensus As New CBLCensus
-                    Dim intRetVal As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850MortCensus, mudtUSCensusDetail)
+                    If Not (mbRequireName = True And NameMissing()) Then
+                        mudtUSCensusDetail = FormDataGet()
+                        Dim clsCensus As New CBLCensus
+                        Dim intRetVal As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850MortCensus, mudtUSCensusDetail)
+                    End If
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -248,6 +257,7 @@ Partial Public Class frm1850MortDetail
                 "Source: " & eException.TargetSite.ReflectedType.Name & _
                 "." & eException.TargetSite.Name & ControlChars.CrLf & _
                 "Description: " & eException.Message, MsgBoxStyle.Critical, "Error")
+            If mblnValueChange = True Then e.Cancel = True
         End Try
     End Sub
 
