@@ -201,6 +201,15 @@ Public Class frm1851CanadaDetail
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Dim lngRecID As Integer
 
+        If mbRequireName = True And _
+           cboSurname.Text.Trim = String.Empty And _
+           cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", _
+                        MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Me.DialogResult = DialogResult.None
+            Exit Sub
+        End If
+
         Try
 
             mudtCANCensusDetail = FormDataGet()
@@ -213,6 +222,7 @@ Public Class frm1851CanadaDetail
             Me.DialogResult = DialogResult.OK
 
         Catch exc As Exception
+            Me.DialogResult = DialogResult.Cancel
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                 "Source: " & exc.TargetSite.ReflectedType.Name & "." & _
                 exc.TargetSite.Name & vbNewLine & _
@@ -301,7 +311,7 @@ Public Class frm1851CanadaDetail
                        "Would you like to save data?", vbYesNo, "Attention!") = vbYes Then
                     mudtCANCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    lngRecID = clsCensus.CensusUpdate(DocTypeEnum.dtCAN1851Census, mudtCANCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRecID = clsCensus.CensusUpdate(DocTypeEnum.dtCAN1851Census, mudtCANCensusDetail)
                     ' After a Yes, the result becomes OK, so the required-name check below also
                     ' applies to closes by the window button.
                     Me.DialogResult = DialogResult.OK
@@ -329,6 +339,7 @@ Public Class frm1851CanadaDetail
             "Source: " & exc.TargetSite.ReflectedType.Name & "." & _
             exc.TargetSite.Name & vbNewLine & _
             "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
