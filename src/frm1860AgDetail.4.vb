@@ -98,6 +98,7 @@ Partial Public Class frm1860AgDetail
     ''' goes ahead.
     ''' </summary>
     Private Sub frm1860AgDetail_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        Dim blnSaving As Boolean = False
         Try
             If mblnValueChange Then
                 ' Answering No closes without saving and leaves DialogResult unchanged.
@@ -105,8 +106,10 @@ Partial Public Class frm1860AgDetail
                     mudtUSCensusDetail = FormDataGet()
 
                     Dim objCensus As New CBLCensus
-                    ' The record is written here, before the name check below.
-                    objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860AgCensus, mudtUSCensusDetail)
+                    ' The record is written here unless the name check below will refuse it.
+                    blnSaving = True
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860AgCensus, mudtUSCensusDetail)
+                    blnSaving = False
 
                     ' Setting OK here is what makes a save from the prompt subject to the name
                     ' check below.
@@ -130,8 +133,12 @@ Partial Public Class frm1860AgDetail
                 Call AddHandlerToComboEditBox(Me, False)
             End If
         Catch exp As Exception
-            ' Any failure, including one from CensusUpdate, is only reported and not rethrown. The
-            ' close then proceeds unless e.Cancel was set before the failure.
+            ' Any failure, including one from CensusUpdate, is reported and not rethrown. A failed
+            ' save keeps the form open with its entries; otherwise the close proceeds unless
+            ' e.Cancel was set before the failure.
+            If blnSaving Then
+                e.Cancel = True
+            End If
             MsgBox("Project Name: CLOOZ." + ControlChars.CrLf _
             + "Source: " + exp.TargetSite.ReflectedType.Name + "." + exp.TargetSite.Name _
             + ControlChars.CrLf + "Description: " + exp.Message, MsgBoxStyle.Critical, "Error")
