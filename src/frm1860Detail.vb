@@ -171,9 +171,9 @@ Public Class frm1860Detail
         '   property value ------ ID -------------------------------- Surname
         cboSurname.SelectedValue = IIf(USCensusDetail.SurnameID = 0, Nothing, USCensusDetail.SurnameID)
         cboOccupation.SelectedValue = IIf(USCensusDetail.OccupationID = 0, Nothing, USCensusDetail.OccupationID)
-        cboMonth.SelectedValue = IIf(USCensusDetail.Month = 0, Nothing, USCensusDetail.Month)
 
         MCommon.MonthComboFill(cboMonth)
+        cboMonth.SelectedValue = IIf(USCensusDetail.Month = 0, Nothing, USCensusDetail.Month)
     End Sub
 
 #End Region 'Form Functions and Sub Routines
@@ -191,7 +191,7 @@ Public Class frm1860Detail
             Dim clsCensus As New CBLCensus
             Dim intCensusID As Integer
 
-            intCensusID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intCensusID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860Census, mudtUSCensusDetail)
 
             mblnValueChange = False
             Me.DialogResult = DialogResult.OK
@@ -201,6 +201,7 @@ Public Class frm1860Detail
                    & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
                    & "Description: " & ex.Message _
                    , MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -261,8 +262,8 @@ Public Class frm1860Detail
     End Sub
 
     ''' <summary>
-    ''' This runs after btnExit_Click has already saved, so a close cancelled here keeps the dialog
-    ''' open with the record already written.
+    ''' This runs after btnExit_Click, which saves only when a required name is present; a close
+    ''' cancelled here keeps the dialog open.
     ''' </summary>
     Private Sub frm1860Detail_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Try
@@ -276,7 +277,7 @@ Public Class frm1860Detail
                     Dim clsCensus As New CBLCensus
                     Dim intCensusID As Integer
 
-                    intCensusID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intCensusID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860Census, mudtUSCensusDetail)
                     ' Setting OK here makes the name check below apply to a save made from this
                     ' prompt too.
                     Me.DialogResult = DialogResult.OK
@@ -300,6 +301,7 @@ Public Class frm1860Detail
                    & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
                    & "Description: " & ex.Message _
                    , MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
