@@ -117,8 +117,8 @@ Partial Public Class frm1861AgCanadaDetail
     End Sub
 
     Private Sub frm1861AgCanadaDetail_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
-        ' An error is only reported here. e.Cancel keeps whatever value it had when the error
-        ' occurred, and the handler call above may be skipped.
+        ' An error is reported here and the close is cancelled, and the handler call above may
+        ' be skipped.
         Try
             ' AndAlso means the prompt appears only when mblnValueChange is True. Answering No
             ' closes without saving and leaves DialogResult as it was.
@@ -129,14 +129,14 @@ Partial Public Class frm1861AgCanadaDetail
                 Dim mclsCBLCensus As New CBLCensus
                 ' The record is saved under the 1861 Canadian agricultural census document type.
                 ' The same type must be used wherever this record is read back.
-                Dim lnglRecordid As Integer = mclsCBLCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861AgCensus, mudtCANCensusDetail)
+                If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then mclsCBLCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861AgCensus, mudtCANCensusDetail)
                 ' This marks the record as saved for the caller and brings the required-name check
                 ' below into play.
                 Me.DialogResult = DialogResult.OK
             End If
 
-            ' This check runs only when DialogResult is OK, which the save branch above sets, so
-            ' it applies after a save has been written. Because plain And is used, every operand
+            ' This check runs only when DialogResult is OK, which the save branch above sets, and
+            ' no save is written while it fails. Because plain And is used, every operand
             ' is evaluated. Both boxes are trimmed, so a name of spaces counts as empty.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -152,6 +152,7 @@ Partial Public Class frm1861AgCanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
