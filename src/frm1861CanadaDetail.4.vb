@@ -31,10 +31,12 @@ Partial Public Class frm1861CanadaDetail
                    MsgBox("You have got unsaved data in the form." & vbNewLine & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                 mudtCANCensusDetail = FormDataGet()
 
-                objCensus = New CBLCensus
-                lngRecsAffected = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861AgCensus, mudtCANCensusDetail)
+                If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then
+                    objCensus = New CBLCensus
+                    lngRecsAffected = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861Census, mudtCANCensusDetail)
+                End If
                 ' Marking the close as OK also makes the blank-name check below apply to an entry
-                ' just saved here.
+                ' offered for saving here.
                 Me.DialogResult = Windows.Forms.DialogResult.OK
 
             End If
@@ -55,12 +57,13 @@ Partial Public Class frm1861CanadaDetail
             End If
 
         Catch excep As Exception
-            ' An error is only reported here, so the close still goes ahead unless it was already
-            ' cancelled.
+            ' An error is reported here and the close is cancelled, so the form stays open with
+            ' its entries.
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & excep.TargetSite.ReflectedType.Name & "." _
                 & excep.TargetSite.Name & ControlChars.CrLf & "Description: " _
                 & excep.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
 
         End Try
 
