@@ -113,14 +113,13 @@ Partial Public Class frm1870AgDetail
                     mudtUSCensusDetail = Me.FormDataGet
                     Dim cls As New CBLCensus
                     Dim llngResult As Integer
-                    llngResult = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870AgCensus, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then llngResult = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870AgCensus, mudtUSCensusDetail)
                     ' Marking the result OK after a save brings the name check below into force.
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
             End If
             ' The name rule only applies when the result is OK and mbRequireName is set. The save
-            ' above has already run by this point, so cancelling here keeps the form open but does
-            ' not undo that save.
+            ' above is skipped while it fails, so cancelling here keeps the form open unsaved.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And _
              cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", _
@@ -134,6 +133,7 @@ Partial Public Class frm1870AgDetail
                 MComboFly.AddHandlerToComboEditBox(Me, False)
             End If
         Catch ex As Exception
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbCrLf _
                           & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
                           & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
