@@ -215,9 +215,15 @@ Public Class frm1871CanadaDetail
 #Region "Event to the Ok Button"
 
     ''' <summary>
-    ''' Saves, then always closes; the Closing handler still runs and may cancel the close.
+    ''' Saves, then always closes unless a required name is missing; the Closing handler still
+    ''' runs and may cancel the close.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If Me.mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         Try
             mudtCANCensusDetail = FormDataGet()
             Dim lngDOCID As Integer
@@ -234,6 +240,7 @@ Public Class frm1871CanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -328,15 +335,14 @@ Public Class frm1871CanadaDetail
                         Me.mudtCANCensusDetail = Me.FormDataGet() 'get form data
                         Dim lngDOCID As Integer
                         Dim mclsCensus As New CBLCensus()
-                        lngDOCID = mclsCensus.CensusUpdate(Me.menmDocType, Me.mudtCANCensusDetail)
+                        If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngDOCID = mclsCensus.CensusUpdate(Me.menmDocType, Me.mudtCANCensusDetail)
                         ' Marks the close as a save so the required-name check below also applies
                         ' to this path.
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End Select
             End If
 
-            ' Runs after any save in btnExit or above, so a record without a name is already
-            ' written when the close is refused.
+            ' Runs after any save above, which is skipped while the name is missing.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And Me.mbRequireName = True Then
                 'If the form is closing because of the save button, verify name is filled in
                 If Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty Then
@@ -353,6 +359,7 @@ Public Class frm1871CanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                "Description: " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
