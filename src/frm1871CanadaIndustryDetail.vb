@@ -192,6 +192,11 @@ Public Class frm1871CanadaIndustryDetail
 
 
         Try
+            If RequiredDataMissing() Then
+                ' Closing shows which entry is missing and keeps the form open.
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Exit Sub
+            End If
             '20090424 First update the individual record
             mudtCANCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
@@ -203,10 +208,15 @@ Public Class frm1871CanadaIndustryDetail
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
 
+
+    Private Function RequiredDataMissing() As Boolean
+        Return (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Or (mbRequireCompanyName And txtCompany.Text.Trim = String.Empty)
+    End Function
 
     Private Function FormDataGet() As CBLCensus.CANCensusDetails_A
         ' Page and line are stored padded to width 5 and trimmed when loaded, so the boxes show
@@ -265,10 +275,12 @@ Public Class frm1871CanadaIndustryDetail
                 ' Ok close.
                 Select Case MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!")
                     Case MsgBoxResult.Yes
-                        mudtCANCensusDetail = FormDataGet()
-                        Dim clsCensus As New CBLCensus
-                        ' This saves through the same path as the Ok button.
-                        Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871IndustrialCensus, mudtCANCensusDetail)
+                        If Not RequiredDataMissing() Then
+                            mudtCANCensusDetail = FormDataGet()
+                            Dim clsCensus As New CBLCensus
+                            ' This saves through the same path as the Ok button.
+                            Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871IndustrialCensus, mudtCANCensusDetail)
+                        End If
                         'Now set the dialog results to OK
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                 End Select
@@ -300,6 +312,7 @@ Public Class frm1871CanadaIndustryDetail
             End If
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
