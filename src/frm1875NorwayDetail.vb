@@ -256,9 +256,8 @@ Public Class frm1875NorwayDetail
     End Sub
 
     ''' <summary>
-    ''' btnExit has DialogResult OK in the designer, so Closing runs the name check after
-    ''' CensusUpdate has already saved. Cancelling there keeps the form open but does not undo the
-    ''' save.
+    ''' btnExit has DialogResult OK in the designer, so Closing runs the name check. No save is
+    ''' made while a required name is missing.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         'All record update should be done in this method
@@ -266,7 +265,7 @@ Public Class frm1875NorwayDetail
             mudtFORCensusDetail = FormDataGet()
             Dim cls As New CBLCensus
             Dim lngID As Integer
-            lngID = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1875Census, mudtFORCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1875Census, mudtFORCensusDetail)
             mblnValueChange = False
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch exError As Exception
@@ -274,6 +273,7 @@ Public Class frm1875NorwayDetail
                     "Source: " & exError.TargetSite.ReflectedType.Name & "." & _
                     exError.TargetSite.Name & vbCrLf & _
                     "Description: " & exError.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -373,7 +373,7 @@ Public Class frm1875NorwayDetail
                     Dim cls As New CBLCensus
                     Dim lngID As Integer
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
-                    lngID = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1875Census, mudtFORCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1875Census, mudtFORCensusDetail)
                 End If
 
             End If
@@ -393,6 +393,7 @@ Public Class frm1875NorwayDetail
                     "Source: " & exError.TargetSite.ReflectedType.Name & "." & _
                     exError.TargetSite.Name & vbCrLf & _
                     "Description: " & exError.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
