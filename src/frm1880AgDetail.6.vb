@@ -20,6 +20,11 @@ Partial Public Class frm1880AgDetail
             If mblnValueChange Then
                 If MsgBox("You have got unsaved data in the form." & vbCrLf _
                         & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
+                    If mbRequireName And (Me.cboSurname.Text.Trim = System.String.Empty And Me.cboGiven.Text.Trim = System.String.Empty) Then
+                        MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     Me.mudtUSCensusDetail = FormDataGet()
                     Dim objCensus As New CBLCensus()
                     objCensus.CensusUpdate(menmDocType, mudtUSCensusDetail)
@@ -32,15 +37,15 @@ Partial Public Class frm1880AgDetail
             If Me.DialogResult = DialogResult.OK And mbRequireName And (Me.cboSurname.Text.Trim = System.String.Empty And Me.cboGiven.Text.Trim = System.String.Empty) Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ' Cancelling leaves the free-form combo handlers attached, since they are removed
-                ' only when the close goes ahead. If the user chose Yes, the record was already
-                ' saved before this check.
+                ' only when the close goes ahead. If the user chose Yes, the name was checked
+                ' before the record was saved.
                 e.Cancel = True
             End If
             'remove the combo free form code if used.
             If Not e.Cancel Then MComboFly.AddHandlerToComboEditBox(Me, False)
         Catch Ex As Exception
-            ' The error is shown and swallowed, and the close then goes ahead unless it was
-            ' already cancelled.
+            ' The error is shown and the close is cancelled so unsaved changes are kept.
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbCrLf _
                                 & "Source: " & Ex.TargetSite.ReflectedType.Name & "." & Ex.TargetSite.Name & vbCrLf _
                                 & "Description: " & Ex.Message, MsgBoxStyle.Critical, "Error")
