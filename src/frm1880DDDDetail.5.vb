@@ -342,12 +342,18 @@ Partial Public Class frm1880DDDDetail
                 ' Answering No closes the form without saving, and DialogResult is left unchanged.
                 If intAnswer = MsgBoxResult.Yes Then
 
+                    ' The close stays cancelled until the save succeeds, so a failed save keeps
+                    ' the form open with the edits.
+                    Dim blnCancel As Boolean = e.Cancel
+                    e.Cancel = True
+
                     mudtUSCensusDetail = Me.FormDataGet()
 
                     Dim objCensus As New CBLCensus
                     Dim lngResult As Integer
 
                     lngResult = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, mudtUSCensusDetail)
+                    e.Cancel = blnCancel
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -369,7 +375,7 @@ Partial Public Class frm1880DDDDetail
 
         Catch ex As Exception
             ' An exception anywhere above is shown here and not rethrown. e.Cancel stays as it was
-            ' at that point, so the close can still go ahead.
+            ' at that point, so a failed save keeps the form open.
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
