@@ -46,6 +46,7 @@ Partial Public Class frm1880ManDetail
     Private Sub frm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim objCensusRecord As CBLCensus
         Dim lngRetVal As Integer
+        Dim blnSaving As Boolean = False
 
         Try
             If mblnValueChange = True Then              '   the value of the field have been changed
@@ -60,8 +61,13 @@ Partial Public Class frm1880ManDetail
 
                     ' The two detail sets are written separately: E under menmDocType1 and F under
                     ' menmDocType2.
-                    lngRetVal = objCensusRecord.CensusUpdate(menmDocType1, mudtUSCensusDetail_E)
-                    lngRetVal = objCensusRecord.CensusUpdate(menmDocType2, mudtUSCensusDetail_F)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And _
+                        cboGiven.Text.Trim = String.Empty) Then
+                        blnSaving = True
+                        lngRetVal = objCensusRecord.CensusUpdate(menmDocType1, mudtUSCensusDetail_E)
+                        lngRetVal = objCensusRecord.CensusUpdate(menmDocType2, mudtUSCensusDetail_F)
+                        blnSaving = False
+                    End If
 
                     ' Marks a prompted save as an OK close, so the required-name checks below also
                     ' run for it.
@@ -92,8 +98,9 @@ Partial Public Class frm1880ManDetail
                 AddHandlerToComboEditBox(Me, False)
             End If
         Catch ex As Exception
-            ' Any exception here is only reported; the close goes ahead unless e.Cancel was
-            ' already set.
+            ' Any exception here is reported; a failed save keeps the form open, otherwise the
+            ' close goes ahead unless e.Cancel was already set.
+            If blnSaving Then e.Cancel = True
             MsgBox("Project Name: CLOOZ." + vbCrLf + _
                 "Source: " + ex.TargetSite.ReflectedType.Name + "." + ex.TargetSite.Name() + vbCrLf + _
                 "Description: " + ex.Message(), MsgBoxStyle.Critical, "Error")
