@@ -199,6 +199,14 @@ Public Class frm1880MortDetail
     ' get form data
     '---------------------------------------------------------------
     Dim intCommand As Integer
+    If Me.mbRequireName And _
+        Me.cboSurname.Text.Trim = String.Empty And _
+        Me.cboGiven.Text.Trim = String.Empty Then
+      MessageBox.Show("A surname or given name must be entered to identify this person.", _
+          "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+      MyBase.DialogResult = System.Windows.Forms.DialogResult.None
+      Exit Sub
+    End If
     Try
       Me.mudtUSCensusDetail = Me.FormDataGet()
       ' Update data
@@ -293,21 +301,29 @@ Public Class frm1880MortDetail
         Dim dlgMsg As MsgBoxResult = MsgBox("You have got unsaved data in the form." & vbCrLf _
                                                  & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!")
         If dlgMsg = MsgBoxResult.Yes Then
-          ' Get form data
-          ' -------------------------------------------------------------
-          Me.mudtUSCensusDetail = Me.FormDataGet()
-          ' Update data
-          ' -------------------------------------------------------------
-          Dim CensusData As New CBLCensus
-          Dim intCommand = CensusData.CensusUpdate(dtUS1880MortCensus, Me.mudtUSCensusDetail)
-          ' Set return values
-          ' -------------------------------------------------------------
-          MyBase.DialogResult = System.Windows.Forms.DialogResult.OK
+          If Me.mbRequireName And _
+              Me.cboSurname.Text.Trim = String.Empty And _
+              Me.cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", _
+                "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            e.Cancel = True
+          Else
+            ' Get form data
+            ' -------------------------------------------------------------
+            Me.mudtUSCensusDetail = Me.FormDataGet()
+            ' Update data
+            ' -------------------------------------------------------------
+            Dim CensusData As New CBLCensus
+            Dim intCommand = CensusData.CensusUpdate(dtUS1880MortCensus, Me.mudtUSCensusDetail)
+            ' Set return values
+            ' -------------------------------------------------------------
+            MyBase.DialogResult = System.Windows.Forms.DialogResult.OK
+          End If
         End If
       End If
 
-      ' By this point the record has already been written, by btnExit or by the Yes answer above.
-      ' Cancelling the close only keeps the dialog open so a surname or given name can be added.
+      ' btnExit and the Yes answer above check the name before writing. Cancelling the close
+      ' keeps the dialog open so a surname or given name can be added.
       If MyBase.DialogResult = Windows.Forms.DialogResult.OK And _
           Me.mbRequireName And _
           Me.cboSurname.Text.Trim = String.Empty And _
@@ -327,6 +343,7 @@ Public Class frm1880MortDetail
       MsgBox("Project Name: CLOOZ." & vbCrLf _
                 & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbCrLf _
                 & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
+      e.Cancel = True
     End Try
   End Sub
 #End Region
