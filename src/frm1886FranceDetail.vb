@@ -228,6 +228,12 @@ Public Class frm1886FranceDetail
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
+        If Me.mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Me.DialogResult = DialogResult.None
+            Exit Sub
+        End If
+
         Try
             ' If the save throws, mblnValueChange keeps its value, so the Close after the error may
             ' prompt to save again.
