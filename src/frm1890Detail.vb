@@ -154,11 +154,11 @@ Public Class frm1890Detail
 
         cboSurname.SelectedValue = IIf(USCensusDetail.SurnameID = 0, Nothing, USCensusDetail.SurnameID)
 
+        MonthComboFill(cboMonth)
+
         cboMonth.SelectedValue = IIf(USCensusDetail.Month = 0, Nothing, USCensusDetail.Month)
 
         cboStreetName.SelectedValue = IIf(USCensusDetail.StreetID = 0, Nothing, USCensusDetail.StreetID)
-
-        MonthComboFill(cboMonth)
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -263,6 +263,7 @@ Public Class frm1890Detail
             End If
         Catch Excep As System.Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & Excep.TargetSite.ReflectedType.Name & "." & Excep.TargetSite.Name & vbCrLf & "Description: " & Excep.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 End Class
