@@ -185,6 +185,13 @@ Public Class frm1891CanadaDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        ' The name is checked before anything is saved, and the dialog stays open for it.
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
+
         'Save the Detail
         Try
             Dim lngReturnValue As Integer
