@@ -15,7 +15,7 @@ Partial Public Class frm1901BldgCanadaDetail
                     "You have got unsaved data in the form." & vbCrLf & _
                     "Would you like to save data?"
                 strPromptTitle = "Attention!"
-                ' Answering No discards the changes, and this handler never cancels the close.
+                ' Answering No discards the changes; the close is cancelled only when an error occurs.
                 If MsgBox(strPromptMsg, MsgBoxStyle.YesNo, strPromptTitle) = MsgBoxResult.Yes Then
                     mudtCANCensusDetail = FormDataGet()
 
@@ -35,6 +35,7 @@ Partial Public Class frm1901BldgCanadaDetail
 
             End If
         Catch ex As Exception
+            e.Cancel = True
             MsgBox("Project Name: " & PRODUCTNAME & "." & vbCrLf & _
                      "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                      "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
