@@ -366,6 +366,7 @@ Public Class frm1901CanadaDetail
         Catch ex As Exception : MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
             "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
             ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 #End Region
