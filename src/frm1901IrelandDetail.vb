@@ -214,6 +214,15 @@ Public Class frm1901IrelandDetail
 
     '--- when user press OK button, update the record and close the form
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        ' With RequireName set, nothing is saved while both the surname and the given name are
+        ' blank, and the form stays open for correction.
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", _
+                "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
+
         Try
             mudtFORCensusDetail = FormDataGet()
 
