@@ -162,6 +162,12 @@ Public Class frm1906CanadaDetail
         Dim objCensus As CBLCensus
         Dim lngDocID As Integer
 
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
+
         Try
             mudtCANCensusDetail = FormDataGet()
             objCensus = New CBLCensus()
@@ -238,17 +244,21 @@ Public Class frm1906CanadaDetail
                     Dim objCensus As CBLCensus
                     Dim lngDocID As Integer
 
-                    mudtCANCensusDetail = FormDataGet()
-                    objCensus = New CBLCensus()
-                    lngDocID = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1906Census, mudtCANCensusDetail)
-                    ' Setting OK here makes the name check below apply to a save made from this
-                    ' prompt too.
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+                        MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        e.Cancel = True
+                    Else
+                        mudtCANCensusDetail = FormDataGet()
+                        objCensus = New CBLCensus()
+                        lngDocID = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1906Census, mudtCANCensusDetail)
+                        ' Setting OK here marks a save made from this prompt.
+                        Me.DialogResult = Windows.Forms.DialogResult.OK
+                    End If
 
                 End If
             End If
-            ' By this point the record has already been saved by btnExit_Click or the prompt
-            ' above. Cancelling only keeps the dialog open.
+            ' btnExit_Click and the prompt above check the name before saving. Cancelling only
+            ' keeps the dialog open.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True Then
                 ' Either a surname or a given name is enough. Both must be blank to block the
                 ' close.
@@ -266,6 +276,7 @@ Public Class frm1906CanadaDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
 
         End Try
     End Sub
