@@ -282,7 +282,7 @@ Public Class frm1911UKDetail
         Try
             mudtUKCensusDetail = FormDataGet()
             Dim cls As New CBLCensus
-            Dim i As Integer = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1911Census, mudtUKCensusDetail)
+            If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim i As Integer = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1911Census, mudtUKCensusDetail)
 
             ' The flag is cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
@@ -306,19 +306,24 @@ Public Class frm1911UKDetail
                                                  , MsgBoxStyle.YesNo, "Attention!")
 
                 If mintRslt = MsgBoxResult.Yes Then
-                    mudtUKCensusDetail = FormDataGet()
-                    Dim cls As New CBLCensus
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+                        MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        e.Cancel = True
+                    Else
+                        mudtUKCensusDetail = FormDataGet()
+                        Dim cls As New CBLCensus
+                        Me.DialogResult = Windows.Forms.DialogResult.OK
 
-                    Dim i As Integer = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1911Census, mudtUKCensusDetail)
+                        Dim i As Integer = cls.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1911Census, mudtUKCensusDetail)
+                    End If
 
                 End If
             End If
 
-            ' This check runs after any save above. If it cancels the close, the record has
-            ' already been written. Cancel leaves DialogResult as Cancel, so the check never
-            ' applies on that path.
-            If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            ' The prompt path checks the name before saving. This check covers a close that follows
+            ' the exit button, which saves nothing without a name. Cancel leaves DialogResult as
+            ' Cancel, so the check never applies on that path.
+            If e.Cancel = False And Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 e.Cancel = True
             End If
@@ -333,6 +338,7 @@ Public Class frm1911UKDetail
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                   "Description: " & ex.Message _
                   , MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
