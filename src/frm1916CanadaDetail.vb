@@ -329,7 +329,8 @@ Public Class frm1916CanadaDetail
             End If
 
         Catch oExcept As Exception
-            ' An error here leaves e.Cancel as it was, so the form still closes.
+            ' An error here cancels the close, so the form stays open with its data.
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbCrLf & _
                     "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
