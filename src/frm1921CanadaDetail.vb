@@ -494,6 +494,7 @@ Public Class frm1921CanadaDetail
                             "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & _
                             "Description: " & exp.Message _
                             , vbCritical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
