@@ -77,8 +77,10 @@ Public Class frmAdvancedOptions
 
         ' initialize from settings
         comboExport.SelectedIndex = CInt(ghtSettings("AltID Export"))
-        ' Each stored index must fit the list built above.
-        comboImport.SelectedIndex = CInt(ghtSettings("AltID Import"))
+        ' A stored index past the end of the list built above falls back to None.
+        Dim importIndex As Integer = CInt(ghtSettings("AltID Import"))
+        If importIndex >= comboImport.Items.Count Then importIndex = 0
+        comboImport.SelectedIndex = importIndex
         ' Index 0 is None, so a box is checked only for a real field.
         If comboExport.SelectedIndex > 0 Then
             checkboxExport.Checked = True
