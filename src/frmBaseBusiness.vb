@@ -114,6 +114,10 @@ Public Class frmBaseBusiness
   ''' </summary>
   Private Sub BusinessClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnBusiness.Click
     Try
+      If menmActionType = frmMain.enmActionTypes.atAdd And mblnValueChange = False Then
+        Dim objOldBusiness As New CBLBusiness
+        objOldBusiness.BusinessDelete(mudtBusiness.BusinessID)
+      End If
       UpdateBusiness(ucBusinessView.BusinessGet)
       menmActionType = frmMain.enmActionTypes.atAdd
       ucBusinessView.Clear()
@@ -230,6 +234,7 @@ Public Class frmBaseBusiness
         AddHandlerToComboEditBox(ucBusinessView, False)
       End If
     Catch excError As Exception
+      If menmActionType = frmMain.enmActionTypes.atUpdate And mblnValueChange Then e.Cancel = True
       MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
              "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & ControlChars.CrLf & _
              "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
@@ -369,12 +374,14 @@ Public Class frmBaseBusiness
             End If
             objLink.Link(CBLLink.LinkTypeEnum.ltDocumentToBusiness, frmLink.LinkID, mudtBusiness.BusinessID, doctypeDB)
           Case btnLinkImage.Name
-            ' Only IDs 129 and 127 set linkType. Any other ID leaves it at the enum's default
-            ' value.
+            ' IDs 129 and 127 (plain map and photo) are linked as their business variants. Any
+            ' other ID is used as its own type.
             If frmLink.DocumentTypeID = 129 Then
               linkType = CBLDoc.DocTypeEnum.dtMapBus
             ElseIf frmLink.DocumentTypeID = 127 Then
               linkType = CBLDoc.DocTypeEnum.dtPhotoBus
+            Else
+              linkType = CType(frmLink.DocumentTypeID, CBLDoc.DocTypeEnum)
             End If
             objImage = New CBLImage
             objImage.Link(linkType, frmLink.LinkID, mudtBusiness.BusinessID)
