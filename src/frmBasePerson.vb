@@ -176,6 +176,10 @@ Public Class frmBasePerson
 
         Try
 
+            If menmActionType = frmMain.enmActionTypes.atAdd And Not mblnValueChange Then
+                Dim objOldPerson As New CBLPeople()
+                objOldPerson.PersonDelete(mudtPerson.PersonID)
+            End If
             ' Pending edits to the current person are saved before the view is cleared for the
             ' next new person.
             UpdatePerson(ucPersonView.PersonGet(mblnValueChange))
@@ -353,6 +357,7 @@ Public Class frmBasePerson
             If Not e.Cancel Then MComboFly.AddHandlerToComboEditBox(ucPersonView, False)
 
         Catch ex As Exception
+            If menmActionType = frmMain.enmActionTypes.atUpdate And mblnValueChange Then e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                   "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                   ex.TargetSite.Name & vbCrLf & _
@@ -492,9 +497,9 @@ Public Class frmBasePerson
 
         Dim errorMessage As New StringBuilder("Duplicate or conflicting links were found for this person in the following areas: " & vbCrLf)
 
-        ' Only indices 3 through 14 are queried, so the first three entries of tbls are never
+        ' Only indices 2 through 14 are queried, so the first two entries of tbls are never
         ' checked.
-        For j = 3 To 14 ' skip over building or person linking tables
+        For j = 2 To 14 ' skip over building or person linking tables
             If j = 14 Then
                 ' Index 14 needs its own query. It counts the person's external links
                 ' (CloozRecType 1) per sync file, and a count above 1 means the same file is
