@@ -147,10 +147,15 @@ Partial Public Class frmBirthDetail
     ''' Save the data and close the form with no need to check for data changes
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
 
         Try
             DataFromFormSaved()
-            Me.DialogResult = DialogResult.OK
+            If Me.DialogResult <> DialogResult.None Then Me.DialogResult = DialogResult.OK
 
         Catch oExcept As Exception
             ' The source line names the failing method from the exception's TargetSite. The
@@ -179,8 +184,7 @@ Partial Public Class frmBirthDetail
                 End If
             End If
 
-            ' This runs only when DialogResult is OK, which DataFromFormSaved sets after a save.
-            ' The check therefore follows the save and can only keep the window open. Either a
+            ' This runs only when DialogResult is OK. Ok checks the name before it saves. Either a
             ' surname or a given name is enough to pass.
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -226,8 +230,9 @@ Partial Public Class frmBirthDetail
             ' mblnValueChange next stops the Closing handler from asking to save again.
             mblnValueChange = False
         Catch oExcept As Exception
-            ' Errors from FormDataGet or DocumentUpdate end here. DialogResult and mblnValueChange
-            ' then keep their earlier values.
+            ' Errors from FormDataGet or DocumentUpdate end here. DialogResult is then cleared
+            ' and mblnValueChange keeps its earlier value.
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbNewLine & _
                     "Description: " & oExcept.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Error")
