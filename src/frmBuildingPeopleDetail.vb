@@ -178,13 +178,18 @@ Public Class frmBuildingPeopleDetail
     Private Sub btnExit_Click(ByVal sender As Object, _
                               ByVal e As System.EventArgs) _
                               Handles UiButton1.Click
+        If mbRequireName And (Me.cboSurname.Text.Trim = String.Empty) And (Me.cboGiven.Text.Trim = String.Empty) Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", _
+                "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         ' DataFromFormSaved shows its own errors and does not rethrow. Setting DialogResult closes
         ' the dialog, and the Closing handler may still cancel it (a further Close would close it
         ' unchecked where setting DialogResult runs the Closing handler at once, as under Mono).
         Try
             DataFromFormSaved()
             'Sets changes flag
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch Exp As Exception
             MsgBox( _
                           "Project Name: CLOOZ." & vbCrLf & _
@@ -265,6 +270,7 @@ Public Class frmBuildingPeopleDetail
                            "Source: " & Exp.TargetSite.ReflectedType.Name & "." & Exp.TargetSite.Name & vbCrLf & _
                            "Description: " & Exp.Message, _
                            MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
 
         End Try
     End Sub
