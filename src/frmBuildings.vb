@@ -740,6 +740,7 @@ Partial Public Class frmBuildings
         Try
             'if current screen contents arent saved, then save before printing
             If mblnValueChange = True Then
+                Me.menmActionType = frmMain.enmActionTypes.atUpdate
                 Me.DataManage(frmMain.enmActionTypes.atUpdate, Me.FormDataGet)
             End If
             ' The flag is cleared even when nothing needed saving.
@@ -876,7 +877,7 @@ Partial Public Class frmBuildings
             Dim gridRow As Janus.Windows.GridEX.GridEXRow
             For Each gridRow In grdLink.GetRows
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If gridRow.Cells.Item("PersonID").Value = intID Then
+                    If gridRow.Cells.Item("ID").Value = intID Then
                         'found!
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(gridRow.Position)
@@ -884,7 +885,7 @@ Partial Public Class frmBuildings
                         Exit For
                     End If
                 ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If gridRow.Cells.Item("BusinessID").Value = intID Then
+                    If gridRow.Cells.Item("ID").Value = intID Then
                         'found!
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(gridRow.Position)
