@@ -348,10 +348,17 @@ Public Class frmBurialDetail
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         'add error handling
 
+        If mbRequireName = True And _
+            cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
+
         Try
             'for "OK" method of exit during Add mode
             Call DataFromFormSaved()
-            DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
@@ -360,7 +367,7 @@ Public Class frmBurialDetail
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         Finally
             ' Close runs whether or not the save succeeded. DataFromFormSaved catches and reports
-            ' its own errors, so DialogResult is already OK when the form closes.
+            ' its own errors and leaves DialogResult as Cancel when the save fails.
             Close()
         End Try
     End Sub
@@ -378,9 +385,8 @@ Public Class frmBurialDetail
 
                 End If
             End If
-            ' When this runs from Ok, DataFromFormSaved has already written the record. Cancelling
-            ' here only keeps the form open. Cancel closes with DialogResult.Cancel, so it skips
-            ' this check.
+            ' Ok checks the name before it saves. Cancel closes with DialogResult.Cancel, so it
+            ' skips this check.
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True And _
                 cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -431,6 +437,7 @@ Public Class frmBurialDetail
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." _
                    & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
