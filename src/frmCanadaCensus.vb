@@ -1506,6 +1506,7 @@ Public Class frmCanadaCensus
         Try
 
             If mblnValueChange = True Then
+                Me.menmActionType = frmMain.enmActionTypes.atUpdate
                 Me.DataManage(2, Me.FormDataGet)
             End If
 
@@ -1596,9 +1597,8 @@ Public Class frmCanadaCensus
             End Select
 
             If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                ' intActualLinkID starts at 0 and is passed to CensusLink. The detail form, the
-                ' unlink on cancel, and the row search below all use the value it holds after this
-                ' call.
+                ' intActualLinkID starts at 0 and is passed to CensusLink. The detail form and the
+                ' unlink on cancel use the value it holds after this call.
                 intDetailID = mclsCensus.CensusLink(menmCANCensusType, mudtCensus.ID, udtPeople.PersonID, "People", intActualLinkID)
             Else
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
@@ -2027,7 +2027,7 @@ Public Class frmCanadaCensus
 
             If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
                 For Each gridrow In grdLink.GetRows
-                    If gridrow.Cells("PersonID").Value = intActualLinkID Then
+                    If gridrow.Cells("PersonID").Value = udtPeople.PersonID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(gridrow.Position)
                         grdLink.Row = gridrow.Position
@@ -2038,7 +2038,7 @@ Public Class frmCanadaCensus
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
                     For Each gridrow In grdLink.GetRows
 
-                        If gridrow.Cells("BusinessID").Value = intActualLinkID Then
+                        If gridrow.Cells("BusinessID").Value = udtBusiness.BusinessID Then
                             grdLink.SelectedItems.Clear()
                             grdLink.SelectedItems.Add(gridrow.Position)
                             grdLink.Row = gridrow.Position
