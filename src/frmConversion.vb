@@ -19,6 +19,8 @@ Public Class frmConversion
         MyBase.New()
 
         con = New Clooz.Conversion.clsConversion(_mstrInputDBName, _mstrOutputDBNameClooz)
+        mstrInputDBName = _mstrInputDBName
+        mstrOutputDBNameClooz = _mstrOutputDBNameClooz
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
@@ -89,9 +91,9 @@ Public Class frmConversion
     End Property
     Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun.Click
         Try
-            ' Built from the property values, not the constructor arguments, so set pInputDBName
-            ' and pOutputCloozDBName before the form loads. Assigning a WithEvents field moves the
-            ' handlers below onto this new instance.
+            ' Built from the property values, which the two-argument constructor fills in;
+            ' otherwise set pInputDBName and pOutputCloozDBName before the form loads. Assigning a
+            ' WithEvents field moves the handlers below onto this new instance.
             con = New Clooz.Conversion.clsConversion(mstrInputDBName, mstrOutputDBNameClooz)
             ' Flags are cleared so they describe only this run.
             ErrorFlag = False
