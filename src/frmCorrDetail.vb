@@ -160,6 +160,12 @@ Public Class frmCorrDetail
         Dim clsDoc As CBLDoc
         Dim lngDocumentID As Integer
 
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Return
+        End If
+
         Try
             'Update data with the form fields' values
             FormDataGet()
@@ -172,6 +178,7 @@ Public Class frmCorrDetail
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message, _
                     MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
         Finally
             'Close the form
             Me.Close()
