@@ -379,6 +379,7 @@ Partial Public Class frmDBUpgrade
 
             Call MsgBox(stemp, MsgBoxStyle.Critical, "Error")
             SuccessfulFlag = False
+            Me.Close()
         End Try
     End Sub
 
@@ -454,7 +455,7 @@ Partial Public Class frmDBUpgrade
             ' Initialization errors are only shown here. No flag is set, so callers see no result.
             Dim stemp As String = "Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message
             Call MsgBox(stemp, MsgBoxStyle.Critical, "Error")
-
+            Me.Close()
         End Try
 
     End Sub
