@@ -390,7 +390,7 @@ Partial Public Class frmDBUpgrade
             clsDBUpgrade.DeleteQuery("qrySyncFileUpdate")
 
             clsDBUpgrade.AddQuery("qrySyncRecLinkDeleteByID", "[@ID] INT", qrySyncRecLinkDeleteByID)
-            clsDBUpgrade.AddQuery("qrySyncRecLinkGetByUniqueID", "[@SyncFileID] INT, [@CloozRecType] INT, [@SyncUniqueID] INT", qrySyncRecLinkGetByUniqueID)
+            clsDBUpgrade.AddQuery("qrySyncRecLinkGetByUniqueID", "[@SyncFileID] INT, [@CloozRecType] INT, [@SyncUniqueID] TEXT", qrySyncRecLinkGetByUniqueID)
             clsDBUpgrade.AddQuery("qrySyncRecLinkGetByCloozID", "[@SyncFileID] INT, [@CloozRecType] INT, [@CloozID] INT", qrySyncRecLinkGetByCloozID)
 
             clsDBUpgrade.AddQuery("qrySyncRecLinkGetByID", "[@ID] INT", qrySyncRecLinkGetByID)
