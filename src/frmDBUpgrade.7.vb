@@ -300,7 +300,7 @@ Partial Public Class frmDBUpgrade
         'update data in tables
         Try
             Dim strSQL As String = ""
-            strSQL = "UPDATE tblSource SET [URL] = [DigitalFile] WHERE UCASE(LEFT(DigitalFile, 5))=""HTTP:"";"
+            strSQL = "UPDATE tblSource SET [URL] = [DigitalFile] WHERE UCASE(LEFT(DigitalFile, 5))=""HTTP:"" OR UCASE(LEFT(DigitalFile, 6))=""HTTPS:"";"
             clsDBUpgrade.SQLExecute(strSQL)
             ' These two statements copy in opposite directions and only into a null field.
             ' Afterwards, a row with just one of the two fields set has the same value in both.
