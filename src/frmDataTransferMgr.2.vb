@@ -244,7 +244,7 @@ Partial Friend Class frmDataTransferMgr
                     glbOtherDBTypeName = "None"
             End Select
             db_Sync.ExternalDBAccess = OtherDBAccess
-            Me.OtherDBAccess.SyncFileID = mSyncFileID
+            If OtherDBAccess IsNot Nothing Then Me.OtherDBAccess.SyncFileID = mSyncFileID
 
             gridPeople.RootTable.Columns("ID").DataMember = "SyncID"
 
@@ -265,7 +265,7 @@ Partial Friend Class frmDataTransferMgr
                     End If
                 End If
             Catch ex As Exception
-                MessageBox.Show(String.Format("Data access error with the {0}." & vbCrLf & ex.Message, glbOtherDBTypeName), "Data Access Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(String.Format("Data access error with the {0}." & vbCrLf & "{1}", glbOtherDBTypeName, ex.Message), "Data Access Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 RaiseEvent DataLoadDone()
                 Cursor = Cursors.Default
                 Exit Sub
@@ -330,11 +330,12 @@ Partial Friend Class frmDataTransferMgr
 
     Private Sub frmDataTransferMgr_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        ' Close does not return here, so the checks below still run.
+        ' After Close, leave at once so the checks below do not run.
         If Not mbOtherGridFilled Then
             RaiseEvent DataLoadDone()
             Cursor = Cursors.Default
             Close()
+            Exit Sub
         End If
         If FirstTime Then
             RaiseEvent DataLoadDone()
