@@ -415,6 +415,7 @@ Partial Friend Class frmDataTransferMgr
                 ' A False result leaves the handler at once, with no summary and no reload of
                 ' either database's grids.
                 If Not ReturnVal Then
+                    TransferInProgress = False
                     Exit Sub
                 End If
             Catch ex As Exception
@@ -480,6 +481,7 @@ Partial Friend Class frmDataTransferMgr
                 TransferInProgress = True
                 ReturnVal = Me.OtherDBAccess.AcceptExportedSources(dr, True)
                 If Not ReturnVal Then
+                    TransferInProgress = False
                     Exit Sub
                 End If
             Catch ex As Exception
