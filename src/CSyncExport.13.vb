@@ -193,7 +193,7 @@ Partial Public Class CSyncExport
         commonDetails.FamilyNo = IIf(String.IsNullOrEmpty(commonDetails.FamilyNo), "", commonDetails.FamilyNo).ToString.Trim
         If commonDetails.Page.Length > 0 Then
             sb.Append(String.Format("Page {0}", commonDetails.Page))
-            If commonDetails.Line.Length > 0 Then sb.Append(String.Format(", Line {0}, ", commonDetails.Line))
+            If commonDetails.Line.Length > 0 Then sb.Append(String.Format(", Line {0}, ", commonDetails.Line)) Else sb.Append(", ")
         ElseIf commonDetails.Line.Length > 0 Then
             sb.Append(String.Format("Line {0}, ", commonDetails.Line))
         End If
