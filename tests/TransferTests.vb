@@ -438,6 +438,26 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub CloozDatabaseMergeKeepsTheMediaAndItemTypesOfASource()
+        OpenNewDatabase()
+        ' Each database has a type of its own after the template's, so the other file's IDs name other types here.
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblMediaType (MediaType) VALUES ('slide')")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblItemType (ItemType) VALUES ('letter')")
+        Dim strCdb As String = MakeCloozFile()
+        Dim da As New COLEDBDataAccess
+        da.ConnectionOpen(da(strCdb))
+        da.SQLExecuteNoQuery("INSERT INTO tblMediaType (MediaType) VALUES ('glass plate')")
+        da.SQLExecuteNoQuery("INSERT INTO tblItemType (ItemType) VALUES ('map')")
+        da.SQLExecuteNoQuery("UPDATE tblSource SET MediaTypeID = 5, ItemTypeID = 4")
+        da.ConnectionClose()
+        Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.Clooz, strCdb)
+        Answer(Sub() mgr.btnAllToClooz.PerformClick())
+        mgr.Close()
+        Assert.Equal("glass plate|map", Value("SELECT tblMediaType.MediaType, tblItemType.ItemType FROM (tblSource LEFT JOIN tblMediaType ON tblSource.MediaTypeID = tblMediaType.ID) " &
+                                              "LEFT JOIN tblItemType ON tblSource.ItemTypeID = tblItemType.ID"))
+    End Sub
+
+    <Fact>
     Public Sub RootsMagicFileImportsPeopleSourcesAndRepositoryOnce()
         OpenNewDatabase()
         Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.RootsMagic, MakeRootsMagicFile())
