@@ -353,7 +353,7 @@ Partial Public Class clsConversion
 
 
           ' Color is read only when mblnPFLColor is set. Otherwise DBNull is passed to PR.
-          Colored = IIf(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
+          Colored = If(mblnPFLColor, OldRowPFL("Color"), DBNull.Value)
           ' In 1901 the nationality is looked up from the Mother column. The 1871 and 1881
           ' branches use Father.
           NationalityID = GetNationalityIDByName(OldRowPFL("Mother"))
