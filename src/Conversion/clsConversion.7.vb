@@ -33,10 +33,9 @@ Partial Public Class clsConversion
         da.SelectCommand = New System.Data.OleDb.OleDbCommand(cn, oOldCloozConnect)
         da.Fill(ds, "PeopleFileLink")
 
-        ' With the relation's default constraints, Add throws if Document has repeated
-        ' PersonalFileID values or if any PeopleFileLink row points to a PersonalFileID missing
-        ' from Document.
-        rl = New DataRelation("rlDocument", ds.Tables("Document").Columns("PersonalFileID"), ds.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        ' The relation adds no key constraints, so Add does not throw on a repeated Document
+        ' PersonalFileID, and a PeopleFileLink row with no matching Document is passed over.
+        rl = New DataRelation("rlDocument", ds.Tables("Document").Columns("PersonalFileID"), ds.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         ds.Relations.Add(rl)
 
         FillCountriesList()
@@ -229,7 +228,7 @@ Partial Public Class clsConversion
         da.SelectCommand = New System.Data.OleDb.OleDbCommand(cn, oOldCloozConnect)
         da.Fill(ds, "PeopleFileLink")
 
-        rl = New DataRelation("rlDocument", ds.Tables("Document").Columns("PersonalFileID"), ds.Tables("PeopleFileLink").Columns("PersonalFileID"))
+        rl = New DataRelation("rlDocument", ds.Tables("Document").Columns("PersonalFileID"), ds.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
         ds.Relations.Add(rl)
 
         FillCountriesList()
