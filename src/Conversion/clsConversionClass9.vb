@@ -39,12 +39,11 @@ Partial Public Class clsConversion
             New OleDb.OleDbCommand(cmdtext2, oOldCloozConnect)
         oOldCloozDA.Fill(oOldCloozDS, "PeopleFileLink")
 
-        ' With default constraints, adding this relation requires Document.PersonalFileID to be
-        ' unique and every PeopleFileLink.PersonalFileID to match a Document. Otherwise
-        ' Relations.Add throws before the target table is cleared.
+        ' The relation adds no key constraints, so Add does not throw on a repeated Document
+        ' PersonalFileID, and a PeopleFileLink row with no matching Document is passed over.
         oOldCloozDR = New DataRelation("rlDocument", _
                             oOldCloozDS.Tables("Document").Columns("PersonalFileID"), _
-                            oOldCloozDS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+                            oOldCloozDS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
 
         oOldCloozDS.Relations.Add(oOldCloozDR)
 
@@ -288,7 +287,7 @@ Partial Public Class clsConversion
 
         oOldCloozDR = New DataRelation("rlDocument", _
                             oOldCloozDS.Tables("Document").Columns("PersonalFileID"), _
-                            oOldCloozDS.Tables("PeopleFileLink").Columns("PersonalFileID"))
+                            oOldCloozDS.Tables("PeopleFileLink").Columns("PersonalFileID"), False)
 
         oOldCloozDS.Relations.Add(oOldCloozDR)
 
