@@ -470,6 +470,21 @@ Public Class DatabaseFileTests
     End Sub
 
     <Fact>
+    Public Sub Step326CopiesSecureWebAddressesIntoTheNewURLColumn()
+        Using frm As frmDBUpgrade = RunUpgradeStep("Upgrade326",
+            "CREATE TABLE tblSource (SourceID LONG, DigitalFile TEXT(255), URL TEXT(255))",
+            "CREATE TABLE tblSyncRecLink (ID LONG, SyncID2 TEXT(50), SyncID3 TEXT(50), SyncID4 TEXT(50))",
+            "CREATE TABLE tblSyncFile (FileID LONG, SyncIDType LONG)",
+            "CREATE TABLE tblPeopleFileLinkUSCensus_C (ID LONG, Relationship TEXT(50), Relatinship TEXT(50))",
+            "INSERT INTO tblSource VALUES (1, 'http://records.example/a', 'http://records.example/a')",
+            "INSERT INTO tblSource VALUES (2, 'https://records.example/b', 'https://records.example/b')",
+            "INSERT INTO tblSource VALUES (3, 'C:\Files\c.jpg', NULL)")
+            Assert.False(frm.pErrorFlag)
+        End Using
+        Assert.Equal("http://records.example/a|https://records.example/b|", String.Join("|", TestEnv.Query("SELECT URL FROM tblSource ORDER BY SourceID").Rows.Cast(Of DataRow).Select(Function(r) If(IsDBNull(r(0)), "", CStr(r(0))))))
+    End Sub
+
+    <Fact>
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()
         Dim strOld As String = MakeVersion123()
         Dim strNew As String = Path.ChangeExtension(strOld, ".cdb")
@@ -490,6 +505,19 @@ Public Class DatabaseFileTests
         Assert.Equal("Anne Lewis,John Phillips", String.Join(",", TestEnv.Query("SELECT Given & ' ' & Surname FROM tblPeople ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal(2, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments").Rows(0)(0)))
         Assert.Equal(CInt(CBLDoc.DocTypeEnum.dtBirthRecord), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblDocuments WHERE PersonalFileID = 'B-1851'").Rows(0)(0)))
+        Assert.Equal("1,1,2", String.Join(",", TestEnv.Query("SELECT PersonID FROM tblPeopleFileLinkDocument ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+    End Sub
+
+    <Fact>
+    Public Sub OpenVersion123DatabaseConvertsItPassingOverALinkToAMissingDocument()
+        Dim strOld As String = MakeVersion123()
+        Exec(strOld, "INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('D-1890', 2, '8')")
+        Using frm As frmMain = NewMain()
+            ' convert: yes; view the log: no
+            Dim seen = Drive(Sub() frm.mnuFile_Open.PerformClick(), {strOld}, {DialogResult.Yes, DialogResult.No})
+            Assert.Contains(seen, Function(x) x.Contains("successsfully completed"))
+            Assert.Equal(Path.ChangeExtension(strOld, ".cdb"), gstrCloozDBName)
+        End Using
         Assert.Equal("1,1,2", String.Join(",", TestEnv.Query("SELECT PersonID FROM tblPeopleFileLinkDocument ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
     End Sub
 End Class
