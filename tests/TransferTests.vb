@@ -603,6 +603,16 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub BookSourceKeepsItsTitleForTheExport()
+        OpenNewDatabase()
+        Dim src As CBLDoc.Source
+        Call New CBLDoc().SourceClear(src)
+        src.DocumentTypeID = CBLDoc.DocTypeEnum.dtSourcesBook
+        src.SourceTitle = "Parish register of St Mary"
+        Assert.Equal("Parish register of St Mary", New cGEDCOMDataAccess().GetTitleString(src))
+    End Sub
+
+    <Fact>
     Public Sub WriterPrintsRecordsWithXrefsAndSplitsLongText()
         Dim strTitle As String = String.Join(" ", Enumerable.Repeat("Register of baptisms, marriages and burials", 4))
         Dim ged As New cGEDFile
