@@ -294,6 +294,25 @@ Public Class ExportItemTests
         End If
     End Sub
 
+    ''' <summary>The GEDCOM export's family step, as its ExportDocument runs it on each family of the item.</summary>
+    Private Class GedcomFamilyExport
+        Inherits cGEDCOMDataAccess
+        Public Function Export(ByVal family As cFamily, ByVal sync As CSyncExport) As cGedcomFamRecord
+            Return ExportFamily(family, sync)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub FamilyWithOneParentOfUnknownSexIsExported()
+        OpenDatabaseWithCensus()
+        Dim family As New cFamily("Smith", "", 0)
+        family.Add(New cFamilyMember(CStr(PERSON_ID), "John", "Smith", "", "", 5, "", "", "Parent", "?"))
+        Dim blnLoaded As Boolean
+        Dim sync As New CSyncExport(CENSUS_ID, CSyncExport.SyncExportType.Document, CBLDoc.DocTypeEnum.dtUS1880Census, Nothing, blnLoaded)
+        Dim fam As cGedcomFamRecord = New GedcomFamilyExport().Export(family, sync)
+        Assert.Equal({"5", ""}, {fam.SpouseID_1, fam.SpouseID_2})
+    End Sub
+
     <Fact>
     Public Sub SetAsPrimaryChoosesTheFileThatExportItemWritesTo()
         Using frmMain As frmMain = OpenMainWindow()
