@@ -1209,11 +1209,11 @@ Public Class cRMDataAccess
                     ' Values over 255 characters are cut to 255 and a warning is logged.
                     If newPerson.MarriageYear.Length > 255 Then
                         newPerson.MarriageYear = newPerson.MarriageYear.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rowPerson("UniqueID"), rowPerson("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
                     If newPerson.MarriedNames.Length > 255 Then
                         newPerson.MarriedNames = newPerson.MarriedNames.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rowPerson("UniqueID"), rowPerson("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
                     peopleData.PersonAdd(newPerson)
                     synclk.CloozID = CInt(newPerson.PersonID)
@@ -1286,11 +1286,11 @@ Public Class cRMDataAccess
 
                         If newPerson.MarriageYear.Length > 255 Then
                             newPerson.MarriageYear = newPerson.MarriageYear.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rowPerson("UniqueID"), rowPerson("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
                         If newPerson.MarriedNames.Length > 255 Then
                             newPerson.MarriedNames = newPerson.MarriedNames.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rowPerson("UniqueID"), rowPerson("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
 
 
@@ -1302,7 +1302,7 @@ Public Class cRMDataAccess
                 End If
 
             Catch ex As Exception
-                WriteToLog(String.Format("Error importing RootsMagic person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), ex.Message, eTypeLogMessage.Error)
+                WriteToLog(String.Format("Error importing RootsMagic person record {0} (IDIR: {1}).", rowPerson("UniqueID"), rowPerson("LinkedID")), ex.Message, eTypeLogMessage.Error)
             End Try
             ' Counts every processed row, including rows whose import failed.
             ctr += 1
