@@ -1329,11 +1329,11 @@ exitfalse:
                     If newPerson.MarriageYear.Length > 255 Then
                         ' Values over 255 characters are cut to 255 and a warning is logged.
                         newPerson.MarriageYear = newPerson.MarriageYear.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rRow("UniqueID"), rRow("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
                     If newPerson.MarriedNames.Length > 255 Then
                         newPerson.MarriedNames = newPerson.MarriedNames.Substring(0, 255)
-                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                        WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rRow("UniqueID"), rRow("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                     End If
 
 
@@ -1401,11 +1401,11 @@ exitfalse:
 
                         If newPerson.MarriageYear.Length > 255 Then
                             newPerson.MarriageYear = newPerson.MarriageYear.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rRow("UniqueID"), rRow("LinkedID")), "Marriage date field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
                         If newPerson.MarriedNames.Length > 255 Then
                             newPerson.MarriedNames = newPerson.MarriedNames.Substring(0, 255)
-                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", newPerson.UniqueID, newPerson.LinkedID), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
+                            WriteToLog(String.Format("Error importing Legacy person record {0} (IDIR: {1}).", rRow("UniqueID"), rRow("LinkedID")), "Married names field truncated, over 255 characters.", eTypeLogMessage.Warning)
                         End If
 
 
