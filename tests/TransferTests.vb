@@ -415,6 +415,20 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub LegacySourceWithoutATitleIsImported()
+        OpenNewDatabase()
+        Dim strFdb As String = MakeLegacyFile()
+        Dim da As New COLEDBDataAccess
+        da.ConnectionOpen(da(strFdb))
+        da.SQLExecuteNoQuery("INSERT INTO tblSR (IDST, IDAR, SrcName) VALUES (1, 0, 'Family Bible')")
+        da.ConnectionClose()
+        Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.Legacy, strFdb)
+        Import(mgr, True)
+        mgr.Close()
+        Assert.Contains("Family Bible", TestEnv.Query("SELECT SourceLabel FROM tblSource").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).Trim))
+    End Sub
+
+    <Fact>
     Public Sub CloozDatabaseMergeCopiesPeopleSourcesAndFileLinks()
         OpenNewDatabase()
         Dim strCdb As String = MakeCloozFile()
@@ -480,6 +494,24 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub RootsMagicWifeWithoutAKnownHusbandGetsNoMarriedName()
+        OpenNewDatabase()
+        Dim strPath As String = MakeRootsMagicFile()
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & strPath)
+            con.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO PersonTable VALUES (4, 'G7H8', 1, ''); INSERT INTO NameTable VALUES (4, 4, 'Brown', 'Ann', '', '', 0, 1); " &
+                    "INSERT INTO FamilyTable VALUES (3, 0, 4, 0, 1); INSERT INTO EventTable VALUES (5, 300, 1, 3, '" & New RMDate("D", ".", ".", 1890, 0, 0).PackedDate & "', 1, 1, '')", con)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.RootsMagic, strPath)
+        Import(mgr, False)
+        mgr.Close()
+        ' Mary's husband is read first; Ann's married names must not take his surname.
+        Assert.Equal("|1890", Value("SELECT MarriedNames, MarriageYear FROM tblPeople WHERE Given = 'Ann'"))
+    End Sub
+
+    <Fact>
     Public Sub TmgProjectImportsThroughGenBridge()
         OpenNewDatabase()
         Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.TMG, MakeTmgFile())
@@ -493,6 +525,17 @@ Public Class TransferTests
         Assert.Equal("Smith", Value("SELECT MarriedNames FROM tblPeople WHERE Given = 'Mary'"))
         Assert.Equal("Parish register of St Mary|County Record Office",
                      Value("SELECT tblSource.SourceTitle, tblAR.AddrName FROM tblSource INNER JOIN tblAR ON tblSource.IDAR = tblAR.IDAR"))
+    End Sub
+
+    <Fact>
+    Public Sub TmgSourcesCitingOneRepositoryAllKeepIt()
+        OpenNewDatabase()
+        Dim strPjc As String = MakeTmgFile()
+        File.AppendAllText(strPjc, "CITATION|INDIV|2|2" & vbCrLf & "SOURCE|2|1|Census 1881||Census of 1881|Census record" & vbCrLf)
+        Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.TMG, strPjc)
+        Import(mgr, True)
+        mgr.Close()
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM tblSource INNER JOIN tblAR ON tblSource.IDAR = tblAR.IDAR WHERE tblAR.AddrName = 'County Record Office'"))
     End Sub
 
     <Fact>
