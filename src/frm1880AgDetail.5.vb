@@ -140,7 +140,7 @@ Partial Public Class frm1880AgDetail
             ' If FormDataGet or CensusUpdate throws, the message box is shown, DialogResult and
             ' mblnValueChange are left unchanged, and the form still closes after it.
             Dim objCensus As New CBLCensus
-            Dim ilngSaved As Integer = objCensus.CensusUpdate(menmDocType, mudtUSCensusDetail)
+            If Not (mbRequireName And (Me.cboSurname.Text.Trim = System.String.Empty And Me.cboGiven.Text.Trim = System.String.Empty)) Then Dim ilngSaved As Integer = objCensus.CensusUpdate(menmDocType, mudtUSCensusDetail)
 
             ' These are reached only when the save did not throw.
             mblnValueChange = False
