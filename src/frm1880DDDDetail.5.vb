@@ -150,10 +150,9 @@ Partial Public Class frm1880DDDDetail
             Dim objCensus As New CBLCensus
             Dim lngResult As Integer
 
-            lngResult = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, mudtUSCensusDetail)
-            ' Setting OK before Close makes the Closing handler apply the name check. At that
-            ' point the record has already been written, so cancelling the close only keeps the
-            ' form open.
+            If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then lngResult = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, mudtUSCensusDetail)
+            ' Setting OK before Close makes the Closing handler apply the name check. A record
+            ' without a required name has not been written, and the close keeps the form open.
             ' Clearing the flag stops the Closing handler from asking to save a second time. If an
             ' exception is thrown before this line, the flag keeps its value and the save prompt
             ' can appear during the close.
@@ -352,7 +351,7 @@ Partial Public Class frm1880DDDDetail
                     Dim objCensus As New CBLCensus
                     Dim lngResult As Integer
 
-                    lngResult = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, mudtUSCensusDetail)
+                    If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then lngResult = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, mudtUSCensusDetail)
                     e.Cancel = blnCancel
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -362,8 +361,8 @@ Partial Public Class frm1880DDDDetail
             ' combos empty after Trim. Text made only of spaces counts as empty.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ' Cancelling keeps the form open so a name can be entered, but any save above has
-                ' already been written.
+                ' Cancelling keeps the form open so a name can be entered. Nothing above was saved
+                ' without it.
                 e.Cancel = True
             End If
 
