@@ -263,8 +263,11 @@ Partial Public Class frm1880ManDetail
             Dim ret As Integer
             ' The two updates are separate calls and nothing here rolls the first one back. If the
             ' F update throws, the E update has already been stored.
-            ret = x.CensusUpdate(menmDocType1, mudtUSCensusDetail_E)
-            ret = x.CensusUpdate(menmDocType2, mudtUSCensusDetail_F)
+            If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And _
+                cboGiven.Text.Trim = String.Empty) Then
+                ret = x.CensusUpdate(menmDocType1, mudtUSCensusDetail_E)
+                ret = x.CensusUpdate(menmDocType2, mudtUSCensusDetail_F)
+            End If
             ' This line is reached only when both updates return, so after an error the change
             ' flag stays set.
             mblnValueChange = False
