@@ -268,7 +268,7 @@ Public Class frm1886FranceDetail
 
                     Dim clsFR1831 As New CBLCensus
                     Dim intDocID As Integer
-                    intDocID = clsFR1831.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+                    If Not (Me.mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intDocID = clsFR1831.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
                     Me.DialogResult = DialogResult.OK
 
                 End If
@@ -291,6 +291,7 @@ Public Class frm1886FranceDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & _
                "Description: " & exc.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
