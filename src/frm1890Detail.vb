@@ -168,7 +168,7 @@ Public Class frm1890Detail
             mudtUSCensusDetail = FormDataGet()
 
             Dim clsCensus As New CBLCensus
-            Dim lngID As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1890Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim lngID As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1890Census, mudtUSCensusDetail)
 
             ' Cleared after the save so the Closing handler does not ask to save a second time.
             mblnValueChange = False
@@ -243,14 +243,14 @@ Public Class frm1890Detail
                     mudtUSCensusDetail = FormDataGet()
 
                     Dim clsCensus As New CBLCensus
-                    Dim lngID As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1890Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim lngID As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1890Census, mudtUSCensusDetail)
 
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
 
-            ' Runs after any save done by btnExit_Click or the prompt above. Cancelling the close
-            ' keeps the dialog open for a name but does not undo that save.
+            ' btnExit_Click and the prompt above save nothing without a required name. Cancelling
+            ' the close keeps the dialog open for a name.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 e.Cancel = True
