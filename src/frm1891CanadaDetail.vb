@@ -293,7 +293,7 @@ Public Class frm1891CanadaDetail
 
                 With New CBLCensus
                     Dim lngReturnValue As Integer
-                    lngReturnValue = .CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1891Census, mudtCANCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngReturnValue = .CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1891Census, mudtCANCensusDetail)
                 End With
 
                 ' Saving from the prompt counts as OK, so the name check below also applies to it.
@@ -317,6 +317,7 @@ Public Class frm1891CanadaDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
