@@ -234,7 +234,7 @@ Public Class frm1891UKDetail
 
             mudtUKCensusDetail = FormDataGet()
             CLS = New CBLCensus
-            intRC = CLS.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1891Census, mudtUKCensusDetail)
+            If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then intRC = CLS.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1891Census, mudtUKCensusDetail)
 
 
             mblnValueChange = False
@@ -267,7 +267,7 @@ Public Class frm1891UKDetail
                     ' Set before the update so the name check below treats a save from this prompt
                     ' like Ok.
                     Me.DialogResult = DialogResult.OK
-                    intRC = CLS.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1891Census, mudtUKCensusDetail)
+                    If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then intRC = CLS.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1891Census, mudtUKCensusDetail)
 
                 End If
             End If
@@ -288,6 +288,7 @@ Public Class frm1891UKDetail
             MsgBox("Project Name: CLOOZ." & Chr(13) & Chr(10) _
             & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & Chr(13) & Chr(10) _
             & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
    
