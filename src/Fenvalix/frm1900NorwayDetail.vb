@@ -255,7 +255,7 @@ Public Class frm1900NorwayDetail
                     Dim clsCensusCrud As New CBLCensus
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                     Dim lngID As Integer
-                    lngID = clsCensusCrud.CensusUpdate(DocTypeEnum.dtNRW1900Census, mudtFORCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = clsCensusCrud.CensusUpdate(DocTypeEnum.dtNRW1900Census, mudtFORCensusDetail)
                 End If
             End If
 
@@ -279,6 +279,7 @@ Public Class frm1900NorwayDetail
         Catch ex As Exception
             MsgBox("Project Name: FENVALIX." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
                           vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
