@@ -246,7 +246,7 @@ Public Class frm1901CanadaDetail
 
             mudtCANCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            ReturnID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
+            If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then ReturnID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
             ' The flag is cleared before Close so the Closing handler does not offer to save a
             ' second time. If the update throws, the flag keeps its value, and Closing may prompt
             ' again.
@@ -343,13 +343,13 @@ Public Class frm1901CanadaDetail
 
                     mudtCANCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    ReturnID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then ReturnID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
                     Me.DialogResult = DialogResult.OK
 
                 End If
             End If
-            ' This check runs after any save, so a refused close leaves the record already
-            ' updated.
+            ' Nothing above is saved without a required name, and a refused close keeps the form
+            ' open.
             If Me.DialogResult = DialogResult.OK And mbRequireName = True And _
                                  cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", _
