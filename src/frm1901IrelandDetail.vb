@@ -311,7 +311,7 @@ Public Class frm1901IrelandDetail
                     mudtFORCensusDetail = FormDataGet()
 
                     Dim clsCensus As New CBLCensus
-                    Dim iRetVal As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1901Census, mudtFORCensusDetail)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim iRetVal As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1901Census, mudtFORCensusDetail)
 
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -338,6 +338,7 @@ Public Class frm1901IrelandDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                                 "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbNewLine & _
                                 "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
