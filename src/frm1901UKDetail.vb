@@ -236,7 +236,7 @@ Public Class frm1901UKDetail
 
             mudtUKCensusDetail = FormDataGet()
             clsUKCensus = New CBLCensus
-            lngID = clsUKCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1901Census, mudtUKCensusDetail)
+            If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = clsUKCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1901Census, mudtUKCensusDetail)
 
             ' Cleared so the Closing handler does not offer to save again.
             mblnValueChange = False
@@ -263,7 +263,7 @@ Public Class frm1901UKDetail
                     mudtUKCensusDetail = FormDataGet()
                     clsUKCensus = New CBLCensus
                     Me.DialogResult = Windows.Forms.DialogResult.OK
-                    lngID = clsUKCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1901Census, mudtUKCensusDetail)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = clsUKCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1901Census, mudtUKCensusDetail)
                 End If
             End If
 
@@ -285,6 +285,7 @@ Public Class frm1901UKDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
 
         End Try
     End Sub
