@@ -266,7 +266,7 @@ Public Class frm1911CanadaDetail
         Try
             mudtCANCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
+            If Not (mbRequireName = True And cboSurname.Text.Trim() = String.Empty And cboGiven.Text.Trim() = String.Empty) Then Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
 
             ' This is cleared before Close so that the Closing handler does not ask about changes
             ' that were just saved.
@@ -384,7 +384,7 @@ Public Class frm1911CanadaDetail
                 If intResult = MsgBoxResult.Yes Then
                     mudtCANCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim() = String.Empty And cboGiven.Text.Trim() = String.Empty) Then Dim lngResult As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1901Census, mudtCANCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -396,9 +396,8 @@ Public Class frm1911CanadaDetail
                 cboSurname.Text.Trim() = String.Empty And _
                 cboGiven.Text.Trim() = String.Empty) Then
 
-                ' The entry has already been saved by the time this check runs, either in
-                ' btnExit_Click or by the prompt above. Cancelling here only keeps the form open
-                ' so a name can be entered.
+                ' Neither btnExit_Click nor the prompt above saves the entry without the name.
+                ' Cancelling here keeps the form open so a name can be entered.
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 eventArgs.Cancel = True
             End If
@@ -415,6 +414,7 @@ Public Class frm1911CanadaDetail
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                     ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            eventArgs.Cancel = True
         End Try
     End Sub
 #End Region
