@@ -226,7 +226,7 @@ Public Class frm1911IrelandDetail
             mudtFORCensusDetail = FormDataGet()
 
             ' Update record
-            RetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1911Census, mudtFORCensusDetail)
+            If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then RetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1911Census, mudtFORCensusDetail)
 
             ' The button also has DialogResult OK in the designer, so the result is OK whenever
             ' this handler runs.
@@ -311,7 +311,7 @@ Public Class frm1911IrelandDetail
                         clsCensus = New CBLCensus
 
                         ' Update record
-                        RetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1911Census, mudtFORCensusDetail)
+                        If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then RetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1911Census, mudtFORCensusDetail)
 
                         ' Setting OK here makes the RequireName check below apply to this save
                         ' too.
@@ -342,6 +342,7 @@ Public Class frm1911IrelandDetail
 
         Catch oExcept As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbCrLf & "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
 
         End Try
     End Sub
