@@ -204,8 +204,8 @@ Public Class frm1916CanadaDetail
     End Sub
 
     ''' <summary>
-    ''' Close runs in Finally, so closing is attempted even when saving fails. Closing can still
-    ''' cancel it for a missing name after the record is already written.
+    ''' Close runs in Finally, so closing is attempted even when saving fails. Nothing is written
+    ''' while a required name is missing, and Closing then cancels the close.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
@@ -213,7 +213,7 @@ Public Class frm1916CanadaDetail
 
             'write data to DB
             Dim clsCensus As New CBLCensus
-            Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1916Census, Me.mudtCANCensusDetail)
+            If Not (Me.mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1916Census, Me.mudtCANCensusDetail)
             ' Cleared so that Closing does not offer to save the same data a second time.
             Me.mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -307,7 +307,7 @@ Public Class frm1916CanadaDetail
 
                     'write data to DB
                     Dim clsCensus As New CBLCensus
-                    Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1916Census, Me.mudtCANCensusDetail)
+                    If Not (Me.mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then Dim intRet As Integer = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1916Census, Me.mudtCANCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -317,8 +317,8 @@ Public Class frm1916CanadaDetail
             If (Me.DialogResult = Windows.Forms.DialogResult.OK) And (Me.mbRequireName = True) And (Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then
 
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ' The dialog stays open even when the record was just saved above. The change flag
-                ' is still set then, so the next close asks again.
+                ' The dialog stays open, and nothing above was saved. The change flag is still set
+                ' then, so the next close asks again.
                 e.Cancel = True
             End If
 
