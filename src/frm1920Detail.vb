@@ -233,7 +233,7 @@ Public Class frm1920Detail
     Try
       mudtUSCensusDetail = FormDataGet()
       Dim clsCensus As New CBLCensus
-      intRecCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1920Census, mudtUSCensusDetail)
+      If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intRecCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1920Census, mudtUSCensusDetail)
 
       ' Clearing the flag keeps the Closing handler from offering to save a second time. If the
       ' update throws, the flag keeps its value and the close still happens after the error.
@@ -337,12 +337,12 @@ Public Class frm1920Detail
           Dim intRecCount As Integer
           Dim clsCensus As New CBLCensus
 
-          intRecCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1920Census, mudtUSCensusDetail)
+          If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intRecCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1920Census, mudtUSCensusDetail)
           Me.DialogResult = DialogResult.OK
         End If
       End If
-      ' Runs after any save above, so cancelling here keeps the dialog open even though the entry
-      ' may already be written. The name check applies only to an OK close with RequireName set.
+      ' Nothing above is written without a required name, and cancelling here keeps the dialog
+      ' open. The name check applies only to an OK close with RequireName set.
       If DialogResult = DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
         MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         e.Cancel = True
@@ -356,6 +356,7 @@ Public Class frm1920Detail
     Catch exp As System.Exception
       MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & _
              vbCrLf & "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
+      e.Cancel = True
     End Try
   End Sub
 
