@@ -291,7 +291,7 @@ Public Class frm1921CanadaDetail
             Dim clsCensus As New CBLCensus
 
             'update information
-            lngRetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
+            If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
 
             'set return value
             'set value of form changed to false
@@ -468,7 +468,7 @@ Public Class frm1921CanadaDetail
                         Dim clsCensus As New CBLCensus
 
                         'update information
-                        intRetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
+                        If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intRetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
 
                         'set return value
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -476,8 +476,8 @@ Public Class frm1921CanadaDetail
             End If
 
             ' This check applies only to an OK close. When both names are blank, the close is
-            ' refused and the form stays open. A record saved by btnExit or by the prompt above
-            ' has already been written by this point.
+            ' refused and the form stays open. Neither btnExit nor the prompt above has written the
+            ' record then.
             If Me.DialogResult = System.Windows.Forms.DialogResult.OK And mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 System.Windows.Forms.MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
                 e.Cancel = True
