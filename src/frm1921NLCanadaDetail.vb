@@ -191,7 +191,7 @@ Public Class frm1921NLCanadaDetail
             mudtCANCensusDetail = FormDataGet()
 
             objCBL = New CBLCensus
-            objCBL.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then objCBL.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
             ' The flag is cleared before Close, so the Closing handler does not ask to save a
             ' second time.
             Me.mblnValueChange = False
@@ -274,13 +274,13 @@ Public Class frm1921NLCanadaDetail
                             "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     mudtCANCensusDetail = FormDataGet()
                     objCBL = New CBLCensus
-                    Dim intCensusID As Integer = objCBL.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim intCensusID As Integer = objCBL.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1921Census, mudtCANCensusDetail)
                     DialogResult = DialogResult.OK
                 End If
             End If
 
             ' Closing is refused when a name is required but both surname and given name are
-            ' blank. This is checked after any save above has already run.
+            ' blank. Nothing above is saved then.
             If DialogResult = DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 e.Cancel = True
@@ -296,6 +296,7 @@ Public Class frm1921NLCanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
