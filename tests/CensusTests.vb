@@ -339,6 +339,46 @@ Public Class CensusTests
         Assert.True(found.Count = 0, String.Join(vbLf, found))
     End Sub
 
+
+    ''' <summary>
+    ''' A new person's detail line, which requires a name: with both names blank, neither OK nor
+    ''' closing the window and answering Yes to the save question writes what was typed.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmUSCensus", CBLDoc.DocTypeEnum.dtUS1940Census, "frm1940Detail")>
+    <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1891Census, "frm1891CanadaDetail")>
+    Public Sub NewLineWithoutANameIsNotSaved(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String)
+        TestEnv.NewDatabase()
+        gstrUserName = "Tester"
+        Dim saved As New List(Of String)
+        Dim user As New User
+        user.Answers("Fill in the new entry") = DialogResult.No
+        user.Answers("Would you like to save data?") = DialogResult.Yes
+        user.Expect(strHeader, Sub(f)
+                                   user.Expect(strDetail, Sub(d)
+                                                              Dim fld As FieldInfo = d.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(x) x.Name.StartsWith("mudt") AndAlso x.FieldType.GetField("Remarks") IsNot Nothing)
+                                                              Dim intID As Integer = CInt(fld.FieldType.GetField("ID").GetValue(fld.GetValue(d)))
+                                                              Dim remarks = Function() CStr(fld.FieldType.GetField("Remarks").GetValue(DetailGet(docType, intID)))
+                                                              TypeInto(Find(d, "txtRemarks"), "no name yet")
+                                                              user.ExpectMessage("A surname or given name must be entered")
+                                                              ClickButton(d, "Exit")
+                                                              saved.Add(remarks())
+                                                              TypeInto(Find(d, "txtRemarks"), "still no name")
+                                                              user.ExpectMessage("A surname or given name must be entered")
+                                                              d.Close()
+                                                              saved.Add(remarks())
+                                                              ClickButton(d, "Cancel")
+                                                          End Sub)
+                                   CType(Find(f, "btnNew"), Button).PerformClick()
+                                   CType(Find(f, "btnExit"), Button).PerformClick()
+                               End Sub)
+        user.Play(Sub()
+                      Dim frm As Object = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form)
+                      frm.ShowModal(frmMain.enmActionTypes.atAdd, docType, -1, "")
+                  End Sub)
+        Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
+        Assert.Equal({"", ""}, saved)
+    End Sub
     ''' <summary>
     ''' Job 18: in the census view's composite tree, "Edit Document Details for Person" on a person
     ''' linked under a census document opens that census's detail form on the person's line.
