@@ -123,12 +123,13 @@ Public Class frm1790Detail
         Try
             mudtUSCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            intIndex = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1790Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intIndex = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1790Census, mudtUSCensusDetail)
             ' Cleared before closing so the Closing handler does not offer to save a second time.
             mblnValueChange = False
             Me.DialogResult = DialogResult.OK
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message & "", MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -184,7 +185,7 @@ Public Class frm1790Detail
                     mudtUSCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     Dim intIndex As Integer
-                    intIndex = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1790Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intIndex = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1790Census, mudtUSCensusDetail)
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
@@ -201,6 +202,7 @@ Public Class frm1790Detail
             End If
         Catch exc As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & exc.TargetSite.ReflectedType.Name & "." & exc.TargetSite.Name & vbCrLf & "Description: " & exc.Message & "", MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 End Class
