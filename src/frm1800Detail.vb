@@ -176,7 +176,7 @@ Partial Class frm1800Detail
             mudtUSCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             Dim lngRecordsAffected As Integer
-            lngRecordsAffected = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1800Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRecordsAffected = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1800Census, mudtUSCensusDetail)
 
             ' Setting the flag to False keeps the Closing handler from asking to save again. If
             ' the update throws, the flag keeps its value, and the Close after the error may bring
@@ -187,6 +187,7 @@ Partial Class frm1800Detail
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & Except.TargetSite.ReflectedType.Name & "." & Except.TargetSite.Name _
             & vbCrLf & "Description: " & Except.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()     'Close the form
         End Try
 
@@ -253,14 +254,14 @@ Partial Class frm1800Detail
                 If MsgBox(Prompt:=strMsg, Buttons:=MsgBoxStyle.YesNo, Title:="Attention!") = MsgBoxResult.Yes Then
                     mudtUSCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    lngRecordsAffected = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1800Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRecordsAffected = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1800Census, mudtUSCensusDetail)
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
 
 
-            ' This runs after any save from the prompt. If it cancels the close, that save has
-            ' already been written and the form stays open.
+            ' This runs after any save from the prompt, which is skipped while it would fail. If it
+            ' cancels the close, the form stays open.
             If Me.DialogResult = DialogResult.OK And mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 e.Cancel = True
@@ -277,6 +278,7 @@ Partial Class frm1800Detail
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & Except.TargetSite.ReflectedType.Name & "." & Except.TargetSite.Name _
             & vbCrLf & "Description: " & Except.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
