@@ -129,7 +129,7 @@ Public Class frm1801NorwayDetail
             mudtFORCensusDetail = FormDataGet()
             Dim lcls As New CBLCensus
 
-            Dim lngID As Integer = lcls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1801Census, mudtFORCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lcls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1801Census, mudtFORCensusDetail)
             ' Only cleared on a successful save, so after a failed save the Closing handler still
             ' offers to save.
             mblnValueChange = False
@@ -140,6 +140,7 @@ Public Class frm1801NorwayDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf &
                    "Source: " & excp.TargetSite.ReflectedType.Name & "." & excp.TargetSite.Name & vbCrLf &
                    "Description: " & excp.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -194,7 +195,7 @@ Public Class frm1801NorwayDetail
                     mudtFORCensusDetail = FormDataGet()
                     Dim lcls As New CBLCensus
 
-                    Dim lngID As Integer = lcls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1801Census, mudtFORCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lcls.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1801Census, mudtFORCensusDetail)
                     Me.DialogResult = DialogResult.OK
 
                 End If
@@ -222,6 +223,7 @@ Public Class frm1801NorwayDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & excp.TargetSite.ReflectedType.Name & "." & excp.TargetSite.Name & vbCrLf & _
                    "Description: " & excp.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
