@@ -162,7 +162,7 @@ Public Class frm1819GermanyDetail
                 mudtFORCensusDetail = FormDataGet()
 
                 Dim mclsCensus As New CBLCensus         'Census class
-                mclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtGR1819Census, mudtFORCensusDetail)
+                If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then mclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtGR1819Census, mudtFORCensusDetail)
                 ' Cleared before closing so the Closing handler does not ask to save again.
                 mblnValueChange = False
                 Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -171,6 +171,7 @@ Public Class frm1819GermanyDetail
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                 "Description: " & ex.Message
                 MsgBox(strError, MsgBoxStyle.Critical, "Error")
+                Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
             End Try
         End With
@@ -234,7 +235,7 @@ Public Class frm1819GermanyDetail
                     mudtFORCensusDetail = FormDataGet()
 
                     Dim mclsCensus As New CBLCensus         'Census class
-                    mclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtGR1819Census, mudtFORCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then mclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtGR1819Census, mudtFORCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -259,6 +260,7 @@ Public Class frm1819GermanyDetail
             "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
             "Description: " & ex.Message
             MsgBox(strError, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
