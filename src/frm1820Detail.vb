@@ -280,15 +280,16 @@ Public Class frm1820Detail
             mudtUSCensusDetail = FormDataGet()
 
             Dim censusBLObject As New CBLCensus
-            ' This save happens before Closing runs the name check. If that check cancels the
-            ' close, the record is already written.
-            censusBLObject.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1820Census, mudtUSCensusDetail)
+            ' This save happens before Closing runs the name check, and is skipped while that
+            ' check would cancel the close.
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then censusBLObject.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1820Census, mudtUSCensusDetail)
             ' Cleared after a successful save so Closing does not ask again.
             mblnValueChange = False
             DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                    ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -397,7 +398,7 @@ Public Class frm1820Detail
                     Dim censusBLObject As New CBLCensus
                     Dim intReturn As Integer
 
-                    intReturn = censusBLObject.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1820Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intReturn = censusBLObject.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1820Census, mudtUSCensusDetail)
                     DialogResult = Windows.Forms.DialogResult.OK
 
                 End If
@@ -424,6 +425,7 @@ Public Class frm1820Detail
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                    ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
