@@ -211,7 +211,7 @@ Public Class frm1831FranceDetail
 		Try
 			mudtFRCensusDetail = FormDataGet()
 			Dim censusCbl As CBLCensus = New CBLCensus()
-			Dim censusId As Integer = censusCbl.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+			If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then censusCbl.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
 			' Closing runs after this; with the flag cleared, it does not ask again whether to
 			' save.
 			Me.mblnValueChange = False
@@ -224,6 +224,7 @@ Public Class frm1831FranceDetail
 			 & "." & objException.TargetSite.Name _
 			 & ControlChars.CrLf & "Description: " & objException.Message, _
 			 MsgBoxStyle.Critical, "Error")
+			DialogResult = System.Windows.Forms.DialogResult.Cancel
 			Close()
 		End Try
 	End Sub
@@ -239,13 +240,13 @@ Public Class frm1831FranceDetail
 				 MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
 					mudtFRCensusDetail = FormDataGet()
 					Dim censusCbl As CBLCensus = New CBLCensus()
-					Dim censusID As Integer = censusCbl.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+					If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then censusCbl.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
 					DialogResult = System.Windows.Forms.DialogResult.OK
 				End If
 			End If
 
-			' A save has already been written when this runs, so cancelling leaves the dialog open
-			' with the record stored. Cancel sets DialogResult to Cancel in the designer, which
+			' Any save has been skipped while this rule fails, so cancelling leaves the dialog open
+			' with the record unsaved. Cancel sets DialogResult to Cancel in the designer, which
 			' skips this rule.
 			If DialogResult = System.Windows.Forms.DialogResult.OK And mbRequireName _
 			   And cboSurname.Text.Trim = String.Empty _
@@ -267,6 +268,7 @@ Public Class frm1831FranceDetail
 			 & "." & objException.TargetSite.Name _
 			 & ControlChars.CrLf & "Description: " & objException.Message, _
 			 MsgBoxStyle.Critical, "Error")
+			e.Cancel = True
 		End Try
 	End Sub
 
