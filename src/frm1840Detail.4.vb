@@ -130,7 +130,7 @@ Partial Public Class frm1840Detail
             mudtUSCensusDetail = FormDataGet()
             Dim objCensus As New CBLCensus
             Dim eReturn As Integer
-            eReturn = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1840Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then eReturn = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1840Census, mudtUSCensusDetail)
             ' DialogResult OK makes the Closing handler run the required-name check.
             ' Clearing the flag before Close stops the Closing handler from asking to save again.
             ' If anything above throws, the flag keeps its old value, and Close may then ask to
@@ -143,6 +143,7 @@ Partial Public Class frm1840Detail
                               "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                               "Description: " & ex.Message, _
                               MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -296,18 +297,18 @@ Partial Public Class frm1840Detail
         Try
             'Ask questions and confirms the closing action
             If mblnValueChange Then
-                ' Yes saves before the name check runs. No closes without saving, unless the name
-                ' check below cancels.
+                ' Yes saves, unless the name check below will refuse it. No closes without saving,
+                ' unless the name check below cancels.
                 If MsgBox("You have got unsaved data in the form." & vbCrLf & _
                           "Would you like to save data?", _
                           MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
 
-                    ' If this save throws, the Catch shows the error and e.Cancel stays False, so
-                    ' the form still closes.
+                    ' If this save throws, the Catch shows the error and cancels the close, so
+                    ' the form stays open.
                     mudtUSCensusDetail = FormDataGet()
                     Dim objCensus As New CBLCensus
                     Dim eReturn As Integer
-                    eReturn = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1840Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then eReturn = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1840Census, mudtUSCensusDetail)
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
@@ -330,12 +331,12 @@ Partial Public Class frm1840Detail
             End If
 
         Catch ex As Exception
-            ' An exception here leaves e.Cancel unchanged, so the close proceeds unless the name
-            ' check had already cancelled it.
+            ' An exception here cancels the close, so the form stays open with its entries.
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                               "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                               "Description: " & ex.Message, _
                               MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
