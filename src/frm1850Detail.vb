@@ -182,7 +182,7 @@ Public Class frm1850Detail
 
             ' Save goes to CensusUpdate even when the form is empty; FormDataGet only changes the
             ' update stamp for that case.
-            UScensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)  'If new record, this also calls MCommon.NewDataSave which sets up DocTypeIDIndex.
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then UScensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)  'If new record, this also calls MCommon.NewDataSave which sets up DocTypeIDIndex.
 
             ' Cleared only after a successful save; if CensusUpdate throws, the flag is kept and
             ' Closing offers to save again.
@@ -193,6 +193,7 @@ Public Class frm1850Detail
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
              ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -262,7 +263,7 @@ Public Class frm1850Detail
 
                     Dim UScensus As New CBLCensus
 
-                    UScensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)  'If new record, this also calls MCommon.NewDataSave which sets up DocTypeIDIndex.
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then UScensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850Census, mudtUSCensusDetail)  'If new record, this also calls MCommon.NewDataSave which sets up DocTypeIDIndex.
 
                     Me.DialogResult = DialogResult.OK
 
@@ -285,6 +286,7 @@ Public Class frm1850Detail
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
              ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
