@@ -225,7 +225,7 @@ Partial Public Class frm1851FranceDetail
             mudtFRCensusDetail = FormDataGet()
             Dim objCens As New CBLCensus
             Dim RetVal As Integer
-            RetVal = objCens.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then RetVal = objCens.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
             ' The flag is cleared before Close so that Closing does not ask to save again. If the
             ' save throws, the flag stays set and Closing asks instead.
             mblnValueChange = False
@@ -233,6 +233,7 @@ Partial Public Class frm1851FranceDetail
 
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & "Description: " & exp.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
 
@@ -250,7 +251,7 @@ Partial Public Class frm1851FranceDetail
                     mudtFRCensusDetail = FormDataGet()
                     Dim objCens As New CBLCensus
                     Dim RetVal As Integer
-                    RetVal = objCens.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then RetVal = objCens.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
                     ' Choosing Yes counts as OK, so the name check below also applies to this
                     ' save.
                     Me.DialogResult = DialogResult.OK
@@ -268,6 +269,7 @@ Partial Public Class frm1851FranceDetail
             End If
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & "Description: " & exp.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
