@@ -175,7 +175,7 @@ Public Class frm1851UKDetail
         Try
             mudtUKCensusDetail = FormDataGet()
             Doc = New CBLCensus
-            Doc.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1851Census, mudtUKCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Doc.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1851Census, mudtUKCensusDetail)
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -184,6 +184,7 @@ Public Class frm1851UKDetail
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & _
                    "Description: " & excError.Message, _
             MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -198,13 +199,13 @@ Public Class frm1851UKDetail
                 If MsgBox("You have got unsaved data in the form." + vbNewLine + "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     mudtUKCensusDetail = FormDataGet()
                     Doc = New CBLCensus
-                    Doc.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1851Census, mudtUKCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Doc.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1851Census, mudtUKCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
 
-            ' Runs after btnExit_Click has already saved, so it only keeps the dialog open. It
-            ' blocks the close only when both surname and given name are blank.
+            ' btnExit_Click and the prompt above skip the save while this fails, so it only keeps the
+            ' dialog open. It blocks the close only when both surname and given name are blank.
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 e.Cancel = True
@@ -221,6 +222,7 @@ Public Class frm1851UKDetail
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & _
                    "Description: " & excError.Message, _
             MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
