@@ -188,7 +188,7 @@ Public Class frm1865NorwayDetail
         Try
             mudtFORCensusDetail = FormDataGet()
             Dim objCensus As New CBLCensus
-            Dim intCensusID As Integer = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1865Census, mudtFORCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1865Census, mudtFORCensusDetail)
             ' The flag is cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
             Me.DialogResult = DialogResult.OK
@@ -197,6 +197,7 @@ Public Class frm1865NorwayDetail
                    "Source: " & exError.TargetSite.ReflectedType.Name & "." & exError.TargetSite.Name & vbCrLf & _
                    "Description: " & exError.Message, _
                    MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -274,7 +275,7 @@ Public Class frm1865NorwayDetail
                     ' Set before saving, so the required-name check below also applies to a save
                     ' made from this prompt.
                     Me.DialogResult = DialogResult.OK
-                    Dim intCensusID As Integer = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1865Census, mudtFORCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtNRW1865Census, mudtFORCensusDetail)
                 End If
             End If
             ' Runs only for an OK result, so Cancel can always leave the dialog without a name.
@@ -296,6 +297,7 @@ Public Class frm1865NorwayDetail
                    "Source: " & exError.TargetSite.ReflectedType.Name & "." & exError.TargetSite.Name & vbCrLf & _
                    "Description: " & exError.Message, _
                    MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
