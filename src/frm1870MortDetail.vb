@@ -165,13 +165,14 @@ Partial Public Class frm1870MortDetail
             mudtUSCensusDetail = FormDataGet()
             Dim intReturn As Integer
             Dim cenCensus As CBLCensus = New CBLCensus
-            intReturn = cenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870Census, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intReturn = cenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870Census, mudtUSCensusDetail)
             mblnValueChange = False
             DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
             & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -234,11 +235,11 @@ Partial Public Class frm1870MortDetail
                 If blnDoSave Then
                     mudtUSCensusDetail = FormDataGet()
                     cenCensus = New CBLCensus
-                    intReturn = cenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870Census, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intReturn = cenCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870Census, mudtUSCensusDetail)
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
             End If
-            ' The record has already been written by btnExit_Click when this check runs, so
+            ' btnExit_Click and the prompt above write no record while this check fails, so
             ' cancelling here only keeps the dialog open until a surname or given name is typed.
             ' Cancel closes with DialogResult Cancel and skips the check.
             If Me.DialogResult = System.Windows.Forms.DialogResult.OK And _
@@ -256,6 +257,7 @@ Partial Public Class frm1870MortDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf _
             & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf _
             & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
