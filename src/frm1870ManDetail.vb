@@ -172,15 +172,15 @@ Public Class frm1870ManDetail
         txtCompany.Text = USCensusDetail.Company
     End Sub
     ''' <summary>
-    ''' Saves and then always closes, even after an error. The required-name checks run in Closing,
-    ''' after the update has already been written. A failed check keeps the dialog open.
+    ''' Saves and then always closes, even after an error. The required-name checks run in Closing;
+    ''' no update is written while they fail, and a failed check keeps the dialog open.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
             mudtUSCensusDetail = FormDataGet()
             Dim clsCensus As CBLCensus = New CBLCensus
             Dim retval As Integer
-            retval = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870ManCensus, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then retval = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870ManCensus, mudtUSCensusDetail)
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
@@ -188,6 +188,7 @@ Public Class frm1870ManDetail
                "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                             ex.TargetSite.Name & ControlChars.CrLf & _
                "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -261,7 +262,7 @@ Public Class frm1870ManDetail
                     mudtUSCensusDetail = FormDataGet()
                     Dim clsCensus As CBLCensus = New CBLCensus
                     Dim retval As Integer
-                    retval = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870ManCensus, mudtUSCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then retval = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870ManCensus, mudtUSCensusDetail)
                     DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -282,6 +283,7 @@ Public Class frm1870ManDetail
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                             ex.TargetSite.Name & ControlChars.CrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
