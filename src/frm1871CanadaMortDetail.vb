@@ -155,7 +155,7 @@ Public Class frm1871CanadaMortDetail
             mudtCANCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
             'save record
-            EntryID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871MortCensus, mudtCANCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then EntryID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871MortCensus, mudtCANCensusDetail)
             'reset modify flag
             mblnValueChange = False
             DialogResult = DialogResult.OK
@@ -164,6 +164,7 @@ Public Class frm1871CanadaMortDetail
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                                      "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & ControlChars.CrLf & _
                                    "Description: " & excError.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
 
@@ -233,7 +234,7 @@ Public Class frm1871CanadaMortDetail
                     mudtCANCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     'save record
-                    EntryID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871MortCensus, mudtCANCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then EntryID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1871MortCensus, mudtCANCensusDetail)
                     DialogResult = DialogResult.OK
 
                 End If
@@ -252,6 +253,7 @@ Public Class frm1871CanadaMortDetail
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                                      "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & ControlChars.CrLf & _
                                    "Description: " & excError.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
