@@ -182,12 +182,13 @@ Public Class frm1871UKDetail
         Try
             mudtUKCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            lngID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1871Census, mudtUKCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1871Census, mudtUKCensusDetail)
             ' This is cleared so the Closing handler does not ask to save what was just stored.
             mblnValueChange = False
             Me.DialogResult = DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
@@ -200,7 +201,7 @@ Public Class frm1871UKDetail
                 If MsgBox("You have got unsaved data in the form." & vbNewLine & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     mudtUKCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    lngID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1871Census, mudtUKCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUK1871Census, mudtUKCensusDetail)
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
@@ -221,6 +222,7 @@ Public Class frm1871UKDetail
 
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbNewLine & "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
