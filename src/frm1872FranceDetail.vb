@@ -240,7 +240,7 @@ Public Class frm1872FranceDetail
 
             Dim clsCensus As New CBLCensus
             Dim lngRecordCount As Integer
-            lngRecordCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRecordCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
 
             ' Cleared before DialogResult closes the form, so the Closing handler does not offer to
             ' save a second time.
@@ -253,6 +253,7 @@ Public Class frm1872FranceDetail
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, _
                     MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Close()
             Exit Sub
         End Try
@@ -271,7 +272,7 @@ Public Class frm1872FranceDetail
                     mudtFRCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     Dim lngRecordCount As Integer
-                    lngRecordCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRecordCount = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtFR1841Census, mudtFRCensusDetail)
                     Me.DialogResult = DialogResult.OK
                 End If
             End If
@@ -297,6 +298,7 @@ Public Class frm1872FranceDetail
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, _
                     MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
