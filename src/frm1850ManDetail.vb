@@ -152,7 +152,7 @@ Public Class frm1850ManDetail
         Try
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -222,7 +222,7 @@ Public Class frm1850ManDetail
                 If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     mudtCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -239,6 +239,7 @@ Public Class frm1850ManDetail
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
