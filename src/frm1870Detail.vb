@@ -132,7 +132,7 @@ Public Class frm1870Detail
         Try
             mudtCensusDetail = FormDataGet()
             Dim clsCensus As New CBLCensus
-            clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
             ' Cleared so the Closing handler does not offer to save a second time.
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -207,7 +207,7 @@ Public Class frm1870Detail
                 If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
                     mudtCensusDetail = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(menmDocType, mudtCensusDetail)
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
@@ -220,6 +220,7 @@ Public Class frm1870Detail
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
