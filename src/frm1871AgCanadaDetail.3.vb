@@ -114,8 +114,8 @@ Partial Public Class frm1871AgCanadaDetail
             ' must set it, because it is public and this handler reads nothing else to detect
             ' changes.
             If mblnValueChange = True Then
-                ' Answering No closes the form without saving. This handler never sets e.Cancel to
-                ' True, so the user cannot return to the form from here.
+                ' Answering No closes the form without saving, so the user cannot return to the
+                ' form from here.
                 If MsgBox("You have got unsaved data in the form." & vbNewLine & _
                         "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
 
@@ -139,6 +139,7 @@ Partial Public Class frm1871AgCanadaDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            e.Cancel = True
         End Try
 
     End Sub
