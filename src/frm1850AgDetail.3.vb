@@ -286,7 +286,7 @@ Partial Public Class frm1850AgDetail
             mudtUSCensusDetail = Me.FormDataGet()
             Dim clsCensus As New CBLCensus()
 
-            clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850AgCensus, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1850AgCensus, mudtUSCensusDetail)
             ' Only a successful update reaches this line. The edit flag is cleared along with it,
             ' so the entry counts as saved.
             Me.mblnValueChange = False
@@ -295,6 +295,7 @@ Partial Public Class frm1850AgDetail
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                           "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & ControlChars.CrLf & _
                           "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
 
