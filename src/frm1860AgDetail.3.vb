@@ -283,13 +283,14 @@ Partial Public Class frm1860AgDetail
             lclsCensus = New CBLCensus
             ' Saving happens on exit with no confirmation, so closing through this button always
             ' writes the form's current contents.
-            llngIndex = lclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860AgCensus, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then llngIndex = lclsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1860AgCensus, mudtUSCensusDetail)
             ' OK is reported only when CensusUpdate returns without an exception. Callers can use
             ' this to tell a saved record from a failed one.
             mblnValueChange = False
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox(("Project Name: CLOOZ." & ControlChars.CrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & "Description: " & ex.Message), MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
 
