@@ -370,7 +370,7 @@ Partial Public Class frm1861AgCanadaDetail
 			Dim datCensus As New CBLCensus
 			' The update call receives the values read from the form, not the entry as first
 			' loaded.
-			intIndex = datCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861AgCensus, mudtCANCensusDetail)
+			If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then intIndex = datCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861AgCensus, mudtCANCensusDetail)
 
 			' Only reached when CensusUpdate returned without an exception, so OK tells the caller
 			' the entry was written.
@@ -383,6 +383,7 @@ Partial Public Class frm1861AgCanadaDetail
 			MsgBox("Project Name: CLOOZ." & vbCrLf _
 				   & "Source: " & exExcept.TargetSite.ReflectedType.Name & "." & exExcept.TargetSite.Name & vbCrLf _
 				   & "Description: " & exExcept.Message, MsgBoxStyle.Critical, "Error")
+			Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 			Call Me.Close()
 		End Try
 	End Sub
