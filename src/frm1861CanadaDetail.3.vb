@@ -262,13 +262,14 @@ Partial Public Class frm1861CanadaDetail
             ' CensusUpdate saves.
             mudtCANCensusDetail = Me.FormDataGet
             clsCensus = New CBLCensus
-            Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861Census, mudtCANCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtCAN1861Census, mudtCANCensusDetail)
             mblnValueChange = False
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             Call MsgBox("Project Name: CLOOZ." & vbNewLine & _
                         "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                         "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = DialogResult.Cancel
             Me.Close()
         End Try
 
