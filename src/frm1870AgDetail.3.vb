@@ -302,13 +302,14 @@ Partial Public Class frm1870AgDetail
             clsCensus = New CBLCensus
             ' Writes the edited entry back under the 1870 agricultural census type. An exception
             ' here skips the lines below and goes to the message box.
-            Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870AgCensus, mudtUSCensusDetail)
+            If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Call clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtUS1870AgCensus, mudtUSCensusDetail)
             ' Cleared only after the update returns. A failed save leaves the flag as it was.
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name _
                 & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
