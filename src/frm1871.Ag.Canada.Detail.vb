@@ -353,6 +353,7 @@ Partial Public Class frm1871AgCanadaDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub
