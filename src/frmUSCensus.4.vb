@@ -387,6 +387,7 @@ Partial Public Class frmUSCensus
             ' Pending edits are saved first so the report reads what is shown on the form. The
             ' flag is then cleared, so closing right after will not prompt again.
             If mblnValueChange Then
+                menmActionType = frmMain.enmActionTypes.atUpdate
                 DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet)
             End If
             mblnValueChange = False
