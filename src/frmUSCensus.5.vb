@@ -844,12 +844,12 @@ Partial Public Class frmUSCensus
             'select the document just added or if the user cancelled out
             'select the last row
             For Each row As Janus.Windows.GridEX.GridEXRow In grdLink.GetRows
-                ' Rows are matched against lngCensusDetailID in the PersonID or BusinessID column,
-                ' depending on grid mode. With Option Strict Off, the cell value is compared as a
+                ' Rows are matched against lngCensusDetailID in the link's ID column, in either grid
+                ' mode. With Option Strict Off, the cell value is compared as a
                 ' loose Object. If no row matches, the loop changes nothing and the selection
                 ' stays as LinkGrid left it.
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If row.Cells("PersonID").Value = lngCensusDetailID Then
+                    If row.Cells("ID").Value = lngCensusDetailID Then
                         ' The old selection is cleared first so that only the matched row is
                         ' selected. Setting Row also makes it the current row.
                         grdLink.SelectedItems.Clear()
@@ -858,7 +858,7 @@ Partial Public Class frmUSCensus
                         Exit For
                     End If
                 ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If row.Cells("BusinessID").Value = lngCensusDetailID Then
+                    If row.Cells("ID").Value = lngCensusDetailID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(row.Position)
                         grdLink.Row = row.Position
