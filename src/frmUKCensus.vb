@@ -868,6 +868,7 @@ Public Class frmUKCensus
 
         Try
             If mblnValueChange Then
+                menmActionType = frmMain.enmActionTypes.atUpdate
                 DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet)
             End If
             mblnValueChange = False
@@ -1087,12 +1088,12 @@ Public Class frmUKCensus
 
             Dim GridRow As GridEXRow
             For Each GridRow In grdLink.GetRows()
-                If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople AndAlso GridRow.Cells("PersonID").Value = intDetailID Then
+                If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople AndAlso GridRow.Cells("ID").Value = intDetailID Then
                     grdLink.SelectedItems.Clear()
                     grdLink.SelectedItems.Add(GridRow.Position)
                     grdLink.Row = GridRow.Position
                     Exit For
-                ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness AndAlso GridRow.Cells("BusinessID").Value = intDetailID Then
+                ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness AndAlso GridRow.Cells("ID").Value = intDetailID Then
                     grdLink.SelectedItems.Clear()
                     grdLink.SelectedItems.Add(GridRow.Position)
                     grdLink.Row = GridRow.Position
