@@ -452,6 +452,7 @@ Public Class frmFranceCensus
     Private Sub btnReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReport.Click
         Try
             ' Pending edits are written first, because the report reads the stored record.
+            If mblnValueChange Then menmActionType = frmMain.enmActionTypes.atUpdate
             If mblnValueChange Then DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet)
             mblnValueChange = False
             Me.Cursor = Cursors.WaitCursor
@@ -510,7 +511,7 @@ Public Class frmFranceCensus
 
             LinkGrid()
             For Each rowToSelect As Janus.Windows.GridEX.GridEXRow In grdLink.GetRows
-                If rowToSelect.Cells("PersonID").Value = intDetailId Then
+                If rowToSelect.Cells("ID").Value = intDetailId Then
                     grdLink.SelectedItems.Clear()
                     grdLink.SelectedItems.Add(rowToSelect.Position)
                     grdLink.Row = rowToSelect.Position
