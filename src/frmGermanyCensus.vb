@@ -820,6 +820,7 @@ Public Class frmGermanyCensus : Implements IEsourceHoster
 
             ' Pending changes are saved first so the report reads current data. The flag is
             ' cleared afterwards, because DataManage does not clear it.
+            If Me.mblnValueChange Then Me.menmActionType = frmMain.enmActionTypes.atUpdate
             If Me.mblnValueChange Then DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet)
             Me.mblnValueChange = False  'Reset flag especially after DataManage
 
@@ -967,14 +968,14 @@ Public Class frmGermanyCensus : Implements IEsourceHoster
 
             For Each grItem As Janus.Windows.GridEX.GridEXRow In Me.grdLink.GetRows
                 If Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If grItem.Cells("PersonID").Value = intDetailID Then
+                    If grItem.Cells("ID").Value = intDetailID Then
                         Me.grdLink.SelectedItems.Clear()
                         Me.grdLink.SelectedItems.Add(grItem.Position)
                         Me.grdLink.Row = grItem.Position
                         Exit For
                     End If
                 ElseIf Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If grItem.Cells("BusinessID").Value = intDetailID Then
+                    If grItem.Cells("ID").Value = intDetailID Then
                         Me.grdLink.SelectedItems.Clear()
                         Me.grdLink.SelectedItems.Add(grItem.Position)
                         Me.grdLink.Row = grItem.Position
