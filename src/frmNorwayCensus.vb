@@ -639,6 +639,7 @@ Public Class frmNorwayCensus
             If mblnValueChange Then
                 ' Pending edits are written first, because the report is given only the document
                 ' ID and type.
+                menmActionType = frmMain.enmActionTypes.atUpdate
                 DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet)
             End If
             ' The flag is cleared even when nothing was saved. In add mode, a later close then
@@ -823,14 +824,14 @@ Public Class frmNorwayCensus
             Dim rowToselect As Janus.Windows.GridEX.GridEXRow
             For Each rowToselect In grdLink.GetRows
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If rowToselect.Cells("PersonID").Value = intDetailId Then
+                    If rowToselect.Cells("ID").Value = intDetailId Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowToselect.Position)
                         grdLink.Row = rowToselect.Position
                         Exit For
                     End If
                 ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If rowToselect.Cells("BusinessID").Value = intDetailId Then
+                    If rowToselect.Cells("ID").Value = intDetailId Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowToselect.Position)
                         grdLink.Row = rowToselect.Position
