@@ -678,6 +678,7 @@ Public Class frmIrishCensus
     Private Sub btnReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReport.Click
         Try
             'check for new title
+            If mblnValueChange Then menmActionType = frmMain.enmActionTypes.atUpdate
             If mblnValueChange Then DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet())
             mblnValueChange = False
 
