@@ -449,6 +449,36 @@ Public Class CensusTests
         Assert.Equal({"17", "seen in the tree"}, opened)
     End Sub
 
+    ''' <summary>
+    ''' A detail line edited and closed with the window's close box: Yes to the save prompt stores
+    ''' the edit in the line the form opened, as its Ok button does.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtCAN1861Census, "frmCanadaCensus", "frm1861CanadaDetail")>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1850AgCensus, "frmUSCensus", "frm1850AgDetail")>
+    Public Sub DetailLineSavedFromTheClosePrompt(ByVal docType As CBLDoc.DocTypeEnum, ByVal strHeader As String, ByVal strDetail As String)
+        TestEnv.NewDatabase()
+        Dim intPerson As Integer = AddPerson("Alpha", "Ann")
+        Dim clsCensus As New CBLCensus
+        Dim intLine As Integer
+        clsCensus.CensusLink(docType, "1", CStr(intPerson), "People", intLine)
+        Dim user As New User
+        user.Expect(strDetail, Sub(d)
+                                   TypeInto(Find(d, "txtPage"), "17")
+                                   user.Expect("msg:Would you like to save data?", Sub(m) m.DialogResult = DialogResult.Yes)
+                                   d.Close()
+                               End Sub)
+        user.Play(Sub()
+                      Dim header = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form)
+                      User.Shown.Add(header)
+                      Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strDetail))
+                      frm.ShowModal(header, intLine, -1)
+                  End Sub)
+        Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
+        Dim back As ValueType = CType(DetailGet(docType, intLine), ValueType)
+        Assert.Equal("17", CStr(back.GetType().GetField("Page").GetValue(back)).Trim())
+    End Sub
+
 #Region "CBLCensus as the forms call it"
 
     ''' <summary>The detail line by ID, read as the census's detail form reads it.</summary>
