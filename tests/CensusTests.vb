@@ -479,6 +479,37 @@ Public Class CensusTests
         Assert.Equal("17", CStr(back.GetType().GetField("Page").GetValue(back)).Trim())
     End Sub
 
+    ''' <summary>
+    ''' A new census document whose report is shown (Report saves the entries first) and that is
+    ''' then left with Cancel keeps what Report saved.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1921Census)>
+    <InlineData("frmUSCensus", CBLDoc.DocTypeEnum.dtUS1850Census)>
+    <InlineData("frmUKCensus", CBLDoc.DocTypeEnum.dtUK1881Census)>
+    <InlineData("frmGermanyCensus", CBLDoc.DocTypeEnum.dtGR1819Census)>
+    <InlineData("frmIrishCensus", CBLDoc.DocTypeEnum.dtIR1911Census)>
+    <InlineData("frmNorwayCensus", CBLDoc.DocTypeEnum.dtNRW1865Census)>
+    <InlineData("frmFranceCensus", CBLDoc.DocTypeEnum.dtFR1872Census)>
+    <InlineData("frm0000All", CBLDoc.DocTypeEnum.dtAllCensusesHeadOfHousehold)>
+    Public Sub NewCensusDocumentKeptAfterItsReport(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim user As New User
+        user.Answers("Fill in the new entry") = DialogResult.No
+        user.Expect(strHeader, Sub(f)
+                                   TypeInto(Find(f, If(strHeader = "frm0000All", "txtPersonalFileNo", "txtPersonalFileID")), "PF-R1")
+                                   user.Expect("frmReportView", Sub(r) r.Close())
+                                   CType(Find(f, "btnReport"), Button).PerformClick()
+                                   CType(Find(f, "btnCancel"), Button).PerformClick()
+                               End Sub)
+        user.Play(Sub()
+                      Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader))
+                      frm.ShowModal(frmMain.enmActionTypes.atAdd, docType, -1, "")
+                  End Sub)
+        Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
+        Assert.Equal(1, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments WHERE PersonalFileID = 'PF-R1'").Rows(0)(0)))
+    End Sub
+
 #Region "CBLCensus as the forms call it"
 
     ''' <summary>The detail line by ID, read as the census's detail form reads it.</summary>
