@@ -347,6 +347,7 @@ Public Class CensusTests
     <Theory>
     <InlineData("frmUSCensus", CBLDoc.DocTypeEnum.dtUS1940Census, "frm1940Detail")>
     <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1891Census, "frm1891CanadaDetail")>
+    <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1871Census, "frm1871CanadaDetail")>
     Public Sub NewLineWithoutANameIsNotSaved(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String)
         TestEnv.NewDatabase()
         gstrUserName = "Tester"
