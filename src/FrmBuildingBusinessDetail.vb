@@ -123,13 +123,17 @@ Public Class frmBuildingBusinessDetail
   End Sub
 
   Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    If mbRequireCompanyName And txtAKA.Text.Trim = String.Empty Then
+      MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+      Exit Sub
+    End If
     ' Setting DialogResult closes the dialog, and the Closing handler may still cancel it; a
     ' further Close would close it unchecked where setting DialogResult runs the Closing handler
-    ' at once (Mono). DataFromFormSaved shows and swallows its own errors, so DialogResult is set
-    ' to OK even after a failed save.
+    ' at once (Mono). DataFromFormSaved shows its own errors and leaves DialogResult as Cancel
+    ' after a failed save.
     Try
       DataFromFormSaved()
-      Me.DialogResult = System.Windows.Forms.DialogResult.OK
+      If DialogResult <> DialogResult.Cancel Then Me.DialogResult = System.Windows.Forms.DialogResult.OK
     Catch ex As Exception
       MsgBox("Project Name: CLOOZ." & vbNewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
@@ -148,8 +152,7 @@ Public Class frmBuildingBusinessDetail
           e.Cancel = True
         End If
       End If
-      ' By this point btnExit_Click has already saved through DataFromFormSaved, so cancelling
-      ' here keeps the dialog open but the record is already written.
+      ' btnExit_Click checks the name before it saves, so nothing is written without one.
       If DialogResult = Windows.Forms.DialogResult.OK And mbRequireCompanyName And txtAKA.Text.Trim = String.Empty Then
         MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         e.Cancel = True
@@ -186,6 +189,7 @@ Public Class frmBuildingBusinessDetail
       MsgBox("Project Name: CLOOZ." & vbNewLine & _
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
              "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+      DialogResult = DialogResult.Cancel
     End Try
 
   End Sub
