@@ -299,7 +299,6 @@ Public Class PeopleTests
                              End With
                          End Sub,
                          Answer(DialogResult.OK),
-                         Answer(DialogResult.OK),
                          Sub(f As Form)
                              With DirectCast(f, frmBuildingBusinessDetail)
                                  .btnExit.PerformClick()
