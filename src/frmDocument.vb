@@ -1043,6 +1043,7 @@ Partial Public Class frmDocument
         Try
             ' Unsaved changes are written first so the report reads the stored data.
             If mblnValueChange Then
+                Me.menmActionType = frmMain.enmActionTypes.atUpdate
                 Me.DataManage(frmMain.enmActionTypes.atUpdate, Me.FormDataGet)
             End If
             mblnValueChange = False
@@ -1444,14 +1445,14 @@ Partial Public Class frmDocument
             Dim rw As Janus.Windows.GridEX.GridEXRow
             For Each rw In Me.grdLink.GetRows
                 If Me.menmGridMode = LinkTypeEnum.ltDocumentToPeople Then
-                    If rw.Cells("PersonID").Value = iIDLink Then
+                    If rw.Cells("ID").Value = iIDLink Then
                         Me.grdLink.SelectedItems.Clear()
                         Me.grdLink.SelectedItems.Add(rw.Position)
                         Me.grdLink.Row = rw.Position
                         Exit For
                     End If
                 ElseIf Me.menmGridMode = LinkTypeEnum.ltDocumentToBusiness Then
-                    If rw.Cells("BusinessID").Value = iIDLink Then
+                    If rw.Cells("ID").Value = iIDLink Then
                         Me.grdLink.SelectedItems.Clear()
                         Me.grdLink.SelectedItems.Add(rw.Position)
                         Me.grdLink.Row = rw.Position
