@@ -979,6 +979,7 @@ Public Class frmDirectory
         Try
             'Save the form first
             If mblnValueChange Then
+                Me.menmActionType = frmMain.enmActionTypes.atUpdate
                 DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet())
             End If
 
@@ -1278,14 +1279,14 @@ Public Class frmDirectory
             'this is the best way to go though the rows to avoid index-out-of-bound error: grd.GetRows.
             For Each rowItem In grdLink.GetRows
                 If Me.menmGridMode = LinkTypeEnum.ltDocumentToPeople Then
-                    If rowItem.Cells("PersonID").Value = intLinkID Then
+                    If rowItem.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowItem.Position)
                         grdLink.Row = rowItem.Position
                         Exit For
                     End If
                 ElseIf Me.menmGridMode = LinkTypeEnum.ltDocumentToBusiness Then
-                    If rowItem.Cells("BusinessID").Value = intLinkID Then
+                    If rowItem.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowItem.Position)
                         grdLink.Row = rowItem.Position
