@@ -1287,6 +1287,7 @@ Public Class frmPhoto
         Try
             ' Unsaved changes are written first so the report reads the stored data.
             If mblnValueChange Then
+                Me.menmActionType = frmMain.enmActionTypes.atUpdate
                 Me.DataManage(frmMain.enmActionTypes.atUpdate, FormDataGet())
 
             End If
@@ -1533,14 +1534,14 @@ Public Class frmPhoto
 
             For Each objRow In grdLink.GetRows()            'Identify the added record in the grid
                 If Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If objRow.Cells("PersonID").Value = intLinkID Then
+                    If objRow.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(objRow.Position)
                         grdLink.Row = objRow.Position
                         Exit For
                     End If
                 ElseIf Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If objRow.Cells("BusinessID").Value = intLinkID Then
+                    If objRow.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(objRow.Position)
                         grdLink.Row = objRow.Position
