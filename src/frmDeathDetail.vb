@@ -322,10 +322,15 @@ Partial Public Class frmDeathDetail
     ''' the form even if saving raised an error.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            System.Windows.Forms.MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
             'Exit event handler
             DataFromFormSaved()
-            DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & _
@@ -399,6 +404,7 @@ Partial Public Class frmDeathDetail
             "Source: " & ex.TargetSite.ReflectedType.Name & _
             "." & ex.TargetSite.Name & vbNewLine & _
             "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
