@@ -258,10 +258,15 @@ Public Class frmDeedDetail
         End If
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If Me.mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
             ' Saves first; the dialog result is set only if no exception escapes the save.
             DataFromFormSaved()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbCrLf & "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")
         Finally
@@ -318,6 +323,7 @@ Public Class frmDeedDetail
 
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbCrLf & "Description: " & excep.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 End Class
