@@ -291,14 +291,18 @@ Public Class frmDocumentDetail
     End Sub
 
     ''' <summary>
-    ''' The save runs before the Closing handler's name check. If that check cancels the close, the
-    ''' record has already been written.
+    ''' A required name is checked before the save, so nothing is written without one.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         'save the data to the database and exit
         Try
             Call DataFromFormSaved()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & _
                     "Source: " & excError.TargetSite.ReflectedType.Name & "." & _
@@ -366,7 +370,7 @@ Public Class frmDocumentDetail
         Me.Close()
     End Sub
     ''' <summary>
-    ''' Errors are shown here and swallowed, so callers cannot tell a failed save from a good one.
+    ''' Errors are shown here and not rethrown. A failed save leaves DialogResult as Cancel.
     ''' </summary>
     Private Sub DataFromFormSaved()
         'Purpose:   Saves the data from the form to the database
@@ -387,6 +391,7 @@ Public Class frmDocumentDetail
                    "Source: " & excError.TargetSite.ReflectedType.Name & "." & _
                    excError.TargetSite.Name & ControlChars.NewLine & _
                    "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
