@@ -271,13 +271,17 @@ Public Class frmMarriageDetail
     End Sub
 
     ''' <summary>
-    ''' The save runs before the Closing handler's name check. A close cancelled there leaves the
-    ''' entry already written and the form open.
+    ''' A required name is checked before the save, so nothing is written without one.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
             DataFromFormSaved()
-            Me.DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
@@ -346,6 +350,7 @@ Public Class frmMarriageDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, 16, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
