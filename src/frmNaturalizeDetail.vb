@@ -303,11 +303,16 @@ Public Class frmNaturalizeDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
-            ' DataFromFormSaved shows its own errors, so the next line runs even when the update
-            ' failed.
+            ' DataFromFormSaved shows its own errors and leaves DialogResult as Cancel when the
+            ' update failed.
             DataFromFormSaved()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
@@ -326,8 +331,7 @@ Public Class frmNaturalizeDetail
                     e.Cancel = True
                 End If
             End If
-            ' Runs on Ok only, and btnExit_Click has already saved by this point. Both names must
-            ' be blank to block the close.
+            ' Runs on Ok only. Both names must be blank to block the close.
             If Me.DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 e.Cancel = True
@@ -363,6 +367,7 @@ Public Class frmNaturalizeDetail
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.NewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.NewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
