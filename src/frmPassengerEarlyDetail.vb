@@ -181,12 +181,17 @@ Public Class frmPassengerEarlyDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
 
         Try
 
             DataFromFormSaved()
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
 
         Catch ex As Exception
@@ -260,6 +265,7 @@ Public Class frmPassengerEarlyDetail
         Catch ex As Exception
 
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
