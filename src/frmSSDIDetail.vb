@@ -241,10 +241,15 @@ Public Class frmSSDIDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
 
             DataFromFormSaved()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf + "Source: " + ex.TargetSite.ReflectedType.Name + "." + ex.TargetSite.Name & vbCrLf + "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
         Finally
@@ -270,8 +275,7 @@ Public Class frmSSDIDetail
                 End If
             End If
 
-            ' This runs at close time, after btnExit has already written the record. The plain And
-            ' evaluates all four operands.
+            ' This runs at close time. The plain And evaluates all four operands.
             If (Me.DialogResult = Windows.Forms.DialogResult.OK) _
              And mbRequireName _
              And (cboSurname.Text.Trim = String.Empty) _
@@ -322,6 +326,7 @@ Public Class frmSSDIDetail
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf + "Source: " + ex.TargetSite.ReflectedType.Name + "." + ex.TargetSite.Name & vbCrLf + "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 End Class
