@@ -235,11 +235,15 @@ Public Class frmResearchPeople
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             DataFromFormSaved()
             ' DialogResult must be OK before Close, so that the required-name check in Closing
             ' applies to this path.
-            Me.DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
@@ -314,6 +318,7 @@ Public Class frmResearchPeople
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
                 "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
