@@ -275,6 +275,10 @@ Partial Public Class frmMapDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
 
             'check if image/name is mandatory and provided. 
@@ -282,7 +286,7 @@ Partial Public Class frmMapDetail
 
             Call DataFromFormSaved()
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
 
@@ -378,13 +382,14 @@ Partial Public Class frmMapDetail
 
         Catch ex As Exception
 
-            ' Errors are reported here and not rethrown, so btnExit carries on to set OK and
-            ' close.
+            ' Errors are reported here and not rethrown. DialogResult is left as Cancel, so
+            ' btnExit does not set OK.
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                      "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
                     ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, _
                     "Error")
+            DialogResult = DialogResult.Cancel
 
         End Try
 
