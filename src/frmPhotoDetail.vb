@@ -96,12 +96,15 @@ Public Class frmPhotoDetail
 #End Region
 #Region " UI Handlers"
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UiButton2.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         Try
             DataFromFormSaved()
-            ' Set before Close in Finally so the name check in Closing applies. The save has
-            ' already run, so the record is written even if that check keeps the dialog open.
-            Me.DialogResult = DialogResult.OK
+            ' Set before Close in Finally so the name check in Closing applies.
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbCrLf & "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
         Finally
@@ -148,6 +151,7 @@ Public Class frmPhotoDetail
             mblnValueChange = False
         Catch excError As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & excError.TargetSite.ReflectedType.Name & "." & excError.TargetSite.Name & vbCrLf & "Description: " & excError.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
 
         End Try
     End Sub
