@@ -283,11 +283,15 @@ Public Class frmMapBusDetail
 #Region " Controls events "
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And Me.txtAKA.Text.Trim = String.Empty Then
+            MessageBox.Show("A name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Try
 
             DataFromFormSaved()
 
-            Me.DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
@@ -375,6 +379,7 @@ Public Class frmMapBusDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & _
                    vbNewLine & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
 
     End Sub
