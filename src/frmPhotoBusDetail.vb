@@ -162,11 +162,15 @@ Public Class frmPhotoBusDetail
     '//////////////////////////////////////////////////////////////////////////////
     '/////////////////quit form////////////////////////////
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And Me.txtAKA.Text.Trim = String.Empty Then
+            MessageBox.Show("A name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             DataFromFormSaved()
             ' Set once saved (setting it runs the Closing handler at once on a modal form), so that
-            ' handler sees OK and applies the name check after the save.
-            Me.DialogResult = DialogResult.OK
+            ' handler sees OK.
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                      "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
@@ -222,6 +226,7 @@ Public Class frmPhotoBusDetail
                      "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
                      "Description: " & ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, _
                      "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 #End Region
