@@ -364,6 +364,11 @@ Partial Public Class frmDeedBusDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireCompanyName And Me.txtAKA.Text.Trim = String.Empty Then
+            MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         ' --------------------------------------------------
         ' Evaluates the entire form, and saves data to the structure variable
         ' --------------------------------------------------
@@ -371,7 +376,7 @@ Partial Public Class frmDeedBusDetail
         Try
 
             DataFromFormSaved()         'save data from the form if necessary
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch objException As Exception
 
@@ -464,6 +469,7 @@ Partial Public Class frmDeedBusDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & objException.TargetSite.ReflectedType.Name & "." & objException.TargetSite.Name & vbNewLine & _
                    "Description: " & objException.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
 
         End Try
     End Sub
