@@ -217,6 +217,10 @@ Public Class frmTaxDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Try
             mudtSubst = FormDataGet()
 
@@ -244,13 +248,13 @@ Public Class frmTaxDetail
                     mudtSubst = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     Dim newID As Integer
-                    newID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then newID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
                     DialogResult = DialogResult.OK
                 End If
             End If
 
-            ' This runs after CensusUpdate has already been called by Ok or by the save prompt;
-            ' cancelling only keeps the dialog open so a name can be entered.
+            ' Neither Ok nor the save prompt writes without a name; cancelling keeps the dialog
+            ' open so a name can be entered.
             If DialogResult = DialogResult.OK And mbRequireName And _
                 cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", _
