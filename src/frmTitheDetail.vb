@@ -257,6 +257,10 @@ Public Class frmTitheDetail
     ''' value, so Closing may offer to save again.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         Dim oCensus As CBLCensus
         Dim lngRtn As Integer
@@ -287,8 +291,8 @@ Public Class frmTitheDetail
     End Sub
 
     ''' <summary>
-    ''' If the name rule cancels the close, the record has already been written; cancelling only
-    ''' keeps the dialog open so a name can be entered.
+    ''' Without a required name nothing is written; cancelling keeps the dialog open so a name can
+    ''' be entered.
     ''' </summary>
     Private Sub frmCensusDetailInfo_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim oCensus As CBLCensus
@@ -307,7 +311,7 @@ Public Class frmTitheDetail
 
                         'Save the data
                         oCensus = New CBLCensus
-                        lngRtn = oCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                        If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngRtn = oCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
                 End Select
