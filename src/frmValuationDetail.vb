@@ -229,6 +229,10 @@ Public Class frmValuationDetail
     ''' it was and the flag stays set, so Closing offers the save once more.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Try
             mudtSubst = FormDataGet()
             Dim udtCB As CBLCensus = New CBLCensus
@@ -256,13 +260,12 @@ Public Class frmValuationDetail
                     mudtSubst = FormDataGet()
                     Dim udtCB As CBLCensus = New CBLCensus
                     Dim lngResult As Integer
-                    lngResult = udtCB.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then lngResult = udtCB.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
 
                     DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
-            ' The save above runs before this check. Cancelling here keeps the dialog open, but
-            ' the record has already been written.
+            ' The save above is skipped without a name. Cancelling here keeps the dialog open.
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireName And _
                 cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 MessageBox.Show("A surname or given name must be entered to identify this person.", _
