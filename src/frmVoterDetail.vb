@@ -254,6 +254,10 @@ Public Class frmVoterDetail
     ''' OK and the unsaved flag is not cleared, so Closing may offer to save again.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             Dim n As Integer
             mudtSubst = FormDataGet()
@@ -277,13 +281,13 @@ Public Class frmVoterDetail
                     Dim n As Integer
                     mudtSubst = FormDataGet()
                     Dim clsCensus As New CBLCensus
-                    n = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then n = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
                     DialogResult = DialogResult.OK
                 End If
             End If
 
-            ' The name check runs after the save has already happened; cancelling the close here
-            ' keeps the dialog open but does not undo the write.
+            ' Without a name nothing was saved above; cancelling the close here keeps the dialog
+            ' open.
             If Me.DialogResult = Windows.Forms.DialogResult.OK _
                 And mbRequireName _
                 And cboSurname.Text.Trim = String.Empty _
