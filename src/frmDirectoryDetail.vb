@@ -231,6 +231,10 @@ Public Class frmDirectoryDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         '------------------------------------------------------
         ' Purpose: store form control values to db
         '------------------------------------------------------
@@ -266,7 +270,7 @@ Public Class frmDirectoryDetail
                 mudtSubst = FormDataGet()
 
                 Dim objCensus As New CBLCensus()
-                Dim iResult As Int32 = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then Dim iResult As Int32 = objCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
                 DialogResult = DialogResult.OK
 
             End If
