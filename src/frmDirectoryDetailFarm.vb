@@ -183,6 +183,10 @@ Public Class frmDirectoryDetailFarm
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             mudtSubst = FormDataGet()
 
@@ -217,7 +221,7 @@ Public Class frmDirectoryDetailFarm
                         Dim objDoc As New CBLCensus
                         Dim obsRetVal As Integer
 
-                        obsRetVal = objDoc.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                        If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then obsRetVal = objDoc.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
                         Me.DialogResult = DialogResult.OK
                 End Select
             End If
