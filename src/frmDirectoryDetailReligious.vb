@@ -275,6 +275,10 @@ Public Class frmDirectoryDetailReligious
     'Purpose:   Close form and tell the main form to update
     '--
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim clsSubst As CBLCensus
         Dim iRet As Integer
 
@@ -321,7 +325,7 @@ Public Class frmDirectoryDetailReligious
                     mudtSubst = FormDataGet()
 
                     clsSubst = New CBLCensus
-                    iRet = clsSubst.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then iRet = clsSubst.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
 
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -332,8 +336,7 @@ Public Class frmDirectoryDetailReligious
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireName = True And _
                 cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
                 ' Checked only when DialogResult is OK, so answering No or pressing Cancel closes
-                ' without a name. By this point any save has already happened; cancelling only
-                ' keeps the dialog open.
+                ' without a name. Nothing is saved without a name.
                 MessageBox.Show("A surname or given name must be entered to identify this person.", _
                                 "Data Entry Issue", _
                                 Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
