@@ -180,6 +180,10 @@ Public Class frmDirectoryDetailSchool
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+            MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         Try
             mudtSubst = FormDataGet()
@@ -220,7 +224,7 @@ Public Class frmDirectoryDetailSchool
                     Dim clsCensus As New CBLCensus
                     Dim iResult As Integer
 
-                    iResult = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, CObj(mudtSubst))
+                    If Not (mbRequireName = True And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then iResult = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, CObj(mudtSubst))
 
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
