@@ -239,6 +239,15 @@ Public Class frmTaxBusDetail
     Dim lngReturn As Integer
     Dim clsBusinessCensus As CBLDoc
 
+    If mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty Then
+      MessageBox.Show("A surname or given name must be entered to identify this person.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+      Exit Sub
+    End If
+    If mbRequireCompanyName And txtBusinessName.Text.Trim = String.Empty Then
+      MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+      Exit Sub
+    End If
+
     Try
       mudtPFLBusinessDocument = FormDataGet()
 
@@ -256,8 +265,7 @@ Public Class frmTaxBusDetail
              "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.NewLine & _
              "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
     Finally
-      ' The close runs whether or not the save succeeded. The name checks in Closing can still
-      ' cancel it, but the record is already written by then.
+      ' The close runs whether or not the save succeeded.
       Me.Close()
     End Try
   End Sub
@@ -271,7 +279,7 @@ Public Class frmTaxBusDetail
           mudtPFLBusinessDocument = Me.FormDataGet
           Dim clsBusinessCensus As New CBLDoc
           Dim lngReturn As Integer
-          lngReturn = clsBusinessCensus.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLBusinessDocument)
+          If Not ((mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Or (mbRequireCompanyName And txtBusinessName.Text.Trim = String.Empty)) Then lngReturn = clsBusinessCensus.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtPFLBusinessDocument)
           DialogResult = Windows.Forms.DialogResult.OK
         End If
       End If
