@@ -139,6 +139,10 @@ Public Class frmDirectoryBusDetail
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireCompanyName And txtBusName.Text.Trim = String.Empty Then
+            MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim clsDoc As CBLDoc
         Dim lngResult As Integer
         Try
@@ -184,14 +188,14 @@ Public Class frmDirectoryBusDetail
                         mudtSubst = FormDataGet()
 
                         clsDoc = New CBLDoc
-                        lngResult = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
+                        If Not (mbRequireCompanyName And txtBusName.Text.Trim = String.Empty) Then lngResult = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
                         DialogResult = Windows.Forms.DialogResult.OK
                     End If
                 End If
             End If
 
-            ' This check runs after any save above and only when DialogResult is OK, so Cancel
-            ' skips it. By the time it cancels the close, the entry has already been written.
+            ' This check runs only when DialogResult is OK, so Cancel skips it. The save above
+            ' writes nothing without a name.
             If DialogResult = Windows.Forms.DialogResult.OK And mbRequireCompanyName And txtBusName.Text.Trim = String.Empty Then
                 MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 e.Cancel = True
