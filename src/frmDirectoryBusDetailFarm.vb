@@ -140,6 +140,10 @@ Public Class frmDirectoryBusDetailFarm
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireCompanyName And txtBusName.Text.Trim() = String.Empty Then
+            MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             Dim clsDoc As CBLDoc
             Dim lRetVal As Integer
@@ -171,7 +175,7 @@ Public Class frmDirectoryBusDetailFarm
                     Dim lRetVal As Integer
                     mudtSubst = FormDataGet()
                     clsDoc = New CBLDoc
-                    lRetVal = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
+                    If Not (mbRequireCompanyName And txtBusName.Text.Trim() = String.Empty) Then lRetVal = clsDoc.DocumentBusinessUpdate(CBLDoc.DocTypeEnum.dtDirBusPopulation, mudtSubst)
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
 
