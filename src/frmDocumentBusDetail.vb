@@ -215,10 +215,15 @@ Public Class frmDocumentBusDetail
 
 #Region " M C T R "
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireCompanyName And txtAKA.Text.Trim = String.Empty Then
+            MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DialogResult = DialogResult.None
+            Exit Sub
+        End If
         Try
             'If form valid and data is entered the Update
             DataFromFormSaved()
-            Me.DialogResult = DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
@@ -280,8 +285,8 @@ Public Class frmDocumentBusDetail
     End Sub
 
     ''' <summary>
-    ''' Errors are shown here and not rethrown, so btnExit_Click always goes on to set
-    ''' DialogResult.OK.
+    ''' Errors are shown here and not rethrown. A failed save leaves DialogResult as Cancel, so
+    ''' btnExit_Click does not set DialogResult.OK.
     ''' </summary>
     Private Sub DataFromFormSaved()
         Try
@@ -306,6 +311,7 @@ Public Class frmDocumentBusDetail
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
         End Try
     End Sub
 
