@@ -263,12 +263,16 @@ Public Class frmResearchBusiness
     ''' errors, and Close in Finally runs either way.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        If mbRequireCompanyName And txtAKA.Text.Trim = String.Empty Then
+            MessageBox.Show("A company name must be entered to identify this business.", "Data Entry Issue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Try
             '' save record if needed
             DataFromFormSaved()
 
             '' change modalresult so we can close the form
-            DialogResult = Windows.Forms.DialogResult.OK
+            If DialogResult <> DialogResult.Cancel Then DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
@@ -336,8 +340,8 @@ Public Class frmResearchBusiness
     End Sub
 
     ''' <summary>
-    ''' Errors are shown and swallowed. DialogResult and the change flag are set only once the
-    ''' update call has returned.
+    ''' Errors are shown and not rethrown, and leave DialogResult as Cancel. The change flag is
+    ''' cleared only once the update call has returned.
     ''' </summary>
     Private Sub DataFromFormSaved()
 
@@ -363,6 +367,7 @@ Public Class frmResearchBusiness
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            DialogResult = DialogResult.Cancel
 
         End Try
     End Sub
