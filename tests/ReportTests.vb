@@ -290,6 +290,27 @@ Public Class ReportTests
         Assert.Equal({intID & " History of Kerry, 2nd ed."}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & CStr(r(1))))
     End Sub
 
+    ''' <summary>Once its Report has saved a new record, the form's Cancel keeps that record.</summary>
+    <Theory>
+    <InlineData("frmBuildings", CBLDoc.DocTypeEnum.dtBuilding)>
+    <InlineData("frmDocument", CBLDoc.DocTypeEnum.dtGenericDocument)>
+    Public Sub NewRecordReportedThenCancelledIsKept(ByVal formName As String, ByVal docType As CBLDoc.DocTypeEnum)
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtPersonalFileID", "NEW-1")
+                       DocDrive.Click(f, "btnReport")
+                       DocDrive.Click(f, "btnCancel")
+                   End Sub) _
+             .Then(Sub(f) f.Close())
+        Dim frm As Object = Activator.CreateInstance(GetType(CBLDoc).Assembly.GetType("Clooz." & formName))
+        If formName = "frmDocument" Then
+            drive.RunAll(Sub() frm.ShowModal(docType, frmMain.enmActionTypes.atAdd))
+        Else
+            drive.RunAll(Sub() frm.ShowModal(frmMain.enmActionTypes.atAdd, docType))
+        End If
+        Assert.Equal(1, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments WHERE PersonalFileID = 'NEW-1'").Rows(0)(0)))
+    End Sub
+
     ''' <summary>The research view reads qryResearchGetAll as a table, without a parameter.</summary>
     <Fact>
     Public Sub ResearchLogReportFromTheTreeListsItsPeople()
