@@ -1027,4 +1027,34 @@ Public Class DocumentTests
         Dim linked As DataSet = New CBLCensus().CensusLinkDataGet(docType, docId, "People")
         Assert.Equal(1, linked.Tables(0).Rows.Count)
     End Sub
+
+    ''' <summary>
+    ''' A new person's detail line in a document, with a name required: OK with both names blank
+    ''' is refused with one message and writes nothing of what was typed.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtFuneralRecord)>
+    <InlineData(CBLDoc.DocTypeEnum.dtCorrespondence)>
+    <InlineData(CBLDoc.DocTypeEnum.dtDeathRecord)>
+    Public Sub NewPersonWithoutANameWritesNothing(ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim strRemarks As String = Nothing
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtPersonalFileID", "PF-6")
+                       DocDrive.Click(f, "btnNew")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f)
+                       DocDrive.SetText(f, "txtRemarks", "no name yet")
+                       DocDrive.Click(f, "btnExit")
+                       Assert.True(f.Visible, "closed without a name")
+                       strRemarks = Convert.ToString(TestEnv.Query("SELECT Remarks FROM tblPeopleFileLinkDocument").Rows(0)(0))
+                       DocDrive.Click(f, "btnCancel")
+                   End Sub) _
+             .Answer(DialogResult.OK)
+        drive.RunAll(Sub() Call New frmDocument().ShowModal(docType, frmMain.enmActionTypes.atAdd, -1))
+        Assert.Equal(1, drive.Messages.Where(Function(m) m.Contains("must be entered")).Count())
+        Assert.Equal("", strRemarks)
+    End Sub
 End Class
