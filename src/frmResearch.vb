@@ -1041,14 +1041,14 @@ Public Class frmResearch
 
             For Each rowPersonLink In grdLink.GetRows()
                 If menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
-                    If rowPersonLink.Cells("PersonID").Value = intIDLink Then
+                    If rowPersonLink.Cells("ID").Value = intIDLink Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowPersonLink.Position)
                         grdLink.Row = rowPersonLink.Position
                         Exit For
                     End If
                 ElseIf menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
-                    If rowPersonLink.Cells("BusinessID").Value = intIDLink Then
+                    If rowPersonLink.Cells("ID").Value = intIDLink Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(rowPersonLink.Position)
                         grdLink.Row = rowPersonLink.Position
