@@ -144,8 +144,8 @@ Public Class JetTests
         ' the same ID again
         Dim ex = Assert.ThrowsAny(Of Common.DbException)(Sub() clsPeople.PersonAdd(p))
         Assert.Equal(-2147467259, ex.ErrorCode)
-        ' SQLExecuteNoQuery rolls back and returns 0 on that code
-        Assert.Equal(0, gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname) VALUES (1, 'Again')"))
+        ' SQLExecuteNoQuery rolls back and rethrows that code
+        Assert.Equal(-2147467259, Assert.ThrowsAny(Of Common.DbException)(Sub() gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblPeople (PersonID, Surname) VALUES (1, 'Again')")).ErrorCode)
         Assert.Equal("Lewis", CStr(gclsDAClooz.SQLExecuteScalar("SELECT Surname FROM tblPeople WHERE PersonID = 1")))
     End Sub
 
