@@ -810,6 +810,28 @@ Public Class DocumentTests
     End Sub
 
     ''' <summary>
+    ''' Job 36: a research document read with DocumentGet and saved again keeps its Time Period and
+    ''' Results.
+    ''' </summary>
+    <Fact>
+    Public Sub ResearchDocumentSavedAgainKeepsTimePeriodAndResults()
+        TestEnv.NewDatabase()
+        Dim doc As New CBLDoc
+        Dim udtDoc As New CBLDoc.Document
+        udtDoc.ID = doc.MaxDocIDGet() + 1
+        udtDoc.DocumentTypeID = CBLDoc.DocTypeEnum.dtResearch
+        udtDoc.TimePeriod = "1850-1860"
+        udtDoc.Results = "Found in the parish register"
+        udtDoc.UpdateDate = Now.Date
+        udtDoc.UpdatedBy = "test"
+        doc.DocumentManage(frmMain.enmActionTypes.atAdd, udtDoc)
+        doc.DocumentManage(frmMain.enmActionTypes.atUpdate, doc.DocumentGet(CBLDoc.DocTypeEnum.dtResearch, udtDoc.ID))
+        Dim row As DataRow = TestEnv.Query("SELECT [Time Period], Results FROM tblDocuments WHERE DocumentID = " & udtDoc.ID).Rows(0)
+        Assert.Equal("1850-1860", CStr(row(0)))
+        Assert.Equal("Found in the parish register", CStr(row(1)))
+    End Sub
+
+    ''' <summary>
     ''' Job 37: a research log with a Personal File #, a linked person and an attached file is
     ''' turned into a new record of the type picked in frmTemplate; the editor of that type opens
     ''' with the log's Personal File #, person and file, and is saved.
@@ -948,6 +970,18 @@ Public Class DocumentTests
         For Each linkId As Integer In linkIds
             Assert.Equal(newId, doc.DocumentDetailsGet(CBLDoc.DocTypeEnum.dtGenericDocument, linkId).OccupationID)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Job 38: a list entry whose text holds a double quote is stored as it was typed.
+    ''' </summary>
+    <Fact>
+    Public Sub ListEntryWithADoubleQuoteIsStoredAsTyped()
+        TestEnv.NewDatabase()
+        Dim strEntry As String = "Smith ""the elder"""
+        Dim intID As Integer = CBLCommon.MaxIDGet("tblOccupation", "OccupationID") + 1
+        Call New CBLDictionary().DictionaryDataAdd(CBLDictionary.DictionaryModesEnum.dmOccupation, intID, strEntry)
+        Assert.Equal(strEntry, CStr(TestEnv.Query("SELECT Occupation FROM tblOccupation WHERE OccupationID = " & intID).Rows(0)(0)))
     End Sub
 
     ''' <summary>
