@@ -1520,6 +1520,7 @@ Public Class cRMDataAccess
         Dim rowSource As DataRow
         Dim idar As Integer
         Dim ctr As Integer = 0
+        Dim imported As Integer = 0
 
         RaiseSourcesStart("Importing RootsMagic Sources...", checkedRows.Length)
         cblDocument = New CBLDoc
@@ -1614,6 +1615,7 @@ Public Class cRMDataAccess
                     cblDocument.SourceManage(frmMain.enmActionTypes.atAdd, newsource)
                     synclk.CloozID = newsource.SourceID
                     dbs.SyncLinkManage(frmMain.enmActionTypes.atAdd, synclk)
+                    imported += 1
                 Else
                     'Might be a duplicate.  Do not add.
                     Dim obj As Object = cblDocument.SourceGet(CBLDoc.DocTypeEnum.dtSourcesDocument, synclk.CloozID)
@@ -1674,6 +1676,7 @@ Public Class cRMDataAccess
                         cblDocument.SourceManage(frmMain.enmActionTypes.atUpdate, newsource)
 
                         dbs.SyncLinkManage(frmMain.enmActionTypes.atUpdate, synclk)
+                        imported += 1
                     End If
 
                 End If
@@ -1693,10 +1696,10 @@ Public Class cRMDataAccess
 
         Next
 
-        If ctr > 1 Or ctr = 0 Then
-            WriteToLog(String.Format("Records for {0} sources were imported.", ctr), "", eTypeLogMessage.Information)
+        If imported > 1 Or imported = 0 Then
+            WriteToLog(String.Format("Records for {0} sources were imported.", imported), "", eTypeLogMessage.Information)
         Else
-            WriteToLog(String.Format("Record for {0} source was imported.", ctr), "", eTypeLogMessage.Information)
+            WriteToLog(String.Format("Record for {0} source was imported.", imported), "", eTypeLogMessage.Information)
         End If
         RaiseSourcesEnd(0)
     End Sub
