@@ -1593,6 +1593,7 @@ exitfalse:
         Dim objPeople As New CBLPeople
         Dim rRow As DataRow
         Dim lCount As Integer = 0
+        Dim imported As Integer = 0
         Dim srcRec As Source
         Dim lTgtSrcRec As Source
         Dim rTmp As Repository
@@ -1713,6 +1714,7 @@ exitfalse:
                     newdoc.SourceManage(frmMain.enmActionTypes.atAdd, srcRec)
                     syncLink.CloozID = srcRec.SourceID
                     sync.SyncLinkManage(frmMain.enmActionTypes.atAdd, syncLink)
+                    imported += 1
                 Else
                     'get the record to update
                     lTgtSrcRec = CType(newdoc.SourceGet(DocTypeEnum.dtSourcesDocument, syncLink.CloozID), Source)
@@ -1762,6 +1764,7 @@ exitfalse:
                         If srcRec.IDAR = 0 Then srcRec.IDAR = lTgtSrcRec.IDAR 'repository/author info
                         newdoc.SourceManage(frmMain.enmActionTypes.atUpdate, srcRec)
                         sync.SyncLinkManage(frmMain.enmActionTypes.atUpdate, syncLink)
+                        imported += 1
                     End If
                 End If
 
@@ -1777,10 +1780,10 @@ exitfalse:
 
         Next
 
-        If lCount > 1 Or lCount = 0 Then
-            WriteToLog(String.Format("Records for {0} sources were imported.", lCount), "", eTypeLogMessage.Information)
+        If imported > 1 Or imported = 0 Then
+            WriteToLog(String.Format("Records for {0} sources were imported.", imported), "", eTypeLogMessage.Information)
         Else
-            WriteToLog(String.Format("Record for {0} source was imported.", lCount), "", eTypeLogMessage.Information)
+            WriteToLog(String.Format("Record for {0} source was imported.", imported), "", eTypeLogMessage.Information)
         End If
 
 
