@@ -1114,9 +1114,6 @@ Public Class cDBUpgrade
                         strRelationship = CType(IIf(IsDBNull(drOLE.Item("Relationship")), "", drOLE.Item("Relationship")), String)
                 End Select
                 strRelationship = strRelationship.Trim
-                ' Quotes are doubled because the text is placed inside a double-quoted literal in
-                ' the UPDATE below. For example, 'the "head"' becomes 'the ""head""'.
-                strRelationship = strRelationship.Replace("""", """""")
 
                 'Add the record to the dictionary table and get the ID assigned by the TA:
                 If intRelationID = 0 And Not String.IsNullOrEmpty(strRelationship) Then
@@ -1136,9 +1133,10 @@ Public Class cDBUpgrade
                                     ' Relation, and the other four use Relationship. This Select
                                     ' and the one that reads the text must list each table under
                                     ' the same column name.
-                                    strSQL = String.Format("UPDATE {0} SET [RelationID] = {1} WHERE [Relation]=""{2}""", strUpdTable, intRelationID, strRelationship)
+                                    ' Quotes are doubled inside the double-quoted literal: 'the "head"' becomes 'the ""head""'.
+                                    strSQL = String.Format("UPDATE {0} SET [RelationID] = {1} WHERE [Relation]=""{2}""", strUpdTable, intRelationID, strRelationship.Replace("""", """"""))
                                 Case "tblPeopleFileLinkFORCensus", "tblPeopleFileLinkFRCensus", "tblPeopleFileLinkUSCensus_C", "tblPeopleFileLinkUSCensus_D"
-                                    strSQL = String.Format("UPDATE {0} SET [RelationID] = {1} WHERE [Relationship]=""{2}""", strUpdTable, intRelationID, strRelationship)
+                                    strSQL = String.Format("UPDATE {0} SET [RelationID] = {1} WHERE [Relationship]=""{2}""", strUpdTable, intRelationID, strRelationship.Replace("""", """"""))
                             End Select
                             cmdUpdate.CommandText = strSQL
                             cmdUpdate.ExecuteNonQuery()
