@@ -339,7 +339,6 @@ Public Class CensusTests
         Assert.True(found.Count = 0, String.Join(vbLf, found))
     End Sub
 
-
     ''' <summary>
     ''' A new person's detail line, which requires a name: with both names blank, neither OK nor
     ''' closing the window and answering Yes to the save question writes what was typed.
@@ -380,6 +379,7 @@ Public Class CensusTests
         Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
         Assert.Equal({"", ""}, saved)
     End Sub
+
     ''' <summary>
     ''' Job 18: in the census view's composite tree, "Edit Document Details for Person" on a person
     ''' linked under a census document opens that census's detail form on the person's line.
