@@ -125,7 +125,8 @@ Partial Friend Class frmDataTransferMgr
         End If
         ' Nothing is written when the new text equals the old cell value, so leaving the editor
         ' without a change costs no database call.
-        If strExtID = txtCustom.Text Then Exit Sub
+        strExtID = strExtID.Trim
+        If strExtID = txtCustom.Text.Trim Then Exit Sub
         ' An empty old value means there was no link yet, so this adds one; it runs even when the
         ' typed ID matches nothing in the other file, storing an empty SyncUniqueID.
         If strExtID = "" Then
@@ -225,11 +226,11 @@ Partial Friend Class frmDataTransferMgr
         Dim strExtID4 As String = ""
         Dim iCloozID As Integer = 0
         Dim strExtClooz As String
-        strExtClooz = CStr(IIf(IsDBNull(e.Row.Cells("SyncID").Value), "", CStr(e.Row.Cells("SyncID").Value)))
+        strExtClooz = If(IsDBNull(e.Row.Cells("SyncID").Value), "", CStr(e.Row.Cells("SyncID").Value))
         e.Row.Cells("SyncID").Value = PaddedStr(strExtClooz, 6)
-        ' Only rows whose cell shows no sync ID are checked against the other file; rows with a
-        ' value keep it without a lookup.
-        If String.IsNullOrEmpty(strExtClooz) Then
+        ' Every record row is checked: a stored sync ID is verified against the other file, and
+        ' a row without one is looked up in the reference file.
+        If e.Row.DataRow IsNot Nothing Then
 
             Dim dr As DataRow = e.Row.DataRow.Row
             strExtID = CStr(IIf(IsDBNull(dr("SyncID")), "", dr("SyncID")))
