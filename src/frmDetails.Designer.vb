@@ -35,7 +35,7 @@ Partial Class frmDetails
         'btnClose
         '
         Me.btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnClose.HotImageIndex = 3
+        Me.btnClose.HotImageIndex = 1
         Me.btnClose.ImageHorizontalAlignment = Janus.Windows.EditControls.ImageHorizontalAlignment.Center
         Me.btnClose.ImageIndex = 0
         Me.btnClose.ImageList = Me.ImageList2
