@@ -687,9 +687,9 @@ Public Class frmDictMerge
         ' puts it in the first.
         If menmDictType = CBLDictionary.DictionaryModesEnum.dmStreet Then
             'for the Streets dictionary, only 1 address can be used
-            mclsDict.DictionaryDataAdd(menmDictType, mNewId, New String() {"", MergeCombo.SelectedValue, ""})
+            mclsDict.DictionaryDataAdd(menmDictType, mNewId, New String() {"", MergeCombo.Text, ""})
         Else
-            mclsDict.DictionaryDataAdd(menmDictType, mNewId, New String() {MergeCombo.SelectedValue, "", ""})
+            mclsDict.DictionaryDataAdd(menmDictType, mNewId, New String() {MergeCombo.Text, "", ""})
         End If
 
         ' Only the six types set to -1 above can reach this line, since every other path gives at
