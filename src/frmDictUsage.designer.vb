@@ -67,7 +67,7 @@ Partial Class frmDictUsage
         'btnExit
         '
         Me.btnExit.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnExit.HotImageIndex = 3
+        Me.btnExit.HotImageIndex = 1
         Me.btnExit.ImageHorizontalAlignment = Janus.Windows.EditControls.ImageHorizontalAlignment.Far
         Me.btnExit.ImageIndex = 0
         Me.btnExit.ImageList = Me.ImageList2
