@@ -469,6 +469,7 @@ Public Class frmDictUsage
             ' here opens it.
             dbcmd.Connection = gclsDAClooz.Connection
             clsDoc = New CBLDoc
+            Try
 
             ' sTables and sFields are parallel arrays: entry i of each forms one table and column
             ' pair. A table listed more than once is queried once per column.
@@ -503,7 +504,7 @@ Public Class frmDictUsage
                         End If
                     Case "tblBusinessPhotoLink"
                         dbcmd.CommandText = String.Format("SELECT {0}.*, tblPhotoFiles.PhotoFile FROM {0} LEFT JOIN tblPhotoFiles ON {0}.PhotoFileID=tblPhotoFiles.PhotoFileID WHERE {0}.{1} = {2} ORDER BY {0}.{1}", sTable, sField, DictRecordID)
-                    Case "BusinessFileLink"
+                    Case "tblBusinessFileLink"
                         dbcmd.CommandText = String.Format("SELECT {0}.*, tblDocuments.PersonalFileID FROM {0} LEFT JOIN tblDocuments ON {0}.DocumentID=tblDocuments.DocumentID WHERE {0}.{1} = {2} ORDER BY {0}.{1}", sTable, sField, DictRecordID)
                     ' These three tables join only tblDocuments, for PersonalFileID. Their
                     ' document type is looked up per row in the mapping instead.
@@ -588,7 +589,7 @@ Public Class frmDictUsage
                                         .Description = drFiles.Item("Company").ToString
                                     End If
                                 End With
-                            Case "tblBusinessFileLInk"
+                            Case "tblBusinessFileLink"
                                 With dictUsed
                                     Dim iDocID As Integer
                                     .ID = drFiles.Item("ID").ToString
@@ -604,7 +605,7 @@ Public Class frmDictUsage
                                     Dim iPhotoID As Integer
                                     .ID = drFiles.Item("ID").ToString
                                     .PFN = drFiles.Item("PhotoFile").ToString
-                                    iPhotoID = IIf(IsDBNull(drFiles.Item("tblBusinessPhotoLink.PhotoFileID")), 0, drFiles.Item("tblBusinessPhotoLink.PhotoFileID"))
+                                    iPhotoID = IIf(IsDBNull(drFiles.Item("PhotoFileID")), 0, drFiles.Item("PhotoFileID"))
                                     .DocType = "Image"
                                     .Year = ""
                                     .TableType = "Bus. Image Link"
@@ -657,7 +658,9 @@ Public Class frmDictUsage
                 ' Each table's reader is closed as soon as its rows are read.
                 If Not drFiles Is Nothing AndAlso Not drFiles.IsClosed() Then drFiles.Close()
             Next
+            Finally
             If Not drFiles Is Nothing AndAlso Not drFiles.IsClosed() Then drFiles.Close()
+            End Try
         End If
 
     End Sub
