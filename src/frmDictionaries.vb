@@ -222,7 +222,7 @@ Public Class frmDictionaries
                 ' the record type in between.
                 sLink = String.Format(sSql_match, gbPrimeSyncFileID, CInt(cDB_Sync.eSyncRecType.ExtEventType), nEventTypeID)
                 oConn.CommandText = sLink
-                sRes = oConn.ExecuteScalar
+                sRes = Convert.ToString(oConn.ExecuteScalar)
                 ' Nothing means no link row exists, and DBNull means the row has no SyncID. Both
                 ' show as an empty external name.
                 If IsDBNull(sRes) OrElse sRes = Nothing Then
@@ -470,7 +470,7 @@ Public Class frmDictionaries
                                          "tblSyncRecLink.CloozID={2}"
                             sLink = String.Format(sSql_match, gbPrimeSyncFileID, CInt(cDB_Sync.eSyncRecType.ExtEventType), nEventTypeID)
                             oConn.CommandText = sLink
-                            sRes = oConn.ExecuteScalar
+                            sRes = Convert.ToString(oConn.ExecuteScalar)
                             If IsDBNull(sRes) OrElse sRes = Nothing Then
                                 'No link found
                                 sRes = ""
@@ -486,10 +486,11 @@ Public Class frmDictionaries
                 Case Else
                     'nothing to do here
             End Select
-            ' Cleared only at the end of a successful pass, so later additions get an ID again.
+            ' Cleared at the end of a pass, and also on error, so later additions get an ID again.
             mblnRecordAdded = False
 
         Catch oExcept As Exception
+            mblnRecordAdded = False
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbNewLine & _
                     "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
