@@ -293,6 +293,7 @@ Public Class frmDirectoryDetail
                        "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & ControlChars.CrLf & _
                        "Description: " & exp.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
                        "Error")
+            e.Cancel = True
         End Try
     End Sub
 
