@@ -68,7 +68,9 @@ Partial Public Class frmEventTransfer
                     avDoc.ErrorString = ""
                   End If
                   avDoc.EventDate = MainRecord.Column2
-                  MainRecord.ErrorString = TestStringLength(MainRecord.Column2, 120, "Event Date")
+                  If EventDateType <> -1 Then
+                    MainRecord.ErrorString = TestStringLength(MainRecord.Column2, 120, "Event Date")
+                  End If
                 Case "Location"
                   avDoc.EventLocation = CType(e.NewValue, String)
                   MainRecord.ErrorString = TestStringLength(MainRecord.Column2, 255, "Event Location")
@@ -100,7 +102,9 @@ Partial Public Class frmEventTransfer
           Case 4
             ' Event Attributes
             Dim tDoc As DocumentEvent
-            tEP = _cSyncExport.Events(MainRecord.ID).EventPersons(MainRecord.SubID)
+            If MainRecord.RecType <> MTreeLogic.eEventTreeType.MediaInfo AndAlso MainRecord.RecType <> MTreeLogic.eEventTreeType.EventCause Then
+              tEP = _cSyncExport.Events(MainRecord.ID).EventPersons(MainRecord.SubID)
+            End If
             tDoc = _cSyncExport.Events(MainRecord.ID)
             Select Case MainRecord.RecType
               Case MTreeLogic.eEventTreeType.EventInfo
