@@ -475,12 +475,12 @@ Partial Public Class frmEventTransfer
                             Dim personRole As String
                             personRole = cPerson.Role
                             If personRole = "Principal" Then personRole = ""
-                            If String.IsNullOrEmpty(cPerson.Role) Then
+                            If String.IsNullOrEmpty(personRole) Then
                                 e.CellData.ToolTip = String.Format("Document Detail: {0}", personStr)
                                 e.CellData.AlwaysDisplayToolTip = True
                             Else
                                 e.CellData.ToolTip = _
-                                    String.Format("Document Detail: {0}, {1}", personStr, cPerson.Role)
+                                    String.Format("Document Detail: {0}, {1}", personStr, personRole)
                                 e.CellData.AlwaysDisplayToolTip = True
                             End If
                         End If
