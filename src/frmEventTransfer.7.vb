@@ -630,19 +630,19 @@ Partial Public Class frmEventTransfer
 #Region " Utility Routines "
 
     ''' <summary>
-    ''' Concatenates the current date and time parts down to milliseconds. The parts are not
-    ''' zero-padded, so the length of the result varies.
+    ''' Concatenates the current date and time parts down to milliseconds. The parts after the
+    ''' year are zero-padded to fixed widths, so each part keeps its position.
     ''' </summary>
     Private Function GetUniqueNameSuffix() As String
         Dim dtNow As DateTime = DateTime.Now
         Dim strBld As New StringBuilder
         strBld.Append(dtNow.Year.ToString)
-        strBld.Append(dtNow.Month.ToString)
-        strBld.Append(dtNow.Day.ToString)
-        strBld.Append(dtNow.Hour.ToString)
-        strBld.Append(dtNow.Minute.ToString)
-        strBld.Append(dtNow.Second.ToString)
-        strBld.Append(dtNow.Millisecond.ToString)
+        strBld.Append(dtNow.Month.ToString("00"))
+        strBld.Append(dtNow.Day.ToString("00"))
+        strBld.Append(dtNow.Hour.ToString("00"))
+        strBld.Append(dtNow.Minute.ToString("00"))
+        strBld.Append(dtNow.Second.ToString("00"))
+        strBld.Append(dtNow.Millisecond.ToString("000"))
         GetUniqueNameSuffix = strBld.ToString
     End Function
 #End Region
