@@ -298,6 +298,7 @@ Public Class frmLink
         Dim objCBLCommon As CBLCommon
         Dim ipos As Integer
         Dim dr As DataRow
+        Dim grw As Janus.Windows.GridEX.GridEXRow
         Dim objBusiness As frmBaseBusiness
         Dim typBusiness As CBLBusiness.Business
 
@@ -322,11 +323,11 @@ Public Class frmLink
                     mdsMain = objCBLCommon.ViewDataGet(CBLCommon.enmViewTypes.vtPeopleLink, CBLDoc.DocTypeEnum.dtNothing)
 
                     Call FillGrid()
-                    For ipos = 0 To mdsMain.Tables(0).Rows.Count - 1
-                        dr = mdsMain.Tables(0).Rows(ipos)
-                        If dr.Item("PersonID") = typPerson.PersonID Then
+                    For ipos = 0 To grdMain.RowCount - 1
+                        grw = grdMain.GetRow(ipos)
+                        If grw.RowType = Janus.Windows.GridEX.RowType.Record AndAlso grw.Cells("PersonID").Value = typPerson.PersonID Then
                             grdMain.Focus()
-                            ' Row index is taken from the position in the data table, and only the
+                            ' Row index is taken from the position in the grid, and only the
                             ' first matching PersonID is used.
                             grdMain.Row = ipos
                             Exit For
@@ -521,7 +522,7 @@ Public Class frmLink
 
     Private Sub ShowAlternateIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAlternateIDToolStripMenuItem.Click
         If ShowAlternateIDToolStripMenuItem.Checked = True Then
-            gbAlternateIDType = gbAlternateIDType Or eIDType.None
+            gbAlternateIDType = gbAlternateIDType Or eIDType.AlternateID
         Else
             ' Clearing ANDs with the available set minus this flag, so any bit that is not in
             ' gbAvailableIDTypes is cleared as well. If the flag is not available, the mask is the
