@@ -243,7 +243,7 @@ Partial Public Class frmMain
                         GridColumnsVisibilitySet(grdMain, COLUMNS_TO_VIS_PEOPLE, Nothing)
                         ' The alignments are positional, one entry per column name in the
                         ' visibility list.
-                        GridColumnsAlignment(grdMain, COLUMNS_TO_VIS_PEOPLE, "Center,Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center")
+                        GridColumnsAlignment(grdMain, COLUMNS_TO_VIS_PEOPLE, COLUMNS_TO_ALIGN_PEOPLE)
                         GridColumnsHeaderSubstitute(grdMain, COLUMNS_TO_VIS_PEOPLE, COLUMNS_TO_SHOW_PEOPLE)
                         SetGridSortOrderByColumn(grdMain, "Surname", "Given", "SortBirth")
                         SetCellToolTipByColumn(grdMain, New String() {"Surname"}, New Janus.Windows.GridEX.CellToolTip() {Janus.Windows.GridEX.CellToolTip.Cell})
@@ -399,7 +399,7 @@ Partial Public Class frmMain
 
                 ' In these record views the ID columns can be shown in the tree but are left
                 ' unsortable, unlike the People view where they can be sorted.
-                Case CBLCommon.enmViewTypes.vtDocuments, CBLCommon.enmViewTypes.vtImages, CBLCommon.enmViewTypes.vtCensusSubst, CBLCommon.enmViewTypes.vtAllCensuses, CBLCommon.enmViewTypes.vtUKCensuses, CBLCommon.enmViewTypes.vtFRCensuses, CBLCommon.enmViewTypes.vtGRCensuses, CBLCommon.enmViewTypes.vtIRCensuses, CBLCommon.enmViewTypes.vtCANCensuses, CBLCommon.enmViewTypes.vtUSCensuses, CBLCommon.enmViewTypes.vtResearch, CBLCommon.enmViewTypes.vtRepository
+                Case CBLCommon.enmViewTypes.vtDocuments, CBLCommon.enmViewTypes.vtImages, CBLCommon.enmViewTypes.vtCensusSubst, CBLCommon.enmViewTypes.vtAllCensuses, CBLCommon.enmViewTypes.vtUKCensuses, CBLCommon.enmViewTypes.vtFRCensuses, CBLCommon.enmViewTypes.vtGRCensuses, CBLCommon.enmViewTypes.vtNRWCensuses, CBLCommon.enmViewTypes.vtIRCensuses, CBLCommon.enmViewTypes.vtCANCensuses, CBLCommon.enmViewTypes.vtUSCensuses, CBLCommon.enmViewTypes.vtResearch, CBLCommon.enmViewTypes.vtRepository
                     If (gbAlternateIDType And eIDType.AlternateID) > 0 Then
                         vtMain.Columns("colAlternatePersonID").Active = True
                         vtMain.Columns("colAlternatePersonID").Sortable = False
