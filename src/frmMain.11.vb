@@ -75,6 +75,7 @@ Partial Public Class frmMain
             ' Reset to -1 before any form opens. The checks after the switch read any other value
             ' as the ID of a record the form just added.
             gintLastAddedRecordId = -1
+            Dim enmViewTypeBefore As CBLCommon.enmViewTypes = genmViewType
 
             ' Read here because CreateView rebuilds the grid. The new first row is then clamped
             ' against the new record count.
@@ -627,14 +628,14 @@ Partial Public Class frmMain
 
             ' sfSortBefore serves only as a marker that a sort key existed. The key is rebuilt
             ' from the saved column index and order.
-            If Not sfSortBefore Is Nothing Then
+            If Not sfSortBefore Is Nothing AndAlso genmViewType = enmViewTypeBefore Then
                 ' The column is looked up by its old index in the rebuilt table. This holds only
                 ' while the new view has a column at that index. If it doesn't, the lookup throws
                 ' and the outer Catch handles it.
                 grdMain.RootTable.SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey(grdMain.RootTable.Columns(intSortColIndexBefore), sfSortNow))
             End If
 
-            If Not vtMain.SortColumn Is Nothing Then
+            If Not vtMain.SortColumn Is Nothing AndAlso Not nowcol Is Nothing Then
                 ' The tree sort column is set again only when the rebuilt tree's sort column has a
                 ' different name from the one saved before.
                 If Not vtMain.SortColumn.Name = nowcol.Name Then
@@ -696,13 +697,13 @@ Partial Public Class frmMain
                     Dim rowCurrent As Infralution.Controls.VirtualTree.Row = vtMain.FindRowByID(crrBefore.ID, crrBefore.Level)
                     If rowCurrent Is Nothing Then
                         Dim arr1() As Integer = {0}
-                        ' Fallback when the added record is not in the tree. The old row index is
-                        ' compared with the tree's last row index. The row is then found through a
+                        ' Fallback when the added record is not in the tree. The old child index is
+                        ' compared with the number of top-level rows. The row is then found through a
                         ' one-element path, so the choice is always among top-level rows.
-                        If intBeforeRowIndex <= vtMain.LastRowIndex Then
+                        If intBeforeRowChildIndex < vtMain.RootRow.NumChildren Then
                             vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {intBeforeRowChildIndex}), True)
                         Else
-                            vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.LastRowIndex}), True)
+                            vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.RootRow.NumChildren - 1}), True)
                         End If
                     Else
                         vtMain.SelectedRows.Clear()
@@ -715,12 +716,12 @@ Partial Public Class frmMain
                 Else
                     Dim arr1() As Integer = {0}
                     ' With no added record, the fallback above is used directly. The old child
-                    ' index is used while the old row index still fits, and the last row index is
-                    ' used otherwise.
-                    If intBeforeRowIndex <= vtMain.LastRowIndex Then
+                    ' index is used while it still fits among the top-level rows, and the last
+                    ' top-level row is used otherwise.
+                    If intBeforeRowChildIndex < vtMain.RootRow.NumChildren Then
                         vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {intBeforeRowChildIndex}), True)
                     Else
-                        vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.LastRowIndex}), True)
+                        vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.RootRow.NumChildren - 1}), True)
                     End If
                 End If
 
