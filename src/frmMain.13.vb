@@ -659,7 +659,7 @@ Partial Public Class frmMain
 
             ' The tree's sort column is matched by name and reset only when the rebuild changed
             ' it.
-            If Not vtMain.SortColumn Is Nothing AndAlso vtMain.SortColumn.Name <> colLastSort.Name Then
+            If Not vtMain.SortColumn Is Nothing AndAlso Not colLastSort Is Nothing AndAlso vtMain.SortColumn.Name <> colLastSort.Name Then
                 vtMain.SortColumn = vtMain.Columns(colLastSort.Name)
                 vtMain.SortColumn.SortDirection = colLastSort.SortDirection
             End If
@@ -718,6 +718,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' Any exception raised during editing or rebuilding is reported with the failing
             ' method's type and name, and then the method ends.
+            Me.Cursor = Cursors.Default
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error")
         End Try
 
