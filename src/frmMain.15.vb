@@ -143,7 +143,6 @@ Partial Public Class frmMain
                 dlgOpen.FilterIndex = 1
             Case frmSelectOpenAction.OpenActionEnum.Sync
                 dlgOpen.Title = "Select an existing database to synchronize links"
-                dlgOpen.Title = "Select an existing GEDCOM file to open"
                 dlgOpen.Filter = "Legacy Database (*.fdb)|*.fdb|RootsMagic 7 Databases (*.rmgc)|*.rmgc|RootsMagic 8 Databases (*.rmtree)|*.rmtree|TMG Projects (*.pjc)|*.pjc|Family Historian Projects (*.ged)|*.ged"
                 dlgOpen.FilterIndex = 1
         End Select
@@ -463,6 +462,7 @@ Partial Public Class frmMain
                 dlgSyncTransfer.labelRefFilePath.Text = grdMain.SelectedItems(0).GetRow().Cells("SyncFilePath").Value
                 dlgSyncTransfer.OpenDlg = dlgOpen
                 If dlgSyncTransfer.ShowDialog() = DialogResult.Cancel Then
+                    dlgSyncTransfer.Dispose()
                     Exit Select
                 Else
                     dlgSyncTransfer.OpenDlg = Nothing
@@ -500,6 +500,10 @@ Partial Public Class frmMain
                         dlgSyncTransfer.comboRefFileIDtype.Items.RemoveAt(1)  'Doesn't work through ged
                         ImportFileType = eFileInterfaceType.FHist
                     Else
+                        dlgSyncTransfer.Dispose()
+                        gRefFileID = -1
+                        gRefFileType = eFileInterfaceType.None
+                        gRefFilePath = ""
                         Exit Select
                     End If
                     dlgSyncTransfer.Dispose()
