@@ -73,6 +73,7 @@ Partial Public Class frmMain
 
             'show form
             fDBImport.ShowDialog()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
@@ -129,7 +130,7 @@ Partial Public Class frmMain
         modOpenDatabase.oCloozConnToConvert.Close()
 
         ' Name of the archive db.
-        modOpenDatabase.gstrCloozDBNameToArchive = Replace(modOpenDatabase.gstrCloozDBNameToConvert, ".mdb", ".archive")
+        modOpenDatabase.gstrCloozDBNameToArchive = Replace(modOpenDatabase.gstrCloozDBNameToConvert, ".mdb", ".archive", 1, -1, CompareMethod.Text)
 
         ' Now create connections to new db's.
         modOpenDatabase.CreateConnections(False)
@@ -204,6 +205,18 @@ Partial Public Class frmMain
                 System.Diagnostics.Process.Start(MSettings.User_App_Data_Path & "\Conversion.txt")
             End If
             modOpenDatabase.CreateConnections(False)
+        Else
+            modOpenDatabase.gstrLegacyDBName = strLegacyDBName
+            modOpenDatabase.gstrCloozDBName = strCloozDBName
+            Text = "Clooz Database: " & modOpenDatabase.gstrCloozDBName
+            Cursor = Cursors.Default
+            If modOpenDatabase.gstrCloozDBName = "" Then
+                CloozEnable(False)
+            Else
+                modOpenDatabase.CreateConnections(False)
+            End If
+            ConvertCloozVer1DB = False
+            Exit Function
         End If
 
         ' bUsingLegacy is never set to True in this function, so the converted database is always
@@ -500,7 +513,7 @@ End Function
                 ' same column order.
                 grdMain.RootTable.SortKeys.Add(New GridEXSortKey(grdMain.RootTable.Columns(intSortedCol), intSortOrder))
             End If
-            If Not vtMain.SortColumn Is Nothing Then
+            If Not vtMain.SortColumn Is Nothing AndAlso Not objCol Is Nothing Then
                 If vtMain.SortColumn.Name <> objCol.Name Then
                     ' The tree sort column is matched by name against the rebuilt column set.
                     vtMain.SortColumn = vtMain.Columns(objCol.Name)
