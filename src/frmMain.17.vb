@@ -21,7 +21,7 @@ Partial Public Class frmMain
         ' Capture the tree position and selected item before anything is deleted, because
         ' CreateView rebuilds the tree and these are needed to restore the scroll and selection
         ' afterwards. If the tree is hidden they stay 0 and vTreeItem stays Nothing.
-        If vtMain.Visible Then
+        If vtMain.Visible AndAlso Not vtMain.SelectedRow Is Nothing Then
             lintSelRowIndex = vtMain.SelectedRow.RowIndex
             lngTopRowIndex = vtMain.TopRowIndex
             lintChildIndex = vtMain.SelectedRow.ChildIndex
@@ -297,7 +297,7 @@ Partial Public Class frmMain
 
             ' Put the tree back on the sort column it had before the rebuild, matched by column
             ' name.
-            If Not vtMain.SortColumn Is Nothing Then
+            If Not vtMain.SortColumn Is Nothing AndAlso Not lColumn Is Nothing Then
                 If vtMain.SortColumn.Name <> lColumn.Name Then
                     vtMain.SortColumn = vtMain.Columns(lColumn.Name)
                 End If
@@ -326,13 +326,13 @@ Partial Public Class frmMain
                     vtMain.SelectRowByID(vTreeItem.ID, vTreeItem.Level)
                 Else
                     Dim iIndex() As Integer = {0}
-                    ' If the old row index still exists, reselect by the saved child index.
-                    ' Otherwise fall back to the last row. For example, if index 12 was selected
+                    ' If the saved child index is still a top-level row, reselect it. Otherwise
+                    ' fall back to the last top-level row. For example, if index 12 was selected
                     ' and only rows 0 to 9 remain, row 9 is selected.
-                    If lintSelRowIndex <= vtMain.LastRowIndex Then
+                    If lintChildIndex < vtMain.RootRow.NumChildren Then
                         vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {lintChildIndex}), True)
                     Else
-                        vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.LastRowIndex}), True)
+                        vtMain.SetSelectedRow(vtMain.FindRowByIndex(New Integer() {vtMain.RootRow.NumChildren - 1}), True)
                     End If
                 End If
             End If
