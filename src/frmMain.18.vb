@@ -161,7 +161,7 @@ Partial Public Class frmMain
 
                         ' SORT
                         ' restore the sort by column
-                        If Not Me.vtMain.SortColumn Is Nothing AndAlso Me.vtMain.SortColumn.Name <> srtcol2.Name Then
+                        If Not srtcol2 Is Nothing AndAlso (Me.vtMain.SortColumn Is Nothing OrElse Me.vtMain.SortColumn.Name <> srtcol2.Name) Then
                             ' The column is looked up by name in the new column set, since the
                             ' captured column belongs to the tree as it was before the rebuild.
                             Me.vtMain.SortColumn = Me.vtMain.Columns(srtcol2.Name)
@@ -271,7 +271,7 @@ Partial Public Class frmMain
 
                         ' SORT
                         ' restore the sort by column
-                        If Not Me.vtMain.SortColumn Is Nothing AndAlso Me.vtMain.SortColumn.Name <> srtcol.Name Then
+                        If Not srtcol Is Nothing AndAlso (Me.vtMain.SortColumn Is Nothing OrElse Me.vtMain.SortColumn.Name <> srtcol.Name) Then
                             Me.vtMain.SortColumn = Me.vtMain.Columns(srtcol.Name)
                         End If
 
@@ -427,7 +427,7 @@ Partial Public Class frmMain
                 End If
 
                 '' restore the sort by column
-                If Not Me.vtMain.SortColumn Is Nothing AndAlso Me.vtMain.SortColumn.Name <> srtcol2.Name Then
+                If Not srtcol2 Is Nothing AndAlso (Me.vtMain.SortColumn Is Nothing OrElse Me.vtMain.SortColumn.Name <> srtcol2.Name) Then
                     Me.vtMain.SortColumn = Me.vtMain.Columns(srtcol2.Name)
                 End If
 
@@ -463,7 +463,7 @@ Partial Public Class frmMain
 
                         Me.vtMain.SelectRowByID(lrecTree.ID, lrecTree.Level)
                     Else
-                        Me.vtMain.FindRowByIndex(intRowChildIndex)
+                        Me.vtMain.SetSelectedRow(Me.vtMain.FindRowByIndex(intRowChildIndex), True)
                     End If
                 End If
             End If
