@@ -60,6 +60,12 @@ Partial Public Class frmMain
         ToolStripMenuItem6.Visible = True
         xferSyncMenuItem.Enabled = False
         xferSyncMenuItem.Visible = False
+        ShowAlternateIDToolStripMenuItem.Visible = False
+        SyncIDToolStripMenuItem1.Visible = False
+        SyncIDToolStripMenuItem2.Visible = False
+        SyncIDToolStripMenuItem3.Visible = False
+        SyncIDToolStripMenuItem4.Visible = False
+        ExtSrcToolStripMenuItem.Visible = False
 
         XferToolStripMenuItem.Text = ""
         XferToolStripMenuItem.Enabled = False
@@ -157,14 +163,6 @@ Partial Public Class frmMain
             End If
         End If
         'Everything is OK
-
-        'Make sure everything's right
-        ShowAlternateIDToolStripMenuItem.Visible = False
-        SyncIDToolStripMenuItem1.Visible = False
-        SyncIDToolStripMenuItem2.Visible = False
-        SyncIDToolStripMenuItem3.Visible = False
-        SyncIDToolStripMenuItem4.Visible = False
-        ExtSrcToolStripMenuItem.Visible = False
 
         If genmViewType = CBLCommon.enmViewTypes.vtPeople Then
             addtlSeparatorToolStripMenuItem.Visible = True
