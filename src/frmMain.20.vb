@@ -277,7 +277,7 @@ Partial Public Class frmMain
                     If Not ltreeDirection Is Nothing Then
                         grdMain.RootTable.SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey(grdMain.RootTable.Columns(lintSortColumnIndex), ltreeSortOrder))
                     End If
-                    If Not vtMain.SortColumn Is Nothing Then
+                    If Not vtMain.SortColumn Is Nothing AndAlso Not larSortColumn Is Nothing Then
                         ' The tree sort column is matched by name, because CreateView can set a
                         ' different column.
                         If vtMain.SortColumn.Name <> larSortColumn.Name Then
@@ -559,7 +559,7 @@ Partial Public Class frmMain
                 If Not ltreeDirection Is Nothing Then
                     grdMain.RootTable.SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey(grdMain.RootTable.Columns(lintSortColumnIndex), ltreeSortOrder))
                 End If
-                If vtMain.SortColumn Is Nothing = False Then
+                If vtMain.SortColumn Is Nothing = False AndAlso larSortColumn Is Nothing = False Then
                     If vtMain.SortColumn.Name <> larSortColumn.Name Then vtMain.SortColumn = vtMain.Columns(larSortColumn.Name)
                 End If
                 If grdMain.RowCount > 0 Then
@@ -576,6 +576,7 @@ Partial Public Class frmMain
         ' The reset form is closed on both the OK and cancel paths. The grid is refreshed either
         ' way.
         lfrm.Close()
+        lfrm.Dispose()
         grdMain.Refresh()
     End Sub
 
@@ -589,6 +590,7 @@ Partial Public Class frmMain
     Private Sub MnuMRUFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuMRUFiles.Click
         Dim lfrm As New frmMRUEditor
         lfrm.ShowDialog()
+        lfrm.Dispose()
         ' The MRU list is reloaded after the editor closes, so its edits show in the menu.
         ReloadMRUList()
     End Sub
@@ -596,6 +598,7 @@ Partial Public Class frmMain
     Private Sub mnuRegenAltSurnames_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegenAltSurnames.Click
         Dim lfrm As New frmRegenAltSurnames
         lfrm.ShowDialog()
+        lfrm.Dispose()
         'rebuild the tree control's root node.
         CreateView(genmViewType)
         LoadSelectedID(genmViewType)
