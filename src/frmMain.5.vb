@@ -332,13 +332,13 @@ Partial Public Class frmMain
 
         Try
             ' Stored as the integer value of FormWindowState, which SetFormDisplay casts back.
-            ghtSettings.Item("Main Window Form state") = CInt(Me.WindowState).ToString
+            ghtSettings.Item("Main Window Form state") = CInt(If(Me.WindowState = FormWindowState.Minimized, FormWindowState.Normal, Me.WindowState)).ToString
             If Me.WindowState = FormWindowState.Normal Then
 
                 ghtSettings.Item("Main Window Form Width") = Me.DesktopBounds.Width.ToString
                 ghtSettings.Item("Main Window Form Height") = Me.DesktopBounds.Height.ToString
-                ghtSettings.Item("Main Window Form X") = Me.DesktopLocation.X.ToString
-                ghtSettings.Item("Main Window Form Y") = Me.DesktopLocation.Y.ToString
+                ghtSettings.Item("Main Window Form X") = Me.Location.X.ToString
+                ghtSettings.Item("Main Window Form Y") = Me.Location.Y.ToString
 
             Else
 
