@@ -136,11 +136,12 @@ Partial Public Class frmMain
     Private Sub mnuEditOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditOptions.Click
         'displays the options form
         Try
-            Dim frmNewOptions As New frmOptions, strUserName As String
+            Dim frmNewOptions As New frmOptions, strUserName As String, bSaveLayout As Boolean
 
             ' The user name is saved before the dialog so it can be compared with the value
             ' afterwards.
             strUserName = gstrUserName
+            bSaveLayout = gbSaveLayoutonExit
             Call frmNewOptions.ShowDialog()
 
             If strUserName <> gstrUserName Then
@@ -148,10 +149,11 @@ Partial Public Class frmMain
 
             'If the user chose not to save the layout on exit (in Preferences) then
             'shut down the application.
-            If Not gbSaveLayoutonExit Then
-                ' Execution continues after Close, so SetExplorerVisibility and ReloadMRUList
-                ' below still run in this handler.
+            If bSaveLayout AndAlso Not gbSaveLayoutonExit Then
+                ' The handler returns after Close, so SetExplorerVisibility and ReloadMRUList
+                ' below do not run on the closing form.
                 Me.Close()
+                Exit Sub
             End If
 
             'Check to see if the settings for explorer bar visibility options have changed
