@@ -32,7 +32,7 @@ Partial Public Class frmMain
     ''' Each entry aligns the column at the same position in the matching column list, so entries
     ''' are counted by comma-separated position.
     ''' </summary>
-    Friend Const COLUMNS_TO_ALIGN_PEOPLE As String = "Center,Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center"
+    Friend Const COLUMNS_TO_ALIGN_PEOPLE As String = "Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center"
     Friend Const COLUMNS_TO_ALIGN_PEOPLE_LINK As String = "Center,Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center" 'make sure this has same number of columns as COLUMNS_TO_VIS_PEOPLE_LINK.
 
     ''' <summary>
