@@ -96,7 +96,7 @@ Partial Public Class frmMain
             ' A saved People layout without the SyncID column is dropped and the grid
             ' configuration is reset.
             If ViewType = enmViewTypes.vtPeople Then
-                If Not grdMain.RootTable.Columns.Contains("SyncID") Then
+                If grdMain.RootTable IsNot Nothing AndAlso Not grdMain.RootTable.Columns.Contains("SyncID") Then
                     grdMain.RootTable = Nothing
                 End If
             End If
