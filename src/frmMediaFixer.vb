@@ -207,6 +207,7 @@ Public Class frmMediaFixer
 
         oldphotoid = currentrec.PhotoID
         oldphotofileid = currentrec.PhotoFileID
+        Dim oldexists As Boolean = currentrec.Exists
 
         ' The old record is cleared and a new one inserted under the new path, so the file moves
         ' to the folder that holds it now.
@@ -215,8 +216,8 @@ Public Class frmMediaFixer
 
         '' check to see if updated file is missing or found
         bExists = File.Exists(selectedFilename)
-        If bExists Then
-          ' The missing count drops only when the chosen file actually exists.
+        If bExists AndAlso Not oldexists Then
+          ' The missing count drops only when the chosen file exists and the old one was missing.
           _MissingFiles -= 1
         End If
 
@@ -225,7 +226,7 @@ Public Class frmMediaFixer
 
         '' update database
         Dim com As Data.OleDb.OleDbCommand = gclsDAClooz.Connection.CreateCommand
-        ' The update is keyed on PhotoID, so every row sharing this PhotoID gets the same path.
+        ' The update is keyed on PhotoID, the table's primary key, so only this file row changes.
         com.CommandText = "UPDATE tblPhotoFiles SET [File] = ? WHERE PhotoID = ?"
         com.Parameters.AddWithValue("@File", selectedFilename)
         com.Parameters.AddWithValue("@PhotoID", oldphotoid)
@@ -322,6 +323,7 @@ Public Class frmMediaFixer
       vtMedia.UpdateRows()
 
       '' update labels
+      labelUsedTotal.Text = _TotalFiles.ToString
       labelNotFoundTotal.Text = _MissingFiles.ToString
     End If
   End Sub
@@ -457,6 +459,15 @@ Public Class frmMediaFixer
     ' the result is treated as not found.
     Return ""
   End Function
+  Private Delegate Sub RelinkFoundDelegate(ByVal currentrec As cMediaTreeRecord, ByVal newfilepath As String)
+  Private Sub RelinkFoundRecord(ByVal currentrec As cMediaTreeRecord, ByVal newfilepath As String)
+    currentrec.ClearPath()
+
+    '' create a new entry in tree for newly inserted file
+    currentrec.Exists = True ' since we already said so..
+    _MediaItems.InsertTree(currentrec.PhotoID, currentrec.PhotoFileID, newfilepath, currentrec.Exists)
+    _MissingFiles -= 1
+  End Sub
   ''' <summary>
   ''' Walks the tree depth first. File records that are missing are searched for in sDIR; folder
   ''' records recurse into their children.
@@ -490,21 +501,15 @@ Public Class frmMediaFixer
         End If
 
         ''  let pending messages be processed
-        Application.DoEvents()
+        If Not Me.InvokeRequired Then Application.DoEvents()
 
         If Not String.IsNullOrEmpty(newfilepath) Then
           '' FOUND MEDIA
-          currentrec.ClearPath()
-
-          '' create a new entry in tree for newly inserted file
-          currentrec.Exists = True ' since we already said so..
-          _MediaItems.InsertTree(currentrec.PhotoID, currentrec.PhotoFileID, newfilepath, currentrec.Exists)
-          _MissingFiles -= 1
+          Me.Invoke(New RelinkFoundDelegate(AddressOf RelinkFoundRecord), currentrec, newfilepath)
 
           '' update database
           Dim com As Data.OleDb.OleDbCommand = gclsDAClooz.Connection.CreateCommand
-          ' Same PhotoID-keyed update as a manual relink, so every row with this PhotoID gets the
-          ' found path.
+          ' Same PhotoID-keyed update as a manual relink, so only this file row gets the found path.
           com.CommandText = "UPDATE tblPhotoFiles SET [File] = ? WHERE PhotoID = ?"
           com.Parameters.AddWithValue("@File", newfilepath)
           com.Parameters.AddWithValue("@PhotoID", currentrec.PhotoID)
@@ -525,7 +530,7 @@ Public Class frmMediaFixer
         MatchSearch(sDIR, childrec)
 
         ' keep the window responsive
-        Application.DoEvents()
+        If Not Me.InvokeRequired Then Application.DoEvents()
       Next index
     End If
   End Sub
