@@ -81,6 +81,8 @@ Public Class frmMediaInfo
         vtMediaInfo.PerformLayout()
 
         Me.ShowDialog()
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+        Me.Dispose()
 
     End Sub
 #End Region
@@ -137,7 +139,9 @@ Public Class frmMediaInfo
         cmd.CommandType = CommandType.Text
         cmd.CommandText = filePath
         cmd.Parameters.AddWithValue("@PhotoID", photoID)
-        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+        Dim dr As OleDb.OleDbDataReader = Nothing
+        Try
+        dr = cmd.ExecuteReader()
 
         'Start populating media
         'Media structure is:
@@ -220,10 +224,10 @@ Public Class frmMediaInfo
 
 
                 Case Else
+                    temp.FieldName = ""
             End Select
-            ' Sources-document rows clear FieldName, so they add no node here. A row of an
-            ' unlisted type leaves temp as the previous row left it, and the check only skips temp
-            ' while FieldName is empty.
+            ' Sources-document rows and rows of an unlisted type clear FieldName, so they add no
+            ' node here. The check only skips temp while FieldName is empty.
             If String.IsNullOrEmpty(temp.FieldName) = False Then Media.Details.Add(temp)
         End While
         dr.Close()
@@ -405,6 +409,10 @@ Public Class frmMediaInfo
             Media.Details.Add(temp)
         End While
         dr.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cmd.Dispose()
+        End Try
 
     End Sub
 #End Region
