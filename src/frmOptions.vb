@@ -257,7 +257,7 @@ Public Class frmOptions
             MCommon.SystemDBInfoSetValue("FileRootDirectory", strRootPath)
             MSettings.ghtSettings.Item("Attached files root directory") = strRootPathDef
 
-            MCommon.gbFileRootDirectory = txtRootDir.Text
+            MCommon.gbFileRootDirectory = strRootPath
 
 
             ' Stores the combo position rather than the item value. For example, "Full" is saved
@@ -425,6 +425,7 @@ Public Class frmOptions
                 End If
             End If
             frmInput.Close()
+            frmInput.Dispose()
 
 
         Catch ex As Exception
