@@ -183,9 +183,9 @@ Public Class frmPrimarySelector
         For Each p As EventPerson In _eventpersons
             If p.Primary Then
                 PrimaryCount += 1
-                If Poverride1 = 0 Then
+                If Poverride1 = 0 And p.CloozPersonID > 0 Then
                     Poverride1 = p.CloozPersonID
-                ElseIf Poverride1 > 0 And Poverride2 = 0 Then
+                ElseIf Poverride1 > 0 And Poverride2 = 0 And p.CloozPersonID > 0 Then
                     Poverride2 = p.CloozPersonID
                 End If
             End If
