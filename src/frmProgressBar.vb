@@ -12,7 +12,11 @@ Public Class frmProgressBar
     Private mintIncrement As Integer
 
     Private Sub frmProgressBar_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        mclsTimer.Stop()
+    End Sub
 
+    Private Sub frmProgressBar_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        mclsTimer.Dispose()
     End Sub
 
     ''' <summary>
