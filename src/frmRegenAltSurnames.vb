@@ -90,7 +90,7 @@ Public Class frmRegenAltSurnames
         Dim PersID As Integer
         Dim people As CBLPeople.Person
         Dim mstrTemp As String
-        Dim mrdr As OleDb.OleDbDataReader
+        Dim mrdr As OleDb.OleDbDataReader = Nothing
         Dim ct As Integer
 
         people = New CBLPeople.Person
@@ -106,6 +106,7 @@ Public Class frmRegenAltSurnames
 
         ' Open a datareader on tblPeople
         mclsCmd.CommandText = "SELECT * FROM tblPeople"
+        Try
         mrdr = mclsCmd.ExecuteReader
 
         ' Process the rows
@@ -148,6 +149,14 @@ Public Class frmRegenAltSurnames
             End Try
 
         End While
+        Catch ex As Exception
+            MessageBox.Show("Error regenerating 'other surnames'." & vbCrLf & ex.Message, "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.btnPerformUpdate.Enabled = True
+            Me.btnCancel.Enabled = True
+            If mrdr IsNot Nothing Then mrdr.Close()
+            dataAcc.ConnectionClose()
+            Exit Sub
+        End Try
 
         ' Close the command and reader
         Try
