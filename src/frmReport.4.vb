@@ -61,7 +61,7 @@ Partial Public Class frmReport
         Case CBLCommon.enmViewTypes.vtPeople
           GridColumnsVisibilitySet(grdMain, "PersonID,AlternatePersonID,SyncID,SyncID2,SyncID3,SyncID4,Surname,Given,AltSurnames,SortBirth,SortMarriage,SortDeath", Nothing)
           GridColumnsAlignment(grdMain, "PersonID,AlternatePersonID,SyncID,SyncID2,SyncID3,SyncID4,Surname,Given,AltSurnames,SortBirth,SortMarriage,SortDeath", _
-              "Center,Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center")
+              "Center,Center,Center,Center,Center,Center,Left,Left,Left,Center,Center,Center")
           GridColumnsHeaderSubstitute(grdMain, "PersonID,AlternatePersonID,SyncID,SyncID2,SyncID3,SyncID4,Surname,Given,AltSurnames,SortBirth,SortMarriage,SortDeath", _
               "Clooz ID,Alternate ID,Ext.Rec ID (RIN),Reference ID,AFN,Familysearch ID,Surname,Given Name,Other Surnames,Birth/Bapt. Date,Marriage Date,Death/Burial Date")
 
