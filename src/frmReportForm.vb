@@ -220,8 +220,12 @@ Partial Public Class frmReport
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             ElseIf TreeView1.SelectedNode.FullPath.StartsWith("Images\Map\") Or TreeView1.SelectedNode.FullPath.StartsWith("Images\Photo\") Then
-                Dim odlgReportView As New frmReportView
-                odlgReportView.ShowSingleImageReport(CInt(grdMain.GetRow.Cells("PhotofileID").Value), TreeView1.SelectedNode.FullPath)
+                If grdMain.GetRow Is Nothing Then
+                    MsgBox("Please select Image.", MsgBoxStyle.Critical, "Select Image")
+                Else
+                    Dim odlgReportView As New frmReportView
+                    odlgReportView.ShowSingleImageReport(CInt(grdMain.GetRow.Cells("PhotofileID").Value), TreeView1.SelectedNode.FullPath)
+                End If
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             ElseIf TreeView1.SelectedNode.FullPath.StartsWith("Censuses\Censuses by Country\France\") Then
@@ -336,8 +340,12 @@ Partial Public Class frmReport
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             ElseIf TreeView1.SelectedNode.FullPath.StartsWith("Sources\Book") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Certificate") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Document") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Image") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Journal") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Newspaper") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Register") Or TreeView1.SelectedNode.FullPath.StartsWith("Sources\Website") Then
-                Dim odlgReportView As New frmReportView
-                odlgReportView.ShowSourceReport(TreeView1.SelectedNode.FullPath, CInt(grdMain.GetRow.Cells("SourceID").Value))
+                If grdMain.GetRow Is Nothing Then
+                    MsgBox("Please select Source.", MsgBoxStyle.Critical, "Select Source")
+                Else
+                    Dim odlgReportView As New frmReportView
+                    odlgReportView.ShowSourceReport(TreeView1.SelectedNode.FullPath, CInt(grdMain.GetRow.Cells("SourceID").Value))
+                End If
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             ElseIf TreeView1.SelectedNode.FullPath = "Research Logs\Research Log\People" Or TreeView1.SelectedNode.FullPath = "Research Logs\Research Log\Business" Then
