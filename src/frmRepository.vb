@@ -58,8 +58,8 @@ Public Class frmRepository
     Me.viewDigitalFiles.btnDFPrimary.Visible = False
     ' These two lines run after the Select Case and decide the final state of the delete button in
     ' every mode that reaches them.
-    Me.btnDelete.Enabled = bCanDelete  'this will override the visible flag in delete actions
-    Me.btnDelete.Visible = bCanDelete
+    Me.btnDelete.Enabled = bCanDelete  'bCanDelete can only hide the button, never show it in add mode
+    Me.btnDelete.Visible = bCanDelete And menmActionTypes <> frmMain.enmActionTypes.atAdd
     '--------------------------------------------------------------------
     Me.ShowDialog()
     ' The caller's ByRef DocumentID gets the new IDAR after an add. After cancel or update it
@@ -189,6 +189,7 @@ Public Class frmRepository
         MsgBox("Project Name: CLOOZ." & vbCrLf & _
                "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
                "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+        Return
       Finally
         cmd = Nothing
         tran = Nothing
@@ -359,11 +360,11 @@ Public Class frmRepository
       ' to perform a "copy" operation
       If (e.KeyState And CtrlMask) = CtrlMask Then
         e.Effect = DragDropEffects.Copy
-      ElseIf effects = DragDropEffects.Copy Or effects = DragDropEffects.All Then
+      ElseIf (effects And DragDropEffects.Copy) = DragDropEffects.Copy Then
         e.Effect = DragDropEffects.Copy
-      ElseIf effects = DragDropEffects.Link Then
+      ElseIf (effects And DragDropEffects.Link) = DragDropEffects.Link Then
         e.Effect = DragDropEffects.Link
-      ElseIf effects = DragDropEffects.Move Then
+      ElseIf (effects And DragDropEffects.Move) = DragDropEffects.Move Then
         e.Effect = DragDropEffects.Move
       End If
     ElseIf e.Data.GetDataPresent(DataFormats.StringFormat) Then
