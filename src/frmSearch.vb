@@ -22,12 +22,14 @@ Partial Public Class frmSearch
     Private grid As Janus.Windows.GridEX.GridEX
     Private msearchmode As String = "Find"
     Private _BuildCondition As String = ""
+    Private mintFullHeight As Integer
 
     Public Sub New()
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        mintFullHeight = Height
 
     End Sub
 
@@ -78,7 +80,7 @@ Partial Public Class frmSearch
             Next
 
             ' Adjust height for invisible rows
-            Height = Height - (11 - row) * RADIO_OFFSET_LEFT
+            Height = mintFullHeight - (11 - Math.Min(row, 11)) * RADIO_OFFSET_LEFT
         Catch ex As Exception
             MsgBox("Project Name: " & "CLOOZ." & vbCrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
@@ -236,6 +238,7 @@ Partial Public Class frmSearch
                    "Description: " & ex1.Message, _
                            MsgBoxStyle.Critical, "Error")
 
+            Exit Sub
         End Try
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
