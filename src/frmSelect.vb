@@ -12,6 +12,12 @@ Public Class frmSelect
         Me.mblnIsClosedOK = False
     End Sub
 
+    Private Sub frmSelect_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then
+            Me.mblnIsClosedOK = False
+        End If
+    End Sub
+
     Public ReadOnly Property IsClosedOK() As Boolean
         Get
             Return mblnIsClosedOK
