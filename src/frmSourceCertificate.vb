@@ -461,7 +461,7 @@ Public Class frmSourceCertificate
     Private Sub txtQuickCapture_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtQuickCapture.DragEnter
         Dim DragDropEff As DragDropEffects = e.AllowedEffect 'we should check what we can do with this drag & drop
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            If (DragDropEff And DragDropEffects.None) <> 0 Then
+            If (DragDropEff And DragDropEffects.All) = DragDropEffects.All Then
                 e.Effect = DragDropEffects.All
             ElseIf DragDropEff And DragDropEffects.Copy <> 0 Then
                 e.Effect = DragDropEffects.Copy
@@ -475,11 +475,11 @@ Public Class frmSourceCertificate
             ' Holding Ctrl always asks for Copy.
             If (e.KeyState And CtrlMask) = CtrlMask Then
                 e.Effect = DragDropEffects.Copy 'try to make copy
-            ElseIf DragDropEff And (DragDropEffects.Copy Or DragDropEffects.All) <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Copy) <> 0 Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf DragDropEff And DragDropEffects.Link <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Link) <> 0 Then
                 e.Effect = DragDropEffects.Link
-            ElseIf DragDropEff And DragDropEffects.Move <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Move) <> 0 Then
                 e.Effect = DragDropEffects.Move
             End If
         ElseIf getDataPresent(DataFormats.Text, e.Data.GetFormats()) Or
@@ -487,11 +487,11 @@ Public Class frmSourceCertificate
             'copy from browser URL text
             If (e.KeyState And CtrlMask) = CtrlMask Then
                 e.Effect = DragDropEffects.Copy 'try to make copy
-            ElseIf DragDropEff And (DragDropEffects.Copy Or DragDropEffects.All) <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Copy) <> 0 Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf DragDropEff And DragDropEffects.Link <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Link) <> 0 Then
                 e.Effect = DragDropEffects.Link
-            ElseIf DragDropEff And DragDropEffects.Move <> 0 Then
+            ElseIf (DragDropEff And DragDropEffects.Move) <> 0 Then
                 e.Effect = DragDropEffects.Move
             End If
         End If
