@@ -538,8 +538,8 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles txtQuickCapture.DragEnter
 
 
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
-            If (AllowedEffect And DragDropEffects.None) <> _
-DragDropEffects.None Then
+            If (AllowedEffect And DragDropEffects.All) = _
+DragDropEffects.All Then
                 e.Effect = DragDropEffects.All
             ElseIf AllowedEffect <> _
                            DragDropEffects.None Then
@@ -560,14 +560,14 @@ DragDropEffects.None Then
             If (e.KeyState And CtrlMask) = _
 CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf AllowedEffect <> _
-            DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Copy) = _
+            DragDropEffects.Copy Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf AllowedEffect <> _
-            DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Link) = _
+            DragDropEffects.Link Then
                 e.Effect = DragDropEffects.Link
-            ElseIf AllowedEffect <> _
-                       DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Move) = _
+                       DragDropEffects.Move Then
                 e.Effect = DragDropEffects.Move
             End If
 
@@ -577,14 +577,14 @@ CtrlMask Then
             If (e.KeyState And CtrlMask) = _
 CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf AllowedEffect <> _
-            DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Copy) = _
+            DragDropEffects.Copy Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf AllowedEffect <> _
-            DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Link) = _
+            DragDropEffects.Link Then
                 e.Effect = DragDropEffects.Link
-            ElseIf AllowedEffect <> _
-                       DragDropEffects.None Then
+            ElseIf (AllowedEffect And DragDropEffects.Move) = _
+                       DragDropEffects.Move Then
                 e.Effect = DragDropEffects.Move
             End If
 
