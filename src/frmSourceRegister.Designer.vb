@@ -171,7 +171,7 @@ Partial Class frmSourceRegister
         'btnExit
         '
         Me.btnExit.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnExit.HotImageIndex = 2
+        Me.btnExit.HotImageIndex = 3
         Me.btnExit.ImageHorizontalAlignment = CType(2, Janus.Windows.EditControls.ImageHorizontalAlignment)
         Me.btnExit.ImageIndex = 2
         Me.btnExit.ImageList = Me.ImageList2
