@@ -300,6 +300,7 @@ Partial Public Class frmUSCensus
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & oleExcep.TargetSite.ReflectedType.Name & "." & oleExcep.TargetSite.Name & vbCrLf & _
                    "Description: " & oleExcep.Message, MsgBoxStyle.Critical, "Error")
+            If menmActionType = frmMain.enmActionTypes.atUpdate Then e.Cancel = True
         Catch excep As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                    "Source: " & excep.TargetSite.ReflectedType.Name & "." & excep.TargetSite.Name & vbCrLf & _
