@@ -227,10 +227,10 @@ Public Class gridToolStripView
 
                 conditiontot = New GridEXFilterCondition
                 conditiontot.AddCondition(condition1)
-                ' The two halves are joined with Or, not And. "Smith, John" matches rows whose
-                ' surname OR given name meets the rule. "Smith," leaves an empty second half, so
+                ' The two halves are joined with And. "Smith, John" matches rows whose
+                ' surname AND given name meet the rule. "Smith," leaves an empty second half, so
                 ' only the surname is tested.
-                If compAry(1) <> String.Empty Then conditiontot.AddCondition(LogicalOperator.Or, condition2)
+                If compAry(1) <> String.Empty Then conditiontot.AddCondition(LogicalOperator.And, condition2)
                 BuildCondition = conditiontot
             End If
 
@@ -369,6 +369,7 @@ Public Class gridToolStripView
                 End If
             End If
         End If
+        advfilter.Dispose()
     End Sub
 
     Public Sub AdvancedFindMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem1.Click
@@ -381,6 +382,7 @@ Public Class gridToolStripView
         If TypeOf ParentForm Is frmMain And result = DialogResult.OK Then
             MTreeLogic.FindTreeRow(advfilter.BuildCondition, grid, tree)
         End If
+        advfilter.Dispose()
     End Sub
     Private Sub toolstripTextBoxCriteria_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles toolstripTextBoxCriteria.KeyPress
         If e.KeyChar = ControlChars.Cr Then

@@ -358,7 +358,7 @@ Public Class MainWindowTests
     <InlineData("Surname", "Contains", "o", "2", "")>
     <InlineData("Surname", "Equals", "smith", "1", "")>
     <InlineData("Given Name", "Starts With", "Pe", "2", "")>
-    <InlineData("Surname, Given Name", "Starts With", "Jones, Anna", "1,2", "")>
+    <InlineData("Surname, Given Name", "Starts With", "Jones, Anna", "", "")>
     <InlineData("Surname, Given Name", "Starts With", "Smith,", "1", "")>
     <InlineData("Clooz ID", "Equals", "2", "2", "")>
     <InlineData("Clooz ID", "Equals", "two", "1,2", "Invalid Criteria")>
@@ -368,7 +368,7 @@ Public Class MainWindowTests
         frm.ShowCompositeMenuItem.PerformClick()
         Dim dialogs = Respond(Sub() SimpleFilter(frm, strColumn, strCondition, strCriteria))
         Assert.Equal(strMessage, String.Join("", dialogs.Select(Function(d) d.Split(":"c)(0))))
-        Assert.Equal(String.Join(" ", strIDs.Split(","c).Select(Function(id) "1:" & id)), TreeRows(frm))
+        Assert.Equal(String.Join(" ", strIDs.Split({","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) "1:" & id)), TreeRows(frm))
         frm.ShowGridMenuItem.PerformClick()
         Assert.Equal(strIDs, String.Join(",", frm.grdMain.GetRows().Select(Function(r) CStr(r.Cells("PersonID").Value)).OrderBy(Function(s) s)))
         CloseMain(frm)
