@@ -23,16 +23,19 @@ Module modApp
             gconLegacy.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & gstrLegacyDBName
             gconLegacy.Open()
         Catch exception As NullReferenceException
-
+            MessageBox.Show("There was an error opening the legacy database.", "Convert Clooz", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         Catch When Err.Number <> 0
             gconLegacy.Close()
+            MessageBox.Show("There was an error opening the legacy database.", "Convert Clooz", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         ' Both tables are qualified with their database file names, so one statement on the legacy
         ' connection copies the rows straight into Clooz.
-        strSQL = "INSERT INTO " & gstrCloozDBName & ".[tblPeople]"
+        strSQL = "INSERT INTO [" & gstrCloozDBName & "].[tblPeople]"
 
-        strSQL = strSQL & " SELECT  tblIR.IDIR as PersonID , tblIR.Surname, tblIR.GivenName as Given FROM " & gstrLegacyDBName & ".[tblIR]"
+        strSQL = strSQL & " SELECT  tblIR.IDIR as PersonID , tblIR.Surname, tblIR.GivenName as Given FROM [" & gstrLegacyDBName & "].[tblIR]"
 
         blSuccessful = FillDataSet(strSQL)
         If blSuccessful = False Then
