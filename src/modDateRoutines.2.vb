@@ -416,6 +416,7 @@ Partial Module modDateRoutines
             ' A date with no first day, month or year gives an empty text and a key of 0. That key
             ' is different from the -99999999 used for empty or text-only input.
             dtempstr = "00000000"
+            ldt = 0
 
         Else
 
@@ -701,30 +702,30 @@ Partial Module modDateRoutines
             ElseIf d1 >= 0 And mon1 = 0 And d3 = 0 And day2 > 0 And d5 > 0 And d6 = 0 Then
 
                 If DateFormat_ = 0 Then
-                    rdt = MonthName(mon1, MonthName_) & " " & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
+                    rdt = MonthName(d5, MonthName_) & " " & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
                 End If
 
                 If DateFormat_ = 1 Then
-                    rdt = OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2)) & DayPeriod() & " " & MonthName(mon1, MonthName_)
+                    rdt = OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2)) & DayPeriod() & " " & MonthName(d5, MonthName_)
                 End If
 
                 If DateFormat_ = 2 Then
-                    rdt = OneOrTwoDigit(CStr(mon1)) & "." & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
+                    rdt = OneOrTwoDigit(CStr(d5)) & "." & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
                 End If
 
                 If DateFormat_ = 3 Then
-                    rdt = OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2)) & "." & OneOrTwoDigit(CStr(mon1))
+                    rdt = OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2)) & "." & OneOrTwoDigit(CStr(d5))
                 End If
                 If DateFormat_ = 4 Then
-                    rdt = MonthName(mon1, MonthName_) & " " & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
+                    rdt = MonthName(d5, MonthName_) & " " & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
                 End If
 
                 If DateFormat_ = 5 Then
-                    rdt = OneOrTwoDigit(CStr(mon1)) & "." & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
+                    rdt = OneOrTwoDigit(CStr(d5)) & "." & OneOrTwoDigit(CStr(d1)) & "/" & OneOrTwoDigit(CStr(day2))
                 End If
 
 
-                dtempstr = "0000" & d2(mon1) & d2(d1)
+                dtempstr = "0000" & d2(d5) & d2(d1)
 
 
             ElseIf d1 > 0 And mon1 = 0 And d3 = 0 And day2 > 0 And d5 > 0 And d6 > 0 Then
@@ -762,7 +763,7 @@ Partial Module modDateRoutines
                     rdt = D4d(FourDigitYear_, d6, d5, day2) & "." & OneOrTwoDigit(CStr(d5)) & "." & OneOrTwoDigit(CStr(d1)) & dcomma & OneOrTwoDigit(CStr(day2))
                 End If
 
-                dtempstr = MakeSortDate(j, d3, mon1, d1)
+                dtempstr = MakeSortDate(j, d6, d5, d1)
 
             ElseIf d1 > 0 And mon1 > 0 And d3 > 0 And day2 > 0 And d5 = 0 And d6 = 0 Then
 
@@ -970,7 +971,7 @@ Partial Module modDateRoutines
                     rdt = OneOrTwoDigit(CStr(mon1)) & tDash & OneOrTwoDigit(CStr(d5)) & "." & d4(FourDigitYear_, d6)
                 End If
                 If DateFormat_ = 3 Then
-                    rdt = OneOrTwoDigit(CStr(mon1)) & tDash & OneOrTwoDigit(CStr(day2)) & "." & d4(FourDigitYear_, d6)
+                    rdt = OneOrTwoDigit(CStr(mon1)) & tDash & OneOrTwoDigit(CStr(d5)) & "." & d4(FourDigitYear_, d6)
                 End If
                 If DateFormat_ = 4 Then
                     rdt = MonthName(mon1, MonthName_) & tDash & d4(FourDigitYear_, d6) & " " & MonthName(d5, MonthName_)
@@ -1205,7 +1206,7 @@ Partial Module modDateRoutines
                         dtempstr = d4(1, d6 + 1) & "0101"
                     End If
                 Else
-                    dtempstr = MakeSortDate(j, d3, mon1, d1)
+                    dtempstr = MakeSortDate(j, d6, mon1, d1)
                 End If
 
 
