@@ -317,7 +317,7 @@ ItIs:
 		ElseIf n = 0 Then 
 			MonthNameFinnish = LCase(RTrim(Mid("Tam   Hel   Maa   Huh   Tou   Kes   Hei   Elo   Syy   Lok   Mar   Jou   ", (m - 1) * 6 + 1, 6)))
 		Else
-			MonthNameFinnish = LCase(RTrim(Mid("Tammikuu    Helmikuu    Mmaaliskuu  Hhuhtikuu   Toukokuu    Kesäkuu     Heinäkuu    Elokuu      Syyskuu     Lokakuuu    Marraskuu   Joulukuu    ", (m - 1) * 12 + 1, 12)))
+			MonthNameFinnish = LCase(RTrim(Mid("Tammikuu    Helmikuu    Maaliskuu   Huhtikuu    Toukokuu    Kesäkuu     Heinäkuu    Elokuu      Syyskuu     Lokakuu     Marraskuu   Joulukuu    ", (m - 1) * 12 + 1, 12)))
 		End If
 	End Function
 	
@@ -328,7 +328,7 @@ ItIs:
 		ElseIf n = 0 Then 
 			MonthNameSwedish = LCase(RTrim(Mid("jan   feb   mar   apr   maj   jun   jul   aug   sep   okt   nov   dec   ", (m - 1) * 6 + 1, 6)))
 		Else
-			MonthNameSwedish = LCase(RTrim(Mid("Januar      Februar     März        April       Mai         Juni        Juli        August      September   Oktober     November    Dezember    ", (m - 1) * 12 + 1, 12)))
+			MonthNameSwedish = LCase(RTrim(Mid("Januari     Februari    Mars        April       Maj         Juni        Juli        Augusti     September   Oktober     November    December    ", (m - 1) * 12 + 1, 12)))
 		End If
 	End Function
 	
