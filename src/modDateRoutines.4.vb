@@ -91,6 +91,7 @@ Partial Module modDateRoutines
         mdfr(c) = modDateRoutines.NoPunc(GetMsg(2403)) ' circa_
         c = c + 1
         mdfr(c) = modDateRoutines.NoPunc(GetMsg(2405)) ' cir_
+        c = c + 1
         mdfr(c) = "c"
         c = c + 1
         mdfr(c) = "c."
@@ -470,10 +471,10 @@ Partial Module modDateRoutines
         mdfr(c) = "a" ' to
         c = c + 1
         mdfr(c) = "till"
+        c = c + 1
         mdfr(c) = "xxx" ' to
         c = c + 1
-        dt13 = c
-        c = c + 1
+        dt13 = c - 1
 
         mdfr(c) = modDateRoutines.NoPunc(GetMsg(5746)) ' interval_
         c = c + 1
@@ -494,7 +495,7 @@ Partial Module modDateRoutines
 
     End Function
 
-    Public Sub StripNonNumbers(ByVal s As String)
+    Public Sub StripNonNumbers(ByRef s As String)
         Dim alpha As Integer
         Dim i As Integer
         If VB.Len(s) = 0 Then Exit Sub
@@ -845,7 +846,7 @@ cantparse:
         SetDMY = -1
     End Function
 
-    Public Sub FigureDays(ByVal dday As Long, ByVal dmonth As Long, ByVal dyear As Long, ByVal dday2 As Long, ByVal dmonth2 As Long, ByVal dyear2 As Long, ByVal byear As Long)
+    Public Sub FigureDays(ByRef dday As Long, ByRef dmonth As Long, ByVal dyear As Long, ByVal dday2 As Long, ByVal dmonth2 As Long, ByVal dyear2 As Long, ByVal byear As Long)
         Dim ledmonth As Integer
 
         ' When the later day is smaller, a month is borrowed. The borrow uses the length of the
