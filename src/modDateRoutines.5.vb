@@ -116,12 +116,12 @@ Partial Module modDateRoutines
 
         ' A "Z" suffix becomes an explicit zero offset, so the offset parsing below always finds
         ' digits at the end.
-        sSecFracPlusOffset = Replace(sSecFracPlusOffset, "Z", "+00:00", 1, -1, vbTextCompare)
-        bPlusTime = IIf(Left(sSecFracPlusOffset, 1) = "+", True, False)
-        TimeAdjustHrs = Val(Mid(sSecFracPlusOffset, Len(sSecFracPlusOffset) - 3, 2)) + _
-        CInt(Right(sSecFracPlusOffset, 2)) * MAXLENDates / 60
+        sSecFracPlusOffset = Replace(Replace(sSecFracPlusOffset, "Z", "+00:00", 1, -1, vbTextCompare), ":", "")
+        bPlusTime = IIf(Mid(sSecFracPlusOffset, Len(sSecFracPlusOffset) - 4, 1) = "+", True, False)
+        TimeAdjustHrs = Val(Mid(sSecFracPlusOffset, Len(sSecFracPlusOffset) - 3, 2)) * 60 + _
+        CInt(Right(sSecFracPlusOffset, 2))
         'For the rest of us normal people:
-        If bPlusTime Then DateGmt = DateAdd("H", TimeAdjustHrs, DateGmt) Else DateGmt = DateAdd("H", -TimeAdjustHrs, DateGmt)
+        If bPlusTime Then DateGmt = DateAdd("n", -TimeAdjustHrs, DateGmt) Else DateGmt = DateAdd("n", TimeAdjustHrs, DateGmt)
 
         'convert from GMT to Local time
         Iso8601TimeToLocalVbTime = GetLocalTimeHere(DateGmt)
@@ -155,9 +155,9 @@ Partial Module modDateRoutines
         sStr = Mid(sTmp, Len(sTmp) - 4, 1)
         ' Any character other than "-" in the fifth-last position counts as a positive offset.
         bPlusTime = IIf(sStr = "-", False, True)
-        TimeAdjustHrs = Val(Mid(sTmp, Len(sTmp) - 3, 2)) + _
-        CInt(Right(sTmp, 2)) * MAXLENDates / 60
-        If bPlusTime Then DateGmt = DateAdd("H", TimeAdjustHrs, DateGmt) Else DateGmt = DateAdd("H", -TimeAdjustHrs, DateGmt)        'For the rest of us normal people:
+        TimeAdjustHrs = Val(Mid(sTmp, Len(sTmp) - 3, 2)) * 60 + _
+        CInt(Right(sTmp, 2))
+        If bPlusTime Then DateGmt = DateAdd("n", -TimeAdjustHrs, DateGmt) Else DateGmt = DateAdd("n", TimeAdjustHrs, DateGmt)        'For the rest of us normal people:
 
 
         'convert from GMT to Local time
@@ -311,7 +311,7 @@ TryAgain:
                     End If
 
                     i = InStr(j + 3, ss, "::", vbBinaryCompare)
-                    If i = 0 Then
+                    If i = 0 Or i > k Then
                         Alt1 = Mid(ss, j + 3, k - j - 3)
                         Alt2 = ""
                     Else
@@ -373,7 +373,7 @@ TryAgain2:
 
 
                     i = InStr(j + 2, ss, "::", vbBinaryCompare)
-                    If i = 0 Then
+                    If i = 0 Or i > k Then
                         Alt1 = Mid(ss, j + 2, k - j - 2)
                         Alt2 = ""
                     Else
@@ -423,7 +423,7 @@ TryAgain2:
                     If k = 0 Then k = Len(ss)
 
                     i = InStr(j + 3, ss, "::", vbBinaryCompare)
-                    If i = 0 Then
+                    If i = 0 Or i > k Then
                         Alt1 = Mid(ss, j + 3, k - j - 3)
                         Alt2 = ""
                     Else
@@ -495,7 +495,7 @@ TryAgain2:
 
             For L = 0 To UBound(LanguageListAry_)
                 If Len(LanguageListAry_(L)) Then
-                    Z = m_dtrMessage.Item(LanguageListAry_(L)).Value & ""
+                    Z = m_dtrMessage.Item(LanguageListAry_(L)) & ""
                     If Len(Z) > Len(GetMsg) Then
                         If LanguageUseFirstLetter_ Then
                             ' The first character is replaced with the letter configured for that
@@ -512,7 +512,7 @@ TryAgain2:
         ElseIf ForeignLanguage_ = "Native" Then
             GetMsg = m_dtrMessage.Item("Native") & ""
         Else
-            GetMsg = m_dtrMessage.Item(ForeignLanguage_).Value & ""
+            GetMsg = m_dtrMessage.Item(ForeignLanguage_) & ""
 
             ' An empty foreign text falls back to the native column. So does a row whose Skip
             ' field is True, even when foreign text exists.
@@ -596,8 +596,8 @@ next1:  iVal = 0
         ' If all H are converted, then 1 is returned.
 
         j = 0
-        For i = 1 To Len(s8)
-            j = Asc(UCase(Mid(s8, i, 1)))
+        For i = 1 To Len(ThePart)
+            j = Asc(UCase(Mid(ThePart, i, 1)))
             If j < 65 Or (j > 90 And j < 192) Or (j > 223) Then
                 j = 1000
                 Exit For
