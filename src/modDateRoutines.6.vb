@@ -189,7 +189,7 @@ ExitPoint:
 	''' therefore finds the first two-letter word, skipping longer letter runs, and jumps to
 	''' ExitPoint with cc on its first letter.
 	''' </summary>
-	Public Sub InitCapLocation(ByVal s As String)
+	Public Sub InitCapLocation(ByRef s As String)
 		Dim lLen As Integer
 		Dim cc, c0, c3 As Long
 		Dim c2 As Integer
