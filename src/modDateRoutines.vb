@@ -433,7 +433,7 @@ Partial Module modDateRoutines
             Exit Function
          End If
          If UCase(Left(xDate, Len(GetMsg(1781)))) = UCase(GetMsg(1781)) Then
-            OnDate = "  " & GetMsg(1781) & Mid(xDate, Len(GetMsg(1781)) + 1)
+            OnDate = " " & GetMsg(1781) & Mid(xDate, Len(GetMsg(1781)) + 1)
             Exit Function
          End If
          If UCase(Left(xDate, Len(GetMsg(1814)))) = UCase(GetMsg(1814)) Then
