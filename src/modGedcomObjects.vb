@@ -195,7 +195,7 @@ Public Class cGedcomFamilyEventStructure
 
     Public Property EventTag As String
     Public Property EventDetail As cGedcomEventDetail
-    Public Property EventDesc As String
+    Public Property EventDesc As String = ""
 
 
     Public Sub New(pLevel As Integer, pEventTag As String, pEventType As String, _
