@@ -535,7 +535,7 @@ LetsTryAgain:
                     Exit For
                 End If
             Next xx
-            If xx <= dt6 Then GoTo FindEndOfParts
+            If xx <= dt7 Then GoTo FindEndOfParts
 
             If part(0) = GetMsg(4369) Or part(0) = GetMsg(4363) Then
                 est = 1
@@ -2508,6 +2508,7 @@ Next5:
                                                 End If
                                                 dmonth2 = X4
                                                 dyear2 = X5
+                                                GoTo DateAdjust
                                             End If
                                         End If
                                     End If
