@@ -692,4 +692,49 @@ Public Class TransferTests
 
 #End Region
 
+#Region "Edit > Lists"
+
+    ''' <summary>Edit > Lists > Roles, Check Usage: the role named by a business's detail line and image line.</summary>
+    <Fact>
+    Public Sub ListUsageShowsTheBusinessDetailAndImageLines()
+        OpenNewDatabase()
+        For Each strSQL As String In {
+            "INSERT INTO tblDocuments (DocumentID, DocumentTypeID, PersonalFileID) VALUES (1, 1, 'B-1')",
+            "INSERT INTO tblBusinessFileLink (ID, AKA, RoleID, BusinessID, DocumentID) VALUES (1, 'Smith and Sons', 5, 1, 1)",
+            "INSERT INTO tblPhotoFiles (PhotoFileID, PhotoFile) VALUES (1, 'shop.jpg')",
+            "INSERT INTO tblBusinessPhotoLink (ID, PhotoFileID, BusinessID, RoleID, Name) VALUES (1, 1, 1, 5, 'Shop front')"}
+            gclsDAClooz.SQLExecuteNoQuery(strSQL)
+        Next
+        Dim lines As String() = Nothing
+        Answer(Sub() Call New frmDictUsage().ShowModal("Clerk", 5, CBLDictionary.DictionaryModesEnum.dmRole), Nothing,
+               Sub(frm)
+                   lines = CType(frm, frmDictUsage).GridEX1.GetRows().Select(Function(r) CType(r.DataRow, ItemUse).TableType & "|" & CType(r.DataRow, ItemUse).Description).ToArray
+                   frm.Close()
+               End Sub)
+        Assert.Equal({"Detail|Smith and Sons", "Bus. Image Link|Shop front"}, lines)
+    End Sub
+
+    ''' <summary>Edit > Lists > Events with a file synchronised: an event type linked without an external name.</summary>
+    <Fact>
+    Public Sub EventListOpensWithALinkWithoutAnExternalName()
+        OpenNewDatabase()
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblSyncRecLink (SyncFileID, CloozID, CloozRecType) VALUES (1, 1, 4)")
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblSyncRecLink (SyncFileID, SyncID, CloozID, CloozRecType) VALUES (1, 'BAPM', 2, 4)")
+        Dim ext As String() = Nothing, seen As List(Of String)
+        gbPrimeSyncFileID = 1
+        Try
+            seen = Answer(Sub() Call New frmDictionaries().ShowModal(CBLDictionary.DictionaryModesEnum.dmEvent), Nothing,
+                          Sub(frm)
+                              ext = CType(frm, frmDictionaries).grdList.GetRows().Take(2).Select(Function(r) CStr(r.Cells("ExtType").Value)).ToArray
+                              CType(frm, frmDictionaries).btnExit.PerformClick()
+                          End Sub)
+        Finally
+            gbPrimeSyncFileID = -1
+        End Try
+        Assert.Equal({"Lists - Events"}, seen)
+        Assert.Equal({"", "BAPM"}, ext)
+    End Sub
+
+#End Region
+
 End Class
