@@ -294,14 +294,16 @@ Public Class frmDirectory
         'transform bus doc type to reg doc type, because
         'the gui consideres bus doc type as reg doc types
         'by remove gui distinquishing, we eliminate a lot of code
+        Dim enmDocType As CBLDoc.DocTypeEnum = menmDocType
         Select Case menmDocType
-            ' The mapping is kept in menmDocType for the rest of the form, not only in the saved
-            ' record, so later saves and grid fills see the plain type.
+            ' The saved record always gets the plain type. In people mode the mapping is also kept
+            ' in menmDocType, so later saves and grid fills see the plain type.
             Case DocTypeEnum.dtDirBusPopulation
-                menmDocType = DocTypeEnum.dtDirPopulation
+                enmDocType = DocTypeEnum.dtDirPopulation
             Case DocTypeEnum.dtDirBusFarm
-                menmDocType = DocTypeEnum.dtDirFarm
+                enmDocType = DocTypeEnum.dtDirFarm
         End Select
+        If menmGridMode = LinkTypeEnum.ltDocumentToPeople Then menmDocType = enmDocType
         'Fill supplied Directory with data
         mudtDirectory.ID = mintDocumentID
         mudtDirectory.PersonalFileID = txtPersonalFileID.Text
@@ -317,7 +319,7 @@ Public Class frmDirectory
         mudtDirectory.TitleID = IIf(cboSource.Text.Length = 0, 0, cboSource.SelectedValue)
         ' Values of 0 or below, including the -1 start value, are stored as 0.
         mudtDirectory.EventID = IIf(mintEventID <= 0, 0, mintEventID)
-        mudtDirectory.DocumentTypeID = menmDocType
+        mudtDirectory.DocumentTypeID = enmDocType
 
 
         ' If a file is choosen or alterd by the user, set the value change variable to true
@@ -960,10 +962,18 @@ Public Class frmDirectory
                 If Me.menmDocType = DocTypeEnum.dtDirPopulation Or Me.menmDocType = DocTypeEnum.dtDirFarm _
                     Or Me.menmDocType = DocTypeEnum.dtTaxRecord Then
                     ' FormDataGet has already turned Bus variants into plain types, so these
-                    ' checks also cover documents opened as business population or farm.
+                    ' checks also cover documents opened as business population or farm. The
+                    ' links take the Bus variant, the type the business grid shows.
+                    Dim enmBusDocType As CBLDoc.DocTypeEnum = Me.menmDocType
+                    Select Case Me.menmDocType
+                        Case DocTypeEnum.dtDirPopulation
+                            enmBusDocType = DocTypeEnum.dtDirBusPopulation
+                        Case DocTypeEnum.dtDirFarm
+                            enmBusDocType = DocTypeEnum.dtDirBusFarm
+                    End Select
                     For Each intBusinessID In MResearchLogTemplate.gaintTemplateLinkedBusiness
                         intResult = CLLLinks.Link(LinkTypeEnum.ltDocumentToBusiness, _
-                           mintDocumentID, intBusinessID, Me.menmDocType)
+                           mintDocumentID, intBusinessID, enmBusDocType)
                     Next
                 End If
             End If
