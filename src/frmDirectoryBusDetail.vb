@@ -208,6 +208,7 @@ Public Class frmDirectoryBusDetail
 
         Catch ex As Exception
             mblnDataSavedWithError = True
+            e.Cancel = True
 
             MsgBox("Project Name: CLOOZ." & vbCrLf & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbCrLf & _
