@@ -1091,4 +1091,61 @@ Public Class DocumentTests
         Assert.Equal(1, drive.Messages.Where(Function(m) m.Contains("must be entered")).Count())
         Assert.Equal("", strRemarks)
     End Sub
+
+    ''' <summary>
+    ''' A new population directory in business mode: after Report has saved it, New still opens the
+    ''' business line, and the new business shows in the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub DirectoryBusinessNewAfterReportOpensTheBusinessLine()
+        TestEnv.NewDatabase()
+        Dim rows As Integer
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       CType(DocDrive.Ctl(f, "radioBusiness"), RadioButton).Checked = True
+                       DocDrive.SetText(f, "txtPersonalFileID", "PF-8")
+                       DocDrive.Click(f, "btnReport")
+                       DocDrive.Click(f, "btnNew")
+                       rows = CType(DocDrive.Ctl(f, "grdLink"), Janus.Windows.GridEX.GridEX).RowCount
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f) f.Close()) _
+             .Then(Sub(f)
+                       DocDrive.SetText(f, "txtBusName", "Acme Mill")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub)
+        drive.RunAll(Sub() Call New frmDirectory().ShowModal(CBLDoc.DocTypeEnum.dtDirPopulation, frmMain.enmActionTypes.atAdd, -1))
+        Assert.Equal(1, rows)
+    End Sub
+
+    ''' <summary>
+    ''' A research log with a linked business made into a farm directory through the template: the
+    ''' directory's business grid shows the business.
+    ''' </summary>
+    <Fact>
+    Public Sub TemplateBusinessShowsInTheDirectorysBusinessGrid()
+        TestEnv.NewDatabase()
+        Dim busId As Integer = AddBusiness("Acme Mill")
+        Dim rows As Integer
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       CType(DocDrive.Ctl(f, "radioBusiness"), RadioButton).Checked = True
+                       DocDrive.Handler(f, "btnLink_Click")
+                       DocDrive.Click(f, "btnTemplate")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Then(Sub(f) DocDrive.LinkRows(f, busId)) _
+             .Then(Sub(f)
+                       Dim lst = CType(DocDrive.Ctl(f, "lstDocType"), ListBox)
+                       lst.SelectedIndex = lst.FindStringExact("Farm Directory")
+                       DocDrive.Click(f, "btnOK")
+                   End Sub) _
+             .Then(Sub(f)
+                       CType(DocDrive.Ctl(f, "radioBusiness"), RadioButton).Checked = True
+                       rows = CType(DocDrive.Ctl(f, "grdLink"), Janus.Windows.GridEX.GridEX).RowCount
+                       DocDrive.Click(f, "btnExit")
+                   End Sub)
+        drive.RunAll(Sub() Call New frmResearch().ShowModal(CBLDoc.DocTypeEnum.dtResearch, frmMain.enmActionTypes.atAdd, -1))
+        Assert.Equal(1, rows)
+    End Sub
 End Class
