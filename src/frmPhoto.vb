@@ -607,6 +607,7 @@ Public Class frmPhoto
         If strFileType <> String.Empty Then
             ' Cleared before any reload, so a document or website entry shows no thumbnail from an
             ' earlier file.
+            If picImage.Image IsNot Nothing Then picImage.Image.Dispose()
             picImage.Image = Nothing
             If strFileType = "Picture" Then
                 mstrFileType = strFileType
@@ -660,6 +661,7 @@ Public Class frmPhoto
                 resultType = DetermineType(resultFilePath)
 
                 If resultType <> String.Empty Then
+                    If picImage.Image IsNot Nothing Then picImage.Image.Dispose()
                     picImage.Image = Nothing
                     mstrFileType = resultType
                     ' The box gets the short form while PictureShow gets the full path.
@@ -1170,9 +1172,9 @@ Public Class frmPhoto
         LoadLayout()
 
         If Me.menmGridMode = CBLLink.LinkTypeEnum.ltPhotoFileToPeople Then
-            ' People links use the form's document type as is; business links below use the map or
-            ' photo business type.
-            mdsLinkToPeople = objMedia.LinkDataGet(Me.menmDocType, mintImageID)
+            ' People links use the form's document type as is (source documents the photo type);
+            ' business links below use the map or photo business type.
+            mdsLinkToPeople = objMedia.LinkDataGet(If(Me.menmDocType = CBLDoc.DocTypeEnum.dtSourcesDocument, CBLDoc.DocTypeEnum.dtPhoto, Me.menmDocType), mintImageID)
             'PEOPLE
             If mdsLinkToPeople.Tables.Count > 0 Then
                 With grdLink
@@ -1198,11 +1200,12 @@ Public Class frmPhoto
         ElseIf Me.menmGridMode = CBLLink.LinkTypeEnum.ltPhotoFileToBusiness Then
             'BUSINESS
             If Me.menmDocType = CBLDoc.DocTypeEnum.dtMap Or Me.menmDocType = CBLDoc.DocTypeEnum.dtMapBus Then
-                ' Only map and photo types load here. Any other type binds whatever
+                ' Only map, photo and source-document types load here; source documents use the
+                ' photo business links. Any other type binds whatever
                 ' mdsLinkToBusiness already holds, which starts as an empty DataSet with no tables
                 ' and leaves the grid unbound.
                 mdsLinkToBusiness = objMedia.LinkDataGet(CBLDoc.DocTypeEnum.dtMapBus, mintImageID)
-            ElseIf Me.menmDocType = CBLDoc.DocTypeEnum.dtPhoto Or Me.menmDocType = CBLDoc.DocTypeEnum.dtPhotoBus Then
+            ElseIf Me.menmDocType = CBLDoc.DocTypeEnum.dtPhoto Or Me.menmDocType = CBLDoc.DocTypeEnum.dtPhotoBus Or Me.menmDocType = CBLDoc.DocTypeEnum.dtSourcesDocument Then
                 mdsLinkToBusiness = objMedia.LinkDataGet(CBLDoc.DocTypeEnum.dtPhotoBus, mintImageID)
             End If
             If mdsLinkToBusiness.Tables.Count > 0 Then
@@ -1255,15 +1258,18 @@ Public Class frmPhoto
             Dim objPhoto As New CBLImage
             'Link people to the image
             If Not gaintTemplateLinkedPeople Is Nothing Then
-                ' People and then businesses are linked with the form's own document type.
+                ' People are linked with the form's own document type, businesses with the
+                ' matching business type.
                 For Each intPerson In gaintTemplateLinkedPeople
                     intResult = objPhoto.Link(Me.menmDocType, mudtImage.PhotoFileID, intPerson)
                 Next
             End If
             'Link businesses to the image
             If Not gaintTemplateLinkedBusiness Is Nothing Then
+                Dim enmBusType As CBLDoc.DocTypeEnum = CBLDoc.DocTypeEnum.dtPhotoBus
+                If Me.menmDocType = CBLDoc.DocTypeEnum.dtMap Or Me.menmDocType = CBLDoc.DocTypeEnum.dtMapBus Then enmBusType = CBLDoc.DocTypeEnum.dtMapBus
                 For Each intBusiness In gaintTemplateLinkedBusiness
-                    intResult = objPhoto.Link(Me.menmDocType, mudtImage.PhotoFileID, intBusiness)
+                    intResult = objPhoto.Link(enmBusType, mudtImage.PhotoFileID, intBusiness)
                 Next
             End If
 
@@ -1417,7 +1423,7 @@ Public Class frmPhoto
             If menmGridMode = CBLLink.LinkTypeEnum.ltPhotoFileToPeople Then
                 If menmDocType = CBLDoc.DocTypeEnum.dtMap Then
                     intDocumentType = CBLDoc.DocTypeEnum.dtMap
-                ElseIf menmDocType = CBLDoc.DocTypeEnum.dtPhoto Then
+                ElseIf menmDocType = CBLDoc.DocTypeEnum.dtPhoto Or menmDocType = CBLDoc.DocTypeEnum.dtSourcesDocument Then
                     intDocumentType = CBLDoc.DocTypeEnum.dtPhoto
                 End If
                 ' The link ID is predicted as the table maximum plus one before Link runs. The
@@ -1430,7 +1436,7 @@ Public Class frmPhoto
                 'Set the document type needed for Link function
                 If menmDocType = CBLDoc.DocTypeEnum.dtMap Then
                     intDocumentType = CBLDoc.DocTypeEnum.dtMapBus
-                ElseIf menmDocType = CBLDoc.DocTypeEnum.dtPhoto Then
+                ElseIf menmDocType = CBLDoc.DocTypeEnum.dtPhoto Or menmDocType = CBLDoc.DocTypeEnum.dtSourcesDocument Then
                     intDocumentType = CBLDoc.DocTypeEnum.dtPhotoBus
                 End If
                 ' Same prediction as for people, made for the business link table.
@@ -1471,10 +1477,10 @@ Public Class frmPhoto
                             mblnWasOpened = True
                             mintPrevDetailId = intLinkID
                         Else
-                            intResult = objLink.UnLink(Me.menmDocType, intLinkID)
+                            intResult = objLink.UnLink(intDocumentType, intLinkID)
                             objPeople.PersonDelete(udtPeople.PersonID.ToString)
                         End If
-                    Case CBLDoc.DocTypeEnum.dtPhoto
+                    Case CBLDoc.DocTypeEnum.dtPhoto, CBLDoc.DocTypeEnum.dtSourcesDocument
                         Dim fm As New frmPhotoDetail
                         fm.Text = strDetailName 'Setting the window title.
                         fm.RequireName = True
@@ -1488,7 +1494,7 @@ Public Class frmPhoto
                             mblnWasOpened = True
                             mintPrevDetailId = intLinkID
                         Else
-                            intResult = objLink.UnLink(Me.menmDocType, intLinkID)
+                            intResult = objLink.UnLink(intDocumentType, intLinkID)
                             objPeople.PersonDelete(udtPeople.PersonID.ToString)
                         End If
                 End Select
@@ -1511,7 +1517,7 @@ Public Class frmPhoto
                             intResult = objLink.UnLink(intDocumentType, intLinkID)
                             objBusiness.BusinessDelete(udtBusiness.BusinessID.ToString)
                         End If
-                    Case CBLDoc.DocTypeEnum.dtPhoto
+                    Case CBLDoc.DocTypeEnum.dtPhoto, CBLDoc.DocTypeEnum.dtSourcesDocument
                         Dim fm As New frmPhotoBusDetail
                         fm.Text = strDetailName 'Setting the window title.
                         fm.RequireName = True
@@ -1533,14 +1539,14 @@ Public Class frmPhoto
             Dim objRow As GridEXRow
 
             For Each objRow In grdLink.GetRows()            'Identify the added record in the grid
-                If Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToPeople Then
+                If Me.menmGridMode = CBLLink.LinkTypeEnum.ltPhotoFileToPeople Then
                     If objRow.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(objRow.Position)
                         grdLink.Row = objRow.Position
                         Exit For
                     End If
-                ElseIf Me.menmGridMode = CBLLink.LinkTypeEnum.ltDocumentToBusiness Then
+                ElseIf Me.menmGridMode = CBLLink.LinkTypeEnum.ltPhotoFileToBusiness Then
                     If objRow.Cells("ID").Value = intLinkID Then
                         grdLink.SelectedItems.Clear()
                         grdLink.SelectedItems.Add(objRow.Position)
