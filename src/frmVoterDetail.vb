@@ -278,10 +278,13 @@ Public Class frmVoterDetail
             'IF NEW VALUE PROMPT THE USER
             If mblnValueChange Then
                 If MsgBox("You have got unsaved data in the form." & vbCrLf & "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!") = MsgBoxResult.Yes Then
+                    ' Held until the write succeeds, so a failed save keeps the form open.
+                    e.Cancel = True
                     Dim n As Integer
                     mudtSubst = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then n = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    e.Cancel = False
                     DialogResult = DialogResult.OK
                 End If
             End If
