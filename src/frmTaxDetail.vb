@@ -245,10 +245,13 @@ Public Class frmTaxDetail
                 Dim answer As MsgBoxResult = MsgBox("You have got unsaved data in the form." & vbNewLine & _
                                                 "Would you like to save data?", MsgBoxStyle.YesNo, "Attention!")
                 If answer = MsgBoxResult.Yes Then
+                    ' Held until the write succeeds, so a failed save keeps the form open.
+                    e.Cancel = True
                     mudtSubst = FormDataGet()
                     Dim clsCensus As New CBLCensus
                     Dim newID As Integer
                     If Not (mbRequireName And cboSurname.Text.Trim = String.Empty And cboGiven.Text.Trim = String.Empty) Then newID = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtTaxRecord, mudtSubst)
+                    e.Cancel = False
                     DialogResult = DialogResult.OK
                 End If
             End If
