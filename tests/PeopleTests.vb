@@ -640,4 +640,40 @@ Public Class PeopleTests
         Assert.Equal({1, 1, 3}, TestEnv.Query("SELECT IDAR FROM tblSource ORDER BY SourceID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
         Assert.Equal(1, gintLastAddedRecordId)
     End Sub
+
+    ''' <summary>
+    ''' An image opened for a source document, with a template naming a business: Business lists
+    ''' the template's business, and New adds one that is listed and selected.
+    ''' </summary>
+    <Fact>
+    Public Sub SourceDocumentImageListsTemplateAndNewBusinesses()
+        TestEnv.NewDatabase()
+        Dim idBus = DocumentTests.AddBusiness("Acme Mill")
+        Dim rows As New List(Of String)
+        Dim listed = Sub(f As Form)
+                         Dim grd = CType(DocDrive.Ctl(f, "grdLink"), Janus.Windows.GridEX.GridEX)
+                         rows.Add(String.Join(",", grd.GetRows().Select(Function(r) CStr(r.Cells("BusinessID").Value) & If(r.Position = grd.Row, "*", ""))))
+                     End Sub
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       CType(DocDrive.Ctl(f, "radioBusiness"), RadioButton).Checked = True
+                       listed(f)
+                       DocDrive.Handler(f, "btnNew_Click")
+                       listed(f)
+                       DocDrive.Click(f, "btnCancel")
+                   End Sub) _
+             .Then(Sub(f)
+                       DocDrive.SetText(f, "txtAKA", "Zed Mill")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub)
+        gblnUseTemplate = True
+        gaintTemplateLinkedBusiness = {idBus}
+        Try
+            drive.RunAll(Sub() Call New frmPhoto().ShowModal(CBLDoc.DocTypeEnum.dtSourcesDocument, frmMain.enmActionTypes.atAdd, -1, True))
+        Finally
+            gblnUseTemplate = False
+            gaintTemplateLinkedBusiness = Nothing
+        End Try
+        Assert.Equal({CStr(idBus) & "*", idBus & "," & idBus + 1 & "*"}, rows)
+    End Sub
 End Class
