@@ -108,7 +108,7 @@ Public Class frmUKCensus
         CurrentActionType = ActionType
         ' This overrides whatever the branches above set. Without a template, a new record starts
         ' as unchanged, so closing it without edits deletes it with no prompt.
-        If gblnUseTemplate Then
+        If gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
@@ -624,9 +624,10 @@ Public Class frmUKCensus
             End If
 
         Catch ex As OleDb.OleDbException
-            ' Errors are reported but e.Cancel is left as it was, so the dialog still closes.
+            ' Errors are reported. A failed save in update mode keeps the dialog open.
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
             ex.TargetSite.Name & ControlChars.CrLf & "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            If CurrentActionType = frmMain.enmActionTypes.atUpdate Then e.Cancel = True
 
         Catch ex As Exception
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & "Source: " & ex.TargetSite.ReflectedType.Name & "." & _
