@@ -116,7 +116,7 @@ Public Class frmGermanyCensus : Implements IEsourceHoster
         ' This overrides the flag set inside the Select above, including the True that
         ' TemplateHandle sets. Only the template setting decides whether a close with no edits
         ' prompts.
-        If gblnUseTemplate = True Then
+        If gblnUseTemplate = True AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
@@ -762,6 +762,7 @@ Public Class frmGermanyCensus : Implements IEsourceHoster
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & oleExp.TargetSite.ReflectedType.Name & "." & oleExp.TargetSite.Name & vbNewLine & _
                    "Description: " & oleExp.Message, MsgBoxStyle.Critical, "Error")
+            If Me.menmActionType = frmMain.enmActionTypes.atUpdate Then e.Cancel = True
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & _
