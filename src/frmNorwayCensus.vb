@@ -95,7 +95,7 @@ Public Class frmNorwayCensus
         ' Overrides the flag set in both branches above. With a research-log template the form
         ' starts as changed; otherwise it starts unchanged. In add mode an unchanged form is
         ' deleted without a prompt when it closes.
-        If MResearchLogTemplate.gblnUseTemplate Then mblnValueChange = True Else mblnValueChange = False
+        If MResearchLogTemplate.gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then mblnValueChange = True Else mblnValueChange = False
 
         ' The radio handlers ignore changes until this is set.
         mbFormLoaded = True
@@ -601,6 +601,7 @@ Public Class frmNorwayCensus
         Catch objOleDB As OleDbException
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & objOleDB.TargetSite.ReflectedType.Name & "." & objOleDB.TargetSite.Name & vbNewLine & _
                     "Description: " & objOleDB.Message, MsgBoxStyle.Critical, "Error")
+            If menmActionType = frmMain.enmActionTypes.atUpdate Then e.Cancel = True
         Catch exp As Exception
             MsgBox("Project Name: CLOOZ." & vbNewLine & "Source: " & exp.TargetSite.ReflectedType.Name & "." & exp.TargetSite.Name & vbNewLine & _
                     "Description: " & exp.Message, MsgBoxStyle.Critical, "Error")
