@@ -511,6 +511,40 @@ Public Class CensusTests
         Assert.Equal(1, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments WHERE PersonalFileID = 'PF-R1'").Rows(0)(0)))
     End Sub
 
+    ''' <summary>
+    ''' A saved census document opened again while a research-log template is in use (from a form
+    ''' the template opened) and left unchanged closes without asking to save.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmUKCensus", CBLDoc.DocTypeEnum.dtUK1881Census)>
+    <InlineData("frmGermanyCensus", CBLDoc.DocTypeEnum.dtGR1819Census)>
+    <InlineData("frmNorwayCensus", CBLDoc.DocTypeEnum.dtNRW1865Census)>
+    <InlineData("frmUSCensus", CBLDoc.DocTypeEnum.dtUS1940Census)>
+    <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1921Census)>
+    Public Sub SavedCensusDocumentUnchangedDuringATemplate(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum)
+        TestEnv.NewDatabase()
+        Dim open = Sub(action As frmMain.enmActionTypes, act As Action(Of Form))
+                       Dim user As New User
+                       user.Answers("Fill in the new entry") = DialogResult.No
+                       user.Expect(strHeader, act)
+                       user.Play(Sub()
+                                     Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader))
+                                     frm.ShowModal(action, docType, gintLastAddedRecordId, "")
+                                 End Sub)
+                       Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
+                   End Sub
+        open(frmMain.enmActionTypes.atAdd, Sub(f)
+                                               TypeInto(Find(f, "txtPersonalFileID"), "PF-T1")
+                                               CType(Find(f, "btnExit"), Button).PerformClick()
+                                           End Sub)
+        gblnUseTemplate = True
+        Try
+            open(frmMain.enmActionTypes.atUpdate, Sub(f) CType(Find(f, "btnCancel"), Button).PerformClick())
+        Finally
+            gblnUseTemplate = False
+        End Try
+    End Sub
+
 #Region "CBLCensus as the forms call it"
 
     ''' <summary>The detail line by ID, read as the census's detail form reads it.</summary>
