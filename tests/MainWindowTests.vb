@@ -247,6 +247,19 @@ Public Class MainWindowTests
 #End Region
 
 #Region "Views"
+    ''' <summary>Names left-aligned, IDs and dates centred; a saved People layout the grid can't read is dropped.</summary>
+    <Fact>
+    Public Sub PeopleGridAlignsNamesLeftAndDropsAnUnreadableLayout()
+        Dim strDb As String = NewDatabaseWithRecords()
+        MSettings.ghtSettings("Grid People") = MCommon.EncodeXMLString("<GridEXLayout />")
+        MSettings.SettingsSave(MSettings.ghtSettings)
+        Dim frm = OpenMain(strDb)
+        Assert.Equal(2, frm.grdMain.RowCount)
+        Assert.Equal(TextAlignment.Near, frm.grdMain.RootTable.Columns("Surname").TextAlignment)
+        Assert.Equal(TextAlignment.Center, frm.grdMain.RootTable.Columns("SortBirth").TextAlignment)
+        CloseMain(frm)
+    End Sub
+
     <Theory>
     <InlineData("mnuClooz_People", "PersonID", "1,2")>
     <InlineData("mnuClooz_Businesses", "ID", "1,2")>
@@ -447,6 +460,22 @@ Public Class MainWindowTests
         Assert.True(frm.IsDisposed)
         TestEnv.FreshRun()
         Assert.Equal("", SettingsLayout("Grid People"))
+    End Sub
+
+    ''' <summary>The People view's ID items are not left in the menu of a linked child row of another view.</summary>
+    <Fact>
+    Public Sub ContextMenuOfALinkedChildRowShowsNoPeopleIDItems()
+        Dim frm = OpenMain(NewDatabaseWithRecords())
+        frm.grdMainContextMenu.Show(frm, New Drawing.Point(300, 300))
+        frm.grdMainContextMenu.Close()
+        frm.mnuClooz_Documents.PerformClick()
+        frm.ShowCompositeMenuItem.PerformClick()
+        Tree(frm).GetRow(0).Expand()
+        Tree(frm).SetSelectedRow(Tree(frm).GetRow(1), True)
+        frm.grdMainContextMenu.Show(frm, New Drawing.Point(300, 300))
+        Assert.False(frm.ShowAlternateIDToolStripMenuItem.Visible)
+        frm.grdMainContextMenu.Close()
+        CloseMain(frm)
     End Sub
 
     <Fact>
