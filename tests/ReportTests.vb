@@ -328,6 +328,8 @@ Public Class ReportTests
     <Theory>
     <InlineData("Buildings\Building\No Business or People", "Select Building")>
     <InlineData("People\All People\Selected Surnames", "")>
+    <InlineData("Sources\Certificate", "Select Source")>
+    <InlineData("Images\Map\Business", "Select Image")>
     Public Sub EmptySelectionIsAnsweredAsTheCodeChecks(ByVal strPath As String, ByVal strCaption As String)
         Dim messages As New List(Of String)
         Dim tables = RunNode(strPath, messages)
@@ -339,4 +341,48 @@ Public Class ReportTests
             Assert.Equal(0, tables("People").Rows.Count)
         End If
     End Sub
+
+    ''' <summary>The people view has one alignment a column: the names left, the dates centred.</summary>
+    <Fact>
+    Public Sub PeopleViewAlignsNamesLeftAndDatesCentred()
+        Using frm As New frmReport
+            frm.ReportCatalogName = "Reports"
+            frm.Show()
+            Dim node As TreeNode = frm.TreeView1.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "People").Nodes(0)
+            Viewer(Sub() frm.TreeView1.SelectedNode = node.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "By Surname"))
+            Dim cols = frm.grdMain.RootTable.Columns
+            Assert.Equal({Janus.Windows.GridEX.TextAlignment.Near, Janus.Windows.GridEX.TextAlignment.Center},
+                         {cols("Surname").TextAlignment, cols("SortBirth").TextAlignment})
+        End Using
+    End Sub
+
+    ''' <summary>The media tool relinking a found file to a file that exists leaves the missing count as it was.</summary>
+    <Fact>
+    Public Sub MediaToolRelinkOfAFoundFileKeepsTheMissingCount()
+        Dim strFile As String = Path.Combine(TestEnv.TempFolder(), "p1.txt")
+        File.WriteAllBytes(strFile, New Byte() {0})
+        gclsDAClooz.SQLExecuteNoQuery("UPDATE tblPhotoFiles SET [File] = '" & strFile & "' WHERE PhotoFile = 'P-1'")
+        Dim strMissing As String = Nothing
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       Dim vt = CType(DocDrive.Ctl(f, "vtMedia"), Infralution.Controls.VirtualTree.VirtualTree)
+                       vt.SelectedRow = FileRow(vt.RootRow, "p1.txt")
+                       DocDrive.Handler(f, "btnFind_Click")
+                       strMissing = DocDrive.GetText(f, "labelNotFoundTotal")
+                       DocDrive.Click(f, "btnClose")
+                   End Sub) _
+             .Then(Sub(f) DocDrive.ChooseFile(f, strFile))
+        drive.RunAll(Sub() Call New frmMediaFixer().ShowModal())
+        Assert.Equal("1", strMissing)
+    End Sub
+
+    Private Shared Function FileRow(ByVal row As Infralution.Controls.VirtualTree.Row, ByVal strName As String) As Infralution.Controls.VirtualTree.Row
+        If CType(row.Item, cMediaTreeRecord).FName = strName Then Return row
+        row.Expand()
+        For i As Integer = 0 To row.NumChildren - 1
+            Dim found = FileRow(row.ChildRowByIndex(i), strName)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 End Class
