@@ -559,15 +559,15 @@ Public Class frmSourceNewspaper
     End Sub
 
     ''' <summary>
-    ''' File drops get Copy whenever the source allows any effect. URL drops get Link. Text drops
-    ''' get Copy when Ctrl is held or any effect is allowed. Otherwise Effect is left unchanged.
+    ''' File drops get All when the source allows it, else Copy. URL drops get Link. Text drops get
+    ''' Copy when Ctrl is held, else the first of Copy, Link, Move the source allows.
     ''' </summary>
     Private Sub txtQuickCapture_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtQuickCapture.DragEnter
         Dim okDragDropEffects As DragDropEffects
 
         okDragDropEffects = e.AllowedEffect
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            If (okDragDropEffects And DragDropEffects.None) <> 0 Then
+            If (okDragDropEffects And DragDropEffects.All) = DragDropEffects.All Then
                 e.Effect = DragDropEffects.All
             ElseIf okDragDropEffects <> DragDropEffects.None Then
                 e.Effect = DragDropEffects.Copy
@@ -579,21 +579,21 @@ Public Class frmSourceNewspaper
         ElseIf e.Data.GetDataPresent(DataFormats.StringFormat) Then
             If (e.KeyState And Me.CtrlMask) = Me.CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Copy) <> 0 Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Link) <> 0 Then
                 e.Effect = DragDropEffects.Link
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Move) <> 0 Then
                 e.Effect = DragDropEffects.Move
             End If
         ElseIf getDataPresent(DataFormats.Text, e.Data.GetFormats()) Or getDataPresent(DataFormats.UnicodeText, e.Data.GetFormats()) Then
             If (e.KeyState And Me.CtrlMask) = Me.CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Copy) <> 0 Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Link) <> 0 Then
                 e.Effect = DragDropEffects.Link
-            ElseIf okDragDropEffects <> DragDropEffects.None Then
+            ElseIf (okDragDropEffects And DragDropEffects.Move) <> 0 Then
                 e.Effect = DragDropEffects.Move
             End If
         End If
