@@ -78,4 +78,18 @@ Public Class ControlTests
         Assert.Equal("1|1", String.Join("|", TestEnv.Query("SELECT SurnameID, GivenID FROM tblPeopleFileLink WHERE ID = 1").Rows(0).ItemArray))
         Assert.Equal(2, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblSurname").Rows(0)(0)))
     End Sub
+
+    ''' <summary>Text dragged onto a source's quick capture box from a source that allows only Move or only Link.</summary>
+    <Fact>
+    Public Sub QuickCaptureTakesTextWithAnEffectTheSourceAllows()
+        For Each frm As Form In {New frmSourceCertificate, New frmSourceJournal, New frmSourceNewspaper}
+            Dim box As Control = frm.Controls.Find("txtQuickCapture", True)(0)
+            For Each eff As DragDropEffects In {DragDropEffects.Move, DragDropEffects.Link}
+                Dim e As New DragEventArgs(New DataObject("x"), 0, 0, 0, eff, DragDropEffects.None)
+                GetType(Control).GetMethod("OnDragEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {e})
+                Assert.Equal(frm.Name & " " & eff.ToString(), frm.Name & " " & e.Effect.ToString())
+            Next
+            frm.Dispose()
+        Next
+    End Sub
 End Class
