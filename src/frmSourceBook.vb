@@ -523,7 +523,7 @@ Public Class frmSourceBook
         Dim ok As DragDropEffects = e.AllowedEffect
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            If (ok And DragDropEffects.None) <> DragDropEffects.None Then
+            If (ok And DragDropEffects.All) = DragDropEffects.All Then
                 e.Effect = DragDropEffects.All
             ElseIf (ok And Not DragDropEffects.None) <> DragDropEffects.None Then
                 e.Effect = DragDropEffects.Copy
@@ -538,21 +538,21 @@ Public Class frmSourceBook
                 ' dropped text.
                 If (e.KeyState And 8) = 8 Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf ((ok And Not DragDropEffects.None) Or (ok And DragDropEffects.None)) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Copy) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf (ok And Not DragDropEffects.None) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Link) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Link
-                ElseIf (ok And Not DragDropEffects.None) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Move) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Move
                 End If
             ElseIf getDataPresent(DataFormats.Text, e.Data.GetFormats) Or getDataPresent(DataFormats.UnicodeText, e.Data.GetFormats) Then
                 If (e.KeyState And 8) = 8 Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf ((ok And Not DragDropEffects.None) Or (ok And DragDropEffects.None)) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Copy) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf (ok And Not DragDropEffects.None) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Link) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Link
-                ElseIf (ok And Not DragDropEffects.None) <> DragDropEffects.None Then
+                ElseIf (ok And DragDropEffects.Move) <> DragDropEffects.None Then
                     e.Effect = DragDropEffects.Move
                 End If
             End If
