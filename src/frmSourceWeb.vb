@@ -463,7 +463,7 @@ Public Class frmSourceWeb
         ' exclusive drop targets based on which key is pressed.
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            If (((myEffect And DragDropEffects.None) <> 0)) Then
+            If (((myEffect And DragDropEffects.All) = DragDropEffects.All)) Then
                 e.Effect = DragDropEffects.All
             ElseIf (((myEffect And -1) <> 0)) Then
                 e.Effect = DragDropEffects.Copy
@@ -477,11 +477,11 @@ Public Class frmSourceWeb
             ElseIf e.Data.GetDataPresent(DataFormats.StringFormat) Then
                 If (((e.KeyState And CtrlMask) = CtrlMask)) Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf (((myEffect And -1) Or (myEffect And 0)) <> 0) Then
+                ElseIf (((myEffect And DragDropEffects.Copy) <> 0)) Then
                     e.Effect = DragDropEffects.Copy
-                ElseIf (((myEffect And -1) <> 0)) Then
+                ElseIf (((myEffect And DragDropEffects.Link) <> 0)) Then
                     e.Effect = DragDropEffects.Link
-                ElseIf (((myEffect And -1) <> 0)) Then
+                ElseIf (((myEffect And DragDropEffects.Move) <> 0)) Then
                     e.Effect = DragDropEffects.Move
                 End If
             Else
@@ -490,11 +490,11 @@ Public Class frmSourceWeb
                                     e.Data.GetFormats) Then
                     If (((e.KeyState And CtrlMask) = CtrlMask)) Then
                         e.Effect = DragDropEffects.Copy
-                    ElseIf (((myEffect And -1) Or (myEffect And 0)) <> 0) Then
+                    ElseIf (((myEffect And DragDropEffects.Copy) <> 0)) Then
                         e.Effect = DragDropEffects.Copy
-                    ElseIf (((myEffect And -1) <> 0)) Then
+                    ElseIf (((myEffect And DragDropEffects.Link) <> 0)) Then
                         e.Effect = DragDropEffects.Link
-                    ElseIf (((myEffect And -1) <> 0)) Then
+                    ElseIf (((myEffect And DragDropEffects.Move) <> 0)) Then
                         e.Effect = DragDropEffects.Move
                     End If
                 End If
