@@ -522,7 +522,7 @@ Public Class frmSourceRegister
         Dim allowedEffect As DragDropEffects = e.AllowedEffect
 
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
-            If (allowedEffect And DragDropEffects.None) Then
+            If (allowedEffect And DragDropEffects.All) = DragDropEffects.All Then
                 e.Effect = DragDropEffects.All
             ElseIf (allowedEffect And Not DragDropEffects.None) Then
                 e.Effect = DragDropEffects.Copy
@@ -535,21 +535,21 @@ Public Class frmSourceRegister
             ' Holding Ctrl while dragging text always gives Copy.
             If (e.KeyState And CtrlMask) = CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf ((allowedEffect And Not DragDropEffects.None) Or (allowedEffect And DragDropEffects.None)) Then
+            ElseIf (allowedEffect And DragDropEffects.Copy) Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf (allowedEffect And Not DragDropEffects.None) Then
+            ElseIf (allowedEffect And DragDropEffects.Link) Then
                 e.Effect = DragDropEffects.Link
-            ElseIf (allowedEffect And Not DragDropEffects.None) Then
+            ElseIf (allowedEffect And DragDropEffects.Move) Then
                 e.Effect = DragDropEffects.Move
             End If
         ElseIf (getDataPresent(DataFormats.Text, e.Data.GetFormats) Or getDataPresent(DataFormats.UnicodeText, e.Data.GetFormats)) Then
             If (e.KeyState And CtrlMask) = CtrlMask Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf ((allowedEffect And Not DragDropEffects.None) Or (allowedEffect And DragDropEffects.None)) Then
+            ElseIf (allowedEffect And DragDropEffects.Copy) Then
                 e.Effect = DragDropEffects.Copy
-            ElseIf (allowedEffect And Not DragDropEffects.None) Then
+            ElseIf (allowedEffect And DragDropEffects.Link) Then
                 e.Effect = DragDropEffects.Link
-            ElseIf (allowedEffect And Not DragDropEffects.None) Then
+            ElseIf (allowedEffect And DragDropEffects.Move) Then
                 e.Effect = DragDropEffects.Move
             End If
         End If
