@@ -82,7 +82,7 @@ Public Class ControlTests
     ''' <summary>Text dragged onto a source's quick capture box from a source that allows only Move or only Link.</summary>
     <Fact>
     Public Sub QuickCaptureTakesTextWithAnEffectTheSourceAllows()
-        For Each frm As Form In {New frmSourceCertificate, New frmSourceJournal, New frmSourceNewspaper}
+        For Each frm As Form In {New frmSourceCertificate, New frmSourceJournal, New frmSourceNewspaper, New frmSourceBook, New frmSourceWeb, New frmSourceRegister}
             Dim box As Control = frm.Controls.Find("txtQuickCapture", True)(0)
             For Each eff As DragDropEffects In {DragDropEffects.Move, DragDropEffects.Link}
                 Dim e As New DragEventArgs(New DataObject("x"), 0, 0, 0, eff, DragDropEffects.None)
