@@ -157,4 +157,51 @@ Public Class CommonTests
         Assert.Equal("Started." & vbCrLf & vbTab & "Date too long." & vbCrLf & "Error adding person 3." & vbCrLf & vbTab & "duplicate key" & vbCrLf,
                      File.ReadAllText(Path.Combine(MSettings.User_App_Data_Path, strLog)))
     End Sub
+
+    ''' <summary>Date text as typed gives its stored code (month-name tables, modifier words).</summary>
+    <Theory>
+    <InlineData("15 maaliskuu 1850", "001503185000000000")>
+    <InlineData("augusti 1850", "000008185000000000")>
+    <InlineData("till 1860", "T00000186000000000")>
+    <InlineData("8 Jun 1785-12 1788", "000806178500121788")>
+    Public Sub DateTextParsesToItsCode(ByVal strDate As String, ByVal strExpected As String)
+        TestEnv.NewDatabase()
+        Dim strCode As String = Nothing
+        modParseDate.ParseDate(strDate, strCode, 0, 0)
+        Assert.Equal(strExpected, strCode)
+    End Sub
+
+    ''' <summary>A stored code shows its months and sorts on its own year; one without a first date sorts as 0.</summary>
+    <Theory>
+    <InlineData("000006000000071850", 3, "6-7-1850", 18500615)>
+    <InlineData("001506000000071850", 1, "15 Jun-Jul 1850", 18500615)>
+    <InlineData("001500000017061850", 1, "15-17 Jun 1850", 18500615)>
+    <InlineData("001500000017060000", 1, "15/17 Jun", 615)>
+    <InlineData("000000000017060000", 1, "", 0)>
+    Public Sub CodedDateShowsItsMonthsAndSortsOnItsYear(ByVal strCode As String, ByVal intFormat As Integer, ByVal strText As String, ByVal lngKey As Long)
+        TestEnv.NewDatabase()
+        Dim strShown As String = Nothing, lngSort As Long = 1
+        DateFormat_ = intFormat
+        Try
+            FormatDate(strCode, strShown, lngSort)
+        Finally
+            DateFormat_ = 1
+        End Try
+        Assert.Equal(strText, strShown)
+        Assert.Equal(lngKey, lngSort)
+    End Sub
+
+    <Fact>
+    Public Sub BeforeDateReadsWithOneSpace()
+        TestEnv.NewDatabase()
+        Assert.Equal(" before 1850", OnDate("before 1850", 0))
+    End Sub
+
+    <Fact>
+    Public Sub PhraseGroupsTakeOnlyTheirOwnOptions()
+        TestEnv.NewDatabase()
+        Assert.Equal("He lived here, was ok", Conditional("He [::lived] here, [::was::is] ok", 0, 0, 0))
+        Assert.Equal("he said a", Conditional("[:he] said [:a::b]", 0, 0, 0))
+        Assert.Equal("buried in ashes", Conditional("[;;buried] in [;;ashes::urn]", 0, 0, 0))
+    End Sub
 End Class
