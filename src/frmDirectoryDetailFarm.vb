@@ -244,6 +244,7 @@ Public Class frmDirectoryDetailFarm
             End If
 
         Catch excExc As Exception
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                     "Source: " & excExc.TargetSite.ReflectedType.Name & "." & excExc.TargetSite.Name & _
                     ControlChars.CrLf & "Description: " & excExc.Message, MsgBoxStyle.Critical, "Error")
