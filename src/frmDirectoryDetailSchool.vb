@@ -250,6 +250,7 @@ Public Class frmDirectoryDetailSchool
             End If
 
         Catch ex As Exception
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                 "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                 "Description: " & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
