@@ -348,6 +348,7 @@ Public Class frmDirectoryDetailReligious
             If e.Cancel = False Then MComboFly.AddHandlerToComboEditBox(Me, False)
 
         Catch ex As Exception
+            e.Cancel = True
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
