@@ -69,9 +69,9 @@ Partial Public Class frmUSCensus
         End Select
 
         CurrentActionType = ActionType
-        ' This overrides the mblnValueChange set in each branch above: with a template in use the
-        ' form starts dirty, otherwise clean, even right after an add.
-        If MResearchLogTemplate.gblnUseTemplate = True Then
+        ' This overrides the mblnValueChange set in each branch above: with a template in use a
+        ' new record starts dirty, otherwise the form starts clean, even right after an add.
+        If MResearchLogTemplate.gblnUseTemplate = True AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
