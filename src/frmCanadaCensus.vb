@@ -96,9 +96,9 @@ Public Class frmCanadaCensus
         Me.CurrentActionType = ActionType
 
         ' This overrides whatever the Select branches and TemplateHandle left in mblnValueChange.
-        ' After this line, the flag reflects only gblnUseTemplate. With a template, an untouched
-        ' new record still counts as changed and triggers the discard prompt on close.
-        If gblnUseTemplate Then
+        ' After this line, the flag reflects only gblnUseTemplate and the mode. With a template, an
+        ' untouched new record still counts as changed and triggers the discard prompt on close.
+        If gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
