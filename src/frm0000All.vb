@@ -133,7 +133,7 @@ Public Class frm0000All
         ' This overrides any value set above, including TemplateHandle's. A template-based add
         ' starts out dirty. A plain add starts clean, so closing it without edits deletes the
         ' pre-inserted row silently.
-        If gblnUseTemplate Then
+        If gblnUseTemplate AndAlso iActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
