@@ -113,7 +113,7 @@ Partial Public Class frmDocument
         ' Overrides whatever the Add or Update path left in the flag. Without a template, an
         ' untouched new document counts as unchanged, so closing deletes it without asking. With a
         ' template, closing asks before discarding.
-        If gblnUseTemplate Then
+        If gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             Me.mblnValueChange = False
