@@ -132,7 +132,7 @@ Public Class frmDirectory
         ' ends up False in both modes. An add-mode form closed with the flag still False has its
         ' inserted record deleted without a prompt.
         Me.CurrentActionType = ActionType
-        If MResearchLogTemplate.gblnUseTemplate Then
+        If MResearchLogTemplate.gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
