@@ -142,7 +142,7 @@ Public Class frmPhoto
         ' sets. In add mode without a template the flag ends False, so a plain close deletes the
         ' blank record without asking. With a template, the Closing handler asks before
         ' discarding.
-        If MResearchLogTemplate.gblnUseTemplate Then
+        If MResearchLogTemplate.gblnUseTemplate AndAlso ActionType = frmMain.enmActionTypes.atAdd Then
             mblnValueChange = True
         Else
             mblnValueChange = False
