@@ -146,7 +146,6 @@ Partial Public Class CBLDoc
     Public Const DOCUMENT_SP_GET_GEN_CENSUSES As String = "qryDocumentsGetGENCensuses"
     Public Const DOCUMENT_SP_GET_ALL_IMAGES As String = "qryDocumentsGetImagesAll"
     Public Const DOCUMENT_SP_GET_ALL_CENSUSES As String = "qryAllCensusGet"
-    'Issue 57
     Public Const DOCUMENT_SP_GET_DOCUMENTS As String = "qryDocumentsDocumentsGetAll"
 #End Region
 #Region "Source"
