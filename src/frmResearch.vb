@@ -515,7 +515,7 @@ Public Class frmResearch
 
             'Fill grid and set the focus on the first row of the grid.
             GridFill()
-            '#3136 - Focus on appropriate row in the grid
+            'Focus on appropriate row in the grid
             If frmLink.LinkIDs.Length > 0 Then
                 Dim rowPersonLink As GridEXRow
 
@@ -817,7 +817,7 @@ Public Class frmResearch
     'Page buttons
 #Region " Page Buttons "
 
-    '#2500 - Research Log - Warn for all missing needed Fields
+    'Research Log - Warn for all missing needed Fields
     Private Sub btnTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplate.Click
         ' These warnings check the Personal File # (txtRoll), while the OK button checks the Log
         ' ID. Answering No to either warning skips the template transfer.
