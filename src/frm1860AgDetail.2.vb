@@ -1,4 +1,0 @@
-Partial Public Class frm1860AgDetail
-    Inherits System.Windows.Forms.Form
-
-End Class
