@@ -57,15 +57,15 @@ Public Class JetTests
                 "", "1,Archives  Toronto    Canada")>
     <InlineData("MDelete.vb: DELETE *", "DELETE * FROM tblBusinessFileLink WHERE BusinessID=1",
                 "SELECT BusinessID FROM tblBusinessFileLink", "2")>
-    <InlineData("frmDBUpgrade.2.vb: IIf, Len, Right$, UCase$ in an UPDATE", "UPDATE tblPhotoFiles SET tblPhotoFiles.FileType = 'Picture' WHERE (IIf((Len([tblPhotoFiles]![File])>5),Right$(UCase$([tblPhotoFiles]![File]),5),'')='.JPEG')",
+    <InlineData("frmDBUpgrade.QueryTexts.vb: IIf, Len, Right$, UCase$ in an UPDATE", "UPDATE tblPhotoFiles SET tblPhotoFiles.FileType = 'Picture' WHERE (IIf((Len([tblPhotoFiles]![File])>5),Right$(UCase$([tblPhotoFiles]![File]),5),'')='.JPEG')",
                 "SELECT PhotoFileID, FileType FROM tblPhotoFiles ORDER BY PhotoFileID", "1,Picture|2,null|3,null")>
-    <InlineData("frmDBUpgrade.7.vb: UCASE, LEFT, a double-quoted string", "UPDATE tblSource SET [URL] = [DigitalFile] WHERE UCASE(LEFT(DigitalFile, 5))=""HTTP:"";",
+    <InlineData("frmDBUpgrade.Upgrade317To328.vb: UCASE, LEFT, a double-quoted string", "UPDATE tblSource SET [URL] = [DigitalFile] WHERE UCASE(LEFT(DigitalFile, 5))=""HTTP:"";",
                 "SELECT SourceID, URL FROM tblSource ORDER BY SourceID", "1,http://example.org/a|2,null")>
-    <InlineData("cLegacyDataAccess.8.vb: LIKE with %, double quotes", "SELECT tblST.IDST FROM tblST WHERE UCASE(tblST.SrcType) LIKE ""%CENSUS%""",
+    <InlineData("cLegacyDataAccess.TypesEventsAndReaders.vb: LIKE with %, double quotes", "SELECT tblST.IDST FROM tblST WHERE UCASE(tblST.SrcType) LIKE ""%CENSUS%""",
                 "", "2")>
     <InlineData("CBLCommon.vb: a saved query joined as a table, DISTINCT", "SELECT DISTINCT pfl.DocumentTypeID AS DocumentTypeID, d.* FROM qryDocumentsCensusSubstGetAll d INNER JOIN tblPeopleFileLinkCensusSubst pfl ON d.DocumentID = pfl.DocumentID WHERE pfl.DocumentTypeID = 6",
                 "DocumentTypeID,DocumentID,City,Year", "6,10,Toronto,1899")>
-    <InlineData("frmReport.6.vb: IN (SELECT DISTINCT ...)", "Select * from tblCities where CityID IN (Select DISTINCT CityID from tblDocuments WHERE DocumentTypeID IN (7)) Order By City",
+    <InlineData("frmReport.SelectedDataGet.vb: IN (SELECT DISTINCT ...)", "Select * from tblCities where CityID IN (Select DISTINCT CityID from tblDocuments WHERE DocumentTypeID IN (7)) Order By City",
                 "", "2,Halifax")>
     <InlineData("text compared without case, as Jet does", "SELECT PersonID FROM tblPeople WHERE Surname = 'LEWIS' AND Given IN ('anne', 'x')",
                 "", "1")>
