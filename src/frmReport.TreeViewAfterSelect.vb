@@ -13,7 +13,7 @@ Partial Public Class frmReport
         Dim lkey1 As Janus.Windows.GridEX.GridEXSortKey = Nothing
         Dim lkey2 As Janus.Windows.GridEX.GridEXSortKey = Nothing
         Dim lKey3 As Janus.Windows.GridEX.GridEXSortKey = Nothing
-        mShowAltColMenu = False 'df 860
+        mShowAltColMenu = False
         ' The Alt ID combo and its label are hidden on every selection. setAltIDCombo is called
         ' afterwards only on People paths.
         AltIDComboBox.Visible = False
@@ -24,8 +24,7 @@ Partial Public Class frmReport
         If mstrCurrentFullPath = "" Then
             mstrCurrentFullPath = "testtesttesttesttesttesttesttesttesttesttesttesttesttesttesttesttesttesttesttest" 'just needs to be != to the current selected note text
         End If
-        'DF #227 Added the Reset of the ChkPrimary checkbox
-        'DF #704
+        'Added the Reset of the ChkPrimary checkbox
         chkPrimary.Visible = False
         ' The old grid structure is dropped before any branch runs, so columns from the previous
         ' node never carry over. This also holds for nodes that end in Case Else.
@@ -112,7 +111,7 @@ Partial Public Class frmReport
                 FillGridWithDictData(grdMain, CBLDictionary.DictionaryModesEnum.dmSubject, mstrCurrentFullPath)
                 btnRun.Enabled = True
                 btnClear.Visible = True
-            ElseIf TreeView1.SelectedNode.FullPath.EndsWith("Selected Log IDs") Then 'df 1110
+            ElseIf TreeView1.SelectedNode.FullPath.EndsWith("Selected Log IDs") Then
                 mstrCurrentFullPath = TreeView1.SelectedNode.FullPath
                 FillGridWithDictData(grdMain, CBLDictionary.DictionaryModesEnum.dmLogID, mstrCurrentFullPath)
                 btnRun.Enabled = True
@@ -268,13 +267,13 @@ Partial Public Class frmReport
                         btnClear.Visible = False
                         setAltIDCombo()
                     ' Like People\Individual, the single-business view shows chkPrimary.
-                    Case "Businesses\Business" 'df #640
+                    Case "Businesses\Business"
                         mstrCurrentFullPath = TreeView1.SelectedNode.FullPath
                         CreateView(CBLCommon.enmViewTypes.vtBusinesses, CBLDoc.DocTypeEnum.dtNothing, "")
                         btnRun.Enabled = True
                         chkPrimary.Visible = True
                         btnClear.Visible = False
-                    Case "Documents\By Event" 'DF #634
+                    Case "Documents\By Event"
                         mstrCurrentFullPath = TreeView1.SelectedNode.FullPath
                         CreateView(CBLCommon.enmViewTypes.vtDocuments, CBLDoc.DocTypeEnum.dtNothing, "")
                         btnRun.Enabled = True
@@ -365,7 +364,7 @@ Partial Public Class frmReport
                         mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1870Census)
                         btnRun.Enabled = True
                         btnClear.Visible = False
-                    Case "Censuses\Censuses by Country\USA\Population\1880" 'df #710
+                    Case "Censuses\Censuses by Country\USA\Population\1880"
                         CreateView(CBLCommon.enmViewTypes.vtUSCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
                         mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtUS1880Census)
                         btnRun.Enabled = True
@@ -703,7 +702,6 @@ Partial Public Class frmReport
                         CreateView(CBLCommon.enmViewTypes.vtCensusSubst, CBLDoc.DocTypeEnum.dtNothing, "")
                         btnRun.Enabled = True
                         btnClear.Visible = False
-                        'the following if..else was to accommodate df 369
                         If mstrCurrentFullPath = "Census Substitutes\All Census Substitutes\By Surname" Then
                             CBLCommon.SetGrigSorting(grdMain, "Census Substitutes\All Census Substitutes\By Personal File #")
                         Else
@@ -782,7 +780,6 @@ Partial Public Class frmReport
                         CreateView(CBLCommon.enmViewTypes.vtDocuments, CBLDoc.DocTypeEnum.dtNothing, "")
                         btnRun.Enabled = True
                         btnClear.Visible = False
-                        'the following if..else accomodates df 369
                         If mstrCurrentFullPath = "Documents\All Documents\By Surname" Then
                             CBLCommon.SetGrigSorting(grdMain, "Documents\All Documents\By Personal File #")
                         Else
@@ -857,7 +854,7 @@ Partial Public Class frmReport
                         mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtSSDI)
                         btnRun.Enabled = True
                         btnClear.Visible = False
-                        'the next 15 case statements address France. DF 1501
+                        'the next 15 case statements address France.
                     Case "Censuses\Censuses by Country\France\1831"
                         CreateView(CBLCommon.enmViewTypes.vtFRCensuses, CBLDoc.DocTypeEnum.dtNothing, "")
                         mdvDataView.RowFilter = "DocumentTypeID=" & CStr(CBLDoc.DocTypeEnum.dtFR1831Census)
