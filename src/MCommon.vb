@@ -213,7 +213,7 @@ Public Module MCommon
         If String.IsNullOrEmpty(aStr) Then
             Return ""
         Else
-            Return CStr(aStr.PadLeft(maxwidth))
+            Return aStr.PadLeft(maxwidth)
         End If
     End Function
 

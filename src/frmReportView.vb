@@ -780,7 +780,7 @@ Public Class frmReportView
 
         While mintPrintTable < mdsReport.Tables.Count
             Dim dt As DataTable = mdsReport.Tables(mintPrintTable)
-            Dim intColumns As Integer = Math.Max(1, Math.Min(dt.Columns.Count, CInt(rcPage.Width \ 70)))
+            Dim intColumns As Integer = Math.Max(1, Math.Min(dt.Columns.Count, rcPage.Width \ 70))
             Dim sngWidth As Single = CSng(rcPage.Width / intColumns)
             If y + sngLine * 3 > rcPage.Bottom Then
                 e.HasMorePages = True
