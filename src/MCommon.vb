@@ -58,7 +58,7 @@ Public Module MCommon
     ''' Bit mask of eIDType values the primary sync file holds. Bit 1, the local alternate ID, is
     ''' always available.
     ''' </summary>
-    Public gbAvailableIDTypes As Integer = 1
+    Public gbAvailableIDTypes As Integer = eIDType.AlternateID
     ''' <summary>
     ''' 1 when the sources view shows the external source IDs, 0 otherwise.
     ''' </summary>
