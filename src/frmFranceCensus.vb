@@ -590,30 +590,30 @@ Public Class frmFranceCensus
                 arlParams.Add(New OleDbParameter("SourceID", lngID))
                 Dim dsSource As DataSet = CType(MCommon.gclsDAClooz.SPExecute("qrySourceGetByID", COLEDBDataAccess.CommandExecuteEnum.enmExecuteQuery, arlParams), DataSet)
                 Dim iType As Long = CLng(dsSource.Tables(0).Rows(0)("DocumentTypeID"))
-                ' A type of 0 is handled as 97.
-                If iType = 0 Then iType = 97
+                ' A type of 0 is handled as a document source.
+                If iType = 0 Then iType = CBLDoc.DocTypeEnum.dtSourcesDocument
                 Select Case iType
-                    Case 95
+                    Case CBLDoc.DocTypeEnum.dtSourcesBook
                         Dim frmSource1 As New frmSourceBook()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
-                    Case 96
+                    Case CBLDoc.DocTypeEnum.dtSourcesCertificate
                         Dim frmSource1 As New frmSourceCertificate()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
-                    Case 97, 98, 101
+                    Case CBLDoc.DocTypeEnum.dtSourcesDocument, CBLDoc.DocTypeEnum.dtSourcesImage, CBLDoc.DocTypeEnum.dtSourcesRegister
                         Dim frmSource1 As New frmSourceRegister()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
-                    Case 99
+                    Case CBLDoc.DocTypeEnum.dtSourcesJournal
                         Dim frmSource1 As New frmSourceJournal()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
-                    Case 100
+                    Case CBLDoc.DocTypeEnum.dtSourcesNewspaper
                         Dim frmSource1 As New frmSourceNewspaper()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
-                    Case 102
+                    Case CBLDoc.DocTypeEnum.dtSourcesWebsite
                         Dim frmSource1 As New frmSourceWeb()
                         frmSource1.ShowModal(frmMain.enmActionTypes.atUpdate, iType, lngID, 0, True)
                         blnClosedOK = frmSource1.IsClosedOK
