@@ -250,12 +250,19 @@ Public Class frmReportView
 
         If Business Then
             Select Case intType
-                Case 124 : strQuery = "qryReportSubstDirPopBusiness"
-                Case 125 : strQuery = "qryReportSubstDirFarmBusiness"
-                Case 6 To 10, 120 To 123 : strQuery = "qryReportSubstBus" : intParams = 0
-                Case 11 : strQuery = "qryReportDocGenericBus" : intParams = 0
-                Case 12 To 21 : strQuery = "qryReportDocRestBus" : intParams = 0
-                Case 61 To 64, 66, 67, 75 To 77, 79 To 83, 86, 93, 106, 107, 109, 111 To 113 : strMode = "Business"
+                Case CBLDoc.DocTypeEnum.dtDirBusPopulation : strQuery = "qryReportSubstDirPopBusiness"
+                Case CBLDoc.DocTypeEnum.dtDirBusFarm : strQuery = "qryReportSubstDirFarmBusiness"
+                Case CBLDoc.DocTypeEnum.dtDirectory To CBLDoc.DocTypeEnum.dtVotersList, CBLDoc.DocTypeEnum.dtDirReligious To CBLDoc.DocTypeEnum.dtDirFarm
+                    strQuery = "qryReportSubstBus" : intParams = 0
+                Case CBLDoc.DocTypeEnum.dtGenericDocument : strQuery = "qryReportDocGenericBus" : intParams = 0
+                Case CBLDoc.DocTypeEnum.dtBirthRecord To CBLDoc.DocTypeEnum.dtSSDI : strQuery = "qryReportDocRestBus" : intParams = 0
+                Case CBLDoc.DocTypeEnum.dtCAN1871AgCensus, CBLDoc.DocTypeEnum.dtCAN1871BldgCensus, CBLDoc.DocTypeEnum.dtCAN1901BldgCensus, CBLDoc.DocTypeEnum.dtCAN1871IndustrialCensus, _
+                     CBLDoc.DocTypeEnum.dtCAN1861AgCensus, CBLDoc.DocTypeEnum.dtCAN1871ManCensus, _
+                     CBLDoc.DocTypeEnum.dtUS1850ManCensus, CBLDoc.DocTypeEnum.dtUS1850MortCensus, CBLDoc.DocTypeEnum.dtUS1860AgCensus, _
+                     CBLDoc.DocTypeEnum.dtUS1870AgCensus, CBLDoc.DocTypeEnum.dtUS1870Census, CBLDoc.DocTypeEnum.dtUS1870ManCensus, CBLDoc.DocTypeEnum.dtUS1870MortCensus, CBLDoc.DocTypeEnum.dtUS1880AgCensus, _
+                     CBLDoc.DocTypeEnum.dtUS1880ManCensus1, CBLDoc.DocTypeEnum.dtUS1850AgCensus, CBLDoc.DocTypeEnum.dtUS1860ManCensus, CBLDoc.DocTypeEnum.dtUS1860MortCensus, _
+                     CBLDoc.DocTypeEnum.dtUS1885ManCensus1, CBLDoc.DocTypeEnum.dtUS1885AgCensus, CBLDoc.DocTypeEnum.dtUS1880ManCensus2, CBLDoc.DocTypeEnum.dtUS1885ManCensus2
+                    strMode = "Business"
                 Case Else : Return Nothing
             End Select
         Else
