@@ -54,7 +54,7 @@ Public Class MainWindowTests
             Dim s As New CBLDoc.Source
             blDoc.SourceClear(s)
             s.SourceID = blDoc.MaxSourceCloozeIDGet() + 1
-            s.SourceTitle = "Parish register" : s.DocumentTypeID = CType(97, CBLDoc.DocTypeEnum)
+            s.SourceTitle = "Parish register" : s.DocumentTypeID = CBLDoc.DocTypeEnum.dtSourcesDocument
             blDoc.SourceManage(frmMain.enmActionTypes.atAdd, s)
             Dim r As New CBLDoc.Repository
             blDoc.RepositoryClear(r)
