@@ -373,7 +373,7 @@ Public Class CensusTests
                                    CType(Find(f, "btnExit"), Button).PerformClick()
                                End Sub)
         user.Play(Sub()
-                      Dim frm As Object = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form)
+                      Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader))
                       frm.ShowModal(frmMain.enmActionTypes.atAdd, docType, -1, "")
                   End Sub)
         Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
