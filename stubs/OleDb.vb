@@ -71,23 +71,23 @@ Namespace Global.System.Data.OleDb
         Friend Shared Function FromSqlite(ByVal ex As SqliteException, ByVal path As String) As OleDbException
             Dim lines() As String = ex.Message.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
             Dim detail As String = lines(lines.Length - 1).Trim()
-            Select Case CInt(ex.ErrorCode)
-                Case 19 ' constraint
+            Select Case ex.ErrorCode
+                Case SQLiteErrorCode.Constraint
                     If detail.StartsWith("NOT NULL") Then
                         Return Jet("The field '" & detail.Substring(detail.IndexOf(":"c) + 1).Trim() & "' cannot contain a Null value because the Required property for this field is set to True.  Enter a value in this field.")
                     End If
                     If detail.StartsWith("UNIQUE") OrElse detail.StartsWith("PRIMARY KEY") Then
                         Return Jet("The changes you requested to the table were not successful because they would create duplicate values in the index, primary key, or relationship.  Change the data in the field or fields that contain duplicate data, remove the index, or redefine the index to permit duplicate entries and try again.")
                     End If
-                Case 26 ' not a database
+                Case SQLiteErrorCode.NotADatabase
                     Return Jet("Unrecognized database format '" & path & "'.")
-                Case 14 ' cannot open
+                Case SQLiteErrorCode.CantOpen
                     Return Jet("Could not find file '" & path & "'.")
-                Case 5, 6 ' busy, locked
+                Case SQLiteErrorCode.Busy, SQLiteErrorCode.Locked
                     Return Jet("Could not update; currently locked.")
-                Case 8 ' read-only
+                Case SQLiteErrorCode.ReadOnly
                     Return Jet("Cannot update.  Database or object is read-only.")
-                Case 1
+                Case SQLiteErrorCode.Error
                     If detail.StartsWith("no such table:") Then Return NotFound(detail.Substring(14).Trim())
                     If detail.StartsWith("no such column:") Then Return NoValue()
                     If detail.Contains("syntax error") OrElse detail.Contains("already exists") OrElse detail.StartsWith("duplicate column") Then
