@@ -261,7 +261,7 @@ Namespace Global.System.Data.OleDb
                             ' MEMO holds up to 536870910 characters in Jet
                             length = If(open < 0, 536870910L, CLng(Val(decl.Substring(open + 1))))
                         End If
-                        dt.Rows.Add(table, r.GetString(0), CLng(r.GetInt64(3)) + 1, r.GetInt64(2) = 0, CInt(OleDbParameter.TypeFor(t)), length)
+                        dt.Rows.Add(table, r.GetString(0), r.GetInt64(3) + 1, r.GetInt64(2) = 0, CInt(OleDbParameter.TypeFor(t)), length)
                     End While
                 End Using
             End Using
