@@ -630,15 +630,13 @@ Namespace Global.System.Data.OleDb
             Dim t As JetTok = Cur()
             If t.IsOp("-") Then
                 mPos += 1
-                Dim e As JetExpr = ParseExpr(11)
-                Return New JetExpr("(-" & e.Text & ")", 2)
+                Return New JetExpr("(-" & ParseExpr(11).Text & ")", 2)
             ElseIf t.IsOp("+") Then
                 mPos += 1
                 Return ParseExpr(11)
             ElseIf t.Upper() = "NOT" Then
                 mPos += 1
-                Dim e As JetExpr = ParseExpr(5)
-                Return New JetExpr("(NOT " & e.Text & ")", 2)
+                Return New JetExpr("(NOT " & ParseExpr(5).Text & ")", 2)
             End If
             Return ParsePrimary()
         End Function
@@ -690,8 +688,7 @@ Namespace Global.System.Data.OleDb
                     Case "@@IDENTITY" : mPos += 1 : Return New JetExpr("last_insert_rowid()", 2)
                     Case "EXISTS"
                         mPos += 1
-                        Dim q As JetExpr = ParsePrimary()
-                        Return New JetExpr("EXISTS " & q.Text, 2)
+                        Return New JetExpr("EXISTS " & ParsePrimary().Text, 2)
                 End Select
                 If IsCallWord(u) Then Return ParseCall()
                 If ClauseWords.Contains(u) OrElse OpWords.Contains(u) OrElse u = "ON" Then Return New JetExpr("", 0)
@@ -736,7 +733,6 @@ Namespace Global.System.Data.OleDb
             Dim fn As String = name.ToUpperInvariant()
             Dim textResult As Boolean = fn.EndsWith("$")
             fn = fn.TrimEnd("$"c)
-            Dim k As Integer = If(textResult, 1, 0)
             Select Case fn
                 Case "IIF"
                     Return New JetExpr("(CASE WHEN " & a(0) & " THEN " & a(1) & " ELSE " & a(2) & " END)", If(args(1).Kind = args(2).Kind, args(1).Kind, 0))
@@ -791,7 +787,7 @@ Namespace Global.System.Data.OleDb
                 Case "COUNT", "SUM", "AVG", "MIN", "MAX"
                     Return New JetExpr(fn & "(" & distinct & String.Join(", ", a) & ")", 2)
             End Select
-            Return New JetExpr(name & "(" & distinct & String.Join(", ", a) & ")", k)
+            Return New JetExpr(name & "(" & distinct & String.Join(", ", a) & ")", If(textResult, 1, 0))
         End Function
 
         ''' <summary>#m/d/yyyy [h:nn:ss]# (Jet reads US order) → 'yyyy-MM-dd HH:mm:ss'</summary>
@@ -894,8 +890,7 @@ Namespace Global.System.Data.OleDb
                     If Cur().Upper() = "COLUMN" Then mPos += 1
                     Select Case op
                         Case "ADD"
-                            Dim t As JetTok = Peek(1)
-                            If IsCounter(t.Upper()) Then
+                            If IsCounter(Peek(1).Upper()) Then
                                 p.Action = JetAction.AddCounter
                                 p.Table = table
                                 p.Item = NameAt()
