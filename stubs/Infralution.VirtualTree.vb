@@ -1238,8 +1238,7 @@ Namespace Global.Infralution.Controls.VirtualTree
         End Sub
 
         Private Sub CommitValue(ByVal row As Row, ByVal column As Column, ByVal value As Object)
-            Dim e As New SetCellValueEventArgs(row, column, value)
-            RaiseEvent SetCellValue(Me, e)
+            RaiseEvent SetCellValue(Me, New SetCellValueEventArgs(row, column, value))
             _widgets.Remove(row)
             Invalidate()
         End Sub
