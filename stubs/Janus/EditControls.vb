@@ -219,8 +219,7 @@ Namespace Global.Janus.Windows.EditControls
         End Function
 
         Private Sub PlaceText()
-            Dim b As Integer = SystemInformation.VerticalScrollBarWidth
-            mText.SetBounds(3, Math.Max(1, (ClientSize.Height - mText.PreferredHeight) \ 2), Math.Max(1, ClientSize.Width - b - 6), mText.PreferredHeight)
+            mText.SetBounds(3, Math.Max(1, (ClientSize.Height - mText.PreferredHeight) \ 2), Math.Max(1, ClientSize.Width - SystemInformation.VerticalScrollBarWidth - 6), mText.PreferredHeight)
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)

@@ -1762,9 +1762,8 @@ Namespace Global.Janus.Windows.GridEX
             Dim c As GridEXColumn = CType(mView.Columns(e.ColumnIndex).Tag, GridEXColumn)
             Dim v As Object = e.Value
             If TypeOf mView.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn AndAlso Not c.ActAsSelector Then
-                Dim t As System.Type = c.Type
                 v = If(CBool(v), c.CheckBoxTrueValue, c.CheckBoxFalseValue)
-                If t Is GetType(Boolean) Then v = CBool(e.Value)
+                If c.Type Is GetType(Boolean) Then v = CBool(e.Value)
             End If
             SetItemValue(it, c, v)
             If it Is mNewItem Then mNewDirty = True Else mRowDirty = True
