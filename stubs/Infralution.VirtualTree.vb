@@ -1180,14 +1180,14 @@ Namespace Global.Infralution.Controls.VirtualTree
                 sortCol.SortDirection = dir
                 _sortColumn = sortCol
             End If
-            Using sub1 = reader.ReadSubtree()
-                While sub1.Read()
-                    If sub1.NodeType <> XmlNodeType.Element OrElse sub1.Name <> "Column" Then Continue While
-                    Dim c = Columns(sub1.GetAttribute("Name"))
+            Using subtree = reader.ReadSubtree()
+                While subtree.Read()
+                    If subtree.NodeType <> XmlNodeType.Element OrElse subtree.Name <> "Column" Then Continue While
+                    Dim c = Columns(subtree.GetAttribute("Name"))
                     Dim w As Integer, a As Boolean
                     If c Is Nothing Then Continue While
-                    If Integer.TryParse(sub1.GetAttribute("Width"), w) Then c.Width = w
-                    If Boolean.TryParse(sub1.GetAttribute("Active"), a) Then c.Active = a
+                    If Integer.TryParse(subtree.GetAttribute("Width"), w) Then c.Width = w
+                    If Boolean.TryParse(subtree.GetAttribute("Active"), a) Then c.Active = a
                 End While
             End Using
         End Sub
