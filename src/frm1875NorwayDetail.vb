@@ -287,7 +287,6 @@ Public Class frm1875NorwayDetail
         mudtFORCensusDetail.BeforeAge = txtBeforeAge.Text
         mudtFORCensusDetail.Barley = txtBarley.Text
         mudtFORCensusDetail.BirthPlace = txtBirthplace.Text
-        mudtFORCensusDetail.Cattle = txtCows.Text
         mudtFORCensusDetail.MentallyIll = txtDisabled.Text
         mudtFORCensusDetail.Goats = txtGoats.Text
         mudtFORCensusDetail.Horse = txtHorse.Text

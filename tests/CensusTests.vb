@@ -452,17 +452,24 @@ Public Class CensusTests
 
     ''' <summary>
     ''' A detail line edited and closed with the window's close box: Yes to the save prompt stores
-    ''' the edit in the line the form opened, as its Ok button does.
+    ''' the edit in the line the form opened, as its Ok button does, and keeps the value of a field
+    ''' the form does not show (strKept).
     ''' </summary>
     <Theory>
     <InlineData(CBLDoc.DocTypeEnum.dtCAN1861Census, "frmCanadaCensus", "frm1861CanadaDetail")>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1850AgCensus, "frmUSCensus", "frm1850AgDetail")>
-    Public Sub DetailLineSavedFromTheClosePrompt(ByVal docType As CBLDoc.DocTypeEnum, ByVal strHeader As String, ByVal strDetail As String)
+    <InlineData(CBLDoc.DocTypeEnum.dtNRW1875Census, "frmNorwayCensus", "frm1875NorwayDetail", "Cattle")>
+    Public Sub DetailLineSavedFromTheClosePrompt(ByVal docType As CBLDoc.DocTypeEnum, ByVal strHeader As String, ByVal strDetail As String, Optional ByVal strKept As String = "")
         TestEnv.NewDatabase()
         Dim intPerson As Integer = AddPerson("Alpha", "Ann")
         Dim clsCensus As New CBLCensus
         Dim intLine As Integer
         clsCensus.CensusLink(docType, "1", CStr(intPerson), "People", intLine)
+        If strKept <> "" Then
+            Dim stored As ValueType = CType(DetailGet(docType, intLine), ValueType)
+            stored.GetType().GetField(strKept).SetValue(stored, "3")
+            clsCensus.CensusUpdate(docType, stored)
+        End If
         Dim user As New User
         user.Expect(strDetail, Sub(d)
                                    TypeInto(Find(d, "txtPage"), "17")
@@ -478,6 +485,7 @@ Public Class CensusTests
         Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
         Dim back As ValueType = CType(DetailGet(docType, intLine), ValueType)
         Assert.Equal("17", CStr(back.GetType().GetField("Page").GetValue(back)).Trim())
+        If strKept <> "" Then Assert.Equal("3", CStr(back.GetType().GetField(strKept).GetValue(back)))
     End Sub
 
     ''' <summary>
