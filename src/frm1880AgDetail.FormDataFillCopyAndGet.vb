@@ -137,8 +137,8 @@ Partial Public Class frm1880AgDetail
         Try
             mudtUSCensusDetail = FormDataGet()
 
-            ' If FormDataGet or CensusUpdate throws, the message box is shown, DialogResult and
-            ' mblnValueChange are left unchanged, and the form still closes after it.
+            ' If FormDataGet or CensusUpdate throws, the message box is shown, DialogResult is set
+            ' to Cancel, mblnValueChange is left unchanged, and the form still closes after it.
             Dim objCensus As New CBLCensus
             If Not (mbRequireName And (Me.cboSurname.Text.Trim = System.String.Empty And Me.cboGiven.Text.Trim = System.String.Empty)) Then Dim ilngSaved As Integer = objCensus.CensusUpdate(menmDocType, mudtUSCensusDetail)
 
@@ -150,6 +150,7 @@ Partial Public Class frm1880AgDetail
             MsgBox("Project Name: CLOOZ." & vbNewLine & _
                     "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & vbNewLine & _
                     "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub

@@ -489,6 +489,36 @@ Public Class CensusTests
     End Sub
 
     ''' <summary>
+    ''' A detail line whose save on Ok fails (the database refuses the update) and that is then left
+    ''' with No to the save prompt is not reported saved to the census form that opened it.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1880AgCensus, "frm1880AgDetail", "tblPeopleFileLinkUSCensus_E")>
+    Public Sub DetailLineNotSavedIsNotReportedSaved(ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String, ByVal strTable As String)
+        TestEnv.NewDatabase()
+        Dim intPerson As Integer = AddPerson("Alpha", "Ann")
+        Dim clsCensus As New CBLCensus
+        Dim intLine As Integer
+        clsCensus.CensusLink(docType, "1", CStr(intPerson), "People", intLine)
+        Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strDetail))
+        Dim user As New User
+        user.Expect(strDetail, Sub(d)
+                                   TypeInto(Find(d, "txtRemarks"), "not saved")
+                                   gclsDAClooz.SQLExecuteNoQuery("DROP TABLE " & strTable)
+                                   user.ExpectMessage("Description")
+                                   user.Expect("msg:Would you like to save data?", Sub(m) m.DialogResult = DialogResult.No)
+                                   ClickButton(d, "Exit")
+                               End Sub)
+        user.Play(Sub()
+                      Dim header As New frmUSCensus
+                      User.Shown.Add(header)
+                      If docType = CBLDoc.DocTypeEnum.dtUS1880DDDCensus Then frm.ShowModal(header, intLine, -1) Else frm.ShowModal(header, intLine, docType, -1)
+                  End Sub)
+        Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
+        Assert.NotEqual(DialogResult.OK, CType(frm, Form).DialogResult)
+    End Sub
+
+    ''' <summary>
     ''' A new census document whose report is shown (Report saves the entries first) and that is
     ''' then left with Cancel keeps what Report saved.
     ''' </summary>
