@@ -163,6 +163,7 @@ Partial Public Class frm1880DDDDetail
             MsgBox("Project Name: CLOOZ." & ControlChars.CrLf & _
                    "Source: " & ex.TargetSite.ReflectedType.Name & "." & ex.TargetSite.Name & ControlChars.CrLf & _
                    "Description: " & ex.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
 

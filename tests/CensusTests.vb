@@ -494,6 +494,7 @@ Public Class CensusTests
     ''' </summary>
     <Theory>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1880AgCensus, "frm1880AgDetail", "tblPeopleFileLinkUSCensus_E")>
+    <InlineData(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, "frm1880DDDDetail", "tblPeopleFileLinkUSCensus_D")>
     Public Sub DetailLineNotSavedIsNotReportedSaved(ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String, ByVal strTable As String)
         TestEnv.NewDatabase()
         Dim intPerson As Integer = AddPerson("Alpha", "Ann")
