@@ -559,7 +559,7 @@ Public Class frmSourceBook
         End If
     End Sub
 
-    Private Sub txtQuickCapture_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtQuickCapture.DragDrop, txtRemarks.DragEnter
+    Private Sub txtQuickCapture_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtQuickCapture.DragDrop, txtRemarks.DragDrop
         Try
             Dim blnURLCopied As Boolean = False
 

@@ -663,6 +663,17 @@ Public Class DocumentTests
         Assert.Equal(CInt(docType), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblSource WHERE SourceID = " & sourceId).Rows(0)(0)))
     End Sub
 
+    ''' <summary>Job 34: text dragged over a book's remarks, not dropped, leaves the quick capture as it was.</summary>
+    <Fact>
+    Public Sub BookRemarksDragEnterLeavesTheQuickCapture()
+        Using frm As New frmSourceBook
+            Dim e As New DragEventArgs(New DataObject("x"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+            GetType(Control).GetMethod("OnDragEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DocDrive.Ctl(frm, "txtRemarks"), {e})
+            Assert.Equal(DragDropEffects.Copy, e.Effect)
+            Assert.Equal("", DocDrive.GetText(frm, "txtQuickCapture"))
+        End Using
+    End Sub
+
     ''' <summary>Job 34: a new book with only a new author typed is saved with no publisher.</summary>
     <Fact>
     Public Sub NewBookWithANewAuthorHasNoPublisher()
