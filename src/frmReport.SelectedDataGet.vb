@@ -113,7 +113,7 @@ Partial Public Class frmReport
             End If
             'a recursive call into itself to check children
             childrows = row.GetChildRows()
-            LoopIDRows(childrows)
+            LoopStringRows(childrows)
         Next row
     End Sub
     Private Sub LoopYearRows(ByVal rows As Janus.Windows.GridEX.GridEXRow())
