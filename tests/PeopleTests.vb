@@ -301,8 +301,10 @@ Public Class PeopleTests
                          Answer(DialogResult.OK),
                          Sub(f As Form)
                              With DirectCast(f, frmBuildingBusinessDetail)
+                                 .txtRemarks.Text = "no name yet"
                                  .btnExit.PerformClick()
                                  Assert.True(.Visible)
+                                 Assert.Equal(0, Count("SELECT COUNT(*) FROM tblBusinessFileLink WHERE Remarks = 'no name yet'"))
                                  .txtAKA.Text = "Brown's Bakery"
                                  .btnExit.PerformClick()
                              End With
