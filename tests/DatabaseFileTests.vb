@@ -487,6 +487,7 @@ Public Class DatabaseFileTests
     <Fact>
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()
         Dim strOld As String = MakeVersion123()
+        Exec(strOld, "INSERT INTO tblLocation VALUES (1, 'Town Hall')")
         Dim strNew As String = Path.ChangeExtension(strOld, ".cdb")
         Using frm As frmMain = NewMain(), shown As New Form
             ' A window on screen, which the conversion's dialog must leave usable.
@@ -506,6 +507,7 @@ Public Class DatabaseFileTests
         Assert.Equal(2, CInt(TestEnv.Query("SELECT COUNT(*) FROM tblDocuments").Rows(0)(0)))
         Assert.Equal(CInt(CBLDoc.DocTypeEnum.dtBirthRecord), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblDocuments WHERE PersonalFileID = 'B-1851'").Rows(0)(0)))
         Assert.Equal("1,1,2", String.Join(",", TestEnv.Query("SELECT PersonID FROM tblPeopleFileLinkDocument ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("Town Hall", String.Join(",", TestEnv.Query("SELECT Location FROM tblLR").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
     End Sub
 
     <Fact>

@@ -526,6 +526,8 @@ Namespace Conversion
             daLS.SelectCommand = oleSelectCommand4
 
             dbCommandbuilderLS = New System.Data.OleDb.OleDbCommandBuilder(daLS)
+            ' With the key, IDLR is an auto-increment column, so a new row holds an IDLR.
+            daLS.MissingSchemaAction = MissingSchemaAction.AddWithKey
             daLS.Fill(dsLS, st.OutputTableName)
 
             oleSelectCommand2.CommandText = str2

@@ -175,6 +175,7 @@ Namespace Conversion
                                 Case "tblPlace5"
                                     CU = tblRole(st, Me.oOldCloozConnect, Me.oNewCloozConnect)
                                 Case "tblLocation" ' Constans.cTableLocation
+                                    CU = tblLocation(st, Me.oOldCloozConnect, Me.oNewCloozConnect)
                                 Case "tblEvent" ' Constans.cTableEvent
                                     CU = tblEvent(st, Me.oOldCloozConnect, Me.oNewCloozConnect)
                                 Case "tblRepository" ' Constans.cTableRepository
