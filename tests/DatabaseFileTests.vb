@@ -487,7 +487,8 @@ Public Class DatabaseFileTests
     <Fact>
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()
         Dim strOld As String = MakeVersion123()
-        Exec(strOld, "INSERT INTO tblLocation VALUES (1, 'Town Hall')")
+        Exec(strOld, "INSERT INTO tblLocation VALUES (1, 'Town Hall')",
+             "INSERT INTO tblPlace1 VALUES (1, 'Cardiff')", "INSERT INTO tblPlace1 VALUES (5, 'Swansea')", "INSERT INTO tblPlace3 VALUES (3, 'Newport')")
         Dim strNew As String = Path.ChangeExtension(strOld, ".cdb")
         Using frm As frmMain = NewMain(), shown As New Form
             ' A window on screen, which the conversion's dialog must leave usable.
@@ -508,6 +509,8 @@ Public Class DatabaseFileTests
         Assert.Equal(CInt(CBLDoc.DocTypeEnum.dtBirthRecord), CInt(TestEnv.Query("SELECT DocumentTypeID FROM tblDocuments WHERE PersonalFileID = 'B-1851'").Rows(0)(0)))
         Assert.Equal("1,1,2", String.Join(",", TestEnv.Query("SELECT PersonID FROM tblPeopleFileLinkDocument ORDER BY PersonID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal("Town Hall", String.Join(",", TestEnv.Query("SELECT Location FROM tblLR").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        ' Place1 and Place3 both become districts, the Place3 IDs after the highest Place1 ID.
+        Assert.Equal("Cardiff,Swansea,Newport", String.Join(",", TestEnv.Query("SELECT District FROM tblDistrict ORDER BY DistrictID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
     End Sub
 
     <Fact>

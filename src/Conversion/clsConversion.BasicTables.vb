@@ -342,8 +342,8 @@ Namespace Conversion
         End Function
 
         ''' <summary>
-        ''' Old Place1 rows become districts, keeping their IDs. It also records the row count that
-        ''' tblDistrict2 uses as its offset.
+        ''' Old Place1 rows become districts, keeping their IDs. It also records the highest Place1ID,
+        ''' which tblDistrict2 uses as its offset.
         ''' </summary>
         Private Function tblDistrict1(ByVal st As stTablesArray, ByVal oOldCloozConnect As System.Data.OleDb.OleDbConnection, ByVal oNewCloozConnect As System.Data.OleDb.OleDbConnection) As String
             Dim i As Integer
@@ -391,8 +391,8 @@ Namespace Conversion
 
             daLS.Update(dsLS, st.OutputTableName)
             dsLS.AcceptChanges()
-            ' The offset is the number of rows copied here, not the highest Place1ID.
-            mintDistrictIncreament = i
+            ' The offset is the highest Place1ID, not the number of rows copied here.
+            mintDistrictIncreament = MCommon.MaxIDGet(dsOS)
             Return i
         End Function
 
@@ -437,8 +437,8 @@ Namespace Conversion
                 RaiseEvent BeginRowConvertion(rowOS, i)
                 myRowLS = dsLS.Tables(st.OutputTableName).NewRow()
                 oleDbEnumerator4 = dsOS.Tables(st.InputTableName).Columns.GetEnumerator
-                ' With 12 rows copied from Place1, Place3ID 5 becomes DistrictID 17. The two ID
-                ' ranges stay apart only while no Place1 ID exceeds that row count.
+                ' With 12 as the highest Place1ID, Place3ID 5 becomes DistrictID 17, so the two ID
+                ' ranges stay apart.
                 myRowLS.Item("DistrictID") = rowOS.Item("Place3ID") + mintDistrictIncreament
                 myRowLS.Item("District") = rowOS.Item("Place3") & ""
                 dsLS.Tables(st.OutputTableName).Rows.Add(myRowLS)
