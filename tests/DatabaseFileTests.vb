@@ -514,6 +514,21 @@ Public Class DatabaseFileTests
     End Sub
 
     <Fact>
+    Public Sub ConversionOfAFileThatCannotBeOpenedEndsWithAnErrorInItsLog()
+        Dim strNew As String = MakeDatabase("family.cdb")
+        TestEnv.FreshRun()
+        Using frm As New frmConversion
+            ' The old file is gone by the time the conversion starts.
+            frm.pInputDBName = Path.ChangeExtension(strNew, ".mdb")
+            frm.pOutputCloozDBName = strNew
+            ' An error box would leave the conversion's window open: it is closed with the box.
+            Dim seen = Drive(Sub() frm.ShowDialog(), onDialog:=Sub(f) frm.DialogResult = DialogResult.Cancel)
+            Assert.Empty(seen)
+            Assert.True(frm.pErrorFlag)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OpenVersion123DatabaseConvertsItPassingOverALinkToAMissingDocument()
         Dim strOld As String = MakeVersion123()
         Exec(strOld, "INSERT INTO PeopleFileLink (PersonalFileID, PersonID, Page) VALUES ('D-1890', 2, '8')")

@@ -238,16 +238,16 @@ Namespace Conversion
             Catch exThread As ThreadAbortException
                 WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, exThread.Message, MCommon.eTypeLogMessage.Error)
                 System.Windows.Forms.Application.DoEvents()
-                Me.oOldCloozConnect.Close()
-                Me.oNewCloozConnect.Close()
+                If Me.oOldCloozConnect IsNot Nothing Then Me.oOldCloozConnect.Close()
+                If Me.oNewCloozConnect IsNot Nothing Then Me.oNewCloozConnect.Close()
             Catch ex As Exception
                 ' Errors land here only from outside the per-table loop, such as opening the
                 ' connections or loading tblEvent. Failures inside a single table are handled by
                 ' the inner Try.
                 WriteToLog("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName, ex.Message, MCommon.eTypeLogMessage.Error)
                 System.Windows.Forms.Application.DoEvents()
-                Me.oOldCloozConnect.Close()
-                Me.oNewCloozConnect.Close()
+                If Me.oOldCloozConnect IsNot Nothing Then Me.oOldCloozConnect.Close()
+                If Me.oNewCloozConnect IsNot Nothing Then Me.oNewCloozConnect.Close()
                 RaiseEvent ErrorConvertion("Error converting InputTableName=" & st.InputTableName & "; OutputTableName=" & st.OutputTableName & Chr(13) & " ERROR -> " & ex.Message)
             End Try
         End Sub
