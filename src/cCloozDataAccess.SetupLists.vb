@@ -1601,8 +1601,9 @@ Partial Public Class cCloozDataAccess
         lngRecords = 0
         lngRecordsAdded = 0
         lngRecordsMatched = 0
-        ' oDocx and destRepository are created once and reused for every row. sourceRepository is
-        ' recreated for each row, so no field carries over from the previous repository.
+        ' oDocx is created once and reused for every row. sourceRepository is recreated for each
+        ' row, and destRepository is loaded for each match, so no field carries over from the
+        ' previous repository.
         Dim oDocx As New CBLDoc
         Dim lngnewid As Integer = 0
         Dim sourceRepository As New CBLDoc.Repository
@@ -1644,7 +1645,7 @@ Partial Public Class cCloozDataAccess
                         transRepos.Add(lngID, 0)
                     Else
                         strClean = QuoteDoubler(strList)
-                        destRepository.IDAR = 0
+                        destRepository.IDAR = oDocx.ReposIDbyName(strList)
                         If destRepository.IDAR = 0 Then
                             ' The whole source record, with every field quote-doubled, goes to
                             ' ReposManage as an add. A result below 1 is logged and maps to 0.
@@ -1661,6 +1662,7 @@ Partial Public Class cCloozDataAccess
                             transRepos.Add(lngID, lngNewKey)
                             lngRecordsAdded = lngRecordsAdded + 1
                         Else
+                            destRepository = oDocx.ReposGet(destRepository.IDAR)
                             ' Add to transfers
                             transRepos.Add(lngID, destRepository.IDAR)
                             lngRecordsMatched = lngRecordsMatched + 1

@@ -431,6 +431,8 @@ Public Class TransferTests
     <Fact>
     Public Sub CloozDatabaseMergeCopiesPeopleSourcesAndFileLinks()
         OpenNewDatabase()
+        ' The repository is here already, without its city.
+        gclsDAClooz.SQLExecuteNoQuery("INSERT INTO tblAR (AddrName, Address1) VALUES ('County Record Office', 'High Street')")
         Dim strCdb As String = MakeCloozFile()
         Assert.True(CheckCloozDBVersion(strCdb))
         Dim mgr As frmDataTransferMgr = OpenManager(eFileInterfaceType.Clooz, strCdb)
@@ -443,6 +445,7 @@ Public Class TransferTests
         Assert.Equal("Smith", Value("SELECT MarriedNames FROM tblPeople WHERE Given = 'Mary'"))
         Assert.Equal("Parish register of St Mary|County Record Office",
                      Value("SELECT tblSource.SourceTitle, tblAR.AddrName FROM tblSource INNER JOIN tblAR ON tblSource.IDAR = tblAR.IDAR"))
+        Assert.Equal("1|High Street|Exeter", Value("SELECT COUNT(*), MAX(Address1), MAX(City) FROM tblAR"))
         ' The picture comes over with its links to the source and to the business.
         Assert.Equal("register.jpg|Register page",
                      Value("SELECT tblPhotoFiles.PhotoFile, tblDocPhotoLink.Caption FROM tblPhotoFiles INNER JOIN tblDocPhotoLink ON tblPhotoFiles.PhotoFileID = tblDocPhotoLink.PhotoFileID WHERE tblDocPhotoLink.RefType = 2"))
