@@ -210,7 +210,7 @@ Module MDelete
                 '1/20/06 to possibly cover:
                 'The call in DeleteRecd is being sent a DocTypeEnum of -1. If that is
                 'the case the doc type has to be obtained.
-                System.Diagnostics.Debugger.Break()
+                strTableName = GetLinkTableName(New CBLDoc().DocumentGetType(DocumentID, gclsDAClooz))
             End If
 
             cmd = New OleDbCommand()

@@ -565,6 +565,17 @@ Public Class PeopleTests
     End Sub
 
     <Fact>
+    Public Sub DeleteDocumentWithoutItsTypeTakesTheTypeOfTheRecord()
+        TestEnv.NewDatabase()
+        Dim idPerson = AddPerson("Smith", "Mary")
+        Dim idBuilding = AddBuilding("B-1")
+        LinkPersonToBuilding(idPerson, idBuilding)
+        MDelete.DelectBaseRecords(MDelete.BaseRecordsEnum.brDocument, idBuilding)
+        Assert.Equal(0, View(CBLCommon.enmViewTypes.vtBuildings).Rows.Count)
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM tblPeopleFileLink"))
+    End Sub
+
+    <Fact>
     Public Sub DeleteExternalFileRemovesItsLinks()
         TestEnv.NewDatabase()
         Dim id = AddPerson("Smith", "Mary")
