@@ -228,14 +228,14 @@ Public Class frm1911IrelandDetail
             ' Update record
             If Not (mbRequireName = True And Me.cboSurname.Text.Trim = String.Empty And Me.cboGiven.Text.Trim = String.Empty) Then RetVal = clsCensus.CensusUpdate(CBLDoc.DocTypeEnum.dtIR1911Census, mudtFORCensusDetail)
 
-            ' The button also has DialogResult OK in the designer, so the result is OK whenever
-            ' this handler runs.
+            ' The button also has DialogResult OK in the designer; a failed save sets Cancel.
             ' Cleared so the Closing handler doesn't offer to save again.
             mblnValueChange = False
             Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch oExcept As Exception
             MsgBox("Project Name: CLOOZ." & vbCrLf & "Source: " & oExcept.TargetSite.ReflectedType.Name & "." & oExcept.TargetSite.Name & vbCrLf & "Description: " & oExcept.Message, MsgBoxStyle.Critical, "Error")
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
         End Try
     End Sub

@@ -495,6 +495,7 @@ Public Class CensusTests
     <Theory>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1880AgCensus, "frm1880AgDetail", "tblPeopleFileLinkUSCensus_E")>
     <InlineData(CBLDoc.DocTypeEnum.dtUS1880DDDCensus, "frm1880DDDDetail", "tblPeopleFileLinkUSCensus_D")>
+    <InlineData(CBLDoc.DocTypeEnum.dtIR1911Census, "frm1911IrelandDetail", "tblPeopleFileLinkFORCensus")>
     Public Sub DetailLineNotSavedIsNotReportedSaved(ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String, ByVal strTable As String)
         TestEnv.NewDatabase()
         Dim intPerson As Integer = AddPerson("Alpha", "Ann")
@@ -511,9 +512,9 @@ Public Class CensusTests
                                    ClickButton(d, "Exit")
                                End Sub)
         user.Play(Sub()
-                      Dim header As New frmUSCensus
+                      Dim header As Form = If(docType = CBLDoc.DocTypeEnum.dtIR1911Census, New frmIrishCensus, CType(New frmUSCensus, Form))
                       User.Shown.Add(header)
-                      If docType = CBLDoc.DocTypeEnum.dtUS1880DDDCensus Then frm.ShowModal(header, intLine, -1) Else frm.ShowModal(header, intLine, docType, -1)
+                      If docType = CBLDoc.DocTypeEnum.dtUS1880AgCensus Then frm.ShowModal(header, intLine, docType, -1) Else frm.ShowModal(header, intLine, -1)
                   End Sub)
         Assert.True(user.Problems.Count = 0, String.Join(vbLf, user.Problems))
         Assert.NotEqual(DialogResult.OK, CType(frm, Form).DialogResult)
