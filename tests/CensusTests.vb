@@ -521,6 +521,40 @@ Public Class CensusTests
     End Sub
 
     ''' <summary>
+    ''' A detail line whose save from the close prompt fails (the database refuses the update) stays
+    ''' open with its edits.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtIR1911Census, "frmIrishCensus", "frm1911IrelandDetail", "tblPeopleFileLinkFORCensus")>
+    <InlineData(CBLDoc.DocTypeEnum.dtUK1871Census, "frmUKCensus", "frm1871UKDetail", "tblPeopleFileLinkUKCensus")>
+    Public Sub DetailLineKeptOpenWhenTheClosePromptSaveFails(ByVal docType As CBLDoc.DocTypeEnum, ByVal strHeader As String, ByVal strDetail As String, ByVal strTable As String)
+        TestEnv.NewDatabase()
+        Dim intPerson As Integer = AddPerson("Alpha", "Ann")
+        Dim clsCensus As New CBLCensus
+        Dim intLine As Integer
+        clsCensus.CensusLink(docType, "1", CStr(intPerson), "People", intLine)
+        Dim blnKept As Boolean
+        Dim user As New User
+        user.Expect(strDetail, Sub(d)
+                                   TypeInto(Find(d, "txtRemarks"), "not saved")
+                                   gclsDAClooz.SQLExecuteNoQuery("DROP TABLE " & strTable)
+                                   user.Expect("msg:Would you like to save data?", Sub(m) m.DialogResult = DialogResult.Yes)
+                                   user.ExpectMessage("Description")
+                                   d.Close()
+                                   blnKept = d.Visible
+                                   user.Expect("msg:Would you like to save data?", Sub(m) m.DialogResult = DialogResult.No)
+                                   d.Close()
+                               End Sub)
+        user.Play(Sub()
+                      Dim header = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form)
+                      User.Shown.Add(header)
+                      Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strDetail))
+                      frm.ShowModal(header, intLine, -1)
+                  End Sub)
+        Assert.True(blnKept)
+    End Sub
+
+    ''' <summary>
     ''' A new census document whose report is shown (Report saves the entries first) and that is
     ''' then left with Cancel keeps what Report saved.
     ''' </summary>
