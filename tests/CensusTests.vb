@@ -347,6 +347,7 @@ Public Class CensusTests
     <InlineData("frmUSCensus", CBLDoc.DocTypeEnum.dtUS1940Census, "frm1940Detail")>
     <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1891Census, "frm1891CanadaDetail")>
     <InlineData("frmCanadaCensus", CBLDoc.DocTypeEnum.dtCAN1871Census, "frm1871CanadaDetail")>
+    <InlineData("frmFranceCensus", CBLDoc.DocTypeEnum.dtFR1841Census, "frm1831FranceDetail")>
     Public Sub NewLineWithoutANameIsNotSaved(ByVal strHeader As String, ByVal docType As CBLDoc.DocTypeEnum, ByVal strDetail As String)
         TestEnv.NewDatabase()
         gstrUserName = "Tester"
