@@ -1081,6 +1081,7 @@ Public Class DocumentTests
     <InlineData(CBLDoc.DocTypeEnum.dtFuneralRecord)>
     <InlineData(CBLDoc.DocTypeEnum.dtCorrespondence)>
     <InlineData(CBLDoc.DocTypeEnum.dtDeathRecord)>
+    <InlineData(CBLDoc.DocTypeEnum.dtNaturalization)>
     Public Sub NewPersonWithoutANameWritesNothing(ByVal docType As CBLDoc.DocTypeEnum)
         TestEnv.NewDatabase()
         Dim strRemarks As String = Nothing
@@ -1101,6 +1102,31 @@ Public Class DocumentTests
         drive.RunAll(Sub() Call New frmDocument().ShowModal(docType, frmMain.enmActionTypes.atAdd, -1))
         Assert.Equal(1, drive.Messages.Where(Function(m) m.Contains("must be entered")).Count())
         Assert.Equal("", strRemarks)
+    End Sub
+
+    ''' <summary>
+    ''' A document's detail line whose save on OK fails (the database refuses the update) and that is
+    ''' then left with No to the save prompt is not reported saved to the form that opened it.
+    ''' </summary>
+    <Theory>
+    <InlineData(CBLDoc.DocTypeEnum.dtNaturalization, "frmDocument", "frmNaturalizeDetail")>
+    <InlineData(CBLDoc.DocTypeEnum.dtGenericDocument, "frmResearch", "frmResearchPeople")>
+    Public Sub DetailLineNotSavedIsNotReportedSaved(ByVal docType As CBLDoc.DocTypeEnum, ByVal strHeader As String, ByVal strDetail As String)
+        TestEnv.NewDatabase()
+        Dim intLine As Integer
+        Dim clsCensus As New CBLCensus
+        clsCensus.CensusLink(docType, "1", "1", "People", intLine)
+        Dim frm As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strDetail))
+        Dim drive As New DocDrive
+        drive.Then(Sub(f)
+                       DocDrive.SetText(f, "txtRemarks", "not saved")
+                       gclsDAClooz.SQLExecuteNoQuery("DROP TABLE tblPeopleFileLinkDocument")
+                       DocDrive.Click(f, "btnExit")
+                   End Sub) _
+             .Answer(DialogResult.OK) _
+             .Answer(DialogResult.No)
+        drive.RunAll(Sub() frm.ShowModal(CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("Clooz." & strHeader)), Form), intLine))
+        Assert.NotEqual(DialogResult.OK, CType(frm, Form).DialogResult)
     End Sub
 
     ''' <summary>
