@@ -556,10 +556,11 @@ Namespace Conversion
                     myRowLS.Item("Location") = rowOS.Item("Location")
 
                     dsLS.Tables(st.OutputTableName).Rows.Add(myRowLS)
+                    ' Saved one row at a time so that the identity read next belongs to this row.
+                    daLS.Update(dsLS, st.OutputTableName)
                     RaiseEvent EndRowConvertion(i)
-                    ' Records the IDLR value the new row holds when added, before Update writes it
-                    ' to the database.
-                    transLR.Add(rowOS("LocationID"), myRowLS("IDLR"))
+                    ' Records the IDLR the database assigned to the row, not the one it held in memory.
+                    transLR.Add(rowOS("LocationID"), New OleDb.OleDbCommand("SELECT @@IDENTITY", NewCloozConnect).ExecuteScalar())
                 End If
             Next
             daLS.Update(dsLS, st.OutputTableName)
