@@ -41,6 +41,11 @@ Partial Public Class frmDBUpgrade
             Try
                 ' Dropping and re-adding Folio throws away any values already in it. They are
                 ' refilled from tblDocuments.ED further down, so the copy must stay after the add.
+                ' On a rerun ED already holds ED2, so the folio values go back into ED first; on a
+                ' first run there is no Folio yet, this throws and there is nothing to drop.
+                sSQL = "UPDATE tblDocuments INNER JOIN tblPeopleFileLinkUKCensus ON [tblPeopleFileLinkUKCensus].[DocumentID] = " & _
+                        "[tblDocuments].[DocumentID] SET [tblDocuments].[ED] = [tblPeopleFileLinkUKCensus].[Folio] WHERE [tblDocuments].[DocumentTypeID] IN (22,23,24,25,26,27,28,139)"
+                Call clsDBUpgrade.SQLExecute(sSQL)
                 clsDBUpgrade.DeleteColumn("tblPeopleFileLinkUKCensus", "Folio")
 
             Catch

@@ -485,6 +485,23 @@ Public Class DatabaseFileTests
     End Sub
 
     <Fact>
+    Public Sub Step329MovesTheFolioOutOfEDAndKeepsItWhenRunAgain()
+        Using frm As frmDBUpgrade = RunUpgradeStep("Upgrade329",
+            "CREATE TABLE tblDocumentType (DocumentTypeID LONG, DocumentType TEXT(50))",
+            "CREATE TABLE tblTemplate (TemplateID LONG, Template TEXT(255))",
+            "CREATE TABLE tblDocuments (DocumentID LONG, DocumentTypeID LONG, ED TEXT(50), ED2 TEXT(50))",
+            "CREATE TABLE tblPeopleFileLinkUKCensus (ID LONG, DocumentID LONG)",
+            "INSERT INTO tblDocuments VALUES (1, 25, '412', '7')",
+            "INSERT INTO tblPeopleFileLinkUKCensus VALUES (1, 1)")
+            ' the step run a second time over the upgraded file
+            frm.Upgrade329()
+            Assert.False(frm.pErrorFlag)
+        End Using
+        Assert.Equal("412", CStr(TestEnv.Query("SELECT Folio FROM tblPeopleFileLinkUKCensus").Rows(0)(0)))
+        Assert.Equal("7", CStr(TestEnv.Query("SELECT ED FROM tblDocuments").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub OpenVersion123DatabaseConvertsItIntoANewOne()
         Dim strOld As String = MakeVersion123()
         Exec(strOld, "INSERT INTO tblLocation VALUES (1, 'Town Hall')",
