@@ -271,6 +271,12 @@ Partial Public Class frmSearch
                 UiCheckBox1.Visible = True
                 UiComboBox1.Visible = True
                 txtSearchString1.Visible = True
+                ' Give back the designer's choices that an earlier ID column removed.
+                UiComboBox1.Items.Clear()
+                UiComboBox1.Items.AddRange(New Janus.Windows.EditControls.UIComboBoxItem() { _
+                    New Janus.Windows.EditControls.UIComboBoxItem With {.Text = "Starts With", .Value = "BeginsWith"}, _
+                    New Janus.Windows.EditControls.UIComboBoxItem With {.Text = "Contains", .Value = "Contains"}, _
+                    New Janus.Windows.EditControls.UIComboBoxItem With {.Text = "Equals", .Value = "Equals"}})
                 ' Allow only the Equals option for ID search options
                 Select Case key
                     Case "PersonID", "ID", "DocumentID", "IDAR", "PhotoFileID", "SourceID"

@@ -438,6 +438,21 @@ Public Class MainWindowTests
         Assert.Equal(2, frm.grdMain.RowCount)
         CloseMain(frm)
     End Sub
+
+    ''' <summary>Set up again for the People grid, whose first column is the ID, slot 1 still offers Equals.</summary>
+    <Fact>
+    Public Sub AdvancedSearchSetUpAgainKeepsEqualsForTheIDColumn()
+        Dim frm = OpenMain(NewDatabaseWithRecords())
+        Dim s As New frmSearch
+        Assert.Empty(Respond(Sub()
+                                 s.ResetColumnSelections(frm.grdMain, "Find", MCommon.GetFindExcludes)
+                                 s.ResetColumnSelections(frm.grdMain, "Filter", MCommon.GetFindExcludes)
+                             End Sub))
+        Assert.Equal({"Equals"}, s.UiComboBox1.Items.Cast(Of Janus.Windows.EditControls.UIComboBoxItem)().Select(Function(i) i.Text))
+        Assert.Equal("Equals", s.UiComboBox1.Text)
+        s.Dispose()
+        CloseMain(frm)
+    End Sub
 #End Region
 
 #Region "Grid aids and ID columns"
