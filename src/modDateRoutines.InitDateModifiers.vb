@@ -715,7 +715,7 @@ Partial Module modDateRoutines
         ' Carries day overflow into the month, 30 days at a time. Subtracting 15 days from
         ' 19970310 gives day -5, which borrows to 19970225.
         Do
-            If i < 0 Then
+            If i < 1 Then
                 j = j - 1
                 i = i + 30
             ElseIf i <= 30 Then
@@ -725,13 +725,14 @@ Partial Module modDateRoutines
                 i = i - 30
             End If
         Loop
-        If j < 0 Then
+        While j < 1
             m = m - 1
             j = j + 12
-        ElseIf j > 12 Then
+        End While
+        While j > 12
             m = m + 1
             j = j - 12
-        End If
+        End While
         ' The digits are rebuilt from absolute values, and the sign is put back in front of the
         ' whole string, so a negative year stays negative after the shift.
         s = VB.Right("0000" & System.Math.Abs(m), 4) & VB.Right("00" & System.Math.Abs(j), 2) & VB.Right("00" & System.Math.Abs(i), 2)

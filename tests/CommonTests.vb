@@ -191,6 +191,16 @@ Public Class CommonTests
         Assert.Equal(lngKey, lngSort)
     End Sub
 
+    ''' <summary>A shift of a sort date (30-day months) borrows whole days and months, never leaving a day or month 00.</summary>
+    <Theory>
+    <InlineData(19970310, -10, 19970230)>
+    <InlineData(19970120, -35, 19961215)>
+    <InlineData(19970105, -365, 19951230)>
+    <InlineData(19971230, 365, 19990105)>
+    Public Sub SortDateShiftBorrowsWholeDaysAndMonths(ByVal lngSort As Long, ByVal lngDays As Long, ByVal lngExpected As Long)
+        Assert.Equal(lngExpected, modDateRoutines.SortDatePlusSpecifiedDays(lngSort, lngDays))
+    End Sub
+
     <Fact>
     Public Sub BeforeDateReadsWithOneSpace()
         TestEnv.NewDatabase()
