@@ -103,6 +103,7 @@ Public Class frmSourceBook
         txtLocation.Select()
         ' Reset before every showing. Only the OK button sets it to True.
         mblnIsClosedOK = False 'true only when OK button is pressed
+        mintSourceID = -1
         btnDeleteSource.Enabled = bCanDelete
         btnDeleteSource.Visible = bCanDelete
         ShowDialog()

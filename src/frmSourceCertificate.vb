@@ -68,6 +68,7 @@ Public Class frmSourceCertificate
         mblnValueChange = False
         txtLocation.Select()
         mblnIsClosedOK = False
+        mintSourceID = -1
 
         btnDeleteSource.Enabled = bCanDelete
         btnDeleteSource.Visible = bCanDelete

@@ -81,6 +81,7 @@ Public Class frmSourceJournal
         mblnValueChange = False
         Me.txtLocation.Select()
         mblnIsClosedOK = False
+        mintSourceID = -1
         Me.btnDelete.Enabled = bCanDelete
         Me.btnDelete.Visible = bCanDelete
         ' ShowDialog blocks until the form closes, so SourceID only picks up an ID stored during

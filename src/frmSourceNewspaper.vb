@@ -112,6 +112,7 @@ Public Class frmSourceNewspaper
 
         txtLocation.Select()
         mblnIsClosedOK = False
+        mintSourceID = -1
         btnDelete.Enabled = bCanDelete
         btnDelete.Visible = bCanDelete
         Me.ShowDialog()

@@ -98,6 +98,7 @@ Public Class frmSourceRegister
 
         ' Only a successful OK sets this to True. Cancel, delete and the close box leave it False.
         mblnIsClosedOK = False
+        mintSourceID = -1
         btnDeleteSource.Enabled = bCanDelete
         btnDeleteSource.Visible = bCanDelete
 

@@ -70,6 +70,7 @@ Public Class frmSourceWeb
         ' whatever filling them triggered.
         mblnValueChange = False
         mblnIsClosedOK = False
+        mintSourceID = -1
         btnDelete.Enabled = bCanDelete
         btnDelete.Visible = bCanDelete
         ShowDialog()

@@ -11,6 +11,7 @@ Public Class frmSources
    ''' argument get nothing back.
    ''' </summary>
    Public Overloads Sub ShowModal(Optional ByRef SourceID As Integer = -1)
+      mintSourceID = -1
       Me.ShowDialog()
       SourceID = mintSourceID
    End Sub
